@@ -1,0 +1,50 @@
+Partial Class MDIMenuPrinMileRo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DepartamentosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MétodosDeFormaçãoDePreçosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OSToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DefeitosPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CausasDeDanosPadrãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SoluçõesDeDanosDefeitosPadrãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents UsuáriosFuncionáriosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents fornecedoresStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FormasDePagamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigurarFormasDePagamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CadastroDeListagensERelatóriosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DiversosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ImportacaoDeDadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SistemasDeTerceirosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CadastroDeEntidadesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CadastroDePropriedadesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportaçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigurarImportaçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CaixaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AberturaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MovimentaçãoManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MonitoramentoDeVendasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FechamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContasAPagarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContasAReceberToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrdensDeServiçoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EntradasNoPeríodoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrdensDeServiçoPorTécnicoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents graficodeentradas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MensagensInstantâneasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsStLUsuario As ToolStripStatusLabel
+    Friend WithEvents tsStLWin As ToolStripStatusLabel
+    Friend WithEvents tsStLServers As ToolStripStatusLabel
+    Friend WithEvents tsStLVersao As ToolStripStatusLabel
+    Friend WithEvents tsStLData As ToolStripStatusLabel
+End Class

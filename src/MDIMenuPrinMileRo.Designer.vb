@@ -1,0 +1,55 @@
+Partial Class MDIMenuPrinMileRo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripMenuItem28 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem29 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem31 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem32 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem33 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem34 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem35 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem36 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem37 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem38 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem30 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem43 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem44 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem45 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem39 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem40 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem41 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem42 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem46 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem47 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem48 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem49 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem51 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem54 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem55 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem56 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem57 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem59 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem60 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem61 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem62 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem63 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem64 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem65 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem66 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem67 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem69 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem70 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem71 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem72 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem73 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem74 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem75 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As ToolStripMenuItem
+    Friend WithEvents RamosDeAtuaçãoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FabricantesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UnidadesDeMedidaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MarcasModelosDeProdutosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As ToolStripMenuItem
+End Class

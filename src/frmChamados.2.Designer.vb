@@ -1,0 +1,53 @@
+Partial Class frmChamados
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnSair As System.Windows.Forms.Button
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdPesquisar As System.Windows.Forms.Button
+    Friend WithEvents cmdExcluir As System.Windows.Forms.Button
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdAlterar As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmdAdd As System.Windows.Forms.Button
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtcodcliente As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents lblNomeRazao As System.Windows.Forms.Label
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents ImageList3 As System.Windows.Forms.ImageList
+    Friend WithEvents txtemailcontato As System.Windows.Forms.TextBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cbonomecontato As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dtpdata As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents mskhorario As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtnrpatrimonio As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtnrserie As System.Windows.Forms.TextBox
+    Friend WithEvents lblCodTipoEquipamento As System.Windows.Forms.Label
+    Friend WithEvents cboTipoEquipamento As System.Windows.Forms.ComboBox
+    Friend WithEvents Label999 As System.Windows.Forms.Label
+    Friend WithEvents lbliddefeito As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents cboDefeitoPadrao As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtdescdefeito As System.Windows.Forms.TextBox
+    Friend WithEvents btnAdicionaProduto As System.Windows.Forms.Button
+    Friend WithEvents btnAlteraProduto As System.Windows.Forms.Button
+    Friend WithEvents btnRemoveProduto As System.Windows.Forms.Button
+    Friend WithEvents dtvItens As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpdataprevista As System.Windows.Forms.DateTimePicker
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmChamadosAtendimento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblhorario As System.Windows.Forms.Label
+    Friend WithEvents lbldata As System.Windows.Forms.Label
+    Friend WithEvents lblNomeRazao As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblidchamadositens As System.Windows.Forms.Label
+    Friend WithEvents dtvItens As System.Windows.Forms.DataGridView
+    Friend WithEvents btnAlteraProduto As System.Windows.Forms.Button
+    Friend WithEvents btnRemoveProduto As System.Windows.Forms.Button
+    Friend WithEvents lbliddefeito As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents cboDefeitoPadrao As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtdescdefeito As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtnrpatrimonio As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtnrserie As System.Windows.Forms.TextBox
+    Friend WithEvents lblCodTipoEquipamento As System.Windows.Forms.Label
+    Friend WithEvents cboTipoEquipamento As System.Windows.Forms.ComboBox
+    Friend WithEvents Label999 As System.Windows.Forms.Label
+    Friend WithEvents ImageList3 As System.Windows.Forms.ImageList
+    Friend WithEvents cbodefeitoconstatado As System.Windows.Forms.ComboBox
+    Friend WithEvents lbliddefeitoconstatado As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtdescdefeitoconstatado As System.Windows.Forms.TextBox
+    Friend WithEvents mskvalor As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtnrlacre As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents chktrazidolaboratorio As System.Windows.Forms.CheckBox
+    Friend WithEvents txtdescacessorios As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtqtdacessorios As System.Windows.Forms.TextBox
+    Friend WithEvents txttensaochegada As System.Windows.Forms.TextBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtmotivocancelamento As System.Windows.Forms.TextBox
+    Friend WithEvents chkatendimentogarantia As System.Windows.Forms.CheckBox
+    Friend WithEvents mskvalordeslocamento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dtpdataatendimento As System.Windows.Forms.DateTimePicker
+End Class

@@ -1,0 +1,57 @@
+Partial Public Class FrmClientes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents mskDataContato As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents cboTipoReferenciaDada As System.Windows.Forms.ComboBox
+    Friend WithEvents dgvReferencias As System.Windows.Forms.DataGridView
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TabPage12 As System.Windows.Forms.TabPage
+    Friend WithEvents lblNomeCliente2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtApelido As System.Windows.Forms.TextBox
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents dgvContatos As System.Windows.Forms.DataGridView
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents txtEmailTbCont As System.Windows.Forms.TextBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents txtCargoTbCont As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents TxtDepartamentoTbCont As System.Windows.Forms.TextBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents txtNomeContatoTbCont As System.Windows.Forms.TextBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents cboStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents mskDataBloqueio As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtMotivoBloqueio As System.Windows.Forms.TextBox
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents mskDataAtuCadastral As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents cboCidadeC As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCidadeF As System.Windows.Forms.ComboBox
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents cboCidadeE As System.Windows.Forms.ComboBox
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents cmdAdd As System.Windows.Forms.Button
+    Friend WithEvents lblCodRamoAtuacao As System.Windows.Forms.Label
+    Friend WithEvents ImgLstBandeiras As System.Windows.Forms.ImageList
+    Friend WithEvents lblCodClienteReferencia As System.Windows.Forms.Label
+    Friend WithEvents CodClienteReferencia As DataGridViewTextBoxColumn
+    Friend WithEvents NomeReferencia As DataGridViewTextBoxColumn
+    Friend WithEvents TipoReferencia As DataGridViewTextBoxColumn
+    Friend WithEvents NomeContato As DataGridViewTextBoxColumn
+    Friend WithEvents Departamento As DataGridViewTextBoxColumn
+    Friend WithEvents Telefone As DataGridViewTextBoxColumn
+    Friend WithEvents Cargo As DataGridViewTextBoxColumn
+    Friend WithEvents Email As DataGridViewTextBoxColumn
+    Friend WithEvents TipoReferenciaDada As DataGridViewTextBoxColumn
+    Friend WithEvents DataContato As DataGridViewTextBoxColumn
+    Friend WithEvents Valor As DataGridViewTextBoxColumn
+    Friend WithEvents DataAdmissao As DataGridViewTextBoxColumn
+End Class

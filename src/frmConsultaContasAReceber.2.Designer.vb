@@ -1,0 +1,61 @@
+Partial Class frmConsultaContasAReceber
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents btnSair As System.Windows.Forms.Button
+    Friend WithEvents lblCodigo As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmdFiltrar As System.Windows.Forms.Button
+    Friend WithEvents TxtBusca As System.Windows.Forms.TextBox
+    Friend WithEvents cmbParam As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCampo As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Dgv1 As System.Windows.Forms.DataGridView
+    Friend WithEvents lblTotRegistros As System.Windows.Forms.Label
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+
+    Friend WithEvents mskvencimentofinal As System.Windows.Forms.DateTimePicker
+    Friend WithEvents mskvencimentoinicial As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btn15Dias As System.Windows.Forms.Button
+    Friend WithEvents btn1Semana As System.Windows.Forms.Button
+    Friend WithEvents btnHoje As System.Windows.Forms.Button
+    Friend WithEvents btn1Ano As System.Windows.Forms.Button
+    Friend WithEvents btn180Dias As System.Windows.Forms.Button
+    Friend WithEvents btn90Dias As System.Windows.Forms.Button
+    Friend WithEvents btn30Dias As System.Windows.Forms.Button
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents btnSMS As System.Windows.Forms.Button
+    Friend WithEvents btnEmail As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnRecalcular As System.Windows.Forms.Button
+    Friend WithEvents labelAVencer As System.Windows.Forms.Label
+    Friend WithEvents labelRecebido As System.Windows.Forms.Label
+    Friend WithEvents labelVencido As System.Windows.Forms.Label
+    Friend WithEvents labelVenceHoje As System.Windows.Forms.Label
+    Friend WithEvents lblVencido As System.Windows.Forms.Label
+    Friend WithEvents lblAVencer As System.Windows.Forms.Label
+    Friend WithEvents lblVenceHoje As System.Windows.Forms.Label
+    Friend WithEvents lblRecebido As System.Windows.Forms.Label
+    Friend WithEvents lblTotalAReceber As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+    Friend WithEvents chkAll As System.Windows.Forms.CheckBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cboOrdem As System.Windows.Forms.ComboBox
+    Friend WithEvents chkOrdem As System.Windows.Forms.CheckBox
+    Friend WithEvents PortaSerialCR As System.IO.Ports.SerialPort
+    Friend WithEvents pBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents btnPrev As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cboTam As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cboReferencia As ComboBox
+End Class

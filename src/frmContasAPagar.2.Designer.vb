@@ -1,0 +1,54 @@
+Partial Class frmContasAPagar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents cmdPgto As Button
+    Friend WithEvents ImageList2 As ImageList
+    Friend WithEvents cmdPesquisar As Button
+    Friend WithEvents cmdExcluir As Button
+    Friend WithEvents cmdCancelar As Button
+    Friend WithEvents cmdAlterar As Button
+    Friend WithEvents cmdIncluir As Button
+    Friend WithEvents Label26 As Label
+    Friend WithEvents lblidos As Label
+    Friend WithEvents lblidorcamento As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents cboformapagamento As ComboBox
+    Friend WithEvents cbotipobaixa As ComboBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents lblidbanco As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents cboidbanco As ComboBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents cboespecie As ComboBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents mskjuros As MaskedTextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents mskmulta As MaskedTextBox
+    Friend WithEvents Label24 As Label
+    Friend WithEvents mskdesconto As MaskedTextBox
+    Friend WithEvents mskvalorpago As MaskedTextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents mskdatapgamento As DateTimePicker
+    Friend WithEvents Label11 As Label
+    Friend WithEvents mskreferencia As MaskedTextBox
+    Friend WithEvents mskdatadoc As DateTimePicker
+    Friend WithEvents mskvencimento As DateTimePicker
+    Friend WithEvents Label16 As Label
+    Friend WithEvents cbotipodoc As ComboBox
+    Friend WithEvents lblcodfornecedor As Label
+    Friend WithEvents lblCodContabil As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents cbocodfornecedor As ComboBox
+    Friend WithEvents cboCodContabil As ComboBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents btnSair As Button
+    Friend WithEvents mskparcela As MaskedTextBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label12 As Label
+End Class

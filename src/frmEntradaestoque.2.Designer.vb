@@ -1,0 +1,54 @@
+Partial Class frmEntradaestoque
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtnumcontrolefornecedor As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cbotipopgtofrete As System.Windows.Forms.ComboBox
+    Friend WithEvents lblcodtransportadora As System.Windows.Forms.Label
+    Friend WithEvents cbocodtransportadora As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents mskdatadocumento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cbotipodocumento As System.Windows.Forms.ComboBox
+    Friend WithEvents lblcodfornecedor As System.Windows.Forms.Label
+    Friend WithEvents cbocodfornecedor As System.Windows.Forms.ComboBox
+    Friend WithEvents Label999 As System.Windows.Forms.Label
+    Friend WithEvents cmdAdd As System.Windows.Forms.Button
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents btnSair As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdPesquisar As System.Windows.Forms.Button
+    Friend WithEvents cmdExcluir As System.Windows.Forms.Button
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdAlterar As System.Windows.Forms.Button
+    Friend WithEvents cmdIncluir As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtnumdocumento As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents mskdataexpedicao As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtplacaveiculo As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents cboufplacaveiculo As System.Windows.Forms.ComboBox
+    Friend WithEvents mskvalortotal As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents mskpesoliquido As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents mskqtditens As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbltotalpedido As System.Windows.Forms.Label
+    Friend WithEvents btnadditem As System.Windows.Forms.Button
+    Friend WithEvents chkestoqueminimo As System.Windows.Forms.CheckBox
+    Friend WithEvents btnEdit As System.Windows.Forms.Button
+    Friend WithEvents lblidentradaestoqueprodutos As System.Windows.Forms.Label
+End Class

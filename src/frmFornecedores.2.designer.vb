@@ -1,0 +1,54 @@
+Partial Class frmFornecedores
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSair As System.Windows.Forms.Button
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdPesquisar As System.Windows.Forms.Button
+    Friend WithEvents cmdExcluir As System.Windows.Forms.Button
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdAlterar As System.Windows.Forms.Button
+    Friend WithEvents cmdIncluir As System.Windows.Forms.Button
+    Friend WithEvents cmdImprimir As System.Windows.Forms.Button
+    Friend WithEvents ImgLstBandeiras As System.Windows.Forms.ImageList
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents lblCodRamoAtuacao As Windows.Forms.Label
+    Friend WithEvents cmdAdd As Windows.Forms.Button
+    Friend WithEvents Label97 As Windows.Forms.Label
+    Friend WithEvents mskDataAtuCadastral As Windows.Forms.MaskedTextBox
+    Friend WithEvents txtInscricaoEstadual As Windows.Forms.TextBox
+    Friend WithEvents Label47 As Windows.Forms.Label
+    Friend WithEvents txtNomeFantasia As Windows.Forms.TextBox
+    Friend WithEvents Label46 As Windows.Forms.Label
+    Friend WithEvents Label45 As Windows.Forms.Label
+    Friend WithEvents cboCodRamoAtuacao As Windows.Forms.ComboBox
+    Friend WithEvents mskCPF As Windows.Forms.MaskedTextBox
+    Friend WithEvents mskCNPJ As Windows.Forms.MaskedTextBox
+    Friend WithEvents txtEnderecoWeb As Windows.Forms.TextBox
+    Friend WithEvents Label44 As Windows.Forms.Label
+    Friend WithEvents txtEmailGeral As Windows.Forms.TextBox
+    Friend WithEvents Label43 As Windows.Forms.Label
+    Friend WithEvents Label42 As Windows.Forms.Label
+    Friend WithEvents Label41 As Windows.Forms.Label
+    Friend WithEvents Label64 As Windows.Forms.Label
+    Friend WithEvents Label66 As Windows.Forms.Label
+    Friend WithEvents txtNomeRazao As Windows.Forms.TextBox
+    Friend WithEvents Label67 As Windows.Forms.Label
+    Friend WithEvents Label68 As Windows.Forms.Label
+    Friend WithEvents cboNaturezaJuridica As Windows.Forms.ComboBox
+    Friend WithEvents Label69 As Windows.Forms.Label
+    Friend WithEvents txtCodFornecedor As Windows.Forms.TextBox
+    Friend WithEvents cboCidadeC As Windows.Forms.ComboBox
+    Friend WithEvents Label98 As Windows.Forms.Label
+    Friend WithEvents lblEstadoC As Windows.Forms.Label
+    Friend WithEvents Label2 As Windows.Forms.Label
+    Friend WithEvents cboUFC As Windows.Forms.ComboBox
+    Friend WithEvents txtComplementoC As Windows.Forms.TextBox
+    Friend WithEvents txtNumeroC As Windows.Forms.TextBox
+    Friend WithEvents txtLogradouroC As Windows.Forms.TextBox
+    Friend WithEvents txtBairroC As Windows.Forms.TextBox
+End Class

@@ -1,0 +1,59 @@
+Partial Class frmFornecedores
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label49 As Label
+    Friend WithEvents mskCEPC As MaskedTextBox
+    Friend WithEvents Label71 As Label
+    Friend WithEvents txtCodTransportadoraPref As TextBox
+    Friend WithEvents lblNomeTransportadora As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label75 As Label
+    Friend WithEvents mskComissaoMediaConsig As MaskedTextBox
+    Friend WithEvents Label74 As Label
+    Friend WithEvents mskPrazoMedioEntrega As MaskedTextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents mskJurosMedioAtraso As MaskedTextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents mskMultaMediaAtraso As MaskedTextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents lblCodcondicoespgto As Label
+    Friend WithEvents Label96 As Label
+    Friend WithEvents cboCodcondicoespgto As ComboBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents lblCodFornecedorContato As Label
+    Friend WithEvents txtApelido As TextBox
+    Friend WithEvents Label93 As Label
+    Friend WithEvents dgvContatos As DataGridView
+    Friend WithEvents CodFornecedorContato As DataGridViewTextBoxColumn
+    Friend WithEvents NomeFornecedorCont As DataGridViewTextBoxColumn
+    Friend WithEvents DepartamentoCont As DataGridViewTextBoxColumn
+    Friend WithEvents TelefoneCont As DataGridViewTextBoxColumn
+    Friend WithEvents CargoCont As DataGridViewTextBoxColumn
+    Friend WithEvents EmailCont As DataGridViewTextBoxColumn
+    Friend WithEvents Apelido As DataGridViewTextBoxColumn
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Button4 As Button
+    Friend WithEvents txtEmailTbCont As TextBox
+    Friend WithEvents Label87 As Label
+    Friend WithEvents txtTelefoneTbCont As TextBox
+    Friend WithEvents Label88 As Label
+    Friend WithEvents txtCargoTbCont As TextBox
+    Friend WithEvents Label89 As Label
+    Friend WithEvents TxtDepartamentoTbCont As TextBox
+    Friend WithEvents Label90 As Label
+    Friend WithEvents txtNomeContatoTbCont As TextBox
+    Friend WithEvents Label91 As Label
+    Friend WithEvents lblNomeFornecedor As Label
+    Friend WithEvents txtMotivoBloqueio As TextBox
+    Friend WithEvents Label95 As Label
+    Friend WithEvents Label94 As Label
+    Friend WithEvents mskDataBloqueio As MaskedTextBox
+    Friend WithEvents Label92 As Label
+
+End Class

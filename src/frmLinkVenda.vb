@@ -1,0 +1,23 @@
+Public Class frmLinkVenda
+    Dim vlinkCompra As String = ""
+    Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmLinkVenda_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ConfigForm(Me)
+    End Sub
+
+    Private Sub btnSingle_Click(sender As Object, e As EventArgs) Handles btnSingle.Click
+        vlinkCompra = "https://loja.example/produto/cat-single"
+        ' Passing a URL to Process.Start opens the default browser because .NET Framework uses
+        ' shell execution by default.
+        System.Diagnostics.Process.Start(vlinkCompra)
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        vlinkCompra = "http://loja.example/produto/cat-pro"
+        System.Diagnostics.Process.Start(vlinkCompra)
+    End Sub
+
+End Class

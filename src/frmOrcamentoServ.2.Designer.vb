@@ -1,0 +1,54 @@
+Partial Class frmOrcamentoServ
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label9 As Label
+    Friend WithEvents lblDescricaoProduto As Label
+    Friend WithEvents lblCodigoProduto As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents lblEstoqueAtual As Label
+    Friend WithEvents mskQtdProduto As MaskedTextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents chksucata As CheckBox
+    Friend WithEvents btnAdicionaProduto As Button
+    Friend WithEvents btnAlteraProduto As Button
+    Friend WithEvents RemoveProduto As Button
+    Friend WithEvents lblDescricaoDetalhada As Label
+    Friend WithEvents lblEan As Label
+    Friend WithEvents dtvProdutos As DataGridView
+    Friend WithEvents btnSair As Button
+    Friend WithEvents ImageList2 As ImageList
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents cmdPesquisar As Button
+    Friend WithEvents cmdCancelar As Button
+    Friend WithEvents cmdExcluir As Button
+    Friend WithEvents cmdAlterar As Button
+    Friend WithEvents btnImprimir As Button
+    Friend WithEvents txtFoto01 As TextBox
+    Friend WithEvents picFoto01 As PictureBox
+    Friend WithEvents lblValorTotalPg As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents lblCodCliente As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents msktempogasto As MaskedTextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents txtdescsolucao As TextBox
+    Friend WithEvents lblnomecontato As Label
+    Friend WithEvents lblidosintervencoes As Label
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents lblCodCondicaoPg As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents mskPrazoPgDias As MaskedTextBox
+    Friend WithEvents mskAcrescimoPg As MaskedTextBox
+    Friend WithEvents mskDescontoPg As MaskedTextBox
+    Friend WithEvents lblPrazoMaximoPg As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents cboCodCondicaoPagamento As ComboBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents lblTotalOrcamento As Label
+    Friend WithEvents lblValorServicos As Label
+    Friend WithEvents lblValorPecas As Label
+End Class

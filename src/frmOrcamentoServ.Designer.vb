@@ -1,0 +1,50 @@
+Partial Class frmOrcamentoServ
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents lblStatus As Label
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Label69 As Label
+    Friend WithEvents txtCodigo As TextBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents LblEquipamento As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents lblNomeRazao As Label
+    Friend WithEvents ImageList1 As ImageList
+    Friend WithEvents Label27 As Label
+    Friend WithEvents dtvIntervencoes As DataGridView
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents btnAdicionaInt As Button
+    Friend WithEvents btnAlteraInt As Button
+    Friend WithEvents btnRemoveInt As Button
+    Friend WithEvents Label22 As Label
+    Friend WithEvents txtobservacao As TextBox
+    Friend WithEvents chkpendente As CheckBox
+    Friend WithEvents LblIdCausa As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents cboIdCausa As ComboBox
+    Friend WithEvents lblIdSolucao As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents cboIdSolucao As ComboBox
+    Friend WithEvents lblIdDefeito As Label
+    Friend WithEvents Label96 As Label
+    Friend WithEvents cboIdDefeito As ComboBox
+    Friend WithEvents mskValor As MaskedTextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtIdCodServico As TextBox
+    Friend WithEvents mskhorariofim As MaskedTextBox
+    Friend WithEvents mskhorarioinicio As MaskedTextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label39 As Label
+    Friend WithEvents Label42 As Label
+    Friend WithEvents lblcodtecnico As Label
+    Friend WithEvents cbocodtecnico As ComboBox
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents btnPesquisaProduto As Button
+    Friend WithEvents txtPesquisaProduto As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents mskUnitarioProduto As MaskedTextBox
+End Class

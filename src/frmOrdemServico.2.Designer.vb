@@ -1,0 +1,56 @@
+Partial Class frmOrdemServico
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboFabricante As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents lbltempo_medio As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents lblvalor_hora As Label
+    Friend WithEvents lblCodTipoEquipamento As Label
+    Friend WithEvents cboTipoEquipamento As ComboBox
+    Friend WithEvents Label999 As Label
+    Friend WithEvents lblcodclientecontato As System.Windows.Forms.Label
+    Friend WithEvents txtEmailTbCont As System.Windows.Forms.TextBox
+    Friend WithEvents Label87 As Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cboNomeContatoTbCont As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents lblCodCliente As System.Windows.Forms.Label
+    Friend WithEvents lblNomeRazao As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtPesqCliente As System.Windows.Forms.TextBox
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents cmdAdd As System.Windows.Forms.Button
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents LblEquipamento As System.Windows.Forms.Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents lblCliente2 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents rbtNaoAprovado As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtAprovado As System.Windows.Forms.RadioButton
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtresponsavelaprovacao As System.Windows.Forms.TextBox
+    Friend WithEvents lblValorTotalPg As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents txtentreguepara As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents cboentreguepor As System.Windows.Forms.ComboBox
+    Friend WithEvents chkPagoNaRetirada As System.Windows.Forms.CheckBox
+    Friend WithEvents lblStEntrega As Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmOrdemServico
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblStConclusao As Windows.Forms.Label
+    Friend WithEvents lblStPecas As Windows.Forms.Label
+    Friend WithEvents lblStOrcamento As Windows.Forms.Label
+    Friend WithEvents btnEntrega As Windows.Forms.Button
+    Friend WithEvents btnConclusao As Windows.Forms.Button
+    Friend WithEvents btnAtualizaAprovacao As Windows.Forms.Button
+    Friend WithEvents mskdataconclusao As Windows.Forms.MaskedTextBox
+    Friend WithEvents mskdataaprovacao As Windows.Forms.MaskedTextBox
+    Friend WithEvents mskdataentrega As Windows.Forms.MaskedTextBox
+    Friend WithEvents chkentreguenocampo As Windows.Forms.CheckBox
+    Friend WithEvents cboidrat As Windows.Forms.ComboBox
+    Friend WithEvents cboidchamado As Windows.Forms.ComboBox
+    Friend WithEvents Label2 As Windows.Forms.Label
+    Friend WithEvents Label1 As Windows.Forms.Label
+    Friend WithEvents lblIdOrcamento As Windows.Forms.Label
+    Friend WithEvents btnHoje As Windows.Forms.Button
+    Friend WithEvents btnHojeEntrega As Windows.Forms.Button
+    Friend WithEvents btnHojeConclusao As Windows.Forms.Button
+    Friend WithEvents lblEntreguePor As Windows.Forms.Label
+    Friend WithEvents btnredu1 As Windows.Forms.Button
+    Friend WithEvents btnredu3 As Windows.Forms.Button
+    Friend WithEvents btnredu2 As Windows.Forms.Button
+    Friend WithEvents mskTelefoneTbCont As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboCodCondicaoPagamento As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCodCondicaoPg As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnGarantiaTerceiros As System.Windows.Forms.Button
+    Friend WithEvents btnLog As System.Windows.Forms.Button
+    Friend WithEvents dtvProdutos As System.Windows.Forms.DataGridView
+    Friend WithEvents cboPrint As System.Windows.Forms.ComboBox
+    Friend WithEvents txtnumero As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtoperadora As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents txtimei As System.Windows.Forms.TextBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents mskhodometro As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents trkbniveltanque As System.Windows.Forms.TrackBar
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents txtavarias As System.Windows.Forms.TextBox
+End Class

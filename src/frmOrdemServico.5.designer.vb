@@ -1,0 +1,56 @@
+Partial Class frmOrdemServico
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbostatus As System.Windows.Forms.ComboBox
+    Friend WithEvents lblidstatus As System.Windows.Forms.Label
+    Friend WithEvents btnChk As System.Windows.Forms.Button
+    Friend WithEvents btnMail As System.Windows.Forms.Button
+    Friend WithEvents ImageList4 As System.Windows.Forms.ImageList
+    Friend WithEvents mskadiantamento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents LblEquipamento3 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents lblCliente3 As System.Windows.Forms.Label
+    Friend WithEvents lblidospreventiva As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents cbotipoprazo As System.Windows.Forms.ComboBox
+    Friend WithEvents dtpproximadata As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents txtservicoarealizar As System.Windows.Forms.TextBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents mskvalorestimado As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents lbldataultimosms As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents lbldataultimoemail As System.Windows.Forms.Label
+    Friend WithEvents mskqtdmediadia As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents dtpdataalerta As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents btnAddtbospreventivas As System.Windows.Forms.Button
+    Friend WithEvents dgvtbospreventivas As System.Windows.Forms.DataGridView
+    Friend WithEvents btnSavetbospreventivas As System.Windows.Forms.Button
+    Friend WithEvents btnRemovetbospreventivas As System.Windows.Forms.Button
+    Friend WithEvents idospreventiva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents idos As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents proximadata As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dataalerta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents servicoarealizar As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents valorestimado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnOrcamento As System.Windows.Forms.Button
+    Friend WithEvents ImgAbas As System.Windows.Forms.ImageList
+    Friend WithEvents Button7 As Button
+    Friend WithEvents lblOS As Label
+    Friend WithEvents txtFoto01 As TextBox
+    Friend WithEvents picFoto01 As PictureBox
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents lblusuario_contato As Label
+    Friend WithEvents Label80 As Label
+    Friend WithEvents cbousuario_contato As ComboBox
+    Friend WithEvents txthorario_contato As MaskedTextBox
+    Friend WithEvents btnRemovetbhistorico As Button
+    Friend WithEvents btnSavetbhistorico As Button
+End Class

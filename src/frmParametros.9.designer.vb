@@ -1,0 +1,55 @@
+Partial Class frmParametros
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mskfatorsegurancaestoque As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents cbocodformapgcheque As System.Windows.Forms.ComboBox
+    Friend WithEvents chkecf As System.Windows.Forms.CheckBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents cborptcompvendas As System.Windows.Forms.ComboBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents cborptorcvendas As System.Windows.Forms.ComboBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents cborptorcservicos As System.Windows.Forms.ComboBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents cborptos As System.Windows.Forms.ComboBox
+    Friend WithEvents mskdiaspgtocomissao As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents chkpagamentocomissaomensal As System.Windows.Forms.CheckBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents mskgarantiaservicosdias As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtsenhatwitter As System.Windows.Forms.TextBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents txtusuariotwitter As System.Windows.Forms.TextBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents txtpathrelatorios As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents txtpathimagens As System.Windows.Forms.TextBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents sfdRpts As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents sfdImagens As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents lblvalidade As System.Windows.Forms.Label
+    Friend WithEvents lblqtdsw As System.Windows.Forms.Label
+    Friend WithEvents txtchaveproduto As System.Windows.Forms.TextBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents txtmsgrptos As System.Windows.Forms.TextBox
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents txtmsgrptcompvendas As System.Windows.Forms.TextBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents txtmsgrptorcvendas As System.Windows.Forms.TextBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents txtmsgrptorcservicos As System.Windows.Forms.TextBox
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents cborptnfservicos As System.Windows.Forms.ComboBox
+    Friend WithEvents btnSair As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblcodmunibge As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmProdutos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnCalcPrecoVenda As System.Windows.Forms.Button
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents cboCodSubGrupo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents cboCodGrupoProduto As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cboCodMarcaModelo As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents txtMotivoBloqueio As System.Windows.Forms.TextBox
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents mskDataBloqueio As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents mskCustoEmbalagemCompra As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents mskCustoEmbalagemVenda As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents mskComissaoMaxima As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents mskDescontoMaximo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtSazonalidade As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents cboCodUltimoFornecedor As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents lblCustoMedioProduto As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents chkControlarItensUnitarios As System.Windows.Forms.CheckBox
+    Friend WithEvents picFoto05 As System.Windows.Forms.PictureBox
+    Friend WithEvents picFoto04 As System.Windows.Forms.PictureBox
+    Friend WithEvents picFoto03 As System.Windows.Forms.PictureBox
+    Friend WithEvents picFoto02 As System.Windows.Forms.PictureBox
+    Friend WithEvents picFoto01 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdRemoveFoto01 As System.Windows.Forms.Button
+    Friend WithEvents cmdAdicionaFoto05 As System.Windows.Forms.Button
+    Friend WithEvents cmdAdicionaFoto04 As System.Windows.Forms.Button
+    Friend WithEvents cmdAdicionaFoto03 As System.Windows.Forms.Button
+    Friend WithEvents cmdAdicionaFoto02 As System.Windows.Forms.Button
+    Friend WithEvents cmdAdicionaFoto01 As System.Windows.Forms.Button
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents cmdRemoveFoto05 As System.Windows.Forms.Button
+    Friend WithEvents cmdRemoveFoto04 As System.Windows.Forms.Button
+    Friend WithEvents cmdRemoveFoto03 As System.Windows.Forms.Button
+    Friend WithEvents cmdRemoveFoto02 As System.Windows.Forms.Button
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+End Class

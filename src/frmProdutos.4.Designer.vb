@@ -1,0 +1,49 @@
+Partial Class frmProdutos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mskQtdEstoquePA As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskPrazoReposicao As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskQtdEstoqueAtual As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskQtdEstoqueMaximo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskQtdEstoqueMinimo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblCodSubGrupo As System.Windows.Forms.Label
+    Friend WithEvents lblCodGrupoProduto As System.Windows.Forms.Label
+    Friend WithEvents lblCodFabricante As System.Windows.Forms.Label
+    Friend WithEvents lblCodMarcaModelo As System.Windows.Forms.Label
+    Friend WithEvents lblUndVenda As System.Windows.Forms.Label
+    Friend WithEvents lblUndCompra As System.Windows.Forms.Label
+    Friend WithEvents lblCodDepartamento As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents cboCodDepartamento As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCodMetodoFormPreco As System.Windows.Forms.Label
+    Friend WithEvents lblCodUltimoFornecedor As System.Windows.Forms.Label
+    Friend WithEvents browseImageOpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents imageNameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents cboStatusProduto As System.Windows.Forms.ComboBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents mskPrecoPromocional As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents chkBalanca As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUsarEmOS As System.Windows.Forms.CheckBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents mskCustoReposicao As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents mskLoteEconomico As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents mskPontoPedido As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskGiroMedio As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents lblEMax As System.Windows.Forms.Label
+    Friend WithEvents lblEMin As System.Windows.Forms.Label
+    Friend WithEvents lblUndLE As System.Windows.Forms.Label
+    Friend WithEvents lblUndPP As System.Windows.Forms.Label
+    Friend WithEvents LblGiro As System.Windows.Forms.Label
+    Friend WithEvents txtProdutoEquivalente As System.Windows.Forms.TextBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents btnSair As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdPesquisar As System.Windows.Forms.Button
+    Friend WithEvents cmdExcluir As System.Windows.Forms.Button
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+End Class

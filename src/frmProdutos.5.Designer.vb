@@ -1,0 +1,55 @@
+Partial Class frmProdutos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdAlterar As System.Windows.Forms.Button
+    Friend WithEvents cmdIncluir As System.Windows.Forms.Button
+    Friend WithEvents txtFoto05 As System.Windows.Forms.TextBox
+    Friend WithEvents txtFoto04 As System.Windows.Forms.TextBox
+    Friend WithEvents txtFoto03 As System.Windows.Forms.TextBox
+    Friend WithEvents txtFoto02 As System.Windows.Forms.TextBox
+    Friend WithEvents txtFoto01 As System.Windows.Forms.TextBox
+    Friend WithEvents btnCalcPontoPedido As System.Windows.Forms.Button
+    Friend WithEvents btnCalcEM As System.Windows.Forms.Button
+    Friend WithEvents btnEM As System.Windows.Forms.Button
+    Friend WithEvents Dgv1 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnPesquisaProduto As System.Windows.Forms.Button
+    Friend WithEvents lblReserva As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lblLivre As System.Windows.Forms.Label
+    Friend WithEvents btnCode39 As Button
+    Friend WithEvents Label50 As Label
+    Friend WithEvents mskmarkup As MaskedTextBox
+    Friend WithEvents TabPage7 As TabPage
+    Friend WithEvents mskpercentualbasedecalculo As MaskedTextBox
+    Friend WithEvents Label54 As Label
+    Friend WithEvents mskpercentual As MaskedTextBox
+    Friend WithEvents Label55 As Label
+    Friend WithEvents lblidencargo As Label
+    Friend WithEvents cboidencargo As ComboBox
+    Friend WithEvents Label999 As Label
+    Friend WithEvents btnremove As Button
+    Friend WithEvents btnadd As Button
+    Friend WithEvents dgv2 As DataGridView
+    Friend WithEvents Label56 As Label
+    Friend WithEvents txtCodProdFabricante As TextBox
+    Friend WithEvents btnAddEncargo As Button
+    Friend WithEvents btnImportaCustos As Button
+    Friend WithEvents lblcst As Label
+    Friend WithEvents Label58 As Label
+    Friend WithEvents Label59 As Label
+    Friend WithEvents lblemprestado As Label
+    Friend WithEvents btnLog As Button
+    Friend WithEvents txtncm As TextBox
+    Friend WithEvents Label60 As Label
+    Friend WithEvents lblidprodutosgrade As Label
+    Friend WithEvents chkDisponiveis As CheckBox
+    Friend WithEvents btnEditarGrade As Button
+    Friend WithEvents btnDetalhes As Button
+    Friend WithEvents TabControl3 As TabControl
+    Friend WithEvents TabPage11 As TabPage
+    Friend WithEvents btnGravaIcms As Button
+    Friend WithEvents lblididtribicmsprod As Label
+    Friend WithEvents mskvICMSSTDest As MaskedTextBox
+    Friend WithEvents LabelvICMSSTDest As Label
+    Friend WithEvents mskvBCSTDest As MaskedTextBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmProdutos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mskvICMSSTRet As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskPrPautaSt As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelvBCSTDest As System.Windows.Forms.Label
+    Friend WithEvents LabelPrPautaSt As System.Windows.Forms.Label
+    Friend WithEvents LabelvICMSSTRet As System.Windows.Forms.Label
+    Friend WithEvents mskvBCSTRet As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelvBCSTRet As System.Windows.Forms.Label
+    Friend WithEvents LabelUFST As System.Windows.Forms.Label
+    Friend WithEvents mskpMVAST As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskpBCop As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboUFST As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelpMVAST As System.Windows.Forms.Label
+    Friend WithEvents LabelpBCop As System.Windows.Forms.Label
+    Friend WithEvents cbomotDesICMS As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelmotDesICMS As System.Windows.Forms.Label
+    Friend WithEvents mskpICMSST As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelpICMSST As System.Windows.Forms.Label
+    Friend WithEvents mskvICMSST As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelvICMSST As System.Windows.Forms.Label
+    Friend WithEvents mskvBCST As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelvBCST As System.Windows.Forms.Label
+    Friend WithEvents LabelpRedBCST As System.Windows.Forms.Label
+    Friend WithEvents mskpRedBCST As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskpRedBC As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelpRedBC As System.Windows.Forms.Label
+    Friend WithEvents mskmodBCST As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelmodBCST As System.Windows.Forms.Label
+    Friend WithEvents mskvICMS As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelvICMS As System.Windows.Forms.Label
+    Friend WithEvents mskpICMS As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelpICMS As System.Windows.Forms.Label
+    Friend WithEvents mskvBC As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelvBC As System.Windows.Forms.Label
+    Friend WithEvents cbomodBCProd As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelmodBCProd As System.Windows.Forms.Label
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents cboididtribicmsProd As System.Windows.Forms.ComboBox
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents TabPage12 As System.Windows.Forms.TabPage
+    Friend WithEvents btnGravaIpi As System.Windows.Forms.Button
+    Friend WithEvents mskvUnid As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelvUnid As System.Windows.Forms.Label
+    Friend WithEvents mskqUnid As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelqUnid As System.Windows.Forms.Label
+    Friend WithEvents txtcEnq As System.Windows.Forms.TextBox
+    Friend WithEvents LabelcEnq As System.Windows.Forms.Label
+    Friend WithEvents lblidipi As System.Windows.Forms.Label
+    Friend WithEvents mskqSelo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelqSelo As System.Windows.Forms.Label
+End Class

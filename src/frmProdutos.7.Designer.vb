@@ -1,0 +1,53 @@
+Partial Class frmProdutos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtcSelo As System.Windows.Forms.TextBox
+    Friend WithEvents LabelcSelo As System.Windows.Forms.Label
+    Friend WithEvents mskCNPJprodutor As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelCNPJprodutor As System.Windows.Forms.Label
+    Friend WithEvents txtclEnq As System.Windows.Forms.TextBox
+    Friend WithEvents LabelclEnq As System.Windows.Forms.Label
+    Friend WithEvents mskvIPI As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label136 As System.Windows.Forms.Label
+    Friend WithEvents mskpIPI As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelpIPI As System.Windows.Forms.Label
+    Friend WithEvents mskvBCIPI As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LabelvBCIPI As System.Windows.Forms.Label
+    Friend WithEvents cboTipoCalcIPI As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelTipoCalcIPI As System.Windows.Forms.Label
+    Friend WithEvents cboidipiprod As System.Windows.Forms.ComboBox
+    Friend WithEvents Label122 As System.Windows.Forms.Label
+    Friend WithEvents TabPage15 As System.Windows.Forms.TabPage
+    Friend WithEvents btnGravaPis As System.Windows.Forms.Button
+    Friend WithEvents mskvaliqprod As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Labelvaliqprod As System.Windows.Forms.Label
+    Friend WithEvents mskqbcprod As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Labelqbcprod As System.Windows.Forms.Label
+    Friend WithEvents lblidtribpis As System.Windows.Forms.Label
+    Friend WithEvents cbotipocalcsttribt As System.Windows.Forms.ComboBox
+    Friend WithEvents Labeltipocalcsttribt As System.Windows.Forms.Label
+    Friend WithEvents mskvpis As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Labelvpis As System.Windows.Forms.Label
+    Friend WithEvents mskppis As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Labelppis As System.Windows.Forms.Label
+    Friend WithEvents mskvbcpis As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Labeltipocalcipiprod As System.Windows.Forms.Label
+    Friend WithEvents cbotipocalcipiprod As System.Windows.Forms.ComboBox
+    Friend WithEvents Labelvbcpis As System.Windows.Forms.Label
+    Friend WithEvents cboidtribpisprod As System.Windows.Forms.ComboBox
+    Friend WithEvents Label141 As System.Windows.Forms.Label
+    Friend WithEvents TabPage13 As System.Windows.Forms.TabPage
+    Friend WithEvents btnGravaCofins As System.Windows.Forms.Button
+    Friend WithEvents lblidtribcofins As System.Windows.Forms.Label
+    Friend WithEvents Labelvaliqprodcofins As System.Windows.Forms.Label
+    Friend WithEvents Labelvcofins As System.Windows.Forms.Label
+    Friend WithEvents Labelqbcprodcofins As System.Windows.Forms.Label
+    Friend WithEvents mskpcofins As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Labelpcofins As System.Windows.Forms.Label
+    Friend WithEvents mskvbccofins As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Labelvbccofins As System.Windows.Forms.Label
+    Friend WithEvents cbotipocalccofinsprod As System.Windows.Forms.ComboBox
+    Friend WithEvents Label123 As System.Windows.Forms.Label
+    Friend WithEvents mskvaliqprodcofins As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskqbcprodcofins As System.Windows.Forms.MaskedTextBox
+End Class

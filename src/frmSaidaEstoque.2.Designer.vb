@@ -1,0 +1,50 @@
+Partial Class frmSaidaEstoque
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnPesquisaOperacao As System.Windows.Forms.Button
+    Friend WithEvents lblIdVendedor As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents cboVendedor As System.Windows.Forms.ComboBox
+    Friend WithEvents btnNovo As System.Windows.Forms.Button
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dtvProdutos As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cboOperacao As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents mskDescontoProduto As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblEstoqueAtual As System.Windows.Forms.Label
+    Friend WithEvents mskQtdProduto As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btnPesquisaProduto As System.Windows.Forms.Button
+    Friend WithEvents txtPesquisaProduto As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblEan As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblDescricaoProduto As System.Windows.Forms.Label
+    Friend WithEvents lblCodigoProduto As System.Windows.Forms.Label
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents lblDescricaoDetalhada As System.Windows.Forms.Label
+    Friend WithEvents txtFoto01 As System.Windows.Forms.TextBox
+    Friend WithEvents picFoto01 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnAlteraProduto As System.Windows.Forms.Button
+    Friend WithEvents btnRemoveProduto As System.Windows.Forms.Button
+    Friend WithEvents cboCodCondicaoPagamento As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents btnCancelar As System.Windows.Forms.Button
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents btnImprimir As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents lblPrazoMaximoPg As System.Windows.Forms.Label
+    Friend WithEvents mskAcrescimoPg As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskDescontoPg As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents mskPrazoPgDias As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btnConfirmarOperacao As System.Windows.Forms.Button
+    Friend WithEvents ImageList3 As System.Windows.Forms.ImageList
+End Class

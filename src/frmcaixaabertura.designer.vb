@@ -1,0 +1,50 @@
+Partial Class frmcaixaabertura
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents cmdPesquisar As System.Windows.Forms.Button
+    Friend WithEvents cmdExcluir As System.Windows.Forms.Button
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdAlterar As System.Windows.Forms.Button
+    Friend WithEvents cmdIncluir As System.Windows.Forms.Button
+    Friend WithEvents btnSair As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cbooperadorabertura As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtsenhaoperador As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtidcomputador As System.Windows.Forms.TextBox
+    Friend WithEvents cbosupervisorabertura As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtsenhasupervisor As System.Windows.Forms.TextBox
+    Friend WithEvents dtpdataabertura As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents msksaldoinicialoutros As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents msksaldoinicialdinheiro As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents msksaldoinicialcheque As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblsaldoinicialtotal As System.Windows.Forms.Label
+    Friend WithEvents lblsaldofinalanterior As System.Windows.Forms.Label
+    Friend WithEvents lblSaldoFinalOutros As System.Windows.Forms.Label
+    Friend WithEvents lblSaldoFinalCheque As System.Windows.Forms.Label
+    Friend WithEvents lblSaldoFinalDinheiro As System.Windows.Forms.Label
+    Friend WithEvents lblDataAnterior As System.Windows.Forms.Label
+    Friend WithEvents lbloperadorabertura As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtnumerocaixa As System.Windows.Forms.TextBox
+    Friend WithEvents mskhorarioabertura As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents lblsupervisorabertura As System.Windows.Forms.Label
+    Friend WithEvents cmdAdd As System.Windows.Forms.Button
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents dgvtbcaixadetalhes As System.Windows.Forms.DataGridView
+End Class
