@@ -16,6 +16,18 @@ Public Module modMileRo
     Public vRunAtServer As Boolean = False
     Public vPathImagens As String = ""
 
+    ' Usuário que entrou no sistema.
+    Public varCodUsuario As Integer
+
+    ''' <summary>Bytes (um hash) escritos em hexadecimal.</summary>
+    Public Function ByteArrayToString(ByVal Bytes() As Byte) As String
+        Dim Texto As New System.Text.StringBuilder(Bytes.Length * 2)
+        For Each b As Byte In Bytes
+            Texto.Append(b.ToString("x2"))
+        Next
+        Return Texto.ToString
+    End Function
+
     Public Function MontaStringConexao() As String
         If vSGBD = 0 Then
             Return "Host=" & vIPServer & ";Port=" & vPortaBase & ";Username=" & vUserBanco & ";Password=" & vPswBanco & ";Database=cat"

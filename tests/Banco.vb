@@ -1,0 +1,24 @@
+Imports System.Runtime.CompilerServices
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Liga os testes ao MariaDB desta máquina (porta em MILERO_PORTA, senão a das configurações).</summary>
+Public Module Banco
+    Public Sub Conectar()
+        Dim porta As String = Environment.GetEnvironmentVariable("MILERO_PORTA")
+        If Not String.IsNullOrEmpty(porta) Then vPortaBase = porta
+        strConexao = MontaStringConexao()
+    End Sub
+
+    Public Function Valor(ByVal SQL As String) As Object
+        Conectar()
+        Dim ds As DataSet = New clsDados().RetornarDataSet(SQL)
+        If ds.Tables(0).Rows.Count = 0 Then Return Nothing
+        Return ds.Tables(0).Rows(0)(0)
+    End Function
+
+    Public Sub Executar(ByVal SQL As String)
+        Conectar()
+        Call New clsDados().ExecutarComando(SQL)
+    End Sub
+End Module
