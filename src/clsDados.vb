@@ -29,6 +29,16 @@ Public Class clsDados
         Return Comando
     End Function
 
+    ''' <summary>Um valor que o chamador já escreveu como literal do SQL ('texto', '%texto%', 'aaaa-mm-dd', 10, null), devolvido como valor de parâmetro.</summary>
+    Public Shared Function ValorDoLiteral(ByVal Literal As Object) As Object
+        If Literal Is Nothing OrElse IsDBNull(Literal) Then Return DBNull.Value
+        If Not TypeOf Literal Is String Then Return Literal
+        Dim Texto As String = CStr(Literal).Trim
+        If Texto.ToLower = "null" Then Return DBNull.Value
+        If Texto.Length >= 2 AndAlso Texto.StartsWith("'") AndAlso Texto.EndsWith("'") Then Return Texto.Substring(1, Texto.Length - 2).Replace("''", "'")
+        Return Texto
+    End Function
+
     Public Function RetornarDataSet(ByVal SQL As String, ByVal ParamArray Parametros() As Object) As DataSet
         Dim ds As New DataSet
         Using Conexao As Common.DbConnection = NovaConexao()

@@ -1,0 +1,270 @@
+''' <summary>
+''' Abertura e fechamento do caixa diário (tabela tbcaixa, uma linha por dia de caixa).
+''' O caixa de um dia está aberto quando a linha do dia existe e não tem data de fechamento.
+''' </summary>
+Public Class clnCaixaAbertura
+
+    Private midcaixa As Integer
+    Private mnumerocaixa As String = ""
+    Private midcomputador As String = ""
+    Private mdataabertura As Date
+    Private mhorarioabertura As String = ""
+    Private moperadorabertura As Integer
+    Private msupervisorabertura As Integer
+    Private msaldoinicialdinheiro As Decimal
+    Private msaldoinicialcheque As Decimal
+    Private msaldoinicialoutros As Decimal
+    Private msaldoinicialtotal As Decimal
+    Private msaldofinaldinheiro As Decimal
+    Private msaldofinalcheque As Decimal
+    Private msaldofinaloutros As Decimal
+    Private msaldofinaltotal As Decimal
+    Private mdatafechamento As String = ""
+    Private mNumRegistros As Double
+
+    Public Property idcaixa() As Integer
+        Get
+            Return midcaixa
+        End Get
+        Set(ByVal Value As Integer)
+            midcaixa = Value
+        End Set
+    End Property
+
+    Public Property numerocaixa() As String
+        Get
+            Return mnumerocaixa
+        End Get
+        Set(ByVal Value As String)
+            mnumerocaixa = Value
+        End Set
+    End Property
+
+    Public Property idcomputador() As String
+        Get
+            Return midcomputador
+        End Get
+        Set(ByVal Value As String)
+            midcomputador = Value
+        End Set
+    End Property
+
+    Public Property dataabertura() As Date
+        Get
+            Return mdataabertura
+        End Get
+        Set(ByVal Value As Date)
+            mdataabertura = Value
+        End Set
+    End Property
+
+    Public Property horarioabertura() As String
+        Get
+            Return mhorarioabertura
+        End Get
+        Set(ByVal Value As String)
+            mhorarioabertura = Value
+        End Set
+    End Property
+
+    Public Property operadorabertura() As Integer
+        Get
+            Return moperadorabertura
+        End Get
+        Set(ByVal Value As Integer)
+            moperadorabertura = Value
+        End Set
+    End Property
+
+    Public Property supervisorabertura() As Integer
+        Get
+            Return msupervisorabertura
+        End Get
+        Set(ByVal Value As Integer)
+            msupervisorabertura = Value
+        End Set
+    End Property
+
+    Public Property saldoinicialdinheiro() As Decimal
+        Get
+            Return msaldoinicialdinheiro
+        End Get
+        Set(ByVal Value As Decimal)
+            msaldoinicialdinheiro = Value
+        End Set
+    End Property
+
+    Public Property saldoinicialcheque() As Decimal
+        Get
+            Return msaldoinicialcheque
+        End Get
+        Set(ByVal Value As Decimal)
+            msaldoinicialcheque = Value
+        End Set
+    End Property
+
+    Public Property saldoinicialoutros() As Decimal
+        Get
+            Return msaldoinicialoutros
+        End Get
+        Set(ByVal Value As Decimal)
+            msaldoinicialoutros = Value
+        End Set
+    End Property
+
+    Public Property saldoinicialtotal() As Decimal
+        Get
+            Return msaldoinicialtotal
+        End Get
+        Set(ByVal Value As Decimal)
+            msaldoinicialtotal = Value
+        End Set
+    End Property
+
+    Public Property saldofinaldinheiro() As Decimal
+        Get
+            Return msaldofinaldinheiro
+        End Get
+        Set(ByVal Value As Decimal)
+            msaldofinaldinheiro = Value
+        End Set
+    End Property
+
+    Public Property saldofinalcheque() As Decimal
+        Get
+            Return msaldofinalcheque
+        End Get
+        Set(ByVal Value As Decimal)
+            msaldofinalcheque = Value
+        End Set
+    End Property
+
+    Public Property saldofinaloutros() As Decimal
+        Get
+            Return msaldofinaloutros
+        End Get
+        Set(ByVal Value As Decimal)
+            msaldofinaloutros = Value
+        End Set
+    End Property
+
+    Public Property saldofinaltotal() As Decimal
+        Get
+            Return msaldofinaltotal
+        End Get
+        Set(ByVal Value As Decimal)
+            msaldofinaltotal = Value
+        End Set
+    End Property
+
+    Public Property datafechamento() As String
+        Get
+            Return mdatafechamento
+        End Get
+        Set(ByVal Value As String)
+            mdatafechamento = Value
+        End Set
+    End Property
+
+    Public Property NumRegistros() As Double
+        Get
+            Return mNumRegistros
+        End Get
+        Set(ByVal Value As Double)
+            mNumRegistros = Value
+        End Set
+    End Property
+
+    Private Sub CarregarLinha(ByVal Linha As DataRow)
+        If Not IsDBNull(Linha("idcaixa")) Then midcaixa = Linha("idcaixa")
+        If Not IsDBNull(Linha("numerocaixa")) Then mnumerocaixa = Linha("numerocaixa")
+        If Not IsDBNull(Linha("idcomputador")) Then midcomputador = Linha("idcomputador")
+        If Not IsDBNull(Linha("dataabertura")) Then mdataabertura = Linha("dataabertura")
+        If Not IsDBNull(Linha("horarioabertura")) Then mhorarioabertura = Linha("horarioabertura")
+        If Not IsDBNull(Linha("operadorabertura")) Then moperadorabertura = Linha("operadorabertura")
+        If Not IsDBNull(Linha("supervisorabertura")) Then msupervisorabertura = Linha("supervisorabertura")
+        If Not IsDBNull(Linha("saldoinicialdinheiro")) Then msaldoinicialdinheiro = Linha("saldoinicialdinheiro")
+        If Not IsDBNull(Linha("saldoinicialcheque")) Then msaldoinicialcheque = Linha("saldoinicialcheque")
+        If Not IsDBNull(Linha("saldoinicialoutros")) Then msaldoinicialoutros = Linha("saldoinicialoutros")
+        If Not IsDBNull(Linha("saldoinicialtotal")) Then msaldoinicialtotal = Linha("saldoinicialtotal")
+        If Not IsDBNull(Linha("saldofinaldinheiro")) Then msaldofinaldinheiro = Linha("saldofinaldinheiro")
+        If Not IsDBNull(Linha("saldofinalcheque")) Then msaldofinalcheque = Linha("saldofinalcheque")
+        If Not IsDBNull(Linha("saldofinaloutros")) Then msaldofinaloutros = Linha("saldofinaloutros")
+        If Not IsDBNull(Linha("saldofinaltotal")) Then msaldofinaltotal = Linha("saldofinaltotal")
+        If Not IsDBNull(Linha("datafechamento")) Then mdatafechamento = Linha("datafechamento")
+    End Sub
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixa Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    Public Function BuscarCod() As Integer
+        Dim Dados As New clsDados
+        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixa'")
+        If Cod = 0 Then Cod = 1
+        Return Cod
+    End Function
+
+    Public Sub Gravar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Insert Into cat.tbcaixa (")
+        Sql.Append("numerocaixa, idcomputador, dataabertura, horarioabertura, operadorabertura, supervisorabertura, ")
+        Sql.Append("saldoinicialdinheiro, saldoinicialcheque, saldoinicialoutros, saldoinicialtotal, saldofinaldinheiro, saldofinalcheque, ")
+        Sql.Append("saldofinaloutros, saldofinaltotal")
+        Sql.Append(") Values (")
+        Sql.Append("@numerocaixa, @idcomputador, @dataabertura, @horarioabertura, @operadorabertura, @supervisorabertura, ")
+        Sql.Append("@saldoinicialdinheiro, @saldoinicialcheque, @saldoinicialoutros, @saldoinicialtotal, @saldofinaldinheiro, @saldofinalcheque, ")
+        Sql.Append("@saldofinaloutros, @saldofinaltotal")
+        Sql.Append(")")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, _
+            "@numerocaixa", mnumerocaixa, "@idcomputador", midcomputador, "@dataabertura", mdataabertura, "@horarioabertura", mhorarioabertura, _
+            "@operadorabertura", moperadorabertura, "@supervisorabertura", msupervisorabertura, "@saldoinicialdinheiro", msaldoinicialdinheiro, "@saldoinicialcheque", msaldoinicialcheque, _
+            "@saldoinicialoutros", msaldoinicialoutros, "@saldoinicialtotal", msaldoinicialtotal, "@saldofinaldinheiro", msaldofinaldinheiro, "@saldofinalcheque", msaldofinalcheque, _
+            "@saldofinaloutros", msaldofinaloutros, "@saldofinaltotal", msaldofinaltotal)
+    End Sub
+
+    Public Sub Editar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Update cat.tbcaixa Set ")
+        Sql.Append("numerocaixa = @numerocaixa, idcomputador = @idcomputador, dataabertura = @dataabertura, horarioabertura = @horarioabertura, ")
+        Sql.Append("operadorabertura = @operadorabertura, supervisorabertura = @supervisorabertura, saldoinicialdinheiro = @saldoinicialdinheiro, saldoinicialcheque = @saldoinicialcheque, ")
+        Sql.Append("saldoinicialoutros = @saldoinicialoutros, saldoinicialtotal = @saldoinicialtotal, saldofinaldinheiro = @saldofinaldinheiro, saldofinalcheque = @saldofinalcheque, ")
+        Sql.Append("saldofinaloutros = @saldofinaloutros, saldofinaltotal = @saldofinaltotal")
+        Sql.Append(" Where idcaixa = @idcaixa")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, "@idcaixa", midcaixa, _
+            "@numerocaixa", mnumerocaixa, "@idcomputador", midcomputador, "@dataabertura", mdataabertura, "@horarioabertura", mhorarioabertura, _
+            "@operadorabertura", moperadorabertura, "@supervisorabertura", msupervisorabertura, "@saldoinicialdinheiro", msaldoinicialdinheiro, "@saldoinicialcheque", msaldoinicialcheque, _
+            "@saldoinicialoutros", msaldoinicialoutros, "@saldoinicialtotal", msaldoinicialtotal, "@saldofinaldinheiro", msaldofinaldinheiro, "@saldofinalcheque", msaldofinalcheque, _
+            "@saldofinaloutros", msaldofinaloutros, "@saldofinaltotal", msaldofinaltotal)
+    End Sub
+
+    ''' <summary>True quando o caixa do dia pData foi aberto e ainda não foi fechado.</summary>
+    Public Function CaixaAberto(ByVal pData As String) As Boolean
+        If Not IsDate(pData) Then Return False
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select idcaixa From cat.tbcaixa Where dataabertura = @data And datafechamento Is Null", "@data", CDate(pData).Date)
+        Return ds.Tables(0).Rows.Count > 0
+    End Function
+
+    ''' <summary>
+    ''' Grava o fechamento do caixa idcaixa com os saldos finais; a data, o horário, o operador e o supervisor do
+    ''' fechamento vêm de dataabertura, horarioabertura, operadorabertura e supervisorabertura. Uma data até 1900
+    ''' (a reabertura) apaga o fechamento, e o caixa do dia volta a estar aberto.
+    ''' </summary>
+    Public Sub FecharCaixa()
+        Dim DataFechamento As Object = DBNull.Value
+        If Year(mdataabertura) > 1900 Then DataFechamento = mdataabertura
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbcaixa Set datafechamento = @data, horariofechamento = @horario, operadorfechamento = @operador, supervisorfechamento = @supervisor, " & _
+            "saldofinaldinheiro = @dinheiro, saldofinalcheque = @cheque, saldofinaloutros = @outros, saldofinaltotal = @total Where idcaixa = @idcaixa", _
+            "@data", DataFechamento, "@horario", mhorarioabertura, "@operador", moperadorabertura, "@supervisor", msupervisorabertura, _
+            "@dinheiro", msaldofinaldinheiro, "@cheque", msaldofinalcheque, "@outros", msaldofinaloutros, "@total", msaldofinaltotal, "@idcaixa", midcaixa)
+    End Sub
+
+End Class

@@ -1,0 +1,370 @@
+''' <summary>
+''' Movimentos do caixa diário (tbcaixamovimento): entradas (operacao C) e saídas (operacao D) por espécie (DI dinheiro,
+''' CH cheque, OU outras), ligadas à venda (idorcamento), à O.S. (idos), ao chamado (idchamado) ou à conta (idcc) que as lançou.
+''' </summary>
+Public Class clnCaixamovimento
+
+    Private midcaixamovimento As Integer
+    Private mdatamovimento As Date
+    Private mtipodoc As String = ""
+    Private mnumerodoc As String = ""
+    Private mhistorico As String = ""
+    Private mvalor As Decimal
+    Private moperacao As String = ""
+    Private mcodcontabil As Integer
+    Private mespecie As String = ""
+    Private midformaefetivapg As Integer
+    Private mcodbanco As Integer
+    Private mnumcheque As String = ""
+    Private mvenctoch As Date
+    Private mfavorecido As String = ""
+    Private mestornado As Boolean
+    Private mmotivoestorno As String = ""
+    Private midcc As Integer
+    Private midorcamento As Integer
+    Private midos As Integer
+    Private midchamado As Integer
+    Private midosadiantamento As Integer
+    Private mNumRegistros As Double
+
+    Public Property idcaixamovimento() As Integer
+        Get
+            Return midcaixamovimento
+        End Get
+        Set(ByVal Value As Integer)
+            midcaixamovimento = Value
+        End Set
+    End Property
+
+    Public Property datamovimento() As Date
+        Get
+            Return mdatamovimento
+        End Get
+        Set(ByVal Value As Date)
+            mdatamovimento = Value
+        End Set
+    End Property
+
+    Public Property tipodoc() As String
+        Get
+            Return mtipodoc
+        End Get
+        Set(ByVal Value As String)
+            mtipodoc = Value
+        End Set
+    End Property
+
+    Public Property numerodoc() As String
+        Get
+            Return mnumerodoc
+        End Get
+        Set(ByVal Value As String)
+            mnumerodoc = Value
+        End Set
+    End Property
+
+    Public Property historico() As String
+        Get
+            Return mhistorico
+        End Get
+        Set(ByVal Value As String)
+            mhistorico = Value
+        End Set
+    End Property
+
+    Public Property valor() As Decimal
+        Get
+            Return mvalor
+        End Get
+        Set(ByVal Value As Decimal)
+            mvalor = Value
+        End Set
+    End Property
+
+    Public Property operacao() As String
+        Get
+            Return moperacao
+        End Get
+        Set(ByVal Value As String)
+            moperacao = Value
+        End Set
+    End Property
+
+    Public Property codcontabil() As Integer
+        Get
+            Return mcodcontabil
+        End Get
+        Set(ByVal Value As Integer)
+            mcodcontabil = Value
+        End Set
+    End Property
+
+    Public Property especie() As String
+        Get
+            Return mespecie
+        End Get
+        Set(ByVal Value As String)
+            mespecie = Value
+        End Set
+    End Property
+
+    Public Property idformaefetivapg() As Integer
+        Get
+            Return midformaefetivapg
+        End Get
+        Set(ByVal Value As Integer)
+            midformaefetivapg = Value
+        End Set
+    End Property
+
+    Public Property codbanco() As Integer
+        Get
+            Return mcodbanco
+        End Get
+        Set(ByVal Value As Integer)
+            mcodbanco = Value
+        End Set
+    End Property
+
+    Public Property numcheque() As String
+        Get
+            Return mnumcheque
+        End Get
+        Set(ByVal Value As String)
+            mnumcheque = Value
+        End Set
+    End Property
+
+    Public Property venctoch() As Date
+        Get
+            Return mvenctoch
+        End Get
+        Set(ByVal Value As Date)
+            mvenctoch = Value
+        End Set
+    End Property
+
+    Public Property favorecido() As String
+        Get
+            Return mfavorecido
+        End Get
+        Set(ByVal Value As String)
+            mfavorecido = Value
+        End Set
+    End Property
+
+    Public Property estornado() As Boolean
+        Get
+            Return mestornado
+        End Get
+        Set(ByVal Value As Boolean)
+            mestornado = Value
+        End Set
+    End Property
+
+    Public Property motivoestorno() As String
+        Get
+            Return mmotivoestorno
+        End Get
+        Set(ByVal Value As String)
+            mmotivoestorno = Value
+        End Set
+    End Property
+
+    Public Property idcc() As Integer
+        Get
+            Return midcc
+        End Get
+        Set(ByVal Value As Integer)
+            midcc = Value
+        End Set
+    End Property
+
+    Public Property idorcamento() As Integer
+        Get
+            Return midorcamento
+        End Get
+        Set(ByVal Value As Integer)
+            midorcamento = Value
+        End Set
+    End Property
+
+    Public Property idos() As Integer
+        Get
+            Return midos
+        End Get
+        Set(ByVal Value As Integer)
+            midos = Value
+        End Set
+    End Property
+
+    Public Property idchamado() As Integer
+        Get
+            Return midchamado
+        End Get
+        Set(ByVal Value As Integer)
+            midchamado = Value
+        End Set
+    End Property
+
+    Public Property idosadiantamento() As Integer
+        Get
+            Return midosadiantamento
+        End Get
+        Set(ByVal Value As Integer)
+            midosadiantamento = Value
+        End Set
+    End Property
+
+    Public Property NumRegistros() As Double
+        Get
+            Return mNumRegistros
+        End Get
+        Set(ByVal Value As Double)
+            mNumRegistros = Value
+        End Set
+    End Property
+
+    Private Sub CarregarLinha(ByVal Linha As DataRow)
+        If Not IsDBNull(Linha("idcaixamovimento")) Then midcaixamovimento = Linha("idcaixamovimento")
+        If Not IsDBNull(Linha("datamovimento")) Then mdatamovimento = Linha("datamovimento")
+        If Not IsDBNull(Linha("tipodoc")) Then mtipodoc = Linha("tipodoc")
+        If Not IsDBNull(Linha("numerodoc")) Then mnumerodoc = Linha("numerodoc")
+        If Not IsDBNull(Linha("historico")) Then mhistorico = Linha("historico")
+        If Not IsDBNull(Linha("valor")) Then mvalor = Linha("valor")
+        If Not IsDBNull(Linha("operacao")) Then moperacao = Linha("operacao")
+        If Not IsDBNull(Linha("codcontabil")) Then mcodcontabil = Linha("codcontabil")
+        If Not IsDBNull(Linha("especie")) Then mespecie = Linha("especie")
+        If Not IsDBNull(Linha("idformaefetivapg")) Then midformaefetivapg = Linha("idformaefetivapg")
+        If Not IsDBNull(Linha("codbanco")) Then mcodbanco = Linha("codbanco")
+        If Not IsDBNull(Linha("numcheque")) Then mnumcheque = Linha("numcheque")
+        If Not IsDBNull(Linha("venctoch")) Then mvenctoch = Linha("venctoch")
+        If Not IsDBNull(Linha("favorecido")) Then mfavorecido = Linha("favorecido")
+        If Not IsDBNull(Linha("estornado")) Then mestornado = Linha("estornado")
+        If Not IsDBNull(Linha("motivoestorno")) Then mmotivoestorno = Linha("motivoestorno")
+        If Not IsDBNull(Linha("idcc")) Then midcc = Linha("idcc")
+        If Not IsDBNull(Linha("idorcamento")) Then midorcamento = Linha("idorcamento")
+        If Not IsDBNull(Linha("idos")) Then midos = Linha("idos")
+        If Not IsDBNull(Linha("idchamado")) Then midchamado = Linha("idchamado")
+        If Not IsDBNull(Linha("idosadiantamento")) Then midosadiantamento = Linha("idosadiantamento")
+    End Sub
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixamovimento Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    Public Function BuscarCod() As Integer
+        Dim Dados As New clsDados
+        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixamovimento'")
+        If Cod = 0 Then Cod = 1
+        Return Cod
+    End Function
+
+    Public Sub Gravar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Insert Into cat.tbcaixamovimento (")
+        Sql.Append("datamovimento, tipodoc, numerodoc, historico, valor, operacao, ")
+        Sql.Append("codcontabil, especie, idformaefetivapg, codbanco, numcheque, venctoch, ")
+        Sql.Append("favorecido, estornado, motivoestorno, idcc, idorcamento, idos, ")
+        Sql.Append("idchamado, idosadiantamento")
+        Sql.Append(") Values (")
+        Sql.Append("@datamovimento, @tipodoc, @numerodoc, @historico, @valor, @operacao, ")
+        Sql.Append("@codcontabil, @especie, @idformaefetivapg, @codbanco, @numcheque, @venctoch, ")
+        Sql.Append("@favorecido, @estornado, @motivoestorno, @idcc, @idorcamento, @idos, ")
+        Sql.Append("@idchamado, @idosadiantamento")
+        Sql.Append(")")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, _
+            "@datamovimento", mdatamovimento, "@tipodoc", mtipodoc, "@numerodoc", mnumerodoc, "@historico", mhistorico, _
+            "@valor", mvalor, "@operacao", moperacao, "@codcontabil", mcodcontabil, "@especie", mespecie, _
+            "@idformaefetivapg", midformaefetivapg, "@codbanco", mcodbanco, "@numcheque", mnumcheque, "@venctoch", mvenctoch, _
+            "@favorecido", mfavorecido, "@estornado", mestornado, "@motivoestorno", mmotivoestorno, "@idcc", midcc, _
+            "@idorcamento", midorcamento, "@idos", midos, "@idchamado", midchamado, "@idosadiantamento", midosadiantamento)
+    End Sub
+
+    Public Sub Editar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Update cat.tbcaixamovimento Set ")
+        Sql.Append("datamovimento = @datamovimento, tipodoc = @tipodoc, numerodoc = @numerodoc, historico = @historico, ")
+        Sql.Append("valor = @valor, operacao = @operacao, codcontabil = @codcontabil, especie = @especie, ")
+        Sql.Append("idformaefetivapg = @idformaefetivapg, codbanco = @codbanco, numcheque = @numcheque, venctoch = @venctoch, ")
+        Sql.Append("favorecido = @favorecido, estornado = @estornado, motivoestorno = @motivoestorno, idcc = @idcc, ")
+        Sql.Append("idorcamento = @idorcamento, idos = @idos, idchamado = @idchamado, idosadiantamento = @idosadiantamento")
+        Sql.Append(" Where idcaixamovimento = @idcaixamovimento")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, "@idcaixamovimento", midcaixamovimento, _
+            "@datamovimento", mdatamovimento, "@tipodoc", mtipodoc, "@numerodoc", mnumerodoc, "@historico", mhistorico, _
+            "@valor", mvalor, "@operacao", moperacao, "@codcontabil", mcodcontabil, "@especie", mespecie, _
+            "@idformaefetivapg", midformaefetivapg, "@codbanco", mcodbanco, "@numcheque", mnumcheque, "@venctoch", mvenctoch, _
+            "@favorecido", mfavorecido, "@estornado", mestornado, "@motivoestorno", mmotivoestorno, "@idcc", midcc, _
+            "@idorcamento", midorcamento, "@idos", midos, "@idchamado", midchamado, "@idosadiantamento", midosadiantamento)
+    End Sub
+
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where idcaixamovimento = @idcaixamovimento", "@idcaixamovimento", midcaixamovimento)
+    End Sub
+
+    ''' <summary>Busca o movimento do documento (Campo = Valor) com o tipo de documento e a operação dados.</summary>
+    Public Sub BuscarTipoDoc(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pTipoDoc As String, ByVal pOperacao As String)
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixamovimento Where " & Campo & " = @valor And tipodoc = @tipodoc And operacao = @operacao", _
+            "@valor", clsDados.ValorDoLiteral(ValorAProcurar), "@tipodoc", pTipoDoc, "@operacao", pOperacao)
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    ''' <summary>
+    ''' Apaga os movimentos lançados automaticamente para a venda, a O.S. ou o chamado (Campo = Valor, diferente de 0).
+    ''' Devolve False, sem apagar nada, quando algum deles é de um dia cujo caixa já foi fechado.
+    ''' </summary>
+    Public Function ExcluirMvAutomatico(ByVal Campo As String, ByVal Valor As Object) As Boolean
+        Dim Dados As New clsDados
+        Dim Fechados As Integer = Dados.RetornarIdNumerico("Select count(*) From cat.tbcaixamovimento m Inner Join cat.tbcaixa c On c.dataabertura = m.datamovimento " & _
+            "Where m." & Campo & " = @valor And m." & Campo & " <> 0 And c.datafechamento Is Not Null", "@valor", Valor)
+        If Fechados > 0 Then Return False
+        Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where " & Campo & " = @valor And " & Campo & " <> 0", "@valor", Valor)
+        Return True
+    End Function
+
+    Private Function Consulta(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal Filtro As String, ByVal Limite As Integer, ByVal ParamArray Parametros() As Object) As DataSet
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Select tbcaixamovimento.*, tbformaefetivapg.descricao as especiedescricao, tbcodcontabil.descricao as contabil, ")
+        Sql.Append("case when tbcaixamovimento.operacao = 'C' then tbcaixamovimento.valor else 0 end as vlentrada, ")
+        Sql.Append("case when tbcaixamovimento.operacao = 'D' then tbcaixamovimento.valor else 0 end as vlsaida ")
+        Sql.Append("From cat.tbcaixamovimento tbcaixamovimento ")
+        Sql.Append("Left Join cat.tbformaefetivapg tbformaefetivapg On tbformaefetivapg.idformaefetivapg = tbcaixamovimento.idformaefetivapg ")
+        Sql.Append("Left Join cat.tbcodcontabil tbcodcontabil On tbcodcontabil.codcontabil = tbcaixamovimento.codcontabil ")
+        Sql.Append("Left Join cat.tbcaixa tbcaixa On tbcaixa.dataabertura = tbcaixamovimento.datamovimento ")
+        Sql.Append("Where " & Campo & " " & Parametro & " @valor" & Filtro)
+        Sql.Append(" Order By tbcaixamovimento.datamovimento, tbcaixamovimento.idcaixamovimento")
+        If Limite > 0 Then Sql.Append(" Limit " & Limite)
+        Dim Todos As New List(Of Object)({"@valor", clsDados.ValorDoLiteral(Valor)})
+        Todos.AddRange(Parametros)
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet(Sql.ToString, Todos.ToArray)
+    End Function
+
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Return Consulta(Campo, Parametro, Valor, "", 0)
+    End Function
+
+    Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLimite As Integer) As DataSet
+        Return Consulta(Campo, Parametro, Valor, "", pLimite)
+    End Function
+
+    ''' <summary>Os movimentos de pDataInicial a pDataFinal (datas como o usuário as escreve).</summary>
+    Public Function PesquisarRpt(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
+        Return Consulta(Campo, Parametro, Valor, " And tbcaixamovimento.datamovimento Between @inicio And @fim", 0, "@inicio", CDate(pDataInicial).Date, "@fim", CDate(pDataFinal).Date)
+    End Function
+
+    ''' <summary>Os movimentos para o caixa diário e o cupom da venda, com a descrição da espécie e as colunas vlentrada e vlsaida.</summary>
+    Public Function impressaoCaixaDiario(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Return Consulta(Campo, Parametro, Valor, "", 0)
+    End Function
+
+End Class
