@@ -1,0 +1,55 @@
+''' <summary>
+''' Códigos (contas) contábeis (tbcodcontabil) que classificam as contas e os movimentos do caixa.
+''' </summary>
+Public Class clnCodcontabil
+
+    Private mcodcontabil As Integer
+    Private mdescricao As String = ""
+    Private mNumRegistros As Double
+
+    Public Property codcontabil() As Integer
+        Get
+            Return mcodcontabil
+        End Get
+        Set(ByVal Value As Integer)
+            mcodcontabil = Value
+        End Set
+    End Property
+
+    Public Property descricao() As String
+        Get
+            Return mdescricao
+        End Get
+        Set(ByVal Value As String)
+            mdescricao = Value
+        End Set
+    End Property
+
+    Public Property NumRegistros() As Double
+        Get
+            Return mNumRegistros
+        End Get
+        Set(ByVal Value As Double)
+            mNumRegistros = Value
+        End Set
+    End Property
+
+    Private Sub CarregarLinha(ByVal Linha As DataRow)
+        If Not IsDBNull(Linha("codcontabil")) Then mcodcontabil = Linha("codcontabil")
+        If Not IsDBNull(Linha("descricao")) Then mdescricao = Linha("descricao")
+    End Sub
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcodcontabil Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet("Select codcontabil, descricao From cat.tbcodcontabil Where " & Campo & " " & Parametro & " @valor Order By codcontabil", _
+            "@valor", clsDados.ValorDoLiteral(Valor))
+    End Function
+
+End Class

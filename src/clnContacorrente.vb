@@ -1,0 +1,756 @@
+''' <summary>
+''' Contas a receber (tipo R, idpessoa = cliente) e a pagar (tipo P, idpessoa = fornecedor) em tbcontacorrente.
+''' O montante de uma conta é valor + multa + juros + atualizacao + encargos - desconto; ela está paga quando valorpago > 0.
+''' </summary>
+Public Class clnContacorrente
+
+    Private midcc As Integer
+    Private mtipo As String = ""
+    Private midpessoa As Integer
+    Private mdatalancamento As Date
+    Private mhoralancamento As String = ""
+    Private mtipodoc As String = ""
+    Private mnumerodoc As String = ""
+    Private mdatadoc As Date
+    Private mhistorico As String = ""
+    Private mreferencia As String = ""
+    Private mparcela As Integer
+    Private mvencimento As Date
+    Private mvalor As Decimal
+    Private mdescontoperc As Decimal
+    Private mdesconto As Decimal
+    Private mmultaperc As Decimal
+    Private mmulta As Decimal
+    Private mjurosperc As Decimal
+    Private mjuros As Decimal
+    Private matualizacao As Decimal
+    Private mencargosperc As Decimal
+    Private mencargos As Decimal
+    Private mvalorpago As Decimal
+    Private mdatapgamento As Date
+    Private mtipobaixa As Integer
+    Private mformapagamento As Integer
+    Private mformacobranca As Integer
+    Private mespecie As String = ""
+    Private midformaefetivapg As Integer
+    Private mnumcheque As String = ""
+    Private mbanco As String = ""
+    Private mcodbanco As Integer
+    Private mnossonumero As String = ""
+    Private mcodcontabil As Integer
+    Private msomar As Boolean
+    Private midorcamento As Integer
+    Private midos As Integer
+    Private midchamado As Integer
+    Private midaviso As Integer
+    Private midccunica As Integer
+    Private moperacao As String = ""
+    Private mobservacao As String = ""
+    Private mtotalentradas As Decimal
+    Private mtotalsaidas As Decimal
+    Private mmontante As Decimal
+    Private mNumRegistros As Double
+
+    Public Property idcc() As Integer
+        Get
+            Return midcc
+        End Get
+        Set(ByVal Value As Integer)
+            midcc = Value
+        End Set
+    End Property
+
+    Public Property tipo() As String
+        Get
+            Return mtipo
+        End Get
+        Set(ByVal Value As String)
+            mtipo = Value
+        End Set
+    End Property
+
+    Public Property idpessoa() As Integer
+        Get
+            Return midpessoa
+        End Get
+        Set(ByVal Value As Integer)
+            midpessoa = Value
+        End Set
+    End Property
+
+    Public Property datalancamento() As Date
+        Get
+            Return mdatalancamento
+        End Get
+        Set(ByVal Value As Date)
+            mdatalancamento = Value
+        End Set
+    End Property
+
+    Public Property horalancamento() As String
+        Get
+            Return mhoralancamento
+        End Get
+        Set(ByVal Value As String)
+            mhoralancamento = Value
+        End Set
+    End Property
+
+    Public Property tipodoc() As String
+        Get
+            Return mtipodoc
+        End Get
+        Set(ByVal Value As String)
+            mtipodoc = Value
+        End Set
+    End Property
+
+    Public Property numerodoc() As String
+        Get
+            Return mnumerodoc
+        End Get
+        Set(ByVal Value As String)
+            mnumerodoc = Value
+        End Set
+    End Property
+
+    Public Property datadoc() As Date
+        Get
+            Return mdatadoc
+        End Get
+        Set(ByVal Value As Date)
+            mdatadoc = Value
+        End Set
+    End Property
+
+    Public Property historico() As String
+        Get
+            Return mhistorico
+        End Get
+        Set(ByVal Value As String)
+            mhistorico = Value
+        End Set
+    End Property
+
+    Public Property referencia() As String
+        Get
+            Return mreferencia
+        End Get
+        Set(ByVal Value As String)
+            mreferencia = Value
+        End Set
+    End Property
+
+    Public Property parcela() As Integer
+        Get
+            Return mparcela
+        End Get
+        Set(ByVal Value As Integer)
+            mparcela = Value
+        End Set
+    End Property
+
+    Public Property vencimento() As Date
+        Get
+            Return mvencimento
+        End Get
+        Set(ByVal Value As Date)
+            mvencimento = Value
+        End Set
+    End Property
+
+    Public Property valor() As Decimal
+        Get
+            Return mvalor
+        End Get
+        Set(ByVal Value As Decimal)
+            mvalor = Value
+        End Set
+    End Property
+
+    Public Property descontoperc() As Decimal
+        Get
+            Return mdescontoperc
+        End Get
+        Set(ByVal Value As Decimal)
+            mdescontoperc = Value
+        End Set
+    End Property
+
+    Public Property desconto() As Decimal
+        Get
+            Return mdesconto
+        End Get
+        Set(ByVal Value As Decimal)
+            mdesconto = Value
+        End Set
+    End Property
+
+    Public Property multaperc() As Decimal
+        Get
+            Return mmultaperc
+        End Get
+        Set(ByVal Value As Decimal)
+            mmultaperc = Value
+        End Set
+    End Property
+
+    Public Property multa() As Decimal
+        Get
+            Return mmulta
+        End Get
+        Set(ByVal Value As Decimal)
+            mmulta = Value
+        End Set
+    End Property
+
+    Public Property jurosperc() As Decimal
+        Get
+            Return mjurosperc
+        End Get
+        Set(ByVal Value As Decimal)
+            mjurosperc = Value
+        End Set
+    End Property
+
+    Public Property juros() As Decimal
+        Get
+            Return mjuros
+        End Get
+        Set(ByVal Value As Decimal)
+            mjuros = Value
+        End Set
+    End Property
+
+    Public Property atualizacao() As Decimal
+        Get
+            Return matualizacao
+        End Get
+        Set(ByVal Value As Decimal)
+            matualizacao = Value
+        End Set
+    End Property
+
+    Public Property encargosperc() As Decimal
+        Get
+            Return mencargosperc
+        End Get
+        Set(ByVal Value As Decimal)
+            mencargosperc = Value
+        End Set
+    End Property
+
+    Public Property encargos() As Decimal
+        Get
+            Return mencargos
+        End Get
+        Set(ByVal Value As Decimal)
+            mencargos = Value
+        End Set
+    End Property
+
+    Public Property valorpago() As Decimal
+        Get
+            Return mvalorpago
+        End Get
+        Set(ByVal Value As Decimal)
+            mvalorpago = Value
+        End Set
+    End Property
+
+    Public Property datapgamento() As Date
+        Get
+            Return mdatapgamento
+        End Get
+        Set(ByVal Value As Date)
+            mdatapgamento = Value
+        End Set
+    End Property
+
+    Public Property tipobaixa() As Integer
+        Get
+            Return mtipobaixa
+        End Get
+        Set(ByVal Value As Integer)
+            mtipobaixa = Value
+        End Set
+    End Property
+
+    Public Property formapagamento() As Integer
+        Get
+            Return mformapagamento
+        End Get
+        Set(ByVal Value As Integer)
+            mformapagamento = Value
+        End Set
+    End Property
+
+    Public Property formacobranca() As Integer
+        Get
+            Return mformacobranca
+        End Get
+        Set(ByVal Value As Integer)
+            mformacobranca = Value
+        End Set
+    End Property
+
+    Public Property especie() As String
+        Get
+            Return mespecie
+        End Get
+        Set(ByVal Value As String)
+            mespecie = Value
+        End Set
+    End Property
+
+    Public Property idformaefetivapg() As Integer
+        Get
+            Return midformaefetivapg
+        End Get
+        Set(ByVal Value As Integer)
+            midformaefetivapg = Value
+        End Set
+    End Property
+
+    Public Property numcheque() As String
+        Get
+            Return mnumcheque
+        End Get
+        Set(ByVal Value As String)
+            mnumcheque = Value
+        End Set
+    End Property
+
+    Public Property banco() As String
+        Get
+            Return mbanco
+        End Get
+        Set(ByVal Value As String)
+            mbanco = Value
+        End Set
+    End Property
+
+    Public Property codbanco() As Integer
+        Get
+            Return mcodbanco
+        End Get
+        Set(ByVal Value As Integer)
+            mcodbanco = Value
+        End Set
+    End Property
+
+    Public Property nossonumero() As String
+        Get
+            Return mnossonumero
+        End Get
+        Set(ByVal Value As String)
+            mnossonumero = Value
+        End Set
+    End Property
+
+    Public Property codcontabil() As Integer
+        Get
+            Return mcodcontabil
+        End Get
+        Set(ByVal Value As Integer)
+            mcodcontabil = Value
+        End Set
+    End Property
+
+    Public Property somar() As Boolean
+        Get
+            Return msomar
+        End Get
+        Set(ByVal Value As Boolean)
+            msomar = Value
+        End Set
+    End Property
+
+    Public Property idorcamento() As Integer
+        Get
+            Return midorcamento
+        End Get
+        Set(ByVal Value As Integer)
+            midorcamento = Value
+        End Set
+    End Property
+
+    Public Property idos() As Integer
+        Get
+            Return midos
+        End Get
+        Set(ByVal Value As Integer)
+            midos = Value
+        End Set
+    End Property
+
+    Public Property idchamado() As Integer
+        Get
+            Return midchamado
+        End Get
+        Set(ByVal Value As Integer)
+            midchamado = Value
+        End Set
+    End Property
+
+    Public Property idaviso() As Integer
+        Get
+            Return midaviso
+        End Get
+        Set(ByVal Value As Integer)
+            midaviso = Value
+        End Set
+    End Property
+
+    Public Property idccunica() As Integer
+        Get
+            Return midccunica
+        End Get
+        Set(ByVal Value As Integer)
+            midccunica = Value
+        End Set
+    End Property
+
+    Public Property operacao() As String
+        Get
+            Return moperacao
+        End Get
+        Set(ByVal Value As String)
+            moperacao = Value
+        End Set
+    End Property
+
+    Public Property observacao() As String
+        Get
+            Return mobservacao
+        End Get
+        Set(ByVal Value As String)
+            mobservacao = Value
+        End Set
+    End Property
+
+    Public Property totalentradas() As Decimal
+        Get
+            Return mtotalentradas
+        End Get
+        Set(ByVal Value As Decimal)
+            mtotalentradas = Value
+        End Set
+    End Property
+
+    Public Property totalsaidas() As Decimal
+        Get
+            Return mtotalsaidas
+        End Get
+        Set(ByVal Value As Decimal)
+            mtotalsaidas = Value
+        End Set
+    End Property
+
+    Public Property montante() As Decimal
+        Get
+            Return mmontante
+        End Get
+        Set(ByVal Value As Decimal)
+            mmontante = Value
+        End Set
+    End Property
+
+    Public Property NumRegistros() As Double
+        Get
+            Return mNumRegistros
+        End Get
+        Set(ByVal Value As Double)
+            mNumRegistros = Value
+        End Set
+    End Property
+
+    Private Sub CarregarLinha(ByVal Linha As DataRow)
+        If Not IsDBNull(Linha("idcc")) Then midcc = Linha("idcc")
+        If Not IsDBNull(Linha("tipo")) Then mtipo = Linha("tipo")
+        If Not IsDBNull(Linha("idpessoa")) Then midpessoa = Linha("idpessoa")
+        If Not IsDBNull(Linha("datalancamento")) Then mdatalancamento = Linha("datalancamento")
+        If Not IsDBNull(Linha("horalancamento")) Then mhoralancamento = Linha("horalancamento")
+        If Not IsDBNull(Linha("tipodoc")) Then mtipodoc = Linha("tipodoc")
+        If Not IsDBNull(Linha("numerodoc")) Then mnumerodoc = Linha("numerodoc")
+        If Not IsDBNull(Linha("datadoc")) Then mdatadoc = Linha("datadoc")
+        If Not IsDBNull(Linha("historico")) Then mhistorico = Linha("historico")
+        If Not IsDBNull(Linha("referencia")) Then mreferencia = Linha("referencia")
+        If Not IsDBNull(Linha("parcela")) Then mparcela = Linha("parcela")
+        If Not IsDBNull(Linha("vencimento")) Then mvencimento = Linha("vencimento")
+        If Not IsDBNull(Linha("valor")) Then mvalor = Linha("valor")
+        If Not IsDBNull(Linha("descontoperc")) Then mdescontoperc = Linha("descontoperc")
+        If Not IsDBNull(Linha("desconto")) Then mdesconto = Linha("desconto")
+        If Not IsDBNull(Linha("multaperc")) Then mmultaperc = Linha("multaperc")
+        If Not IsDBNull(Linha("multa")) Then mmulta = Linha("multa")
+        If Not IsDBNull(Linha("jurosperc")) Then mjurosperc = Linha("jurosperc")
+        If Not IsDBNull(Linha("juros")) Then mjuros = Linha("juros")
+        If Not IsDBNull(Linha("atualizacao")) Then matualizacao = Linha("atualizacao")
+        If Not IsDBNull(Linha("encargosperc")) Then mencargosperc = Linha("encargosperc")
+        If Not IsDBNull(Linha("encargos")) Then mencargos = Linha("encargos")
+        If Not IsDBNull(Linha("valorpago")) Then mvalorpago = Linha("valorpago")
+        If Not IsDBNull(Linha("datapgamento")) Then mdatapgamento = Linha("datapgamento")
+        If Not IsDBNull(Linha("tipobaixa")) Then mtipobaixa = Linha("tipobaixa")
+        If Not IsDBNull(Linha("formapagamento")) Then mformapagamento = Linha("formapagamento")
+        If Not IsDBNull(Linha("formacobranca")) Then mformacobranca = Linha("formacobranca")
+        If Not IsDBNull(Linha("especie")) Then mespecie = Linha("especie")
+        If Not IsDBNull(Linha("idformaefetivapg")) Then midformaefetivapg = Linha("idformaefetivapg")
+        If Not IsDBNull(Linha("numcheque")) Then mnumcheque = Linha("numcheque")
+        If Not IsDBNull(Linha("banco")) Then mbanco = Linha("banco")
+        If Not IsDBNull(Linha("codbanco")) Then mcodbanco = Linha("codbanco")
+        If Not IsDBNull(Linha("nossonumero")) Then mnossonumero = Linha("nossonumero")
+        If Not IsDBNull(Linha("codcontabil")) Then mcodcontabil = Linha("codcontabil")
+        If Not IsDBNull(Linha("somar")) Then msomar = Linha("somar")
+        If Not IsDBNull(Linha("idorcamento")) Then midorcamento = Linha("idorcamento")
+        If Not IsDBNull(Linha("idos")) Then midos = Linha("idos")
+        If Not IsDBNull(Linha("idchamado")) Then midchamado = Linha("idchamado")
+        If Not IsDBNull(Linha("idaviso")) Then midaviso = Linha("idaviso")
+        If Not IsDBNull(Linha("idccunica")) Then midccunica = Linha("idccunica")
+        If Not IsDBNull(Linha("operacao")) Then moperacao = Linha("operacao")
+        If Not IsDBNull(Linha("observacao")) Then mobservacao = Linha("observacao")
+    End Sub
+
+    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    Public Function BuscarCod() As Integer
+        Dim Dados As New clsDados
+        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcontacorrente'")
+        If Cod = 0 Then Cod = 1
+        Return Cod
+    End Function
+
+    Public Sub Gravar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Insert Into cat.tbcontacorrente (")
+        If vGerarCodigo Then Sql.Append("idcc, ")
+        Sql.Append("tipo, idpessoa, datalancamento, horalancamento, tipodoc, numerodoc, ")
+        Sql.Append("datadoc, historico, referencia, parcela, vencimento, valor, ")
+        Sql.Append("descontoperc, desconto, multaperc, multa, jurosperc, juros, ")
+        Sql.Append("atualizacao, encargosperc, encargos, valorpago, datapgamento, tipobaixa, ")
+        Sql.Append("formapagamento, formacobranca, especie, idformaefetivapg, numcheque, banco, ")
+        Sql.Append("codbanco, nossonumero, codcontabil, somar, idorcamento, idos, ")
+        Sql.Append("idchamado, idaviso, idccunica, operacao, observacao")
+        Sql.Append(") Values (")
+        If vGerarCodigo Then Sql.Append("@idcc, ")
+        Sql.Append("@tipo, @idpessoa, @datalancamento, @horalancamento, @tipodoc, @numerodoc, ")
+        Sql.Append("@datadoc, @historico, @referencia, @parcela, @vencimento, @valor, ")
+        Sql.Append("@descontoperc, @desconto, @multaperc, @multa, @jurosperc, @juros, ")
+        Sql.Append("@atualizacao, @encargosperc, @encargos, @valorpago, @datapgamento, @tipobaixa, ")
+        Sql.Append("@formapagamento, @formacobranca, @especie, @idformaefetivapg, @numcheque, @banco, ")
+        Sql.Append("@codbanco, @nossonumero, @codcontabil, @somar, @idorcamento, @idos, ")
+        Sql.Append("@idchamado, @idaviso, @idccunica, @operacao, @observacao")
+        Sql.Append(")")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, "@idcc", midcc, _
+            "@tipo", mtipo, "@idpessoa", midpessoa, "@datalancamento", mdatalancamento, "@horalancamento", mhoralancamento, _
+            "@tipodoc", mtipodoc, "@numerodoc", mnumerodoc, "@datadoc", mdatadoc, "@historico", mhistorico, _
+            "@referencia", mreferencia, "@parcela", mparcela, "@vencimento", mvencimento, "@valor", mvalor, _
+            "@descontoperc", mdescontoperc, "@desconto", mdesconto, "@multaperc", mmultaperc, "@multa", mmulta, _
+            "@jurosperc", mjurosperc, "@juros", mjuros, "@atualizacao", matualizacao, "@encargosperc", mencargosperc, _
+            "@encargos", mencargos, "@valorpago", mvalorpago, "@datapgamento", mdatapgamento, "@tipobaixa", mtipobaixa, _
+            "@formapagamento", mformapagamento, "@formacobranca", mformacobranca, "@especie", mespecie, "@idformaefetivapg", midformaefetivapg, _
+            "@numcheque", mnumcheque, "@banco", mbanco, "@codbanco", mcodbanco, "@nossonumero", mnossonumero, _
+            "@codcontabil", mcodcontabil, "@somar", msomar, "@idorcamento", midorcamento, "@idos", midos, _
+            "@idchamado", midchamado, "@idaviso", midaviso, "@idccunica", midccunica, "@operacao", moperacao, _
+            "@observacao", mobservacao)
+    End Sub
+
+    Public Sub Editar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Update cat.tbcontacorrente Set ")
+        Sql.Append("tipo = @tipo, idpessoa = @idpessoa, datalancamento = @datalancamento, horalancamento = @horalancamento, ")
+        Sql.Append("tipodoc = @tipodoc, numerodoc = @numerodoc, datadoc = @datadoc, historico = @historico, ")
+        Sql.Append("referencia = @referencia, parcela = @parcela, vencimento = @vencimento, valor = @valor, ")
+        Sql.Append("descontoperc = @descontoperc, desconto = @desconto, multaperc = @multaperc, multa = @multa, ")
+        Sql.Append("jurosperc = @jurosperc, juros = @juros, atualizacao = @atualizacao, encargosperc = @encargosperc, ")
+        Sql.Append("encargos = @encargos, valorpago = @valorpago, datapgamento = @datapgamento, tipobaixa = @tipobaixa, ")
+        Sql.Append("formapagamento = @formapagamento, formacobranca = @formacobranca, especie = @especie, idformaefetivapg = @idformaefetivapg, ")
+        Sql.Append("numcheque = @numcheque, banco = @banco, codbanco = @codbanco, nossonumero = @nossonumero, ")
+        Sql.Append("codcontabil = @codcontabil, somar = @somar, idorcamento = @idorcamento, idos = @idos, ")
+        Sql.Append("idchamado = @idchamado, idaviso = @idaviso, idccunica = @idccunica, operacao = @operacao, ")
+        Sql.Append("observacao = @observacao")
+        Sql.Append(" Where idcc = @idcc")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, "@idcc", midcc, _
+            "@tipo", mtipo, "@idpessoa", midpessoa, "@datalancamento", mdatalancamento, "@horalancamento", mhoralancamento, _
+            "@tipodoc", mtipodoc, "@numerodoc", mnumerodoc, "@datadoc", mdatadoc, "@historico", mhistorico, _
+            "@referencia", mreferencia, "@parcela", mparcela, "@vencimento", mvencimento, "@valor", mvalor, _
+            "@descontoperc", mdescontoperc, "@desconto", mdesconto, "@multaperc", mmultaperc, "@multa", mmulta, _
+            "@jurosperc", mjurosperc, "@juros", mjuros, "@atualizacao", matualizacao, "@encargosperc", mencargosperc, _
+            "@encargos", mencargos, "@valorpago", mvalorpago, "@datapgamento", mdatapgamento, "@tipobaixa", mtipobaixa, _
+            "@formapagamento", mformapagamento, "@formacobranca", mformacobranca, "@especie", mespecie, "@idformaefetivapg", midformaefetivapg, _
+            "@numcheque", mnumcheque, "@banco", mbanco, "@codbanco", mcodbanco, "@nossonumero", mnossonumero, _
+            "@codcontabil", mcodcontabil, "@somar", msomar, "@idorcamento", midorcamento, "@idos", midos, _
+            "@idchamado", midchamado, "@idaviso", midaviso, "@idccunica", midccunica, "@operacao", moperacao, _
+            "@observacao", mobservacao)
+    End Sub
+
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbcontacorrente Where idcc = @idcc", "@idcc", midcc)
+    End Sub
+
+    ''' <summary>Busca a conta do tipo pTipo (R ou P) em que Campo = ValorAProcurar.</summary>
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pTipo As String)
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcontacorrente Where " & Campo & " = @valor And tipo = @tipo", _
+            "@valor", clsDados.ValorDoLiteral(ValorAProcurar), "@tipo", pTipo)
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros > 0 Then
+            CarregarLinha(ds.Tables(0).Rows(0))
+            mmontante = mvalor + mmulta + mjuros + matualizacao + mencargos - mdesconto
+        End If
+    End Sub
+
+    ''' <summary>Grava o pagamento (ou o recebimento) da conta idcc.</summary>
+    Public Sub GravaPagamento()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbcontacorrente Set valorpago = @valorpago, datapgamento = @datapgamento, banco = @banco, tipobaixa = @tipobaixa, " & _
+            "formapagamento = @formapagamento, especie = @especie, numcheque = @numcheque, atualizacao = @atualizacao, juros = @juros, multa = @multa, " & _
+            "idformaefetivapg = @idformaefetivapg Where idcc = @idcc", _
+            "@valorpago", mvalorpago, "@datapgamento", mdatapgamento, "@banco", mbanco, "@tipobaixa", mtipobaixa, "@formapagamento", mformapagamento, _
+            "@especie", mespecie, "@numcheque", mnumcheque, "@atualizacao", matualizacao, "@juros", mjuros, "@multa", mmulta, _
+            "@idformaefetivapg", midformaefetivapg, "@idcc", midcc)
+    End Sub
+
+    ''' <summary>Põe a conta idcc no aviso de baixa idaviso (0 tira) e grava somar.</summary>
+    Public Sub EditaAviso()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbcontacorrente Set idaviso = @idaviso, somar = @somar Where idcc = @idcc", "@idaviso", midaviso, "@somar", msomar, "@idcc", midcc)
+    End Sub
+
+    ''' <summary>Apaga as contas do tipo pTipo lançadas automaticamente para a venda, a O.S. ou o chamado (Campo = Valor, diferente de 0).</summary>
+    Public Sub ExcluirMvAutomatico(ByVal Campo As String, ByVal Valor As Object, ByVal pTipo As String)
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbcontacorrente Where " & Campo & " = @valor And " & Campo & " <> 0 And tipo = @tipo", "@valor", Valor, "@tipo", pTipo)
+    End Sub
+
+    ''' <summary>
+    ''' Recalcula a multa e os juros das contas a receber vencidas e não pagas: multa = valor x multaperc %,
+    ''' juros = valor x jurosperc % ao mês, proporcional aos dias de atraso.
+    ''' </summary>
+    Public Sub atualizaContas()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbcontacorrente Set multa = round(valor * multaperc / 100, 2), " & _
+            "juros = round(valor * jurosperc / 100 / 30 * datediff(@hoje, vencimento), 2) " & _
+            "Where tipo = 'R' And valorpago = 0 And vencimento < @hoje", "@hoje", Date.Today)
+    End Sub
+
+    Private Function ValorDaBusca(ByVal Valor As String, ByVal tipo As String) As Object
+        If tipo = "System.DateTime" AndAlso IsDate(Valor) Then Return CDate(Valor).Date
+        Return clsDados.ValorDoLiteral(Valor)
+    End Function
+
+    ''' <summary>
+    ''' As contas do tipo pTipo com o nome, os documentos e os contatos da pessoa e a descrição da conta contábil.
+    ''' Filtros: Campo Parametro Valor, Campo1 Parametro1 Valor1 (opcional), o período de pCampoData
+    ''' (vencimento ou datapgamento) quando pDataInicial é dada; ordem por pCampoOrdem (Vencimento, Valor, Cliente ou um campo).
+    ''' </summary>
+    Private Function ConsultaContas(ByVal pTipo As String, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, _
+                                    ByVal Campo1 As String, ByVal Parametro1 As String, ByVal Valor1 As String, ByVal tipo1 As String, _
+                                    ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoData As String, _
+                                    ByVal pCampoOrdem As String, ByVal pOrdem As Boolean, ByVal pLimite As Integer) As DataSet
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Select tbcontacorrente.*, tbcodcontabil.descricao, ")
+        If pTipo = "P" Then
+            Sql.Append("tbfornecedores.nomerazao, tbfornecedores.cpf, tbfornecedores.cnpj, tbfornecedores.codfornecedor ")
+            Sql.Append("From cat.tbcontacorrente tbcontacorrente Left Join cat.tbfornecedores tbfornecedores On tbcontacorrente.idpessoa = tbfornecedores.codfornecedor ")
+        Else
+            Sql.Append("tbclientes.nomerazao, tbclientes.cpf, tbclientes.cnpj, tbclientes.telefonecelular, tbclientes.emailgeral, tbclientes.codcliente ")
+            Sql.Append("From cat.tbcontacorrente tbcontacorrente Left Join cat.tbclientes tbclientes On tbcontacorrente.idpessoa = tbclientes.codcliente ")
+        End If
+        Sql.Append("Left Join cat.tbcodcontabil tbcodcontabil On tbcontacorrente.codcontabil = tbcodcontabil.codcontabil ")
+        Sql.Append("Where tbcontacorrente.tipo = @tipo And " & Campo & " " & Parametro & " @valor")
+        If Campo1 <> "" Then Sql.Append(" And " & Campo1 & " " & Parametro1 & " @valor1")
+        Dim Inicio As Object = DBNull.Value, Fim As Object = DBNull.Value
+        If IsDate(pDataInicial) And IsDate(pDataFinal) Then
+            Sql.Append(" And tbcontacorrente." & pCampoData & " Between @inicio And @fim")
+            Inicio = CDate(pDataInicial).Date
+            Fim = CDate(pDataFinal).Date
+        End If
+        Select Case pCampoOrdem.ToUpper
+            Case "" : pCampoOrdem = "tbcontacorrente.idcc"
+            Case "VENCIMENTO" : pCampoOrdem = "tbcontacorrente.vencimento"
+            Case "VALOR" : pCampoOrdem = "tbcontacorrente.valor"
+            Case "CLIENTE" : pCampoOrdem = "nomerazao"
+        End Select
+        Sql.Append(" Order By " & pCampoOrdem)
+        If pOrdem Then Sql.Append(" Desc")
+        If pLimite > 0 Then Sql.Append(" Limit " & pLimite)
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet(Sql.ToString, "@tipo", pTipo, "@valor", ValorDaBusca(Valor, tipo), "@valor1", ValorDaBusca(Valor1, tipo1), "@inicio", Inicio, "@fim", Fim)
+    End Function
+
+    Public Function PesquisarAReceber(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoOrdem As String, ByVal pOrdem As Boolean) As DataSet
+        Return ConsultaContas("R", Campo, Parametro, Valor, tipo, "", "", "", "", pDataInicial, pDataFinal, "vencimento", pCampoOrdem, pOrdem, 0)
+    End Function
+
+    Public Function PesquisarAReceberLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoOrdem As String, ByVal pOrdem As Boolean, ByVal pLimite As Integer) As DataSet
+        Return ConsultaContas("R", Campo, Parametro, Valor, tipo, "", "", "", "", pDataInicial, pDataFinal, "vencimento", pCampoOrdem, pOrdem, pLimite)
+    End Function
+
+    Public Function PesquisarGridAReceber(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, _
+                                          ByVal Campo1 As String, ByVal Parametro1 As String, ByVal Valor1 As String, ByVal tipo1 As String, _
+                                          ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoOrdem As String, ByVal pOrdem As Boolean) As DataSet
+        Return ConsultaContas("R", Campo, Parametro, Valor, tipo, Campo1, Parametro1, Valor1, tipo1, pDataInicial, pDataFinal, "vencimento", pCampoOrdem, pOrdem, 0)
+    End Function
+
+    ''' <summary>Como PesquisarGridAReceber, com o período sobre o vencimento ou, com pReferencia "Pagamento", sobre a data do pagamento.</summary>
+    Public Function PesquisarAReceber2(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, _
+                                       ByVal Campo1 As String, ByVal Parametro1 As String, ByVal Valor1 As String, ByVal tipo1 As String, _
+                                       ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoOrdem As String, ByVal pOrdem As Boolean, ByVal pReferencia As String) As DataSet
+        Dim CampoData As String = IIf(pReferencia.ToUpper = "PAGAMENTO", "datapgamento", "vencimento")
+        Return ConsultaContas("R", Campo, Parametro, Valor, tipo, Campo1, Parametro1, Valor1, tipo1, pDataInicial, pDataFinal, CampoData, pCampoOrdem, pOrdem, 0)
+    End Function
+
+    Public Function PesquisarAPagar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
+        Return ConsultaContas("P", Campo, Parametro, Valor, tipo, "", "", "", "", pDataInicial, pDataFinal, "vencimento", "", True, 0)
+    End Function
+
+    Public Function PesquisarAPagarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pLimite As Integer) As DataSet
+        Return ConsultaContas("P", Campo, Parametro, Valor, tipo, "", "", "", "", pDataInicial, pDataFinal, "vencimento", "", True, pLimite)
+    End Function
+
+    ''' <summary>
+    ''' Fluxo de caixa por conta contábil e mês: tipo (RECEITAS para as contas a receber, DESPESAS para as a pagar),
+    ''' conta, retirada, ano, mes, valor (previsto, pelo vencimento) e valorpago (realizado, pela data do pagamento).
+    ''' </summary>
+    Private Function FluxoDeCaixa(ByVal pRealizado As Boolean, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object) As DataSet
+        Dim CampoData As String = IIf(pRealizado, "datapgamento", "vencimento")
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Select * From (Select case when cc.tipo = 'R' then 'RECEITAS' else 'DESPESAS' end as tipo, coalesce(cd.descricao, '') as conta, ")
+        Sql.Append("coalesce(cd.retirada, 0) as retirada, year(cc." & CampoData & ") as ano, month(cc." & CampoData & ") as mes, ")
+        Sql.Append("sum(cc.valor) as valor, sum(cc.valorpago) as valorpago ")
+        Sql.Append("From cat.tbcontacorrente cc Left Join cat.tbcodcontabil cd On cd.codcontabil = cc.codcontabil ")
+        Sql.Append("Where cc.somar <> 0 And cc." & CampoData & " Is Not Null")
+        If pRealizado Then Sql.Append(" And cc.valorpago > 0")
+        Sql.Append(" Group By 1, 2, 3, 4, 5) fluxo Where " & Campo & " " & Parametro & " @valor Order By tipo Desc, conta, mes")
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet(Sql.ToString, "@valor", clsDados.ValorDoLiteral(Valor))
+    End Function
+
+    Public Function PesquisarFluxoDeCaixaPrevisto(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object) As DataSet
+        Return FluxoDeCaixa(False, Campo, Parametro, Valor)
+    End Function
+
+    Public Function PesquisarFluxoDeCaixaRealizado(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object) As DataSet
+        Return FluxoDeCaixa(True, Campo, Parametro, Valor)
+    End Function
+
+    ''' <summary>O total do grupo pGrupo (RECEITAS em totalentradas, DESPESAS em totalsaidas).</summary>
+    Private Sub CalcularFluxoDeCaixa(ByVal pRealizado As Boolean, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object, ByVal pGrupo As String)
+        Dim Total As Decimal = 0
+        For Each Linha As DataRow In FluxoDeCaixa(pRealizado, Campo, Parametro, Valor).Tables(0).Rows
+            If Linha("tipo") = pGrupo Then Total += IIf(pRealizado, Linha("valorpago"), Linha("valor"))
+        Next
+        If pGrupo = "RECEITAS" Then mtotalentradas = Total Else mtotalsaidas = Total
+    End Sub
+
+    Public Sub CalcularFluxoDeCaixaPrevisto(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object, ByVal pGrupo As String)
+        CalcularFluxoDeCaixa(False, Campo, Parametro, Valor, pGrupo)
+    End Sub
+
+    Public Sub CalcularFluxoDeCaixaRealizado(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object, ByVal pGrupo As String)
+        CalcularFluxoDeCaixa(True, Campo, Parametro, Valor, pGrupo)
+    End Sub
+
+End Class

@@ -1,0 +1,182 @@
+''' <summary>
+''' Vales (adiantamentos) dados aos profissionais (tbvales). status 0 em aberto, 1 quitado (compensado).
+''' Cada vale guarda o movimento do caixa (idcaixamovimento) e a conta a receber (idcc) que lançou.
+''' </summary>
+Public Class clnVales
+
+    Private midvale As Integer
+    Private mdata As Date
+    Private mstatus As Integer
+    Private mdatacompensacao As Date
+    Private mvalor As Decimal
+    Private midprofissional As Integer
+    Private midcaixamovimento As Integer
+    Private midcc As Integer
+    Private mNumRegistros As Double
+
+    Public Property idvale() As Integer
+        Get
+            Return midvale
+        End Get
+        Set(ByVal Value As Integer)
+            midvale = Value
+        End Set
+    End Property
+
+    Public Property data() As Date
+        Get
+            Return mdata
+        End Get
+        Set(ByVal Value As Date)
+            mdata = Value
+        End Set
+    End Property
+
+    Public Property status() As Integer
+        Get
+            Return mstatus
+        End Get
+        Set(ByVal Value As Integer)
+            mstatus = Value
+        End Set
+    End Property
+
+    Public Property datacompensacao() As Date
+        Get
+            Return mdatacompensacao
+        End Get
+        Set(ByVal Value As Date)
+            mdatacompensacao = Value
+        End Set
+    End Property
+
+    Public Property valor() As Decimal
+        Get
+            Return mvalor
+        End Get
+        Set(ByVal Value As Decimal)
+            mvalor = Value
+        End Set
+    End Property
+
+    Public Property idprofissional() As Integer
+        Get
+            Return midprofissional
+        End Get
+        Set(ByVal Value As Integer)
+            midprofissional = Value
+        End Set
+    End Property
+
+    Public Property idcaixamovimento() As Integer
+        Get
+            Return midcaixamovimento
+        End Get
+        Set(ByVal Value As Integer)
+            midcaixamovimento = Value
+        End Set
+    End Property
+
+    Public Property idcc() As Integer
+        Get
+            Return midcc
+        End Get
+        Set(ByVal Value As Integer)
+            midcc = Value
+        End Set
+    End Property
+
+    Public Property NumRegistros() As Double
+        Get
+            Return mNumRegistros
+        End Get
+        Set(ByVal Value As Double)
+            mNumRegistros = Value
+        End Set
+    End Property
+
+    Private Sub CarregarLinha(ByVal Linha As DataRow)
+        If Not IsDBNull(Linha("idvale")) Then midvale = Linha("idvale")
+        If Not IsDBNull(Linha("data")) Then mdata = Linha("data")
+        If Not IsDBNull(Linha("status")) Then mstatus = Linha("status")
+        If Not IsDBNull(Linha("datacompensacao")) Then mdatacompensacao = Linha("datacompensacao")
+        If Not IsDBNull(Linha("valor")) Then mvalor = Linha("valor")
+        If Not IsDBNull(Linha("idprofissional")) Then midprofissional = Linha("idprofissional")
+        If Not IsDBNull(Linha("idcaixamovimento")) Then midcaixamovimento = Linha("idcaixamovimento")
+        If Not IsDBNull(Linha("idcc")) Then midcc = Linha("idcc")
+    End Sub
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbvales Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    Public Function BuscarCod() As Integer
+        Dim Dados As New clsDados
+        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbvales'")
+        If Cod = 0 Then Cod = 1
+        Return Cod
+    End Function
+
+    Public Sub Gravar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Insert Into cat.tbvales (")
+        If vGerarCodigo Then Sql.Append("idvale, ")
+        Sql.Append("data, status, datacompensacao, valor, idprofissional, idcaixamovimento, ")
+        Sql.Append("idcc")
+        Sql.Append(") Values (")
+        If vGerarCodigo Then Sql.Append("@idvale, ")
+        Sql.Append("@data, @status, @datacompensacao, @valor, @idprofissional, @idcaixamovimento, ")
+        Sql.Append("@idcc")
+        Sql.Append(")")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, "@idvale", midvale, _
+            "@data", mdata, "@status", mstatus, "@datacompensacao", mdatacompensacao, "@valor", mvalor, _
+            "@idprofissional", midprofissional, "@idcaixamovimento", midcaixamovimento, "@idcc", midcc)
+    End Sub
+
+    Public Sub Editar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Update cat.tbvales Set ")
+        Sql.Append("data = @data, status = @status, datacompensacao = @datacompensacao, valor = @valor, ")
+        Sql.Append("idprofissional = @idprofissional, idcaixamovimento = @idcaixamovimento, idcc = @idcc")
+        Sql.Append(" Where idvale = @idvale")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, "@idvale", midvale, _
+            "@data", mdata, "@status", mstatus, "@datacompensacao", mdatacompensacao, "@valor", mvalor, _
+            "@idprofissional", midprofissional, "@idcaixamovimento", midcaixamovimento, "@idcc", midcc)
+    End Sub
+
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbvales Where idvale = @idvale", "@idvale", midvale)
+    End Sub
+
+    Public Sub AtualizaIdCaixa(ByVal pIdVale As Integer, ByVal pIdCaixaMovimento As Integer)
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbvales Set idcaixamovimento = @idcaixamovimento Where idvale = @idvale", "@idcaixamovimento", pIdCaixaMovimento, "@idvale", pIdVale)
+    End Sub
+
+    Public Sub AtualizaIdcc(ByVal pIdVale As Integer, ByVal pIdcc As Integer)
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbvales Set idcc = @idcc Where idvale = @idvale", "@idcc", pIdcc, "@idvale", pIdVale)
+    End Sub
+
+    ''' <summary>Grava a compensação do vale idvale: datacompensacao e status.</summary>
+    Public Sub CompensaVale()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbvales Set datacompensacao = @datacompensacao, status = @status Where idvale = @idvale", _
+            "@datacompensacao", mdatacompensacao, "@status", mstatus, "@idvale", midvale)
+    End Sub
+
+    ''' <summary>Os vales com o nome do profissional, para a impressão.</summary>
+    Public Function PesquisarVale(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet("Select tbvales.*, tbusuario.nome From cat.tbvales tbvales Left Join cat.tbusuario tbusuario On tbusuario.codusuario = tbvales.idprofissional " & _
+            "Where " & Campo & " " & Parametro & " @valor Order By tbvales.idvale", "@valor", clsDados.ValorDoLiteral(Valor))
+    End Function
+
+End Class
