@@ -1,0 +1,283 @@
+''' <summary>
+''' Orçamentos e vendas de produtos (tborcamentos). tipooperacao: 0 ainda não definido, 1 orçamento, 2 venda.
+''' autenticacao é o código de validação que o PDV gera para achar o orçamento que acabou de incluir.
+''' </summary>
+Public Class clnOrcamentos
+
+    Private midorcamento As Integer
+    Private mdataorcamento As Date
+    Private mhorarioorcamento As String = ""
+    Private mtipooperacao As Integer
+    Private mcodcliente As Integer
+    Private mcodvendedor As Integer
+    Private mcodcondicaopg As Integer
+    Private mprazopgdias As Integer
+    Private mvalidade As Date
+    Private mvalortotal As Decimal
+    Private mdesconto As Decimal
+    Private macrescimo As Decimal
+    Private mautenticacao As String = ""
+    Private mobservacoes As String = ""
+    Private mNumRegistros As Double
+
+    Public Property idorcamento() As Integer
+        Get
+            Return midorcamento
+        End Get
+        Set(ByVal Value As Integer)
+            midorcamento = Value
+        End Set
+    End Property
+
+    Public Property dataorcamento() As Date
+        Get
+            Return mdataorcamento
+        End Get
+        Set(ByVal Value As Date)
+            mdataorcamento = Value
+        End Set
+    End Property
+
+    Public Property horarioorcamento() As String
+        Get
+            Return mhorarioorcamento
+        End Get
+        Set(ByVal Value As String)
+            mhorarioorcamento = Value
+        End Set
+    End Property
+
+    Public Property tipooperacao() As Integer
+        Get
+            Return mtipooperacao
+        End Get
+        Set(ByVal Value As Integer)
+            mtipooperacao = Value
+        End Set
+    End Property
+
+    Public Property codcliente() As Integer
+        Get
+            Return mcodcliente
+        End Get
+        Set(ByVal Value As Integer)
+            mcodcliente = Value
+        End Set
+    End Property
+
+    Public Property codvendedor() As Integer
+        Get
+            Return mcodvendedor
+        End Get
+        Set(ByVal Value As Integer)
+            mcodvendedor = Value
+        End Set
+    End Property
+
+    Public Property codcondicaopg() As Integer
+        Get
+            Return mcodcondicaopg
+        End Get
+        Set(ByVal Value As Integer)
+            mcodcondicaopg = Value
+        End Set
+    End Property
+
+    Public Property prazopgdias() As Integer
+        Get
+            Return mprazopgdias
+        End Get
+        Set(ByVal Value As Integer)
+            mprazopgdias = Value
+        End Set
+    End Property
+
+    Public Property validade() As Date
+        Get
+            Return mvalidade
+        End Get
+        Set(ByVal Value As Date)
+            mvalidade = Value
+        End Set
+    End Property
+
+    Public Property valortotal() As Decimal
+        Get
+            Return mvalortotal
+        End Get
+        Set(ByVal Value As Decimal)
+            mvalortotal = Value
+        End Set
+    End Property
+
+    Public Property desconto() As Decimal
+        Get
+            Return mdesconto
+        End Get
+        Set(ByVal Value As Decimal)
+            mdesconto = Value
+        End Set
+    End Property
+
+    Public Property acrescimo() As Decimal
+        Get
+            Return macrescimo
+        End Get
+        Set(ByVal Value As Decimal)
+            macrescimo = Value
+        End Set
+    End Property
+
+    Public Property autenticacao() As String
+        Get
+            Return mautenticacao
+        End Get
+        Set(ByVal Value As String)
+            mautenticacao = Value
+        End Set
+    End Property
+
+    Public Property observacoes() As String
+        Get
+            Return mobservacoes
+        End Get
+        Set(ByVal Value As String)
+            mobservacoes = Value
+        End Set
+    End Property
+
+    Public Property NumRegistros() As Double
+        Get
+            Return mNumRegistros
+        End Get
+        Set(ByVal Value As Double)
+            mNumRegistros = Value
+        End Set
+    End Property
+
+    Private Sub CarregarLinha(ByVal Linha As DataRow)
+        If Not IsDBNull(Linha("idorcamento")) Then midorcamento = Linha("idorcamento")
+        If Not IsDBNull(Linha("dataorcamento")) Then mdataorcamento = Linha("dataorcamento")
+        If Not IsDBNull(Linha("horarioorcamento")) Then mhorarioorcamento = Linha("horarioorcamento")
+        If Not IsDBNull(Linha("tipooperacao")) Then mtipooperacao = Linha("tipooperacao")
+        If Not IsDBNull(Linha("codcliente")) Then mcodcliente = Linha("codcliente")
+        If Not IsDBNull(Linha("codvendedor")) Then mcodvendedor = Linha("codvendedor")
+        If Not IsDBNull(Linha("codcondicaopg")) Then mcodcondicaopg = Linha("codcondicaopg")
+        If Not IsDBNull(Linha("prazopgdias")) Then mprazopgdias = Linha("prazopgdias")
+        If Not IsDBNull(Linha("validade")) Then mvalidade = Linha("validade")
+        If Not IsDBNull(Linha("valortotal")) Then mvalortotal = Linha("valortotal")
+        If Not IsDBNull(Linha("desconto")) Then mdesconto = Linha("desconto")
+        If Not IsDBNull(Linha("acrescimo")) Then macrescimo = Linha("acrescimo")
+        If Not IsDBNull(Linha("autenticacao")) Then mautenticacao = Linha("autenticacao")
+        If Not IsDBNull(Linha("observacoes")) Then mobservacoes = Linha("observacoes")
+    End Sub
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tborcamentos Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    Public Sub Gravar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Insert Into cat.tborcamentos (")
+        Sql.Append("dataorcamento, horarioorcamento, tipooperacao, codcliente, codvendedor, codcondicaopg, ")
+        Sql.Append("prazopgdias, validade, valortotal, desconto, acrescimo, autenticacao, ")
+        Sql.Append("observacoes")
+        Sql.Append(") Values (")
+        Sql.Append("@dataorcamento, @horarioorcamento, @tipooperacao, @codcliente, @codvendedor, @codcondicaopg, ")
+        Sql.Append("@prazopgdias, @validade, @valortotal, @desconto, @acrescimo, @autenticacao, ")
+        Sql.Append("@observacoes")
+        Sql.Append(")")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, _
+            "@dataorcamento", mdataorcamento, "@horarioorcamento", mhorarioorcamento, "@tipooperacao", mtipooperacao, "@codcliente", mcodcliente, _
+            "@codvendedor", mcodvendedor, "@codcondicaopg", mcodcondicaopg, "@prazopgdias", mprazopgdias, "@validade", mvalidade, _
+            "@valortotal", mvalortotal, "@desconto", mdesconto, "@acrescimo", macrescimo, "@autenticacao", mautenticacao, _
+            "@observacoes", mobservacoes)
+    End Sub
+
+    Public Sub Editar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Update cat.tborcamentos Set ")
+        Sql.Append("dataorcamento = @dataorcamento, horarioorcamento = @horarioorcamento, tipooperacao = @tipooperacao, codcliente = @codcliente, ")
+        Sql.Append("codvendedor = @codvendedor, codcondicaopg = @codcondicaopg, prazopgdias = @prazopgdias, validade = @validade, ")
+        Sql.Append("valortotal = @valortotal, desconto = @desconto, acrescimo = @acrescimo, autenticacao = @autenticacao, ")
+        Sql.Append("observacoes = @observacoes")
+        Sql.Append(" Where idorcamento = @idorcamento")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, "@idorcamento", midorcamento, _
+            "@dataorcamento", mdataorcamento, "@horarioorcamento", mhorarioorcamento, "@tipooperacao", mtipooperacao, "@codcliente", mcodcliente, _
+            "@codvendedor", mcodvendedor, "@codcondicaopg", mcodcondicaopg, "@prazopgdias", mprazopgdias, "@validade", mvalidade, _
+            "@valortotal", mvalortotal, "@desconto", mdesconto, "@acrescimo", macrescimo, "@autenticacao", mautenticacao, _
+            "@observacoes", mobservacoes)
+    End Sub
+
+    ''' <summary>O código do orçamento gravado com a autenticação pAutenticacao; 0 quando não há.</summary>
+    Public Function BuscarCod(ByVal pAutenticacao As String) As Integer
+        Dim Dados As New clsDados
+        Return Dados.RetornarIdNumerico("Select idorcamento From cat.tborcamentos Where autenticacao = @autenticacao Order By idorcamento Desc Limit 1", "@autenticacao", pAutenticacao)
+    End Function
+
+    ''' <summary>Quantos orçamentos e vendas há (a versão FREE limita esse número).</summary>
+    Public Function qtdRegistros() As Integer
+        Dim Dados As New clsDados
+        Return Dados.RetornarIdNumerico("Select count(*) From cat.tborcamentos")
+    End Function
+
+    Public Sub EditarValores()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tborcamentos Set codcondicaopg = @codcondicaopg, acrescimo = @acrescimo, desconto = @desconto, valortotal = @valortotal, prazopgdias = @prazopgdias Where idorcamento = @idorcamento", _
+            "@codcondicaopg", mcodcondicaopg, "@acrescimo", macrescimo, "@desconto", mdesconto, "@valortotal", mvalortotal, "@prazopgdias", mprazopgdias, "@idorcamento", midorcamento)
+    End Sub
+
+    Public Sub AtualizaAcrescimoDesconto()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tborcamentos Set acrescimo = @acrescimo, desconto = @desconto, valortotal = @valortotal Where idorcamento = @idorcamento", _
+            "@acrescimo", macrescimo, "@desconto", mdesconto, "@valortotal", mvalortotal, "@idorcamento", midorcamento)
+    End Sub
+
+    ''' <summary>Muda o tipo de operação (1 orçamento, 2 venda) do orçamento pIdOrcamento.</summary>
+    Public Sub MudaOperacao(ByVal pTipoOperacao As String, ByVal pIdOrcamento As Integer)
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tborcamentos Set tipooperacao = @tipooperacao Where idorcamento = @idorcamento", "@tipooperacao", pTipoOperacao, "@idorcamento", pIdOrcamento)
+    End Sub
+
+    ''' <summary>A lista dos orçamentos com cliente, vendedor e condição de pagamento (os campos nomerazao, nome e descricao).</summary>
+    Private Function Consulta(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pFiltro As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Select tborcamentos.idorcamento, tbclientes.nomerazao as cliente, tbclientes.cpf as CPF, tbclientes.cnpj as CNPJ, tbusuario.nome as vendedor, ")
+        Sql.Append("tbcondicoespgto.descricao as condicaopgto, tborcamentos.valortotal, tborcamentos.desconto, tborcamentos.acrescimo, tborcamentos.validade, ")
+        Sql.Append("tborcamentos.tipooperacao, tborcamentos.status, tborcamentos.dataorcamento, tborcamentos.horarioorcamento, tborcamentos.codcliente, tborcamentos.codvendedor ")
+        Sql.Append("From cat.tborcamentos tborcamentos ")
+        Sql.Append("Left Join cat.tbclientes tbclientes On tborcamentos.codcliente = tbclientes.codcliente ")
+        Sql.Append("Left Join cat.tbcondicoespgto tbcondicoespgto On tborcamentos.codcondicaopg = tbcondicoespgto.codcondicoespgto ")
+        Sql.Append("Left Join cat.tbusuario tbusuario On tborcamentos.codvendedor = tbusuario.codusuario ")
+        Sql.Append("Where " & Campo & " " & Parametro & " @valor" & pFiltro)
+        Dim Inicio As Object = DBNull.Value, Fim As Object = DBNull.Value
+        If IsDate(pDataInicial) And IsDate(pDataFinal) Then
+            Sql.Append(" And tborcamentos.dataorcamento Between @inicio And @fim")
+            Inicio = CDate(pDataInicial).Date
+            Fim = CDate(pDataFinal).Date
+        End If
+        Sql.Append(" Order By tborcamentos.idorcamento Desc")
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet(Sql.ToString, "@valor", clsDados.ValorDoLiteral(Valor), "@inicio", Inicio, "@fim", Fim)
+    End Function
+
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Return Consulta(Campo, Parametro, Valor, "", "", "")
+    End Function
+
+    ''' <summary>Só as vendas (tipooperacao 2), no período de pDataInicial a pDataFinal quando as datas são dadas.</summary>
+    Public Function PesquisarVendas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
+        Return Consulta(Campo, Parametro, Valor, " And tborcamentos.tipooperacao = 2", pDataInicial, pDataFinal)
+    End Function
+
+    ''' <summary>Relação de vendas/orçamentos do período para o relatório.</summary>
+    Public Function ImprimeRelVendas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
+        Return Consulta(Campo, Parametro, Valor, "", pDataInicial, pDataFinal)
+    End Function
+
+End Class
