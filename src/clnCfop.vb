@@ -1,0 +1,9 @@
+''' <summary>Códigos fiscais de operação (CFOP) (tabela tbcfop).</summary>
+Public Class clnCfop
+
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbcfop where " & Campo & " " & Parametro & " " & Valor)
+    End Function
+
+End Class

@@ -1,0 +1,9 @@
+''' <summary>Cores dos equipamentos e produtos (tabela tbcores).</summary>
+Public Class clnCores
+
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbcores where " & Campo & " " & Parametro & " " & Valor)
+    End Function
+
+End Class

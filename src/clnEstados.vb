@@ -1,0 +1,9 @@
+''' <summary>Estados (unidades da federação) (tabela tbestados).</summary>
+Public Class clnEstados
+
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbestados where " & Campo & " " & Parametro & " " & Valor)
+    End Function
+
+End Class

@@ -1,0 +1,9 @@
+''' <summary>Itens da lista de checagem de cada tipo de equipamento (tabela tbitenschk).</summary>
+Public Class clnItenschk
+
+    Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbitenschk where " & Campo & " " & Parametro & " " & Valor & " limit " & pLinhas)
+    End Function
+
+End Class

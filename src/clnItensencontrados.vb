@@ -1,0 +1,9 @@
+''' <summary>Itens encontrados no equipamento, por tipo de equipamento (tabela tbitensencontrados).</summary>
+Public Class clnItensencontrados
+
+    Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbitensencontrados where " & Campo & " " & Parametro & " " & Valor & " limit " & pLinhas)
+    End Function
+
+End Class

@@ -1,0 +1,9 @@
+''' <summary>Tabela de incidência do IPI (TIPI), por NCM (tabela tbtipi).</summary>
+Public Class clnTipi
+
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbtipi where " & Campo & " " & Parametro & " " & Valor)
+    End Function
+
+End Class

@@ -1,0 +1,9 @@
+''' <summary>Tipos de documento de identificação (tabela tbtipodocumento).</summary>
+Public Class clnTipodocumento
+
+    Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbtipodocumento where " & Campo & " " & Parametro & " " & Valor & " limit " & pLinhas)
+    End Function
+
+End Class

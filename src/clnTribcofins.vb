@@ -1,0 +1,9 @@
+''' <summary>Tributações de COFINS, como as de PIS em tbtribpis (tabela tbtribcofins).</summary>
+Public Class clnTribcofins
+
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbtribcofins where " & Campo & " " & Parametro & " " & Valor)
+    End Function
+
+End Class
