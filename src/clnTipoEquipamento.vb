@@ -1,0 +1,43 @@
+''' <summary>Tipos de equipamento atendidos nas ordens de serviço (tabela tbtipoequipamento).</summary>
+Public Class clnTipoEquipamento
+
+    Public Property codtipoequipamento As Integer
+    Public Property descricao As String = ""
+    Public Property valor_hora As Decimal
+    Public Property tempo_medio As Decimal
+    Public Property tempo As String = ""
+    Public Property arquivoimagem As String = ""
+    Public Property NumRegistros As Integer
+
+    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    Public Function BuscarCod() As Integer
+        Dim dd As New clsDados
+        Return dd.RetornarIdNumerico("select max(codtipoequipamento) from " & vNomeEsquema & "tbtipoequipamento") + 1
+    End Function
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim dd As New clsDados
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbtipoequipamento where " & Campo & "=@p0", ValorAProcurar)
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros = 0 Then Exit Sub
+        Dim r As DataRow = ds.Tables(0).Rows(0)
+        codtipoequipamento = r("codtipoequipamento")
+        If Not IsDBNull(r("descricao")) Then descricao = r("descricao")
+        If Not IsDBNull(r("valor_hora")) Then valor_hora = r("valor_hora")
+        If Not IsDBNull(r("tempo_medio")) Then tempo_medio = r("tempo_medio")
+        If Not IsDBNull(r("tempo")) Then tempo = r("tempo")
+        If Not IsDBNull(r("arquivoimagem")) Then arquivoimagem = r("arquivoimagem")
+    End Sub
+
+    Public Sub Gravar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("insert into " & vNomeEsquema & "tbtipoequipamento (descricao, valor_hora, tempo_medio, tempo, arquivoimagem) values (@p0, @p1, @p2, @p3, @p4)",
+                           descricao, valor_hora, tempo_medio, tempo, arquivoimagem)
+    End Sub
+
+    Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select codtipoequipamento, descricao, valor_hora, tempo_medio, tempo from " & vNomeEsquema & "tbtipoequipamento where " & Campo & " " & Parametro & " " & Valor & " limit " & pLinhas)
+    End Function
+
+End Class

@@ -1,0 +1,45 @@
+''' <summary>Variações da grade de produtos, como cor ou tamanho (tabela tbvariacoes); os itens de cada uma estão em tbvariacoesitens.</summary>
+Public Class clnVariacoes
+
+    Public Property idvariacao As Integer
+    Public Property descricao As String = ""
+    Public Property NumRegistros As Integer
+
+    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    Public Function BuscarCod() As Integer
+        Dim dd As New clsDados
+        Return dd.RetornarIdNumerico("select max(idvariacao) from " & vNomeEsquema & "tbvariacoes") + 1
+    End Function
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim dd As New clsDados
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoes where " & Campo & "=@p0", ValorAProcurar)
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros = 0 Then Exit Sub
+        idvariacao = ds.Tables(0).Rows(0)("idvariacao")
+        If Not IsDBNull(ds.Tables(0).Rows(0)("descricao")) Then descricao = ds.Tables(0).Rows(0)("descricao")
+    End Sub
+
+    ''' <summary>Grava e devolve o código da nova variação.</summary>
+    Public Function Gravar() As Integer
+        Dim dd As New clsDados
+        Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbvariacoes (descricao" & If(vGerarCodigo, ", idvariacao", "") & ") values (@p0" & If(vGerarCodigo, ", @p1", "") & "); " &
+                                     If(vSGBD = 0, "select lastval()", "select last_insert_id()"), descricao, idvariacao)
+    End Function
+
+    Public Sub Editar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("update " & vNomeEsquema & "tbvariacoes set descricao=@p0 where idvariacao=@p1", descricao, idvariacao)
+    End Sub
+
+    Public Sub Excluir()
+        Dim dd As New clsDados
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbvariacoes where idvariacao=@p0", idvariacao)
+    End Sub
+
+    Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoes where " & Campo & " " & Parametro & " " & Valor & " limit " & pLinhas)
+    End Function
+
+End Class
