@@ -1,0 +1,56 @@
+''' <summary>Subgrupos de produto, cada um dentro de um grupo de tbgrupoproduto (tabela tbsubgrupoproduto).</summary>
+Public Class clnsubgrupoproduto
+
+    Public Property codsubgrupoproduto As Integer
+    Public Property codgrupoproduto As Integer
+    Public Property descricao As String = ""
+    Public Property idgenero As Integer
+    Public Property numregistros As Integer
+
+    Private Sub Carregar(ByVal ds As DataSet)
+        numregistros = ds.Tables(0).Rows.Count
+        If numregistros = 0 Then Exit Sub
+        Dim r As DataRow = ds.Tables(0).Rows(0)
+        codsubgrupoproduto = r("codsubgrupoproduto")
+        If Not IsDBNull(r("codgrupoproduto")) Then codgrupoproduto = r("codgrupoproduto")
+        If Not IsDBNull(r("descricao")) Then descricao = r("descricao")
+        If Not IsDBNull(r("idgenero")) Then idgenero = r("idgenero")
+    End Sub
+
+    Public Sub buscarPorCampo(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim dd As New clsDados
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbsubgrupoproduto where " & Campo & "=@p0", ValorAProcurar))
+    End Sub
+
+    ''' <summary>Como buscarPorCampo, só no grupo pCodGrupoProduto.</summary>
+    Public Sub buscarPorCampo2(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pCodGrupoProduto As Integer)
+        Dim dd As New clsDados
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbsubgrupoproduto where " & Campo & "=@p0 and codgrupoproduto=@p1", ValorAProcurar, pCodGrupoProduto))
+    End Sub
+
+    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    Public Function buscarcod() As Integer
+        Dim dd As New clsDados
+        Return dd.RetornarIdNumerico("select max(codsubgrupoproduto) from " & vNomeEsquema & "tbsubgrupoproduto") + 1
+    End Function
+
+    Public Sub gravar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("insert into " & vNomeEsquema & "tbsubgrupoproduto (codgrupoproduto, descricao, idgenero) values (@p0, @p1, @p2)", codgrupoproduto, descricao, idgenero)
+    End Sub
+
+    ''' <summary>A lista da tela de consulta: código, descrição e grupo (campos de a = subgrupo, b = grupo).</summary>
+    Public Function consultar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select a.codsubgrupoproduto as Codigo, a.descricao as Descricao, b.descricao as Grupo from " & vNomeEsquema & "tbsubgrupoproduto as a " &
+                                  "inner join " & vNomeEsquema & "tbgrupoproduto as b on a.codgrupoproduto = b.codgrupoproduto where " & campo & " " & parametro & " " & valor)
+    End Function
+
+    Public Function pesquisarRpt(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select tbsubgrupoproduto.*, tbgrupoproduto.descricao as grupo from " & vNomeEsquema & "tbsubgrupoproduto " &
+                                  "left join " & vNomeEsquema & "tbgrupoproduto on tbsubgrupoproduto.codgrupoproduto = tbgrupoproduto.codgrupoproduto " &
+                                  "where tbsubgrupoproduto." & campo & " " & parametro & " " & valor & " order by tbgrupoproduto.descricao, tbsubgrupoproduto.descricao")
+    End Function
+
+End Class
