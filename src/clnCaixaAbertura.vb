@@ -196,7 +196,7 @@ Public Class clnCaixaAbertura
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixa Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixa Where " & Campo & " = @p0", clsDados.ValorDoLiteral(ValorAProcurar))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
@@ -216,39 +216,35 @@ Public Class clnCaixaAbertura
         Sql.Append("saldoinicialdinheiro, saldoinicialcheque, saldoinicialoutros, saldoinicialtotal, saldofinaldinheiro, saldofinalcheque, ")
         Sql.Append("saldofinaloutros, saldofinaltotal")
         Sql.Append(") Values (")
-        Sql.Append("@numerocaixa, @idcomputador, @dataabertura, @horarioabertura, @operadorabertura, @supervisorabertura, ")
-        Sql.Append("@saldoinicialdinheiro, @saldoinicialcheque, @saldoinicialoutros, @saldoinicialtotal, @saldofinaldinheiro, @saldofinalcheque, ")
-        Sql.Append("@saldofinaloutros, @saldofinaltotal")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, ")
+        Sql.Append("@p10, @p11, @p12, @p13")
         Sql.Append(")")
         Dim Dados As New clsDados
         Dados.ExecutarComando(Sql.ToString, _
-            "@numerocaixa", mnumerocaixa, "@idcomputador", midcomputador, "@dataabertura", mdataabertura, "@horarioabertura", mhorarioabertura, _
-            "@operadorabertura", moperadorabertura, "@supervisorabertura", msupervisorabertura, "@saldoinicialdinheiro", msaldoinicialdinheiro, "@saldoinicialcheque", msaldoinicialcheque, _
-            "@saldoinicialoutros", msaldoinicialoutros, "@saldoinicialtotal", msaldoinicialtotal, "@saldofinaldinheiro", msaldofinaldinheiro, "@saldofinalcheque", msaldofinalcheque, _
-            "@saldofinaloutros", msaldofinaloutros, "@saldofinaltotal", msaldofinaltotal)
+            mnumerocaixa, midcomputador, mdataabertura, mhorarioabertura, moperadorabertura, msupervisorabertura, _
+            msaldoinicialdinheiro, msaldoinicialcheque, msaldoinicialoutros, msaldoinicialtotal, msaldofinaldinheiro, msaldofinalcheque, _
+            msaldofinaloutros, msaldofinaltotal)
     End Sub
 
     Public Sub Editar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Update cat.tbcaixa Set ")
-        Sql.Append("numerocaixa = @numerocaixa, idcomputador = @idcomputador, dataabertura = @dataabertura, horarioabertura = @horarioabertura, ")
-        Sql.Append("operadorabertura = @operadorabertura, supervisorabertura = @supervisorabertura, saldoinicialdinheiro = @saldoinicialdinheiro, saldoinicialcheque = @saldoinicialcheque, ")
-        Sql.Append("saldoinicialoutros = @saldoinicialoutros, saldoinicialtotal = @saldoinicialtotal, saldofinaldinheiro = @saldofinaldinheiro, saldofinalcheque = @saldofinalcheque, ")
-        Sql.Append("saldofinaloutros = @saldofinaloutros, saldofinaltotal = @saldofinaltotal")
-        Sql.Append(" Where idcaixa = @idcaixa")
+        Sql.Append("numerocaixa = @p0, idcomputador = @p1, dataabertura = @p2, horarioabertura = @p3, operadorabertura = @p4, ")
+        Sql.Append("supervisorabertura = @p5, saldoinicialdinheiro = @p6, saldoinicialcheque = @p7, saldoinicialoutros = @p8, saldoinicialtotal = @p9, ")
+        Sql.Append("saldofinaldinheiro = @p10, saldofinalcheque = @p11, saldofinaloutros = @p12, saldofinaltotal = @p13")
+        Sql.Append(" Where idcaixa = @p14")
         Dim Dados As New clsDados
-        Dados.ExecutarComando(Sql.ToString, "@idcaixa", midcaixa, _
-            "@numerocaixa", mnumerocaixa, "@idcomputador", midcomputador, "@dataabertura", mdataabertura, "@horarioabertura", mhorarioabertura, _
-            "@operadorabertura", moperadorabertura, "@supervisorabertura", msupervisorabertura, "@saldoinicialdinheiro", msaldoinicialdinheiro, "@saldoinicialcheque", msaldoinicialcheque, _
-            "@saldoinicialoutros", msaldoinicialoutros, "@saldoinicialtotal", msaldoinicialtotal, "@saldofinaldinheiro", msaldofinaldinheiro, "@saldofinalcheque", msaldofinalcheque, _
-            "@saldofinaloutros", msaldofinaloutros, "@saldofinaltotal", msaldofinaltotal)
+        Dados.ExecutarComando(Sql.ToString, _
+            mnumerocaixa, midcomputador, mdataabertura, mhorarioabertura, moperadorabertura, msupervisorabertura, _
+            msaldoinicialdinheiro, msaldoinicialcheque, msaldoinicialoutros, msaldoinicialtotal, msaldofinaldinheiro, msaldofinalcheque, _
+            msaldofinaloutros, msaldofinaltotal, midcaixa)
     End Sub
 
     ''' <summary>True quando o caixa do dia pData foi aberto e ainda não foi fechado.</summary>
     Public Function CaixaAberto(ByVal pData As String) As Boolean
         If Not IsDate(pData) Then Return False
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select idcaixa From cat.tbcaixa Where dataabertura = @data And datafechamento Is Null", "@data", CDate(pData).Date)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select idcaixa From cat.tbcaixa Where dataabertura = @p0 And datafechamento Is Null", CDate(pData).Date)
         Return ds.Tables(0).Rows.Count > 0
     End Function
 
@@ -261,10 +257,8 @@ Public Class clnCaixaAbertura
         Dim DataFechamento As Object = DBNull.Value
         If Year(mdataabertura) > 1900 Then DataFechamento = mdataabertura
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbcaixa Set datafechamento = @data, horariofechamento = @horario, operadorfechamento = @operador, supervisorfechamento = @supervisor, " & _
-            "saldofinaldinheiro = @dinheiro, saldofinalcheque = @cheque, saldofinaloutros = @outros, saldofinaltotal = @total Where idcaixa = @idcaixa", _
-            "@data", DataFechamento, "@horario", mhorarioabertura, "@operador", moperadorabertura, "@supervisor", msupervisorabertura, _
-            "@dinheiro", msaldofinaldinheiro, "@cheque", msaldofinalcheque, "@outros", msaldofinaloutros, "@total", msaldofinaltotal, "@idcaixa", midcaixa)
+        Dados.ExecutarComando("Update cat.tbcaixa Set datafechamento = @p0, horariofechamento = @p1, operadorfechamento = @p2, supervisorfechamento = @p3, " & _
+            "saldofinaldinheiro = @p4, saldofinalcheque = @p5, saldofinaloutros = @p6, saldofinaltotal = @p7 Where idcaixa = @p8", DataFechamento, mhorarioabertura, moperadorabertura, msupervisorabertura, msaldofinaldinheiro, msaldofinalcheque, msaldofinaloutros, msaldofinaltotal, midcaixa)
     End Sub
 
 End Class

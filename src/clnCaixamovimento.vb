@@ -251,7 +251,7 @@ Public Class clnCaixamovimento
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixamovimento Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixamovimento Where " & Campo & " = @p0", clsDados.ValorDoLiteral(ValorAProcurar))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
@@ -272,48 +272,42 @@ Public Class clnCaixamovimento
         Sql.Append("favorecido, estornado, motivoestorno, idcc, idorcamento, idos, ")
         Sql.Append("idchamado, idosadiantamento")
         Sql.Append(") Values (")
-        Sql.Append("@datamovimento, @tipodoc, @numerodoc, @historico, @valor, @operacao, ")
-        Sql.Append("@codcontabil, @especie, @idformaefetivapg, @codbanco, @numcheque, @venctoch, ")
-        Sql.Append("@favorecido, @estornado, @motivoestorno, @idcc, @idorcamento, @idos, ")
-        Sql.Append("@idchamado, @idosadiantamento")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, ")
+        Sql.Append("@p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19")
         Sql.Append(")")
         Dim Dados As New clsDados
         Dados.ExecutarComando(Sql.ToString, _
-            "@datamovimento", mdatamovimento, "@tipodoc", mtipodoc, "@numerodoc", mnumerodoc, "@historico", mhistorico, _
-            "@valor", mvalor, "@operacao", moperacao, "@codcontabil", mcodcontabil, "@especie", mespecie, _
-            "@idformaefetivapg", midformaefetivapg, "@codbanco", mcodbanco, "@numcheque", mnumcheque, "@venctoch", mvenctoch, _
-            "@favorecido", mfavorecido, "@estornado", mestornado, "@motivoestorno", mmotivoestorno, "@idcc", midcc, _
-            "@idorcamento", midorcamento, "@idos", midos, "@idchamado", midchamado, "@idosadiantamento", midosadiantamento)
+            mdatamovimento, mtipodoc, mnumerodoc, mhistorico, mvalor, moperacao, _
+            mcodcontabil, mespecie, midformaefetivapg, mcodbanco, mnumcheque, mvenctoch, _
+            mfavorecido, mestornado, mmotivoestorno, midcc, midorcamento, midos, _
+            midchamado, midosadiantamento)
     End Sub
 
     Public Sub Editar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Update cat.tbcaixamovimento Set ")
-        Sql.Append("datamovimento = @datamovimento, tipodoc = @tipodoc, numerodoc = @numerodoc, historico = @historico, ")
-        Sql.Append("valor = @valor, operacao = @operacao, codcontabil = @codcontabil, especie = @especie, ")
-        Sql.Append("idformaefetivapg = @idformaefetivapg, codbanco = @codbanco, numcheque = @numcheque, venctoch = @venctoch, ")
-        Sql.Append("favorecido = @favorecido, estornado = @estornado, motivoestorno = @motivoestorno, idcc = @idcc, ")
-        Sql.Append("idorcamento = @idorcamento, idos = @idos, idchamado = @idchamado, idosadiantamento = @idosadiantamento")
-        Sql.Append(" Where idcaixamovimento = @idcaixamovimento")
+        Sql.Append("datamovimento = @p0, tipodoc = @p1, numerodoc = @p2, historico = @p3, valor = @p4, ")
+        Sql.Append("operacao = @p5, codcontabil = @p6, especie = @p7, idformaefetivapg = @p8, codbanco = @p9, ")
+        Sql.Append("numcheque = @p10, venctoch = @p11, favorecido = @p12, estornado = @p13, motivoestorno = @p14, ")
+        Sql.Append("idcc = @p15, idorcamento = @p16, idos = @p17, idchamado = @p18, idosadiantamento = @p19")
+        Sql.Append(" Where idcaixamovimento = @p20")
         Dim Dados As New clsDados
-        Dados.ExecutarComando(Sql.ToString, "@idcaixamovimento", midcaixamovimento, _
-            "@datamovimento", mdatamovimento, "@tipodoc", mtipodoc, "@numerodoc", mnumerodoc, "@historico", mhistorico, _
-            "@valor", mvalor, "@operacao", moperacao, "@codcontabil", mcodcontabil, "@especie", mespecie, _
-            "@idformaefetivapg", midformaefetivapg, "@codbanco", mcodbanco, "@numcheque", mnumcheque, "@venctoch", mvenctoch, _
-            "@favorecido", mfavorecido, "@estornado", mestornado, "@motivoestorno", mmotivoestorno, "@idcc", midcc, _
-            "@idorcamento", midorcamento, "@idos", midos, "@idchamado", midchamado, "@idosadiantamento", midosadiantamento)
+        Dados.ExecutarComando(Sql.ToString, _
+            mdatamovimento, mtipodoc, mnumerodoc, mhistorico, mvalor, moperacao, _
+            mcodcontabil, mespecie, midformaefetivapg, mcodbanco, mnumcheque, mvenctoch, _
+            mfavorecido, mestornado, mmotivoestorno, midcc, midorcamento, midos, _
+            midchamado, midosadiantamento, midcaixamovimento)
     End Sub
 
     Public Sub Excluir()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where idcaixamovimento = @idcaixamovimento", "@idcaixamovimento", midcaixamovimento)
+        Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where idcaixamovimento = @p0", midcaixamovimento)
     End Sub
 
     ''' <summary>Busca o movimento do documento (Campo = Valor) com o tipo de documento e a operação dados.</summary>
     Public Sub BuscarTipoDoc(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pTipoDoc As String, ByVal pOperacao As String)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixamovimento Where " & Campo & " = @valor And tipodoc = @tipodoc And operacao = @operacao", _
-            "@valor", clsDados.ValorDoLiteral(ValorAProcurar), "@tipodoc", pTipoDoc, "@operacao", pOperacao)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixamovimento Where " & Campo & " = @p0 And tipodoc = @p1 And operacao = @p2", clsDados.ValorDoLiteral(ValorAProcurar), pTipoDoc, pOperacao)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
@@ -325,9 +319,9 @@ Public Class clnCaixamovimento
     Public Function ExcluirMvAutomatico(ByVal Campo As String, ByVal Valor As Object) As Boolean
         Dim Dados As New clsDados
         Dim Fechados As Integer = Dados.RetornarIdNumerico("Select count(*) From cat.tbcaixamovimento m Inner Join cat.tbcaixa c On c.dataabertura = m.datamovimento " & _
-            "Where m." & Campo & " = @valor And m." & Campo & " <> 0 And c.datafechamento Is Not Null", "@valor", Valor)
+            "Where m." & Campo & " = @p0 And m." & Campo & " <> 0 And c.datafechamento Is Not Null", Valor)
         If Fechados > 0 Then Return False
-        Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where " & Campo & " = @valor And " & Campo & " <> 0", "@valor", Valor)
+        Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where " & Campo & " = @p0 And " & Campo & " <> 0", Valor)
         Return True
     End Function
 
@@ -340,10 +334,10 @@ Public Class clnCaixamovimento
         Sql.Append("Left Join cat.tbformaefetivapg tbformaefetivapg On tbformaefetivapg.idformaefetivapg = tbcaixamovimento.idformaefetivapg ")
         Sql.Append("Left Join cat.tbcodcontabil tbcodcontabil On tbcodcontabil.codcontabil = tbcaixamovimento.codcontabil ")
         Sql.Append("Left Join cat.tbcaixa tbcaixa On tbcaixa.dataabertura = tbcaixamovimento.datamovimento ")
-        Sql.Append("Where " & Campo & " " & Parametro & " @valor" & Filtro)
+        Sql.Append("Where " & Campo & " " & Parametro & " @p0" & Filtro)
         Sql.Append(" Order By tbcaixamovimento.datamovimento, tbcaixamovimento.idcaixamovimento")
         If Limite > 0 Then Sql.Append(" Limit " & Limite)
-        Dim Todos As New List(Of Object)({"@valor", clsDados.ValorDoLiteral(Valor)})
+        Dim Todos As New List(Of Object)({clsDados.ValorDoLiteral(Valor)})
         Todos.AddRange(Parametros)
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet(Sql.ToString, Todos.ToArray)
@@ -359,7 +353,7 @@ Public Class clnCaixamovimento
 
     ''' <summary>Os movimentos de pDataInicial a pDataFinal (datas como o usuário as escreve).</summary>
     Public Function PesquisarRpt(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
-        Return Consulta(Campo, Parametro, Valor, " And tbcaixamovimento.datamovimento Between @inicio And @fim", 0, "@inicio", CDate(pDataInicial).Date, "@fim", CDate(pDataFinal).Date)
+        Return Consulta(Campo, Parametro, Valor, " And tbcaixamovimento.datamovimento Between @p1 And @p2", 0, CDate(pDataInicial).Date, CDate(pDataFinal).Date)
     End Function
 
     ''' <summary>Os movimentos para o caixa diário e o cupom da venda, com a descrição da espécie e as colunas vlentrada e vlsaida.</summary>

@@ -41,15 +41,14 @@ Public Class clnCodcontabil
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcodcontabil Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcodcontabil Where " & Campo & " = @p0", clsDados.ValorDoLiteral(ValorAProcurar))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
-        Return Dados.RetornarDataSet("Select codcontabil, descricao From cat.tbcodcontabil Where " & Campo & " " & Parametro & " @valor Order By codcontabil", _
-            "@valor", clsDados.ValorDoLiteral(Valor))
+        Return Dados.RetornarDataSet("Select codcontabil, descricao From cat.tbcodcontabil Where " & Campo & " " & Parametro & " @p0 Order By codcontabil", clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class

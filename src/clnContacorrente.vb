@@ -521,7 +521,6 @@ Public Class clnContacorrente
     Public Sub Gravar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Insert Into cat.tbcontacorrente (")
-        If vGerarCodigo Then Sql.Append("idcc, ")
         Sql.Append("tipo, idpessoa, datalancamento, horalancamento, tipodoc, numerodoc, ")
         Sql.Append("datadoc, historico, referencia, parcela, vencimento, valor, ")
         Sql.Append("descontoperc, desconto, multaperc, multa, jurosperc, juros, ")
@@ -529,71 +528,59 @@ Public Class clnContacorrente
         Sql.Append("formapagamento, formacobranca, especie, idformaefetivapg, numcheque, banco, ")
         Sql.Append("codbanco, nossonumero, codcontabil, somar, idorcamento, idos, ")
         Sql.Append("idchamado, idaviso, idccunica, operacao, observacao")
+        If vGerarCodigo Then Sql.Append(", idcc")
         Sql.Append(") Values (")
-        If vGerarCodigo Then Sql.Append("@idcc, ")
-        Sql.Append("@tipo, @idpessoa, @datalancamento, @horalancamento, @tipodoc, @numerodoc, ")
-        Sql.Append("@datadoc, @historico, @referencia, @parcela, @vencimento, @valor, ")
-        Sql.Append("@descontoperc, @desconto, @multaperc, @multa, @jurosperc, @juros, ")
-        Sql.Append("@atualizacao, @encargosperc, @encargos, @valorpago, @datapgamento, @tipobaixa, ")
-        Sql.Append("@formapagamento, @formacobranca, @especie, @idformaefetivapg, @numcheque, @banco, ")
-        Sql.Append("@codbanco, @nossonumero, @codcontabil, @somar, @idorcamento, @idos, ")
-        Sql.Append("@idchamado, @idaviso, @idccunica, @operacao, @observacao")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, ")
+        Sql.Append("@p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, ")
+        Sql.Append("@p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, ")
+        Sql.Append("@p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37, @p38, @p39, ")
+        Sql.Append("@p40")
+        If vGerarCodigo Then Sql.Append(", @p41")
         Sql.Append(")")
         Dim Dados As New clsDados
-        Dados.ExecutarComando(Sql.ToString, "@idcc", midcc, _
-            "@tipo", mtipo, "@idpessoa", midpessoa, "@datalancamento", mdatalancamento, "@horalancamento", mhoralancamento, _
-            "@tipodoc", mtipodoc, "@numerodoc", mnumerodoc, "@datadoc", mdatadoc, "@historico", mhistorico, _
-            "@referencia", mreferencia, "@parcela", mparcela, "@vencimento", mvencimento, "@valor", mvalor, _
-            "@descontoperc", mdescontoperc, "@desconto", mdesconto, "@multaperc", mmultaperc, "@multa", mmulta, _
-            "@jurosperc", mjurosperc, "@juros", mjuros, "@atualizacao", matualizacao, "@encargosperc", mencargosperc, _
-            "@encargos", mencargos, "@valorpago", mvalorpago, "@datapgamento", mdatapgamento, "@tipobaixa", mtipobaixa, _
-            "@formapagamento", mformapagamento, "@formacobranca", mformacobranca, "@especie", mespecie, "@idformaefetivapg", midformaefetivapg, _
-            "@numcheque", mnumcheque, "@banco", mbanco, "@codbanco", mcodbanco, "@nossonumero", mnossonumero, _
-            "@codcontabil", mcodcontabil, "@somar", msomar, "@idorcamento", midorcamento, "@idos", midos, _
-            "@idchamado", midchamado, "@idaviso", midaviso, "@idccunica", midccunica, "@operacao", moperacao, _
-            "@observacao", mobservacao)
+        Dados.ExecutarComando(Sql.ToString, _
+            mtipo, midpessoa, mdatalancamento, mhoralancamento, mtipodoc, mnumerodoc, _
+            mdatadoc, mhistorico, mreferencia, mparcela, mvencimento, mvalor, _
+            mdescontoperc, mdesconto, mmultaperc, mmulta, mjurosperc, mjuros, _
+            matualizacao, mencargosperc, mencargos, mvalorpago, mdatapgamento, mtipobaixa, _
+            mformapagamento, mformacobranca, mespecie, midformaefetivapg, mnumcheque, mbanco, _
+            mcodbanco, mnossonumero, mcodcontabil, msomar, midorcamento, midos, _
+            midchamado, midaviso, midccunica, moperacao, mobservacao, midcc)
     End Sub
 
     Public Sub Editar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Update cat.tbcontacorrente Set ")
-        Sql.Append("tipo = @tipo, idpessoa = @idpessoa, datalancamento = @datalancamento, horalancamento = @horalancamento, ")
-        Sql.Append("tipodoc = @tipodoc, numerodoc = @numerodoc, datadoc = @datadoc, historico = @historico, ")
-        Sql.Append("referencia = @referencia, parcela = @parcela, vencimento = @vencimento, valor = @valor, ")
-        Sql.Append("descontoperc = @descontoperc, desconto = @desconto, multaperc = @multaperc, multa = @multa, ")
-        Sql.Append("jurosperc = @jurosperc, juros = @juros, atualizacao = @atualizacao, encargosperc = @encargosperc, ")
-        Sql.Append("encargos = @encargos, valorpago = @valorpago, datapgamento = @datapgamento, tipobaixa = @tipobaixa, ")
-        Sql.Append("formapagamento = @formapagamento, formacobranca = @formacobranca, especie = @especie, idformaefetivapg = @idformaefetivapg, ")
-        Sql.Append("numcheque = @numcheque, banco = @banco, codbanco = @codbanco, nossonumero = @nossonumero, ")
-        Sql.Append("codcontabil = @codcontabil, somar = @somar, idorcamento = @idorcamento, idos = @idos, ")
-        Sql.Append("idchamado = @idchamado, idaviso = @idaviso, idccunica = @idccunica, operacao = @operacao, ")
-        Sql.Append("observacao = @observacao")
-        Sql.Append(" Where idcc = @idcc")
+        Sql.Append("tipo = @p0, idpessoa = @p1, datalancamento = @p2, horalancamento = @p3, tipodoc = @p4, ")
+        Sql.Append("numerodoc = @p5, datadoc = @p6, historico = @p7, referencia = @p8, parcela = @p9, ")
+        Sql.Append("vencimento = @p10, valor = @p11, descontoperc = @p12, desconto = @p13, multaperc = @p14, ")
+        Sql.Append("multa = @p15, jurosperc = @p16, juros = @p17, atualizacao = @p18, encargosperc = @p19, ")
+        Sql.Append("encargos = @p20, valorpago = @p21, datapgamento = @p22, tipobaixa = @p23, formapagamento = @p24, ")
+        Sql.Append("formacobranca = @p25, especie = @p26, idformaefetivapg = @p27, numcheque = @p28, banco = @p29, ")
+        Sql.Append("codbanco = @p30, nossonumero = @p31, codcontabil = @p32, somar = @p33, idorcamento = @p34, ")
+        Sql.Append("idos = @p35, idchamado = @p36, idaviso = @p37, idccunica = @p38, operacao = @p39, ")
+        Sql.Append("observacao = @p40")
+        Sql.Append(" Where idcc = @p41")
         Dim Dados As New clsDados
-        Dados.ExecutarComando(Sql.ToString, "@idcc", midcc, _
-            "@tipo", mtipo, "@idpessoa", midpessoa, "@datalancamento", mdatalancamento, "@horalancamento", mhoralancamento, _
-            "@tipodoc", mtipodoc, "@numerodoc", mnumerodoc, "@datadoc", mdatadoc, "@historico", mhistorico, _
-            "@referencia", mreferencia, "@parcela", mparcela, "@vencimento", mvencimento, "@valor", mvalor, _
-            "@descontoperc", mdescontoperc, "@desconto", mdesconto, "@multaperc", mmultaperc, "@multa", mmulta, _
-            "@jurosperc", mjurosperc, "@juros", mjuros, "@atualizacao", matualizacao, "@encargosperc", mencargosperc, _
-            "@encargos", mencargos, "@valorpago", mvalorpago, "@datapgamento", mdatapgamento, "@tipobaixa", mtipobaixa, _
-            "@formapagamento", mformapagamento, "@formacobranca", mformacobranca, "@especie", mespecie, "@idformaefetivapg", midformaefetivapg, _
-            "@numcheque", mnumcheque, "@banco", mbanco, "@codbanco", mcodbanco, "@nossonumero", mnossonumero, _
-            "@codcontabil", mcodcontabil, "@somar", msomar, "@idorcamento", midorcamento, "@idos", midos, _
-            "@idchamado", midchamado, "@idaviso", midaviso, "@idccunica", midccunica, "@operacao", moperacao, _
-            "@observacao", mobservacao)
+        Dados.ExecutarComando(Sql.ToString, _
+            mtipo, midpessoa, mdatalancamento, mhoralancamento, mtipodoc, mnumerodoc, _
+            mdatadoc, mhistorico, mreferencia, mparcela, mvencimento, mvalor, _
+            mdescontoperc, mdesconto, mmultaperc, mmulta, mjurosperc, mjuros, _
+            matualizacao, mencargosperc, mencargos, mvalorpago, mdatapgamento, mtipobaixa, _
+            mformapagamento, mformacobranca, mespecie, midformaefetivapg, mnumcheque, mbanco, _
+            mcodbanco, mnossonumero, mcodcontabil, msomar, midorcamento, midos, _
+            midchamado, midaviso, midccunica, moperacao, mobservacao, midcc)
     End Sub
 
     Public Sub Excluir()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Delete From cat.tbcontacorrente Where idcc = @idcc", "@idcc", midcc)
+        Dados.ExecutarComando("Delete From cat.tbcontacorrente Where idcc = @p0", midcc)
     End Sub
 
     ''' <summary>Busca a conta do tipo pTipo (R ou P) em que Campo = ValorAProcurar.</summary>
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pTipo As String)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcontacorrente Where " & Campo & " = @valor And tipo = @tipo", _
-            "@valor", clsDados.ValorDoLiteral(ValorAProcurar), "@tipo", pTipo)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcontacorrente Where " & Campo & " = @p0 And tipo = @p1", clsDados.ValorDoLiteral(ValorAProcurar), pTipo)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then
             CarregarLinha(ds.Tables(0).Rows(0))
@@ -604,24 +591,21 @@ Public Class clnContacorrente
     ''' <summary>Grava o pagamento (ou o recebimento) da conta idcc.</summary>
     Public Sub GravaPagamento()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbcontacorrente Set valorpago = @valorpago, datapgamento = @datapgamento, banco = @banco, tipobaixa = @tipobaixa, " & _
-            "formapagamento = @formapagamento, especie = @especie, numcheque = @numcheque, atualizacao = @atualizacao, juros = @juros, multa = @multa, " & _
-            "idformaefetivapg = @idformaefetivapg Where idcc = @idcc", _
-            "@valorpago", mvalorpago, "@datapgamento", mdatapgamento, "@banco", mbanco, "@tipobaixa", mtipobaixa, "@formapagamento", mformapagamento, _
-            "@especie", mespecie, "@numcheque", mnumcheque, "@atualizacao", matualizacao, "@juros", mjuros, "@multa", mmulta, _
-            "@idformaefetivapg", midformaefetivapg, "@idcc", midcc)
+        Dados.ExecutarComando("Update cat.tbcontacorrente Set valorpago = @p0, datapgamento = @p1, banco = @p2, tipobaixa = @p3, " & _
+            "formapagamento = @p4, especie = @p5, numcheque = @p6, atualizacao = @p7, juros = @p8, multa = @p9, " & _
+            "idformaefetivapg = @p10 Where idcc = @p11", mvalorpago, mdatapgamento, mbanco, mtipobaixa, mformapagamento, mespecie, mnumcheque, matualizacao, mjuros, mmulta, midformaefetivapg, midcc)
     End Sub
 
     ''' <summary>Põe a conta idcc no aviso de baixa idaviso (0 tira) e grava somar.</summary>
     Public Sub EditaAviso()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbcontacorrente Set idaviso = @idaviso, somar = @somar Where idcc = @idcc", "@idaviso", midaviso, "@somar", msomar, "@idcc", midcc)
+        Dados.ExecutarComando("Update cat.tbcontacorrente Set idaviso = @p0, somar = @p1 Where idcc = @p2", midaviso, msomar, midcc)
     End Sub
 
     ''' <summary>Apaga as contas do tipo pTipo lançadas automaticamente para a venda, a O.S. ou o chamado (Campo = Valor, diferente de 0).</summary>
     Public Sub ExcluirMvAutomatico(ByVal Campo As String, ByVal Valor As Object, ByVal pTipo As String)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Delete From cat.tbcontacorrente Where " & Campo & " = @valor And " & Campo & " <> 0 And tipo = @tipo", "@valor", Valor, "@tipo", pTipo)
+        Dados.ExecutarComando("Delete From cat.tbcontacorrente Where " & Campo & " = @p0 And " & Campo & " <> 0 And tipo = @p1", Valor, pTipo)
     End Sub
 
     ''' <summary>
@@ -631,8 +615,8 @@ Public Class clnContacorrente
     Public Sub atualizaContas()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbcontacorrente Set multa = round(valor * multaperc / 100, 2), " & _
-            "juros = round(valor * jurosperc / 100 / 30 * datediff(@hoje, vencimento), 2) " & _
-            "Where tipo = 'R' And valorpago = 0 And vencimento < @hoje", "@hoje", Date.Today)
+            "juros = round(valor * jurosperc / 100 / 30 * datediff(@p0, vencimento), 2) " & _
+            "Where tipo = 'R' And valorpago = 0 And vencimento < @p0", Date.Today)
     End Sub
 
     Private Function ValorDaBusca(ByVal Valor As String, ByVal tipo As String) As Object
@@ -659,11 +643,11 @@ Public Class clnContacorrente
             Sql.Append("From cat.tbcontacorrente tbcontacorrente Left Join cat.tbclientes tbclientes On tbcontacorrente.idpessoa = tbclientes.codcliente ")
         End If
         Sql.Append("Left Join cat.tbcodcontabil tbcodcontabil On tbcontacorrente.codcontabil = tbcodcontabil.codcontabil ")
-        Sql.Append("Where tbcontacorrente.tipo = @tipo And " & Campo & " " & Parametro & " @valor")
-        If Campo1 <> "" Then Sql.Append(" And " & Campo1 & " " & Parametro1 & " @valor1")
+        Sql.Append("Where tbcontacorrente.tipo = @p0 And " & Campo & " " & Parametro & " @p1")
+        If Campo1 <> "" Then Sql.Append(" And " & Campo1 & " " & Parametro1 & " @p2")
         Dim Inicio As Object = DBNull.Value, Fim As Object = DBNull.Value
         If IsDate(pDataInicial) And IsDate(pDataFinal) Then
-            Sql.Append(" And tbcontacorrente." & pCampoData & " Between @inicio And @fim")
+            Sql.Append(" And tbcontacorrente." & pCampoData & " Between @p3 And @p4")
             Inicio = CDate(pDataInicial).Date
             Fim = CDate(pDataFinal).Date
         End If
@@ -677,7 +661,7 @@ Public Class clnContacorrente
         If pOrdem Then Sql.Append(" Desc")
         If pLimite > 0 Then Sql.Append(" Limit " & pLimite)
         Dim Dados As New clsDados
-        Return Dados.RetornarDataSet(Sql.ToString, "@tipo", pTipo, "@valor", ValorDaBusca(Valor, tipo), "@valor1", ValorDaBusca(Valor1, tipo1), "@inicio", Inicio, "@fim", Fim)
+        Return Dados.RetornarDataSet(Sql.ToString, pTipo, ValorDaBusca(Valor, tipo), ValorDaBusca(Valor1, tipo1), Inicio, Fim)
     End Function
 
     Public Function PesquisarAReceber(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoOrdem As String, ByVal pOrdem As Boolean) As DataSet
@@ -723,9 +707,9 @@ Public Class clnContacorrente
         Sql.Append("From cat.tbcontacorrente cc Left Join cat.tbcodcontabil cd On cd.codcontabil = cc.codcontabil ")
         Sql.Append("Where cc.somar <> 0 And cc." & CampoData & " Is Not Null")
         If pRealizado Then Sql.Append(" And cc.valorpago > 0")
-        Sql.Append(" Group By 1, 2, 3, 4, 5) fluxo Where " & Campo & " " & Parametro & " @valor Order By tipo Desc, conta, mes")
+        Sql.Append(" Group By 1, 2, 3, 4, 5) fluxo Where " & Campo & " " & Parametro & " @p0 Order By tipo Desc, conta, mes")
         Dim Dados As New clsDados
-        Return Dados.RetornarDataSet(Sql.ToString, "@valor", clsDados.ValorDoLiteral(Valor))
+        Return Dados.RetornarDataSet(Sql.ToString, clsDados.ValorDoLiteral(Valor))
     End Function
 
     Public Function PesquisarFluxoDeCaixaPrevisto(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object) As DataSet

@@ -174,7 +174,7 @@ Public Class clnOrcamentos
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tborcamentos Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tborcamentos Where " & Campo & " = @p0", clsDados.ValorDoLiteral(ValorAProcurar))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
@@ -186,38 +186,34 @@ Public Class clnOrcamentos
         Sql.Append("prazopgdias, validade, valortotal, desconto, acrescimo, autenticacao, ")
         Sql.Append("observacoes")
         Sql.Append(") Values (")
-        Sql.Append("@dataorcamento, @horarioorcamento, @tipooperacao, @codcliente, @codvendedor, @codcondicaopg, ")
-        Sql.Append("@prazopgdias, @validade, @valortotal, @desconto, @acrescimo, @autenticacao, ")
-        Sql.Append("@observacoes")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, ")
+        Sql.Append("@p10, @p11, @p12")
         Sql.Append(")")
         Dim Dados As New clsDados
         Dados.ExecutarComando(Sql.ToString, _
-            "@dataorcamento", mdataorcamento, "@horarioorcamento", mhorarioorcamento, "@tipooperacao", mtipooperacao, "@codcliente", mcodcliente, _
-            "@codvendedor", mcodvendedor, "@codcondicaopg", mcodcondicaopg, "@prazopgdias", mprazopgdias, "@validade", mvalidade, _
-            "@valortotal", mvalortotal, "@desconto", mdesconto, "@acrescimo", macrescimo, "@autenticacao", mautenticacao, _
-            "@observacoes", mobservacoes)
+            mdataorcamento, mhorarioorcamento, mtipooperacao, mcodcliente, mcodvendedor, mcodcondicaopg, _
+            mprazopgdias, mvalidade, mvalortotal, mdesconto, macrescimo, mautenticacao, _
+            mobservacoes)
     End Sub
 
     Public Sub Editar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Update cat.tborcamentos Set ")
-        Sql.Append("dataorcamento = @dataorcamento, horarioorcamento = @horarioorcamento, tipooperacao = @tipooperacao, codcliente = @codcliente, ")
-        Sql.Append("codvendedor = @codvendedor, codcondicaopg = @codcondicaopg, prazopgdias = @prazopgdias, validade = @validade, ")
-        Sql.Append("valortotal = @valortotal, desconto = @desconto, acrescimo = @acrescimo, autenticacao = @autenticacao, ")
-        Sql.Append("observacoes = @observacoes")
-        Sql.Append(" Where idorcamento = @idorcamento")
+        Sql.Append("dataorcamento = @p0, horarioorcamento = @p1, tipooperacao = @p2, codcliente = @p3, codvendedor = @p4, ")
+        Sql.Append("codcondicaopg = @p5, prazopgdias = @p6, validade = @p7, valortotal = @p8, desconto = @p9, ")
+        Sql.Append("acrescimo = @p10, autenticacao = @p11, observacoes = @p12")
+        Sql.Append(" Where idorcamento = @p13")
         Dim Dados As New clsDados
-        Dados.ExecutarComando(Sql.ToString, "@idorcamento", midorcamento, _
-            "@dataorcamento", mdataorcamento, "@horarioorcamento", mhorarioorcamento, "@tipooperacao", mtipooperacao, "@codcliente", mcodcliente, _
-            "@codvendedor", mcodvendedor, "@codcondicaopg", mcodcondicaopg, "@prazopgdias", mprazopgdias, "@validade", mvalidade, _
-            "@valortotal", mvalortotal, "@desconto", mdesconto, "@acrescimo", macrescimo, "@autenticacao", mautenticacao, _
-            "@observacoes", mobservacoes)
+        Dados.ExecutarComando(Sql.ToString, _
+            mdataorcamento, mhorarioorcamento, mtipooperacao, mcodcliente, mcodvendedor, mcodcondicaopg, _
+            mprazopgdias, mvalidade, mvalortotal, mdesconto, macrescimo, mautenticacao, _
+            mobservacoes, midorcamento)
     End Sub
 
     ''' <summary>O código do orçamento gravado com a autenticação pAutenticacao; 0 quando não há.</summary>
     Public Function BuscarCod(ByVal pAutenticacao As String) As Integer
         Dim Dados As New clsDados
-        Return Dados.RetornarIdNumerico("Select idorcamento From cat.tborcamentos Where autenticacao = @autenticacao Order By idorcamento Desc Limit 1", "@autenticacao", pAutenticacao)
+        Return Dados.RetornarIdNumerico("Select idorcamento From cat.tborcamentos Where autenticacao = @p0 Order By idorcamento Desc Limit 1", pAutenticacao)
     End Function
 
     ''' <summary>Quantos orçamentos e vendas há (a versão FREE limita esse número).</summary>
@@ -228,20 +224,18 @@ Public Class clnOrcamentos
 
     Public Sub EditarValores()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tborcamentos Set codcondicaopg = @codcondicaopg, acrescimo = @acrescimo, desconto = @desconto, valortotal = @valortotal, prazopgdias = @prazopgdias Where idorcamento = @idorcamento", _
-            "@codcondicaopg", mcodcondicaopg, "@acrescimo", macrescimo, "@desconto", mdesconto, "@valortotal", mvalortotal, "@prazopgdias", mprazopgdias, "@idorcamento", midorcamento)
+        Dados.ExecutarComando("Update cat.tborcamentos Set codcondicaopg = @p0, acrescimo = @p1, desconto = @p2, valortotal = @p3, prazopgdias = @p4 Where idorcamento = @p5", mcodcondicaopg, macrescimo, mdesconto, mvalortotal, mprazopgdias, midorcamento)
     End Sub
 
     Public Sub AtualizaAcrescimoDesconto()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tborcamentos Set acrescimo = @acrescimo, desconto = @desconto, valortotal = @valortotal Where idorcamento = @idorcamento", _
-            "@acrescimo", macrescimo, "@desconto", mdesconto, "@valortotal", mvalortotal, "@idorcamento", midorcamento)
+        Dados.ExecutarComando("Update cat.tborcamentos Set acrescimo = @p0, desconto = @p1, valortotal = @p2 Where idorcamento = @p3", macrescimo, mdesconto, mvalortotal, midorcamento)
     End Sub
 
     ''' <summary>Muda o tipo de operação (1 orçamento, 2 venda) do orçamento pIdOrcamento.</summary>
     Public Sub MudaOperacao(ByVal pTipoOperacao As String, ByVal pIdOrcamento As Integer)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tborcamentos Set tipooperacao = @tipooperacao Where idorcamento = @idorcamento", "@tipooperacao", pTipoOperacao, "@idorcamento", pIdOrcamento)
+        Dados.ExecutarComando("Update cat.tborcamentos Set tipooperacao = @p0 Where idorcamento = @p1", pTipoOperacao, pIdOrcamento)
     End Sub
 
     ''' <summary>A lista dos orçamentos com cliente, vendedor e condição de pagamento (os campos nomerazao, nome e descricao).</summary>
@@ -254,16 +248,16 @@ Public Class clnOrcamentos
         Sql.Append("Left Join cat.tbclientes tbclientes On tborcamentos.codcliente = tbclientes.codcliente ")
         Sql.Append("Left Join cat.tbcondicoespgto tbcondicoespgto On tborcamentos.codcondicaopg = tbcondicoespgto.codcondicoespgto ")
         Sql.Append("Left Join cat.tbusuario tbusuario On tborcamentos.codvendedor = tbusuario.codusuario ")
-        Sql.Append("Where " & Campo & " " & Parametro & " @valor" & pFiltro)
+        Sql.Append("Where " & Campo & " " & Parametro & " @p0" & pFiltro)
         Dim Inicio As Object = DBNull.Value, Fim As Object = DBNull.Value
         If IsDate(pDataInicial) And IsDate(pDataFinal) Then
-            Sql.Append(" And tborcamentos.dataorcamento Between @inicio And @fim")
+            Sql.Append(" And tborcamentos.dataorcamento Between @p1 And @p2")
             Inicio = CDate(pDataInicial).Date
             Fim = CDate(pDataFinal).Date
         End If
         Sql.Append(" Order By tborcamentos.idorcamento Desc")
         Dim Dados As New clsDados
-        Return Dados.RetornarDataSet(Sql.ToString, "@valor", clsDados.ValorDoLiteral(Valor), "@inicio", Inicio, "@fim", Fim)
+        Return Dados.RetornarDataSet(Sql.ToString, clsDados.ValorDoLiteral(Valor), Inicio, Fim)
     End Function
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

@@ -123,20 +123,17 @@ Public Class clnOrcamentosformaspg
         Sql.Append("idorcamento, codformapgto, valor, troco, numch, banco, ")
         Sql.Append("numautorizacao, supervisor, vencimentoch")
         Sql.Append(") Values (")
-        Sql.Append("@idorcamento, @codformapgto, @valor, @troco, @numch, @banco, ")
-        Sql.Append("@numautorizacao, @supervisor, @vencimentoch")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8")
         Sql.Append(")")
         Dim Dados As New clsDados
         Dados.ExecutarComando(Sql.ToString, _
-            "@idorcamento", midorcamento, "@codformapgto", mcodformapgto, "@valor", mvalor, "@troco", mtroco, _
-            "@numch", mnumch, "@banco", mbanco, "@numautorizacao", mnumautorizacao, "@supervisor", msupervisor, _
-            "@vencimentoch", mvencimentoch)
+            midorcamento, mcodformapgto, mvalor, mtroco, mnumch, mbanco, _
+            mnumautorizacao, msupervisor, mvencimentoch)
     End Sub
 
     Public Sub Buscar(ByVal pIdOrcamento As Integer, ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tborcamentosfpg Where idorcamento = @idorcamento And codformapgto = @codformapgto", _
-            "@idorcamento", pIdOrcamento, "@codformapgto", pCodFormaPgto)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tborcamentosfpg Where idorcamento = @p0 And codformapgto = @p1", pIdOrcamento, pCodFormaPgto)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
@@ -148,36 +145,32 @@ Public Class clnOrcamentosformaspg
 
     Public Sub Editar(ByVal pIdOrcamento As Integer, ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tborcamentosfpg Set codformapgto = @codformapgto, valor = @valor, troco = @troco Where idorcamento = @idorcamento And codformapgto = @formaatual", _
-            "@codformapgto", mcodformapgto, "@valor", mvalor, "@troco", mtroco, "@idorcamento", pIdOrcamento, "@formaatual", pCodFormaPgto)
+        Dados.ExecutarComando("Update cat.tborcamentosfpg Set codformapgto = @p0, valor = @p1, troco = @p2 Where idorcamento = @p3 And codformapgto = @p4", mcodformapgto, mvalor, mtroco, pIdOrcamento, pCodFormaPgto)
     End Sub
 
     ''' <summary>Grava os dados do cheque e o valor na forma pCodFormaPgto do orçamento idorcamento.</summary>
     Public Sub EditaCheque(ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tborcamentosfpg Set valor = @valor, troco = @troco, numch = @numch, banco = @banco, numautorizacao = @numautorizacao, " & _
-            "supervisor = @supervisor, vencimentoch = @vencimentoch Where idorcamento = @idorcamento And codformapgto = @codformapgto", _
-            "@valor", mvalor, "@troco", mtroco, "@numch", mnumch, "@banco", mbanco, "@numautorizacao", mnumautorizacao, _
-            "@supervisor", msupervisor, "@vencimentoch", mvencimentoch, "@idorcamento", midorcamento, "@codformapgto", pCodFormaPgto)
+        Dados.ExecutarComando("Update cat.tborcamentosfpg Set valor = @p0, troco = @p1, numch = @p2, banco = @p3, numautorizacao = @p4, " & _
+            "supervisor = @p5, vencimentoch = @p6 Where idorcamento = @p7 And codformapgto = @p8", mvalor, mtroco, mnumch, mbanco, mnumautorizacao, msupervisor, mvencimentoch, midorcamento, pCodFormaPgto)
     End Sub
 
     ''' <summary>Apaga a forma pCodFormaPgto do orçamento; com 0, todas as formas do orçamento.</summary>
     Public Sub Excluir(ByVal pIdOrcamento As Integer, ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Delete From cat.tborcamentosfpg Where idorcamento = @idorcamento And (@codformapgto = 0 Or codformapgto = @codformapgto)", _
-            "@idorcamento", pIdOrcamento, "@codformapgto", pCodFormaPgto)
+        Dados.ExecutarComando("Delete From cat.tborcamentosfpg Where idorcamento = @p0 And (@p1 = 0 Or codformapgto = @p1)", pIdOrcamento, pCodFormaPgto)
     End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tbformaefetivapg.descricao, tborcamentosfpg.* From cat.tborcamentosfpg tborcamentosfpg " & _
             "Left Join cat.tbformaefetivapg tbformaefetivapg On tbformaefetivapg.idformaefetivapg = tborcamentosfpg.codformapgto " & _
-            "Where " & Campo & " " & Parametro & " @valor Order By tborcamentosfpg.idorcamentosfpg", "@valor", clsDados.ValorDoLiteral(Valor))
+            "Where " & Campo & " " & Parametro & " @p0 Order By tborcamentosfpg.idorcamentosfpg", clsDados.ValorDoLiteral(Valor))
     End Function
 
     Public Function TotalPago(ByVal pIdOrcamento As Integer) As Decimal
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select coalesce(sum(valor), 0) as total From cat.tborcamentosfpg Where idorcamento = @idorcamento", "@idorcamento", pIdOrcamento)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select coalesce(sum(valor), 0) as total From cat.tborcamentosfpg Where idorcamento = @p0", pIdOrcamento)
         Return CDec(ds.Tables(0).Rows(0)("total"))
     End Function
 

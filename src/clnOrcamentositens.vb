@@ -152,22 +152,20 @@ Public Class clnOrcamentositens
         Sql.Append("precocusto, codund, idlote, altura, largura, codprodutograde, ")
         Sql.Append("idprodutovariacao")
         Sql.Append(") Values (")
-        Sql.Append("@idorcamento, @item, @codproduto, @qtd, @unitario, @desconto, ")
-        Sql.Append("@precocusto, @codund, @idlote, @altura, @largura, @codprodutograde, ")
-        Sql.Append("@idprodutovariacao")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, ")
+        Sql.Append("@p10, @p11, @p12")
         Sql.Append(")")
         Dim Dados As New clsDados
         Dados.ExecutarComando(Sql.ToString, _
-            "@idorcamento", midorcamento, "@item", mitem, "@codproduto", mcodproduto, "@qtd", mqtd, _
-            "@unitario", munitario, "@desconto", mdesconto, "@precocusto", mprecocusto, "@codund", mcodund, _
-            "@idlote", midlote, "@altura", maltura, "@largura", mlargura, "@codprodutograde", mcodprodutograde, _
-            "@idprodutovariacao", midprodutovariacao)
+            midorcamento, mitem, mcodproduto, mqtd, munitario, mdesconto, _
+            mprecocusto, mcodund, midlote, maltura, mlargura, mcodprodutograde, _
+            midprodutovariacao)
     End Sub
 
     ''' <summary>O número do próximo item do orçamento idorcamento.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
-        Return Dados.RetornarIdNumerico("Select coalesce(max(item), 0) + 1 From cat.tborcamentositens Where idorcamento = @idorcamento", "@idorcamento", midorcamento)
+        Return Dados.RetornarIdNumerico("Select coalesce(max(item), 0) + 1 From cat.tborcamentositens Where idorcamento = @p0", midorcamento)
     End Function
 
     ''' <summary>O próximo código da tabela (AUTO_INCREMENT); depois de Gravar, o código do item gravado é BuscarUltimoId - 1.</summary>
@@ -181,20 +179,18 @@ Public Class clnOrcamentositens
     ''' <summary>Altera o item (idorcamento, item): quantidade, valores, unidade, lote e variação.</summary>
     Public Sub Editar()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tborcamentositens Set qtd = @qtd, desconto = @desconto, unitario = @unitario, codund = @codund, idlote = @idlote, " & _
-            "precocusto = @precocusto, idprodutovariacao = @idprodutovariacao Where idorcamento = @idorcamento And item = @item", _
-            "@qtd", mqtd, "@desconto", mdesconto, "@unitario", munitario, "@codund", mcodund, "@idlote", midlote, _
-            "@precocusto", mprecocusto, "@idprodutovariacao", midprodutovariacao, "@idorcamento", midorcamento, "@item", mitem)
+        Dados.ExecutarComando("Update cat.tborcamentositens Set qtd = @p0, desconto = @p1, unitario = @p2, codund = @p3, idlote = @p4, " & _
+            "precocusto = @p5, idprodutovariacao = @p6 Where idorcamento = @p7 And item = @p8", mqtd, mdesconto, munitario, mcodund, midlote, mprecocusto, midprodutovariacao, midorcamento, mitem)
     End Sub
 
     Public Sub Excluir()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Delete From cat.tborcamentositens Where idorcamento = @idorcamento And item = @item", "@idorcamento", midorcamento, "@item", mitem)
+        Dados.ExecutarComando("Delete From cat.tborcamentositens Where idorcamento = @p0 And item = @p1", midorcamento, mitem)
     End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
-        Return Dados.RetornarDataSet("Select * From cat.tborcamentositens Where " & Campo & " " & Parametro & " @valor Order By idorcamento, item", "@valor", clsDados.ValorDoLiteral(Valor))
+        Return Dados.RetornarDataSet("Select * From cat.tborcamentositens Where " & Campo & " " & Parametro & " @p0 Order By idorcamento, item", clsDados.ValorDoLiteral(Valor))
     End Function
 
     ''' <summary>Os itens do orçamento pIdOrcamento para a grade do PDV, com a descrição, a unidade e o total de cada item.</summary>
@@ -204,16 +200,16 @@ Public Class clnOrcamentositens
         Sql.Append("a.codproduto, b.codigodebarras, b.descricaoamp, b.undvenda, b.foto01, a.precocusto, b.perecivel, a.idprodutovariacao, a.idlote ")
         Sql.Append("From cat.tborcamentositens a Inner Join cat.tbprodutos b On a.codproduto = b.codproduto ")
         Sql.Append("Left Join cat.tbunidades c On a.codund = c.codunidade ")
-        Sql.Append("Where a.idorcamento = @idorcamento Order By a.item")
+        Sql.Append("Where a.idorcamento = @p0 Order By a.item")
         If Not pOrdem Then Sql.Append(" Desc")
         Dim Dados As New clsDados
-        Return Dados.RetornarDataSet(Sql.ToString, "@idorcamento", Val(pIdOrcamento))
+        Return Dados.RetornarDataSet(Sql.ToString, Val(pIdOrcamento))
     End Function
 
     ''' <summary>A soma dos itens do orçamento: qtd x (unitario - desconto).</summary>
     Public Function totalOrcamento(ByVal pIdOrcamento As Integer) As Decimal
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select coalesce(sum(qtd * (unitario - desconto)), 0) as total From cat.tborcamentositens Where idorcamento = @idorcamento", "@idorcamento", pIdOrcamento)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select coalesce(sum(qtd * (unitario - desconto)), 0) as total From cat.tborcamentositens Where idorcamento = @p0", pIdOrcamento)
         Return CDec(ds.Tables(0).Rows(0)("total"))
     End Function
 

@@ -123,20 +123,17 @@ Public Class clnOsadiantamentosfpg
         Sql.Append("idos, codformapgto, valor, troco, numch, banco, ")
         Sql.Append("numautorizacao, supervisor, vencimentoch")
         Sql.Append(") Values (")
-        Sql.Append("@idos, @codformapgto, @valor, @troco, @numch, @banco, ")
-        Sql.Append("@numautorizacao, @supervisor, @vencimentoch")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8")
         Sql.Append(")")
         Dim Dados As New clsDados
         Dados.ExecutarComando(Sql.ToString, _
-            "@idos", midos, "@codformapgto", mcodformapgto, "@valor", mvalor, "@troco", mtroco, _
-            "@numch", mnumch, "@banco", mbanco, "@numautorizacao", mnumautorizacao, "@supervisor", msupervisor, _
-            "@vencimentoch", mvencimentoch)
+            midos, mcodformapgto, mvalor, mtroco, mnumch, mbanco, _
+            mnumautorizacao, msupervisor, mvencimentoch)
     End Sub
 
     Public Sub Buscar(ByVal pIdOs As Integer, ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbosadiantamentosfpg Where idos = @idos And codformapgto = @codformapgto", _
-            "@idos", pIdOs, "@codformapgto", pCodFormaPgto)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbosadiantamentosfpg Where idos = @p0 And codformapgto = @p1", pIdOs, pCodFormaPgto)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
@@ -144,8 +141,7 @@ Public Class clnOsadiantamentosfpg
     ''' <summary>Busca o cheque pNumch do banco pBanco recebido na forma pCodFormaPgto da O.S.</summary>
     Public Sub BuscarCheque(ByVal pIdOs As Integer, ByVal pCodFormaPgto As Integer, ByVal pBanco As String, ByVal pNumch As String)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbosadiantamentosfpg Where idos = @idos And codformapgto = @codformapgto And numch = @numch And banco = @banco", _
-            "@idos", pIdOs, "@codformapgto", pCodFormaPgto, "@numch", pNumch, "@banco", pBanco)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbosadiantamentosfpg Where idos = @p0 And codformapgto = @p1 And numch = @p2 And banco = @p3", pIdOs, pCodFormaPgto, pNumch, pBanco)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
@@ -157,36 +153,32 @@ Public Class clnOsadiantamentosfpg
 
     Public Sub Editar(ByVal pIdOs As Integer, ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbosadiantamentosfpg Set codformapgto = @codformapgto, valor = @valor, troco = @troco Where idos = @idos And codformapgto = @formaatual", _
-            "@codformapgto", mcodformapgto, "@valor", mvalor, "@troco", mtroco, "@idos", pIdOs, "@formaatual", pCodFormaPgto)
+        Dados.ExecutarComando("Update cat.tbosadiantamentosfpg Set codformapgto = @p0, valor = @p1, troco = @p2 Where idos = @p3 And codformapgto = @p4", mcodformapgto, mvalor, mtroco, pIdOs, pCodFormaPgto)
     End Sub
 
     ''' <summary>Grava o valor, a autorização e o vencimento do cheque pNumch do banco pBanco.</summary>
     Public Sub EditaCheque(ByVal pIdOs As Integer, ByVal pCodFormaPgto As Integer, ByVal pBanco As String, ByVal pNumch As String)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbosadiantamentosfpg Set valor = @valor, troco = @troco, numautorizacao = @numautorizacao, supervisor = @supervisor, " & _
-            "vencimentoch = @vencimentoch Where idos = @idos And codformapgto = @codformapgto And numch = @numch And banco = @banco", _
-            "@valor", mvalor, "@troco", mtroco, "@numautorizacao", mnumautorizacao, "@supervisor", msupervisor, "@vencimentoch", mvencimentoch, _
-            "@idos", pIdOs, "@codformapgto", pCodFormaPgto, "@numch", pNumch, "@banco", pBanco)
+        Dados.ExecutarComando("Update cat.tbosadiantamentosfpg Set valor = @p0, troco = @p1, numautorizacao = @p2, supervisor = @p3, " & _
+            "vencimentoch = @p4 Where idos = @p5 And codformapgto = @p6 And numch = @p7 And banco = @p8", mvalor, mtroco, mnumautorizacao, msupervisor, mvencimentoch, pIdOs, pCodFormaPgto, pNumch, pBanco)
     End Sub
 
     ''' <summary>Apaga a forma pCodFormaPgto do adiantamento da O.S.; com 0, todas.</summary>
     Public Sub Excluir(ByVal pIdOs As Integer, ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Delete From cat.tbosadiantamentosfpg Where idos = @idos And (@codformapgto = 0 Or codformapgto = @codformapgto)", _
-            "@idos", pIdOs, "@codformapgto", pCodFormaPgto)
+        Dados.ExecutarComando("Delete From cat.tbosadiantamentosfpg Where idos = @p0 And (@p1 = 0 Or codformapgto = @p1)", pIdOs, pCodFormaPgto)
     End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tbformaefetivapg.descricao, tbosadiantamentosfpg.* From cat.tbosadiantamentosfpg tbosadiantamentosfpg " & _
             "Left Join cat.tbformaefetivapg tbformaefetivapg On tbformaefetivapg.idformaefetivapg = tbosadiantamentosfpg.codformapgto " & _
-            "Where " & Campo & " " & Parametro & " @valor Order By tbosadiantamentosfpg.idosadiantamentosfpg", "@valor", clsDados.ValorDoLiteral(Valor))
+            "Where " & Campo & " " & Parametro & " @p0 Order By tbosadiantamentosfpg.idosadiantamentosfpg", clsDados.ValorDoLiteral(Valor))
     End Function
 
     Public Function TotalPago(ByVal pIdOs As Integer) As Decimal
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select coalesce(sum(valor), 0) as total From cat.tbosadiantamentosfpg Where idos = @idos", "@idos", pIdOs)
+        Dim ds As DataSet = Dados.RetornarDataSet("Select coalesce(sum(valor), 0) as total From cat.tbosadiantamentosfpg Where idos = @p0", pIdOs)
         Return CDec(ds.Tables(0).Rows(0)("total"))
     End Function
 

@@ -108,7 +108,7 @@ Public Class clnVales
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim Dados As New clsDados
-        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbvales Where " & Campo & " = @valor", "@valor", clsDados.ValorDoLiteral(ValorAProcurar))
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbvales Where " & Campo & " = @p0", clsDados.ValorDoLiteral(ValorAProcurar))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
@@ -124,59 +124,57 @@ Public Class clnVales
     Public Sub Gravar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Insert Into cat.tbvales (")
-        If vGerarCodigo Then Sql.Append("idvale, ")
         Sql.Append("data, status, datacompensacao, valor, idprofissional, idcaixamovimento, ")
         Sql.Append("idcc")
+        If vGerarCodigo Then Sql.Append(", idvale")
         Sql.Append(") Values (")
-        If vGerarCodigo Then Sql.Append("@idvale, ")
-        Sql.Append("@data, @status, @datacompensacao, @valor, @idprofissional, @idcaixamovimento, ")
-        Sql.Append("@idcc")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6")
+        If vGerarCodigo Then Sql.Append(", @p7")
         Sql.Append(")")
         Dim Dados As New clsDados
-        Dados.ExecutarComando(Sql.ToString, "@idvale", midvale, _
-            "@data", mdata, "@status", mstatus, "@datacompensacao", mdatacompensacao, "@valor", mvalor, _
-            "@idprofissional", midprofissional, "@idcaixamovimento", midcaixamovimento, "@idcc", midcc)
+        Dados.ExecutarComando(Sql.ToString, _
+            mdata, mstatus, mdatacompensacao, mvalor, midprofissional, midcaixamovimento, _
+            midcc, midvale)
     End Sub
 
     Public Sub Editar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Update cat.tbvales Set ")
-        Sql.Append("data = @data, status = @status, datacompensacao = @datacompensacao, valor = @valor, ")
-        Sql.Append("idprofissional = @idprofissional, idcaixamovimento = @idcaixamovimento, idcc = @idcc")
-        Sql.Append(" Where idvale = @idvale")
+        Sql.Append("data = @p0, status = @p1, datacompensacao = @p2, valor = @p3, idprofissional = @p4, ")
+        Sql.Append("idcaixamovimento = @p5, idcc = @p6")
+        Sql.Append(" Where idvale = @p7")
         Dim Dados As New clsDados
-        Dados.ExecutarComando(Sql.ToString, "@idvale", midvale, _
-            "@data", mdata, "@status", mstatus, "@datacompensacao", mdatacompensacao, "@valor", mvalor, _
-            "@idprofissional", midprofissional, "@idcaixamovimento", midcaixamovimento, "@idcc", midcc)
+        Dados.ExecutarComando(Sql.ToString, _
+            mdata, mstatus, mdatacompensacao, mvalor, midprofissional, midcaixamovimento, _
+            midcc, midvale)
     End Sub
 
     Public Sub Excluir()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Delete From cat.tbvales Where idvale = @idvale", "@idvale", midvale)
+        Dados.ExecutarComando("Delete From cat.tbvales Where idvale = @p0", midvale)
     End Sub
 
     Public Sub AtualizaIdCaixa(ByVal pIdVale As Integer, ByVal pIdCaixaMovimento As Integer)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbvales Set idcaixamovimento = @idcaixamovimento Where idvale = @idvale", "@idcaixamovimento", pIdCaixaMovimento, "@idvale", pIdVale)
+        Dados.ExecutarComando("Update cat.tbvales Set idcaixamovimento = @p0 Where idvale = @p1", pIdCaixaMovimento, pIdVale)
     End Sub
 
     Public Sub AtualizaIdcc(ByVal pIdVale As Integer, ByVal pIdcc As Integer)
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbvales Set idcc = @idcc Where idvale = @idvale", "@idcc", pIdcc, "@idvale", pIdVale)
+        Dados.ExecutarComando("Update cat.tbvales Set idcc = @p0 Where idvale = @p1", pIdcc, pIdVale)
     End Sub
 
     ''' <summary>Grava a compensação do vale idvale: datacompensacao e status.</summary>
     Public Sub CompensaVale()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbvales Set datacompensacao = @datacompensacao, status = @status Where idvale = @idvale", _
-            "@datacompensacao", mdatacompensacao, "@status", mstatus, "@idvale", midvale)
+        Dados.ExecutarComando("Update cat.tbvales Set datacompensacao = @p0, status = @p1 Where idvale = @p2", mdatacompensacao, mstatus, midvale)
     End Sub
 
     ''' <summary>Os vales com o nome do profissional, para a impressão.</summary>
     Public Function PesquisarVale(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tbvales.*, tbusuario.nome From cat.tbvales tbvales Left Join cat.tbusuario tbusuario On tbusuario.codusuario = tbvales.idprofissional " & _
-            "Where " & Campo & " " & Parametro & " @valor Order By tbvales.idvale", "@valor", clsDados.ValorDoLiteral(Valor))
+            "Where " & Campo & " " & Parametro & " @p0 Order By tbvales.idvale", clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class
