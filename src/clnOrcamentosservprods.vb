@@ -1,0 +1,139 @@
+''' <summary>
+''' Peças (produtos) das intervenções técnicas das O.S. (tborcamentosservprod). desconto é por unidade;
+''' sucata marca a peça retirada do equipamento; estoquereservado, a peça reservada no estoque para a O.S.
+''' </summary>
+Public Class clnOrcamentosservprods
+
+    Private midosintervencoes As Integer
+    Private mitem As Integer
+    Private mcodproduto As Integer
+    Private mqtd As Decimal
+    Private munitario As Decimal
+    Private mdesconto As Decimal
+    Private mcodund As Integer
+    Private msucata As Boolean
+    Private mestoquereservado As Boolean
+    Private mNumRegistros As Double
+
+    Public Property idosintervencoes() As Integer
+        Get
+            Return midosintervencoes
+        End Get
+        Set(ByVal Value As Integer)
+            midosintervencoes = Value
+        End Set
+    End Property
+
+    Public Property item() As Integer
+        Get
+            Return mitem
+        End Get
+        Set(ByVal Value As Integer)
+            mitem = Value
+        End Set
+    End Property
+
+    Public Property codproduto() As Integer
+        Get
+            Return mcodproduto
+        End Get
+        Set(ByVal Value As Integer)
+            mcodproduto = Value
+        End Set
+    End Property
+
+    Public Property qtd() As Decimal
+        Get
+            Return mqtd
+        End Get
+        Set(ByVal Value As Decimal)
+            mqtd = Value
+        End Set
+    End Property
+
+    Public Property unitario() As Decimal
+        Get
+            Return munitario
+        End Get
+        Set(ByVal Value As Decimal)
+            munitario = Value
+        End Set
+    End Property
+
+    Public Property desconto() As Decimal
+        Get
+            Return mdesconto
+        End Get
+        Set(ByVal Value As Decimal)
+            mdesconto = Value
+        End Set
+    End Property
+
+    Public Property codund() As Integer
+        Get
+            Return mcodund
+        End Get
+        Set(ByVal Value As Integer)
+            mcodund = Value
+        End Set
+    End Property
+
+    Public Property sucata() As Boolean
+        Get
+            Return msucata
+        End Get
+        Set(ByVal Value As Boolean)
+            msucata = Value
+        End Set
+    End Property
+
+    Public Property estoquereservado() As Boolean
+        Get
+            Return mestoquereservado
+        End Get
+        Set(ByVal Value As Boolean)
+            mestoquereservado = Value
+        End Set
+    End Property
+
+    Public Property NumRegistros() As Double
+        Get
+            Return mNumRegistros
+        End Get
+        Set(ByVal Value As Double)
+            mNumRegistros = Value
+        End Set
+    End Property
+
+    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    Public Function BuscarCod() As Integer
+        Dim Dados As New clsDados
+        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tborcamentosservprod'")
+        If Cod = 0 Then Cod = 1
+        Return Cod
+    End Function
+
+    Public Sub Gravar()
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Insert Into cat.tborcamentosservprod (")
+        Sql.Append("idosintervencoes, item, codproduto, qtd, unitario, desconto, ")
+        Sql.Append("codund, sucata, estoquereservado")
+        Sql.Append(") Values (")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8")
+        Sql.Append(")")
+        Dim Dados As New clsDados
+        Dados.ExecutarComando(Sql.ToString, _
+            midosintervencoes, mitem, mcodproduto, mqtd, munitario, mdesconto, _
+            mcodund, msucata, mestoquereservado)
+    End Sub
+
+    ''' <summary>As peças com a O.S. da intervenção (idos) e o status da O.S. (statusdaos).</summary>
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet("Select tborcamentosservprod.*, tbosintervencoes.idos, tbos.statusdaos From cat.tborcamentosservprod tborcamentosservprod " & _
+            "Left Join cat.tbosintervencoes tbosintervencoes On tbosintervencoes.idosintervencoes = tborcamentosservprod.idosintervencoes " & _
+            "Left Join cat.tbos tbos On tbos.idos = tbosintervencoes.idos " & _
+            "Where " & Campo & " " & Parametro & " @p0 Order By tborcamentosservprod.idorcamentosservprod", clsDados.ValorDoLiteral(Valor))
+    End Function
+
+End Class
