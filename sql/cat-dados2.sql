@@ -1,6 +1,7 @@
 -- Tabelas das classes de dados de vendas, ordens de serviço, chamados, contratos, financeiro e caixa (issue 4):
--- tbcaixa tbcaixamovimento tbcodcontabil tbcontacorrente tborcamentos tborcamentosfpg tborcamentositens 
--- tbosadiantamentosfpg tbvales 
+-- tbcaixa tbcaixamovimento tbchamados tbclientecontratoitens tbclientecontratos tbcodcontabil 
+-- tbcontacorrente tbhistorico tborcamentos tborcamentosfpg tborcamentositens tborcamentosserv 
+-- tborcamentosservprod tbosadiantamentosfpg tboscliente tbosintervencoes tbospreventivas tbvales 
 
 CREATE TABLE IF NOT EXISTS tbcaixa (
   idcaixa int NOT NULL AUTO_INCREMENT PRIMARY KEY,
@@ -48,6 +49,79 @@ CREATE TABLE IF NOT EXISTS tbcaixamovimento (
   idchamado int NOT NULL DEFAULT 0,
   idosadiantamento int NOT NULL DEFAULT 0,
   KEY datamovimento (datamovimento)
+);
+
+CREATE TABLE IF NOT EXISTS tbchamados (
+  idchamado int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  codcliente int NOT NULL DEFAULT 0,
+  data date NULL,
+  horario varchar(8) NOT NULL DEFAULT '',
+  nomecontato varchar(100) NOT NULL DEFAULT '',
+  telefonecontato varchar(30) NOT NULL DEFAULT '',
+  emailcontato varchar(100) NOT NULL DEFAULT '',
+  dataprevista date NULL,
+  horarioprevisto varchar(8) NOT NULL DEFAULT '',
+  codtecnico int NOT NULL DEFAULT 0,
+  confirmado tinyint(1) NOT NULL DEFAULT 0,
+  atendimentogarantia tinyint(1) NOT NULL DEFAULT 0,
+  localparaatendimento varchar(200) NOT NULL DEFAULT '',
+  cidade varchar(100) NOT NULL DEFAULT '',
+  instrucoes text NULL,
+  numerochamadoaux varchar(30) NOT NULL DEFAULT '',
+  protocolo varchar(30) NOT NULL DEFAULT '',
+  idclientecontratoitem int NOT NULL DEFAULT 0,
+  dataatendimento date NULL,
+  horarioatendimento varchar(8) NOT NULL DEFAULT '',
+  valordeslocamento decimal(15,2) NOT NULL DEFAULT 0,
+  valorcobrado decimal(15,2) NOT NULL DEFAULT 0,
+  pago tinyint(1) NOT NULL DEFAULT 0,
+  cancelado tinyint(1) NOT NULL DEFAULT 0,
+  datacancelamento date NULL,
+  motivocancelamento varchar(200) NOT NULL DEFAULT '',
+  KEY codcliente (codcliente)
+);
+
+CREATE TABLE IF NOT EXISTS tbclientecontratoitens (
+  idclientecontratoitem int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idclientecontrato int NOT NULL DEFAULT 0,
+  codtipoequipamento int NOT NULL DEFAULT 0,
+  codfabricante int NOT NULL DEFAULT 0,
+  descfabricante varchar(100) NOT NULL DEFAULT '',
+  codmarcamodelo int NOT NULL DEFAULT 0,
+  descmarca varchar(100) NOT NULL DEFAULT '',
+  cor varchar(30) NOT NULL DEFAULT '',
+  imei varchar(30) NOT NULL DEFAULT '',
+  placa varchar(10) NOT NULL DEFAULT '',
+  operadora varchar(30) NOT NULL DEFAULT '',
+  nrserie varchar(60) NOT NULL DEFAULT '',
+  nrpatrimonio varchar(60) NOT NULL DEFAULT '',
+  tensao varchar(20) NOT NULL DEFAULT '',
+  hodometro int NOT NULL DEFAULT 0,
+  horimetro decimal(15,2) NOT NULL DEFAULT 0,
+  qtdacessorios int NOT NULL DEFAULT 0,
+  descacessorios varchar(200) NOT NULL DEFAULT '',
+  numeronfcompra varchar(20) NOT NULL DEFAULT '',
+  datanfcompra date NULL,
+  numero varchar(30) NOT NULL DEFAULT '',
+  avarias varchar(2000) NOT NULL DEFAULT '',
+  estadoconservacao varchar(30) NOT NULL DEFAULT '',
+  localizacao varchar(100) NOT NULL DEFAULT '',
+  estanocontrato tinyint(1) NOT NULL DEFAULT 1,
+  numeroultimolacre varchar(30) NOT NULL DEFAULT '',
+  dataultimolacre date NULL,
+  ultimapreventiva date NULL,
+  proximapreventiva date NULL,
+  KEY idclientecontrato (idclientecontrato)
+);
+
+CREATE TABLE IF NOT EXISTS tbclientecontratos (
+  idclientecontrato int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  numerocontrato varchar(30) NOT NULL DEFAULT '',
+  codcliente int NOT NULL DEFAULT 0,
+  datainicio date NULL,
+  datafinal date NULL,
+  codcondicoespgto int NOT NULL DEFAULT 0,
+  KEY codcliente (codcliente)
 );
 
 CREATE TABLE IF NOT EXISTS tbcodcontabil (
@@ -103,6 +177,18 @@ CREATE TABLE IF NOT EXISTS tbcontacorrente (
   KEY idpessoa (idpessoa)
 );
 
+CREATE TABLE IF NOT EXISTS tbhistorico (
+  idhistorico int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idos int NOT NULL DEFAULT 0,
+  idcliente int NOT NULL DEFAULT 0,
+  usuario_contato int NOT NULL DEFAULT 0,
+  data_contato date NULL,
+  horario_contato varchar(8) NOT NULL DEFAULT '',
+  assunto int NOT NULL DEFAULT 0,
+  texto text NULL,
+  KEY idos (idos)
+);
+
 CREATE TABLE IF NOT EXISTS tborcamentos (
   idorcamento int NOT NULL AUTO_INCREMENT PRIMARY KEY,
   dataorcamento date NULL,
@@ -155,6 +241,58 @@ CREATE TABLE IF NOT EXISTS tborcamentositens (
   KEY codproduto (codproduto)
 );
 
+CREATE TABLE IF NOT EXISTS tborcamentosserv (
+  idorcamentoserv int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idos int NOT NULL DEFAULT 0,
+  idchamado int NOT NULL DEFAULT 0,
+  codcondicaopg int NOT NULL DEFAULT 0,
+  prazopgdias int NOT NULL DEFAULT 0,
+  validade date NULL,
+  vencimento date NULL,
+  datainclusao date NULL,
+  dataultimaalteracao date NULL,
+  valorservicos decimal(15,2) NOT NULL DEFAULT 0,
+  valorprodutos decimal(15,2) NOT NULL DEFAULT 0,
+  valortotal decimal(15,2) NOT NULL DEFAULT 0,
+  custoprodutos decimal(15,2) NOT NULL DEFAULT 0,
+  acrescimopercpro decimal(15,2) NOT NULL DEFAULT 0,
+  acrescimopercserv decimal(15,2) NOT NULL DEFAULT 0,
+  acrescimorealprod decimal(15,2) NOT NULL DEFAULT 0,
+  acrescimorealserv decimal(15,2) NOT NULL DEFAULT 0,
+  acrescimoreal decimal(15,2) NOT NULL DEFAULT 0,
+  descontopercprod decimal(15,2) NOT NULL DEFAULT 0,
+  descontopercserv decimal(15,2) NOT NULL DEFAULT 0,
+  descontorealprod decimal(15,2) NOT NULL DEFAULT 0,
+  descontorealserv decimal(15,2) NOT NULL DEFAULT 0,
+  descontoreal decimal(15,2) NOT NULL DEFAULT 0,
+  concluso tinyint(1) NOT NULL DEFAULT 0,
+  aprovado tinyint(1) NOT NULL DEFAULT 0,
+  dataaprovacao date NULL,
+  motivaonaoaprovacao varchar(100) NOT NULL DEFAULT '',
+  responsavelaprovacao varchar(100) NOT NULL DEFAULT '',
+  custoservicos decimal(15,2) NOT NULL DEFAULT 0,
+  encargosprodutos decimal(15,2) NOT NULL DEFAULT 0,
+  encargosservicos decimal(15,2) NOT NULL DEFAULT 0,
+  KEY idos (idos)
+);
+
+CREATE TABLE IF NOT EXISTS tborcamentosservprod (
+  idorcamentosservprod int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idosintervencoes int NOT NULL DEFAULT 0,
+  item int NOT NULL DEFAULT 0,
+  codproduto int NOT NULL DEFAULT 0,
+  qtd decimal(15,4) NOT NULL DEFAULT 0,
+  unitario decimal(15,2) NOT NULL DEFAULT 0,
+  desconto decimal(15,2) NOT NULL DEFAULT 0,
+  codund int NOT NULL DEFAULT 0,
+  sucata tinyint(1) NOT NULL DEFAULT 0,
+  estoquereservado tinyint(1) NOT NULL DEFAULT 0,
+  precocusto decimal(15,2) NULL,
+  encargosproduto decimal(15,2) NOT NULL DEFAULT 0,
+  KEY idosintervencoes (idosintervencoes),
+  KEY codproduto (codproduto)
+);
+
 CREATE TABLE IF NOT EXISTS tbosadiantamentosfpg (
   idosadiantamentosfpg int NOT NULL AUTO_INCREMENT PRIMARY KEY,
   idos int NOT NULL DEFAULT 0,
@@ -166,6 +304,79 @@ CREATE TABLE IF NOT EXISTS tbosadiantamentosfpg (
   numautorizacao varchar(30) NOT NULL DEFAULT '',
   supervisor int NOT NULL DEFAULT 0,
   vencimentoch date NULL,
+  KEY idos (idos)
+);
+
+CREATE TABLE IF NOT EXISTS tboscliente (
+  idoscliente int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idempresa int NOT NULL DEFAULT 0,
+  idos int NOT NULL DEFAULT 0,
+  nomecliente varchar(150) NOT NULL DEFAULT '',
+  status varchar(60) NOT NULL DEFAULT '',
+  cpf varchar(20) NOT NULL DEFAULT '',
+  cnpj varchar(20) NOT NULL DEFAULT '',
+  chaveacessoos varchar(60) NOT NULL DEFAULT '',
+  desctipoequipamento varchar(100) NOT NULL DEFAULT '',
+  descfabricante varchar(100) NOT NULL DEFAULT '',
+  descmarca varchar(100) NOT NULL DEFAULT '',
+  nrserie varchar(60) NOT NULL DEFAULT '',
+  nrpatrimonio varchar(60) NOT NULL DEFAULT '',
+  descdefeito text NULL,
+  dataentrada date NULL,
+  horarioentrada varchar(8) NOT NULL DEFAULT '',
+  prometidopara date NULL,
+  aprovado tinyint(1) NOT NULL DEFAULT 0,
+  dataaprovacao date NULL,
+  dataconclusao date NULL,
+  entreguenocampo tinyint(1) NOT NULL DEFAULT 0,
+  entreguepor int NOT NULL DEFAULT 0,
+  entreguepara varchar(100) NOT NULL DEFAULT '',
+  pagonaentrega tinyint(1) NOT NULL DEFAULT 0,
+  totalservicos decimal(15,2) NOT NULL DEFAULT 0,
+  servicoexecutado text NULL,
+  garantiaemdias int NOT NULL DEFAULT 0,
+  dataentrega date NULL,
+  horarioentrega varchar(8) NOT NULL DEFAULT '',
+  placa varchar(10) NOT NULL DEFAULT '',
+  avarias text NULL,
+  horimetro decimal(15,2) NOT NULL DEFAULT 0,
+  datasinc date NULL,
+  horariosinc varchar(8) NOT NULL DEFAULT '',
+  KEY idos (idos, idempresa)
+);
+
+CREATE TABLE IF NOT EXISTS tbosintervencoes (
+  idosintervencoes int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idos int NOT NULL DEFAULT 0,
+  codtecnico int NOT NULL DEFAULT 0,
+  data date NULL,
+  horarioinicio varchar(8) NOT NULL DEFAULT '',
+  iddefeitoconstatado int NOT NULL DEFAULT 0,
+  descdefeitoconstatado varchar(200) NOT NULL DEFAULT '',
+  descsolucao text NULL,
+  valor decimal(15,2) NOT NULL DEFAULT 0,
+  horariofim varchar(8) NOT NULL DEFAULT '',
+  tempogasto varchar(8) NOT NULL DEFAULT '',
+  qtd decimal(15,4) NOT NULL DEFAULT 1,
+  unitario decimal(15,2) NOT NULL DEFAULT 0,
+  encargos decimal(15,2) NOT NULL DEFAULT 0,
+  custo decimal(15,2) NOT NULL DEFAULT 0,
+  pendente tinyint(1) NOT NULL DEFAULT 0,
+  KEY idos (idos)
+);
+
+CREATE TABLE IF NOT EXISTS tbospreventivas (
+  idospreventiva int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idos int NOT NULL DEFAULT 0,
+  servicoarealizar text NULL,
+  valorestimado decimal(15,2) NOT NULL DEFAULT 0,
+  tipoprazo int NOT NULL DEFAULT 0,
+  proximadata date NULL,
+  qtdmediadia decimal(15,2) NOT NULL DEFAULT 0,
+  proximokm int NOT NULL DEFAULT 0,
+  dataalerta date NULL,
+  dataultimoemail date NULL,
+  dataultimosms date NULL,
   KEY idos (idos)
 );
 

@@ -17,7 +17,6 @@ Public Class clnOrcamentositens
     Private mlargura As Decimal
     Private mcodprodutograde As Integer
     Private midprodutovariacao As Integer
-    Private mNumRegistros As Double
 
     Public Property idorcamento() As Integer
         Get
@@ -133,15 +132,6 @@ Public Class clnOrcamentositens
         End Get
         Set(ByVal Value As Integer)
             midprodutovariacao = Value
-        End Set
-    End Property
-
-    Public Property NumRegistros() As Double
-        Get
-            Return mNumRegistros
-        End Get
-        Set(ByVal Value As Double)
-            mNumRegistros = Value
         End Set
     End Property
 

@@ -13,7 +13,6 @@ Public Class clnOrcamentosservprods
     Private mcodund As Integer
     Private msucata As Boolean
     Private mestoquereservado As Boolean
-    Private mNumRegistros As Double
 
     Public Property idosintervencoes() As Integer
         Get
@@ -93,15 +92,6 @@ Public Class clnOrcamentosservprods
         End Get
         Set(ByVal Value As Boolean)
             mestoquereservado = Value
-        End Set
-    End Property
-
-    Public Property NumRegistros() As Double
-        Get
-            Return mNumRegistros
-        End Get
-        Set(ByVal Value As Double)
-            mNumRegistros = Value
         End Set
     End Property
 

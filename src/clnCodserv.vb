@@ -1,0 +1,57 @@
+''' <summary>
+''' Serviços padrão (tbcodserv): defeito, solução e causa, com o valor e o tempo médios da solução.
+''' As peças que o serviço usa estão em tbcodservpecas (clnCodservpecas).
+''' </summary>
+Public Class clnCodserv
+
+    Private midcodserv As Integer
+    Private mNumRegistros As Double
+
+    Public Property idcodserv() As Integer
+        Get
+            Return midcodserv
+        End Get
+        Set(ByVal Value As Integer)
+            midcodserv = Value
+        End Set
+    End Property
+
+    Public Property NumRegistros() As Double
+        Get
+            Return mNumRegistros
+        End Get
+        Set(ByVal Value As Double)
+            mNumRegistros = Value
+        End Set
+    End Property
+
+    Private Sub CarregarLinha(ByVal Linha As DataRow)
+        If Not IsDBNull(Linha("idcodserv")) Then midcodserv = Linha("idcodserv")
+    End Sub
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim Dados As New clsDados
+        Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcodserv Where " & Campo & " = @p0", clsDados.ValorDoLiteral(ValorAProcurar))
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    ''' <summary>Os serviços com as descrições do defeito, da solução e da causa (os aliases defeito, solucao e causa).</summary>
+    Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Dim Sql As New System.Text.StringBuilder
+        Sql.Append("Select tbcodserv.idcodserv, defeito.descricao as defeito, solucao.descricao as solucao, causa.descricao as causa, ")
+        Sql.Append("tbcodserv.valormediosolucao, tbcodserv.tempomediosolucao From cat.tbcodserv tbcodserv ")
+        Sql.Append("Left Join cat.tbdefeitos defeito On tbcodserv.iddefeito = defeito.iddefeito ")
+        Sql.Append("Left Join cat.tbsolucoes solucao On tbcodserv.idsolucao = solucao.idsolucao ")
+        Sql.Append("Left Join cat.tbcausas causa On tbcodserv.idcausa = causa.idcausa ")
+        Sql.Append("Where " & Campo & " " & Parametro & " @p0 Order By tbcodserv.idcodserv")
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet(Sql.ToString, clsDados.ValorDoLiteral(Valor))
+    End Function
+
+    ''' <summary>A tabela de preços dos serviços (as mesmas colunas de Pesquisar).</summary>
+    Public Function PesquisarRPT(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
+        Return Pesquisar(Campo, Parametro, Valor, tipo)
+    End Function
+
+End Class
