@@ -423,7 +423,6 @@ CREATE TABLE tbmunicipio (
   siglauf VARCHAR(2) NULL DEFAULT ''
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
--- clnNfeitens writes vdespadu and reads despadu: both columns are here.
 CREATE TABLE tbnfeitens (
   idnfeitens INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   idnfe INT NULL DEFAULT 0,
@@ -449,8 +448,7 @@ CREATE TABLE tbnfeitens (
   vbcii DECIMAL(15,4) NULL DEFAULT 0,
   vdespadu DECIMAL(15,4) NULL DEFAULT 0,
   vii DECIMAL(15,4) NULL DEFAULT 0,
-  viof DECIMAL(15,4) NULL DEFAULT 0,
-  despadu DECIMAL(15,4) NULL DEFAULT 0
+  viof DECIMAL(15,4) NULL DEFAULT 0
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE tbnfetransporte (

@@ -283,7 +283,7 @@ Public Class clnNfeitens
             If Not IsDBNull(Tabela.Tables(0).Rows(0)("voutro")) Then voutro = Tabela.Tables(0).Rows(0)("voutro")
             If Not IsDBNull(Tabela.Tables(0).Rows(0)("indtot")) Then indtot = Tabela.Tables(0).Rows(0)("indtot")
             If Not IsDBNull(Tabela.Tables(0).Rows(0)("vbcii")) Then vbcii = Tabela.Tables(0).Rows(0)("vbcii")
-            If Not IsDBNull(Tabela.Tables(0).Rows(0)("despadu")) Then despadu = Tabela.Tables(0).Rows(0)("despadu")
+            If Not IsDBNull(Tabela.Tables(0).Rows(0)("vdespadu")) Then despadu = Tabela.Tables(0).Rows(0)("vdespadu")
             If Not IsDBNull(Tabela.Tables(0).Rows(0)("vii")) Then vii = Tabela.Tables(0).Rows(0)("vii")
             If Not IsDBNull(Tabela.Tables(0).Rows(0)("viof")) Then viof = Tabela.Tables(0).Rows(0)("viof")
         End If
