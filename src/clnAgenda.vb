@@ -37,32 +37,32 @@ Public Class clnAgenda
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & Campo & "=@p0", "@p0", ValorAProcurar))
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
     ''' <summary>O agendamento do técnico no dia (pData já escrita como no SQL, por FormatoDataSql) e horário.</summary>
     Public Sub BuscarAgenda(ByVal pCampoData As String, ByVal pData As String, ByVal pHorario As String, ByVal pIdTecnico As String)
         Dim dd As New clsDados
-        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & pCampoData & "=" & pData & " and horario=@p0 and idtecnico=@p1", "@p0", pHorario, "@p1", Val(pIdTecnico)))
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & pCampoData & "=" & pData & " and horario=@p0 and idtecnico=@p1", pHorario, Val(pIdTecnico)))
     End Sub
 
     Public Sub Gravar()
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbagenda (data, horario, idos, idchamado, status, observacao, idtecnico, codtipoequipamento, codcliente" &
                            If(vGerarCodigo, ", idagenda", "") & ") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8" & If(vGerarCodigo, ", @p9", "") & ")",
-                           "@p0", data, "@p1", horario, "@p2", idos, "@p3", idchamado, "@p4", status, "@p5", observacao, "@p6", idtecnico, "@p7", codtipoequipamento, "@p8", codcliente, "@p9", idagenda)
+                           data, horario, idos, idchamado, status, observacao, idtecnico, codtipoequipamento, codcliente, idagenda)
     End Sub
 
     Public Sub Editar()
         Dim dd As New clsDados
         dd.ExecutarComando("update " & vNomeEsquema & "tbagenda set data=@p0, horario=@p1, idos=@p2, idchamado=@p3, status=@p4, observacao=@p5, idtecnico=@p6, " &
                            "codtipoequipamento=@p7, codcliente=@p8 where idagenda=@p9",
-                           "@p0", data, "@p1", horario, "@p2", idos, "@p3", idchamado, "@p4", status, "@p5", observacao, "@p6", idtecnico, "@p7", codtipoequipamento, "@p8", codcliente, "@p9", idagenda)
+                           data, horario, idos, idchamado, status, observacao, idtecnico, codtipoequipamento, codcliente, idagenda)
     End Sub
 
     Public Sub Excluir()
         Dim dd As New clsDados
-        dd.ExecutarComando("delete from " & vNomeEsquema & "tbagenda where idagenda=@p0", "@p0", idagenda)
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbagenda where idagenda=@p0", idagenda)
     End Sub
 
     ''' <summary>Os agendamentos entre as duas datas, com cliente, técnico e equipamento, para o relatório.</summary>
@@ -76,7 +76,7 @@ Public Class clnAgenda
         SQL.Append("left join " & vNomeEsquema & "tbtipoequipamento d on a.codtipoequipamento = d.codtipoequipamento ")
         SQL.Append("where a.data between @p0 and @p1 order by a.data, a.horario")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString, "@p0", CDate(pData), "@p1", CDate(pData2))
+        Return dd.RetornarDataSet(SQL.ToString, CDate(pData), CDate(pData2))
     End Function
 
 End Class

@@ -17,7 +17,7 @@ Public Class clnEncargos
     Public Sub Gravar()
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbencargos (descricao, tipo, tipovencimento, diavencimento, mesvencimento, reembolsavel) values (@p0, @p1, @p2, @p3, @p4, @p5)",
-                           "@p0", descricao, "@p1", tipo, "@p2", tipovencimento, "@p3", diavencimento, "@p4", mesvencimento, "@p5", reembolsavel)
+                           descricao, tipo, tipovencimento, diavencimento, mesvencimento, reembolsavel)
     End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

@@ -15,7 +15,7 @@ Public Class clnEncargosservicos
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbencargosservicos where " & Campo & "=@p0", "@p0", ValorAProcurar)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbencargosservicos where " & Campo & "=@p0", ValorAProcurar)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros = 0 Then Exit Sub
         Dim r As DataRow = ds.Tables(0).Rows(0)
@@ -30,18 +30,18 @@ Public Class clnEncargosservicos
         Dim dd As New clsDados
         Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbencargosservicos (descricao, percentual, percentualbasecalc" & If(vGerarCodigo, ", idencargosservicos", "") &
                                      ") values (@p0, @p1, @p2" & If(vGerarCodigo, ", @p3", "") & "); " & If(vSGBD = 0, "select lastval()", "select last_insert_id()"),
-                                     "@p0", descricao, "@p1", percentual, "@p2", percentualbasecalc, "@p3", idencargosservicos)
+                                     descricao, percentual, percentualbasecalc, idencargosservicos)
     End Function
 
     Public Sub Editar()
         Dim dd As New clsDados
         dd.ExecutarComando("update " & vNomeEsquema & "tbencargosservicos set descricao=@p0, percentual=@p1, percentualbasecalc=@p2 where idencargosservicos=@p3",
-                           "@p0", descricao, "@p1", percentual, "@p2", percentualbasecalc, "@p3", idencargosservicos)
+                           descricao, percentual, percentualbasecalc, idencargosservicos)
     End Sub
 
     Public Sub Excluir()
         Dim dd As New clsDados
-        dd.ExecutarComando("delete from " & vNomeEsquema & "tbencargosservicos where idencargosservicos=@p0", "@p0", idencargosservicos)
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbencargosservicos where idencargosservicos=@p0", idencargosservicos)
     End Sub
 
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet

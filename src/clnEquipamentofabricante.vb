@@ -8,13 +8,13 @@ Public Class clnEquipamentofabricante
     ''' <summary>Procura pelo par de campos e valores dado; NumRegistros diz quantos acharam.</summary>
     Public Sub Buscar2(ByVal Campo As String, ByVal Valor As Object, ByVal Campo2 As String, ByVal Valor2 As Object)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbequipamentofabricante where " & Campo & "=@p0 and " & Campo2 & "=@p1", "@p0", Valor, "@p1", Valor2)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbequipamentofabricante where " & Campo & "=@p0 and " & Campo2 & "=@p1", Valor, Valor2)
         NumRegistros = ds.Tables(0).Rows.Count
     End Sub
 
     Public Sub Gravar()
         Dim dd As New clsDados
-        dd.ExecutarComando("insert into " & vNomeEsquema & "tbequipamentofabricante (codtipoequipamento, codfabricante) values (@p0, @p1)", "@p0", codtipoequipamento, "@p1", codfabricante)
+        dd.ExecutarComando("insert into " & vNomeEsquema & "tbequipamentofabricante (codtipoequipamento, codfabricante) values (@p0, @p1)", codtipoequipamento, codfabricante)
     End Sub
 
 End Class

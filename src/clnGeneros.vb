@@ -14,7 +14,7 @@ Public Class clnGeneros
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbgeneros where " & Campo & "=@p0", "@p0", ValorAProcurar)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbgeneros where " & Campo & "=@p0", ValorAProcurar)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros = 0 Then Exit Sub
         idgenero = ds.Tables(0).Rows(0)("idgenero")
@@ -25,17 +25,17 @@ Public Class clnGeneros
     Public Sub Gravar()
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbgeneros (codigogenero, descricao" & If(vGerarCodigo, ", idgenero", "") & ") values (@p0, @p1" & If(vGerarCodigo, ", @p2", "") & ")",
-                           "@p0", codigogenero, "@p1", descricao, "@p2", idgenero)
+                           codigogenero, descricao, idgenero)
     End Sub
 
     Public Sub Editar()
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & "tbgeneros set codigogenero=@p0, descricao=@p1 where idgenero=@p2", "@p0", codigogenero, "@p1", descricao, "@p2", idgenero)
+        dd.ExecutarComando("update " & vNomeEsquema & "tbgeneros set codigogenero=@p0, descricao=@p1 where idgenero=@p2", codigogenero, descricao, idgenero)
     End Sub
 
     Public Sub Excluir()
         Dim dd As New clsDados
-        dd.ExecutarComando("delete from " & vNomeEsquema & "tbgeneros where idgenero=@p0", "@p0", idgenero)
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbgeneros where idgenero=@p0", idgenero)
     End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

@@ -9,7 +9,7 @@ Public Class clnGrupoprodutosencargos
     ''' <summary>Busca o encargo idencargo do grupo codgrupoproduto.</summary>
     Public Sub Buscar2()
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbgrupoprodutosencargos where codgrupoproduto=@p0 and idencargo=@p1", "@p0", codgrupoproduto, "@p1", idencargo)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbgrupoprodutosencargos where codgrupoproduto=@p0 and idencargo=@p1", codgrupoproduto, idencargo)
         If ds.Tables(0).Rows.Count = 0 Then Exit Sub
         If Not IsDBNull(ds.Tables(0).Rows(0)("percentual")) Then percentual = ds.Tables(0).Rows(0)("percentual")
         If Not IsDBNull(ds.Tables(0).Rows(0)("percentualbasedecalculo")) Then percentualbasedecalculo = ds.Tables(0).Rows(0)("percentualbasedecalculo")
@@ -18,12 +18,12 @@ Public Class clnGrupoprodutosencargos
     Public Sub Gravar()
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbgrupoprodutosencargos (codgrupoproduto, idencargo, percentual, percentualbasedecalculo) values (@p0, @p1, @p2, @p3)",
-                           "@p0", codgrupoproduto, "@p1", idencargo, "@p2", percentual, "@p3", percentualbasedecalculo)
+                           codgrupoproduto, idencargo, percentual, percentualbasedecalculo)
     End Sub
 
     Public Sub Excluir()
         Dim dd As New clsDados
-        dd.ExecutarComando("delete from " & vNomeEsquema & "tbgrupoprodutosencargos where codgrupoproduto=@p0 and idencargo=@p1", "@p0", codgrupoproduto, "@p1", idencargo)
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbgrupoprodutosencargos where codgrupoproduto=@p0 and idencargo=@p1", codgrupoproduto, idencargo)
     End Sub
 
 End Class

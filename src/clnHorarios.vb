@@ -15,14 +15,14 @@ Public Class clnHorarios
     ''' <summary>Os horários vigentes no dia pData, em ordem.</summary>
     Public Function PesquisarVigente(ByVal pData As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbhorarios where" & Vigente & "order by horario", "@p0", CDate(pData).Date)
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbhorarios where" & Vigente & "order by horario", CDate(pData).Date)
     End Function
 
     ''' <summary>O horário vigente hoje em que cai a hora atual (o último que já começou).</summary>
     Public Sub BuscarAtual()
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select horario from " & vNomeEsquema & "tbhorarios where" & Vigente & "and horario <= @p1 order by horario desc limit 1",
-                                               "@p0", Date.Today, "@p1", Now.ToString("HH:mm"))
+                                               Date.Today, Now.ToString("HH:mm"))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then horario = ds.Tables(0).Rows(0)("horario").ToString
     End Sub

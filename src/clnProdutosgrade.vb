@@ -10,7 +10,7 @@ Public Class clnProdutosgrade
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbprodutosgrade where " & Campo & "=@p0", "@p0", ValorAProcurar)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbprodutosgrade where " & Campo & "=@p0", ValorAProcurar)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 AndAlso Not IsDBNull(ds.Tables(0).Rows(0)("datavalidade")) Then datavalidade = ds.Tables(0).Rows(0)("datavalidade")
     End Sub
@@ -18,18 +18,18 @@ Public Class clnProdutosgrade
     ''' <summary>Conta em NumRegistros os itens disponíveis em que Campo vale ValorAProcurar.</summary>
     Public Sub BuscarDisponivel(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        NumRegistros = dd.RetornarIdNumerico("select count(*) from " & vNomeEsquema & "tbprodutosgrade where " & Campo & "=@p0 and " & Disponivel, "@p0", ValorAProcurar)
+        NumRegistros = dd.RetornarIdNumerico("select count(*) from " & vNomeEsquema & "tbprodutosgrade where " & Campo & "=@p0 and " & Disponivel, ValorAProcurar)
     End Sub
 
     Public Sub EditarCampo(ByVal pIdProdutosGrade As Integer, ByVal pCampo As String, ByVal pValor As String)
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & "tbprodutosgrade set " & pCampo & "=@p0 where idprodutosgrade=@p1", "@p0", pValor, "@p1", pIdProdutosGrade)
+        dd.ExecutarComando("update " & vNomeEsquema & "tbprodutosgrade set " & pCampo & "=@p0 where idprodutosgrade=@p1", pValor, pIdProdutosGrade)
     End Sub
 
     ''' <summary>Desfaz a reserva dos itens em que pCampo (idorcamento ou idorcamentoservprod) vale pValor.</summary>
     Public Sub removeItemDeOrcamento(ByVal pCampo As String, ByVal pValor As Object)
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & "tbprodutosgrade set " & pCampo & "=0 where " & pCampo & "=@p0", "@p0", pValor)
+        dd.ExecutarComando("update " & vNomeEsquema & "tbprodutosgrade set " & pCampo & "=0 where " & pCampo & "=@p0", pValor)
     End Sub
 
     ''' <summary>Os itens do produto, filtrados por uma coluna da grade quando Campo vem preenchido; pSoDisponiveis
@@ -45,7 +45,7 @@ Public Class clnProdutosgrade
         If pSoDisponiveis And pCampoOrcamento.Trim <> "" Then SQL.Append(" and ((idorcamento = 0 and idorcamentoservprod = 0) or " & pCampoOrcamento & "=@p1)")
         SQL.Append(" order by numserie")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString, "@p0", Val(pCodProduto), "@p1", pValorCampoOrcamento)
+        Return dd.RetornarDataSet(SQL.ToString, Val(pCodProduto), pValorCampoOrcamento)
     End Function
 
 End Class

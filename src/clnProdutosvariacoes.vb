@@ -10,7 +10,7 @@ Public Class clnProdutosvariacoes
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbprodutosvariacoes where " & Campo & "=@p0", "@p0", ValorAProcurar)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbprodutosvariacoes where " & Campo & "=@p0", ValorAProcurar)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros = 0 Then Exit Sub
         Dim r As DataRow = ds.Tables(0).Rows(0)
@@ -39,7 +39,7 @@ Public Class clnProdutosvariacoes
     ''' <summary>A grade do produto pCodProduto filtrada por qualquer coluna dela (inclusive linha e coluna).</summary>
     Public Function PesquisarGridProduto(ByVal pCodProduto As String, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from (" & SelectGrade() & ") as grade where idproduto=@p0 and " & Campo & " " & Parametro & " " & Valor & " order by linha, coluna", "@p0", Val(pCodProduto))
+        Return dd.RetornarDataSet("select * from (" & SelectGrade() & ") as grade where idproduto=@p0 and " & Campo & " " & Parametro & " " & Valor & " order by linha, coluna", Val(pCodProduto))
     End Function
 
 End Class

@@ -17,7 +17,7 @@ Public Class clnTipoEquipamento
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbtipoequipamento where " & Campo & "=@p0", "@p0", ValorAProcurar)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbtipoequipamento where " & Campo & "=@p0", ValorAProcurar)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros = 0 Then Exit Sub
         Dim r As DataRow = ds.Tables(0).Rows(0)
@@ -32,7 +32,7 @@ Public Class clnTipoEquipamento
     Public Sub Gravar()
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbtipoequipamento (descricao, valor_hora, tempo_medio, tempo, arquivoimagem) values (@p0, @p1, @p2, @p3, @p4)",
-                           "@p0", descricao, "@p1", valor_hora, "@p2", tempo_medio, "@p3", tempo, "@p4", arquivoimagem)
+                           descricao, valor_hora, tempo_medio, tempo, arquivoimagem)
     End Sub
 
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet

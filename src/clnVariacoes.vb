@@ -13,7 +13,7 @@ Public Class clnVariacoes
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoes where " & Campo & "=@p0", "@p0", ValorAProcurar)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoes where " & Campo & "=@p0", ValorAProcurar)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros = 0 Then Exit Sub
         idvariacao = ds.Tables(0).Rows(0)("idvariacao")
@@ -24,17 +24,17 @@ Public Class clnVariacoes
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbvariacoes (descricao" & If(vGerarCodigo, ", idvariacao", "") & ") values (@p0" & If(vGerarCodigo, ", @p1", "") & "); " &
-                                     If(vSGBD = 0, "select lastval()", "select last_insert_id()"), "@p0", descricao, "@p1", idvariacao)
+                                     If(vSGBD = 0, "select lastval()", "select last_insert_id()"), descricao, idvariacao)
     End Function
 
     Public Sub Editar()
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & "tbvariacoes set descricao=@p0 where idvariacao=@p1", "@p0", descricao, "@p1", idvariacao)
+        dd.ExecutarComando("update " & vNomeEsquema & "tbvariacoes set descricao=@p0 where idvariacao=@p1", descricao, idvariacao)
     End Sub
 
     Public Sub Excluir()
         Dim dd As New clsDados
-        dd.ExecutarComando("delete from " & vNomeEsquema & "tbvariacoes where idvariacao=@p0", "@p0", idvariacao)
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbvariacoes where idvariacao=@p0", idvariacao)
     End Sub
 
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet

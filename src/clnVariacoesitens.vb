@@ -16,28 +16,28 @@ Public Class clnVariacoesitens
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoesitens where " & Campo & "=@p0", "@p0", ValorAProcurar))
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoesitens where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
     ''' <summary>Como Buscar, só no item pIdPk.</summary>
     Public Sub Buscar2(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pIdPk As String)
         Dim dd As New clsDados
-        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoesitens where " & Campo & "=@p0 and idvariacaoitem=@p1", "@p0", ValorAProcurar, "@p1", pIdPk))
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoesitens where " & Campo & "=@p0 and idvariacaoitem=@p1", ValorAProcurar, pIdPk))
     End Sub
 
     Public Sub Gravar()
         Dim dd As New clsDados
-        dd.ExecutarComando("insert into " & vNomeEsquema & "tbvariacoesitens (idvariacao, descricao) values (@p0, @p1)", "@p0", idvariacao, "@p1", descricao)
+        dd.ExecutarComando("insert into " & vNomeEsquema & "tbvariacoesitens (idvariacao, descricao) values (@p0, @p1)", idvariacao, descricao)
     End Sub
 
     Public Sub Editar()
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & "tbvariacoesitens set idvariacao=@p0, descricao=@p1 where idvariacaoitem=@p2", "@p0", idvariacao, "@p1", descricao, "@p2", idvariacaoitem)
+        dd.ExecutarComando("update " & vNomeEsquema & "tbvariacoesitens set idvariacao=@p0, descricao=@p1 where idvariacaoitem=@p2", idvariacao, descricao, idvariacaoitem)
     End Sub
 
     Public Sub Excluir()
         Dim dd As New clsDados
-        dd.ExecutarComando("delete from " & vNomeEsquema & "tbvariacoesitens where idvariacaoitem=@p0", "@p0", idvariacaoitem)
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbvariacoesitens where idvariacaoitem=@p0", idvariacaoitem)
     End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

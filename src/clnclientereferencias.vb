@@ -17,7 +17,7 @@ Public Class clnclientereferencias
 
     Public Sub buscar()
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientereferencias where codclientereferencia=@p0", "@p0", codclientereferencia)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientereferencias where codclientereferencia=@p0", codclientereferencia)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros = 0 Then Exit Sub
         Dim r As DataRow = ds.Tables(0).Rows(0)
@@ -36,7 +36,7 @@ Public Class clnclientereferencias
 
     Public Sub excluir()
         Dim dd As New clsDados
-        dd.ExecutarComando("delete from " & vNomeEsquema & "tbclientereferencias where codclientereferencia=@p0", "@p0", codclientereferencia)
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbclientereferencias where codclientereferencia=@p0", codclientereferencia)
     End Sub
 
 End Class

@@ -133,7 +133,7 @@ Public Class clnclientes
     ''' <summary>Busca o cliente de codcliente; NumRegistros diz se achou.</summary>
     Public Sub buscar()
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where codcliente=@p0", "@p0", codcliente)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where codcliente=@p0", codcliente)
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then Carregar(ds.Tables(0).Rows(0))
     End Sub
@@ -152,9 +152,9 @@ Public Class clnclientes
         Return dd.RetornarIdNumerico("select max(codcliente) from " & vNomeEsquema & "tbclientes") + 1
     End Function
 
-    ' Parâmetros de gravar e editar: @p0 a @p60 na ordem das colunas, @p61 é codcliente.
+    ' Valores de gravar e editar, na ordem das colunas; o último (@p61) é codcliente.
     Private Function Valores() As Object()
-        Dim v() As Object = {
+        Return New Object() {
                 Mid(naturezajuridica, 1, 1), cnpj, cpf, inscricaoestadual, inscricaomunicipal, nomerazao, nomefantasia, sexo,
                 datanascimento, nomemae, nomepai, cepc, logradouroc, bairroc, numeroc, complementoc,
                 ufc, cidadec, caixapostalc, cepe, logradouroe, bairroe, numeroe, complementoe,
@@ -164,12 +164,6 @@ Public Class clnclientes
                 limitecredito, limitecreditousado, usuarioinclusao, datainclusao, dataultimaalteracao, enviartwitter, utilizachamados, tipoatendimento,
                 suframa, codmunibge, diamesnascimento, chaveacessoos, idtipodocumento,
                 codcliente}
-        Dim Pares(2 * v.Length - 1) As Object
-        For i As Integer = 0 To v.Length - 1
-            Pares(2 * i) = "@p" & i
-            Pares(2 * i + 1) = v(i)
-        Next
-        Return Pares
     End Function
 
     Public Sub gravar()
@@ -211,22 +205,22 @@ Public Class clnclientes
 
     Public Sub excluir()
         Dim dd As New clsDados
-        dd.ExecutarComando("delete from " & vNomeEsquema & "tbclientes where codcliente=@p0", "@p0", codcliente)
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbclientes where codcliente=@p0", codcliente)
     End Sub
 
     Public Sub EditarCelular()
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & "tbclientes set telefonecelular=@p0 where codcliente=@p1", "@p0", telefonecelular, "@p1", codcliente)
+        dd.ExecutarComando("update " & vNomeEsquema & "tbclientes set telefonecelular=@p0 where codcliente=@p1", telefonecelular, codcliente)
     End Sub
 
     Public Sub EditarChaveAcesso()
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & "tbclientes set chaveacessoos=@p0 where codcliente=@p1", "@p0", chaveacessoos, "@p1", codcliente)
+        dd.ExecutarComando("update " & vNomeEsquema & "tbclientes set chaveacessoos=@p0 where codcliente=@p1", chaveacessoos, codcliente)
     End Sub
 
     Public Sub atualizalimiteusado()
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & "tbclientes set limitecreditousado=@p0 where codcliente=@p1", "@p0", limitecreditousado, "@p1", codcliente)
+        dd.ExecutarComando("update " & vNomeEsquema & "tbclientes set limitecreditousado=@p0 where codcliente=@p1", limitecreditousado, codcliente)
     End Sub
 
     ''' <summary>Grava só o endereço de cobrança (c) e o de entrega (e).</summary>
@@ -237,8 +231,8 @@ Public Class clnclientes
         SQL.Append("cepe=@p8, logradouroe=@p9, bairroe=@p10, numeroe=@p11, complementoe=@p12, ufe=@p13, cidadee=@p14")
         SQL.Append(" where codcliente=@p15")
         Dim dd As New clsDados
-        dd.ExecutarComando(SQL.ToString, "@p0", cepc, "@p1", logradouroc, "@p2", bairroc, "@p3", numeroc, "@p4", complementoc, "@p5", ufc, "@p6", cidadec, "@p7", caixapostalc,
-                           "@p8", cepe, "@p9", logradouroe, "@p10", bairroe, "@p11", numeroe, "@p12", complementoe, "@p13", ufe, "@p14", cidadee, "@p15", codcliente)
+        dd.ExecutarComando(SQL.ToString, cepc, logradouroc, bairroc, numeroc, complementoc, ufc, cidadec, caixapostalc,
+                           cepe, logradouroe, bairroe, numeroe, complementoe, ufe, cidadee, codcliente)
     End Sub
 
     ' Pesquisas: campo, parametro e valor chegam já escritos como no SQL pelas telas.
@@ -328,7 +322,7 @@ Public Class clnclientes
         If IsDate(pDataInicial) And IsDate(pDataFinal) Then SQL.Append(" and a.dataorcamento between @p0 and @p1")
         SQL.Append(" order by a.dataorcamento desc, a.idorcamento desc")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString, "@p0", If(IsDate(pDataInicial), CDate(pDataInicial), Nothing), "@p1", If(IsDate(pDataFinal), CDate(pDataFinal), Nothing))
+        Return dd.RetornarDataSet(SQL.ToString, If(IsDate(pDataInicial), CDate(pDataInicial), Nothing), If(IsDate(pDataFinal), CDate(pDataFinal), Nothing))
     End Function
 
 End Class

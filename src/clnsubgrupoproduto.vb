@@ -19,13 +19,13 @@ Public Class clnsubgrupoproduto
 
     Public Sub buscarPorCampo(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbsubgrupoproduto where " & Campo & "=@p0", "@p0", ValorAProcurar))
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbsubgrupoproduto where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
     ''' <summary>Como buscarPorCampo, só no grupo pCodGrupoProduto.</summary>
     Public Sub buscarPorCampo2(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pCodGrupoProduto As Integer)
         Dim dd As New clsDados
-        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbsubgrupoproduto where " & Campo & "=@p0 and codgrupoproduto=@p1", "@p0", ValorAProcurar, "@p1", pCodGrupoProduto))
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbsubgrupoproduto where " & Campo & "=@p0 and codgrupoproduto=@p1", ValorAProcurar, pCodGrupoProduto))
     End Sub
 
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
@@ -36,7 +36,7 @@ Public Class clnsubgrupoproduto
 
     Public Sub gravar()
         Dim dd As New clsDados
-        dd.ExecutarComando("insert into " & vNomeEsquema & "tbsubgrupoproduto (codgrupoproduto, descricao, idgenero) values (@p0, @p1, @p2)", "@p0", codgrupoproduto, "@p1", descricao, "@p2", idgenero)
+        dd.ExecutarComando("insert into " & vNomeEsquema & "tbsubgrupoproduto (codgrupoproduto, descricao, idgenero) values (@p0, @p1, @p2)", codgrupoproduto, descricao, idgenero)
     End Sub
 
     ''' <summary>A lista da tela de consulta: código, descrição e grupo (campos de a = subgrupo, b = grupo).</summary>

@@ -14,26 +14,24 @@ Public Class clsDados
         Return New MySqlConnection(strConexao)
     End Function
 
-    ''' <summary>Parametros: pares nome, valor ("@codigo", 10, "@nome", "x"); Nothing e a data vazia (Date.MinValue) vão como null.</summary>
-    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal Parametros() As Object) As Common.DbCommand
+    ''' <summary>Os valores vão como parâmetros @p0, @p1, ... na ordem dada; Nothing e data vazia (Date.MinValue) vão como null.</summary>
+    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal Valores() As Object) As Common.DbCommand
         Dim Comando As Common.DbCommand = Conexao.CreateCommand()
         Comando.CommandText = SQL
-        For i As Integer = 0 To Parametros.Length - 2 Step 2
+        For i As Integer = 0 To If(Valores Is Nothing, 0, Valores.Length) - 1
             Dim Parametro As Common.DbParameter = Comando.CreateParameter()
-            Parametro.ParameterName = CStr(Parametros(i))
-            Dim Valor As Object = Parametros(i + 1)
-            If Valor Is Nothing OrElse (TypeOf Valor Is Date AndAlso CDate(Valor) = Date.MinValue) Then Valor = DBNull.Value
-            Parametro.Value = Valor
+            Parametro.ParameterName = "@p" & i
+            Parametro.Value = If(Valores(i) Is Nothing OrElse (TypeOf Valores(i) Is Date AndAlso CDate(Valores(i)) = Date.MinValue), DBNull.Value, Valores(i))
             Comando.Parameters.Add(Parametro)
         Next
         Return Comando
     End Function
 
-    Public Function RetornarDataSet(ByVal SQL As String, ByVal ParamArray Parametros() As Object) As DataSet
+    Public Function RetornarDataSet(ByVal SQL As String, ByVal ParamArray Valores() As Object) As DataSet
         Dim ds As New DataSet
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Parametros)
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
                 Using Leitor As Common.DbDataReader = Comando.ExecuteReader()
                     Do
                         Dim Tabela As New DataTable
@@ -47,20 +45,20 @@ Public Class clsDados
         Return ds
     End Function
 
-    Public Function ExecutarComando(ByVal SQL As String, ByVal ParamArray Parametros() As Object) As Integer
+    Public Function ExecutarComando(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Parametros)
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
                 Return Comando.ExecuteNonQuery()
             End Using
         End Using
     End Function
 
     ''' <summary>O primeiro campo da primeira linha que a consulta devolve, como número; 0 quando não há linha.</summary>
-    Public Function RetornarIdNumerico(ByVal SQL As String, ByVal ParamArray Parametros() As Object) As Integer
+    Public Function RetornarIdNumerico(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Parametros)
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
                 Dim Valor As Object = Comando.ExecuteScalar()
                 If Valor Is Nothing OrElse IsDBNull(Valor) Then Return 0
                 Return CInt(Valor)
