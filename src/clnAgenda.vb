@@ -40,10 +40,10 @@ Public Class clnAgenda
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
-    ''' <summary>O agendamento do técnico no dia (pData já escrita como no SQL, por FormatoDataSql) e horário.</summary>
+    ''' <summary>O agendamento do técnico no dia (pData escrita como no SQL, por FormatoDataSql) e horário.</summary>
     Public Sub BuscarAgenda(ByVal pCampoData As String, ByVal pData As String, ByVal pHorario As String, ByVal pIdTecnico As String)
         Dim dd As New clsDados
-        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & pCampoData & "=" & pData & " and horario=@p0 and idtecnico=@p1", pHorario, Val(pIdTecnico)))
+        Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & pCampoData & "=@p0 and horario=@p1 and idtecnico=@p2", clsDados.ValorDoLiteral(pData), pHorario, Val(pIdTecnico)))
     End Sub
 
     Public Sub Gravar()

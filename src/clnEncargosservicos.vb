@@ -46,7 +46,7 @@ Public Class clnEncargosservicos
 
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbencargosservicos where " & Campo & " " & Parametro & " " & Valor & " limit " & pLinhas)
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbencargosservicos where " & Campo & " " & Parametro & " @p0 limit " & pLinhas, clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class

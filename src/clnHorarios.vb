@@ -9,7 +9,7 @@ Public Class clnHorarios
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbhorarios where " & Campo & " " & Parametro & " " & Valor)
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbhorarios where " & Campo & " " & Parametro & " @p0", clsDados.ValorDoLiteral(Valor))
     End Function
 
     ''' <summary>Os horários vigentes no dia pData, em ordem.</summary>

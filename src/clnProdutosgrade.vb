@@ -40,12 +40,12 @@ Public Class clnProdutosgrade
         SQL.Append("select * from (select idprodutosgrade, codproduto, numserie, numlacre, lote, codigodebarras, datavalidade, garantia, avariado, tamanho, cor, ")
         SQL.Append("if(" & Disponivel & ", 'S', 'N') as disponivel, datasaida, idorcamento, idorcamentoservprod from " & vNomeEsquema & "tbprodutosgrade) as grade ")
         SQL.Append("where codproduto=@p0")
-        If Campo.Trim <> "" Then SQL.Append(" and " & Campo & " " & Parametro & " " & Valor)
+        If Campo.Trim <> "" Then SQL.Append(" and " & Campo & " " & Parametro & " @p2")
         If pSoDisponiveis Then SQL.Append(" and disponivel = 'S'")
         If pSoDisponiveis And pCampoOrcamento.Trim <> "" Then SQL.Append(" and ((idorcamento = 0 and idorcamentoservprod = 0) or " & pCampoOrcamento & "=@p1)")
         SQL.Append(" order by numserie")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString, Val(pCodProduto), pValorCampoOrcamento)
+        Return dd.RetornarDataSet(SQL.ToString, Val(pCodProduto), pValorCampoOrcamento, clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class

@@ -33,13 +33,13 @@ Public Class clnProdutosvariacoes
 
     Public Function PesquisarGrid(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from (" & SelectGrade() & ") as grade where " & Campo & " " & Parametro & " " & Valor & " order by linha, coluna")
+        Return dd.RetornarDataSet("select * from (" & SelectGrade() & ") as grade where " & Campo & " " & Parametro & " @p0 order by linha, coluna", clsDados.ValorDoLiteral(Valor))
     End Function
 
     ''' <summary>A grade do produto pCodProduto filtrada por qualquer coluna dela (inclusive linha e coluna).</summary>
     Public Function PesquisarGridProduto(ByVal pCodProduto As String, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from (" & SelectGrade() & ") as grade where idproduto=@p0 and " & Campo & " " & Parametro & " " & Valor & " order by linha, coluna", Val(pCodProduto))
+        Return dd.RetornarDataSet("select * from (" & SelectGrade() & ") as grade where idproduto=@p0 and " & Campo & " " & Parametro & " @p1 order by linha, coluna", Val(pCodProduto), clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class

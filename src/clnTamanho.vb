@@ -3,7 +3,7 @@ Public Class clnTamanho
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select idtamanho, tamanho as descricao from " & vNomeEsquema & "tbtamanho where " & Campo & " " & Parametro & " " & Valor)
+        Return dd.RetornarDataSet("select idtamanho, tamanho as descricao from " & vNomeEsquema & "tbtamanho where " & Campo & " " & Parametro & " @p0", clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class

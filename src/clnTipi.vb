@@ -3,7 +3,7 @@ Public Class clnTipi
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbtipi where " & Campo & " " & Parametro & " " & Valor)
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbtipi where " & Campo & " " & Parametro & " @p0", clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class

@@ -37,7 +37,7 @@ Public Class clnTipoEquipamento
 
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select codtipoequipamento, descricao, valor_hora, tempo_medio, tempo from " & vNomeEsquema & "tbtipoequipamento where " & Campo & " " & Parametro & " " & Valor & " limit " & pLinhas)
+        Return dd.RetornarDataSet("select codtipoequipamento, descricao, valor_hora, tempo_medio, tempo from " & vNomeEsquema & "tbtipoequipamento where " & Campo & " " & Parametro & " @p0 limit " & pLinhas, clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class

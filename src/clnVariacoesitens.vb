@@ -42,7 +42,7 @@ Public Class clnVariacoesitens
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select idvariacaoitem, idvariacao, descricao from " & vNomeEsquema & "tbvariacoesitens where " & Campo & " " & Parametro & " " & Valor & " order by descricao")
+        Return dd.RetornarDataSet("select idvariacaoitem, idvariacao, descricao from " & vNomeEsquema & "tbvariacoesitens where " & Campo & " " & Parametro & " @p0 order by descricao", clsDados.ValorDoLiteral(Valor))
     End Function
 
 End Class

@@ -141,7 +141,7 @@ Public Class clnclientes
     ''' <summary>Busca por um campo (pValor já escrito como no SQL, ex.: 'NOME'); carrega o primeiro achado e conta os achados em NumRegistros.</summary>
     Public Sub procurar(ByVal pCampo As String, ByVal pOperador As String, ByVal pValor As String)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & pCampo & " " & pOperador & " " & pValor)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & pCampo & " " & pOperador & " @p0", clsDados.ValorDoLiteral(pValor))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then Carregar(ds.Tables(0).Rows(0))
     End Sub
@@ -239,17 +239,17 @@ Public Class clnclientes
 
     Public Function pesquisar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & campo & " " & parametro & " " & valor)
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & campo & " " & parametro & " @p0", clsDados.ValorDoLiteral(valor))
     End Function
 
     Private Function Filtro(ByVal campo As String, ByVal parametro As String, ByVal valor As String) As String
         If campo.Trim = "" Then Return ""
-        Return " where " & campo & " " & parametro & " " & valor
+        Return " where " & campo & " " & parametro & " @p0"
     End Function
 
     Public Function pesquisarGrid(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select codcliente, nomerazao, cpf, cnpj from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor) & " order by nomerazao")
+        Return dd.RetornarDataSet("select codcliente, nomerazao, cpf, cnpj from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor) & " order by nomerazao", clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>A página pPagina (1, 2, ...) de pRegistrosPorPagina clientes.</summary>
@@ -258,26 +258,26 @@ Public Class clnclientes
         Dim SQL As String = "select codcliente as 'Codigo', nomerazao as 'Nome/Razao Social', cpf as 'CPF', cnpj as 'CNPJ' from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor)
         If pInverterOrdem Then SQL &= " order by codcliente desc"
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL & " limit " & RegInicial & ", " & pRegistrosPorPagina)
+        Return dd.RetornarDataSet(SQL & " limit " & RegInicial & ", " & pRegistrosPorPagina, clsDados.ValorDoLiteral(valor))
     End Function
 
     Public Function pesquisarGridPagNumRegistros(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal pInverterOrdem As Boolean, ByVal pRegistrosPorPagina As Integer, ByVal pPagina As Integer) As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select count(codcliente) from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor))
+        Return dd.RetornarIdNumerico("select count(codcliente) from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor), clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>A lista da tela de consulta (FrmConsulta), até plimite linhas.</summary>
     Public Function pesquisarGridGeral(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal plimite As Integer) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select codcliente, nomerazao, nomefantasia, cpf, cnpj, cidadec, telefonecelular, telefonegeral, emailgeral from " & vNomeEsquema & "tbclientes" &
-                                  Filtro(campo, parametro, valor) & " order by nomerazao limit " & plimite)
+                                  Filtro(campo, parametro, valor) & " order by nomerazao limit " & plimite, clsDados.ValorDoLiteral(valor))
     End Function
 
     Public Function pesquisarRPT(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal plimite As Integer, ByVal pCampoAOrdenar As String, ByVal pInverterOrdem As Boolean) As DataSet
         Dim SQL As String = "select * from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor) & " order by " & pCampoAOrdenar & If(pInverterOrdem, " desc", "")
         If plimite > 0 Then SQL &= " limit " & plimite
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL)
+        Return dd.RetornarDataSet(SQL, clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>As ordens de serviço do cliente (aba O.S. do cadastro), 17 colunas nesta ordem.</summary>
@@ -290,9 +290,9 @@ Public Class clnclientes
         SQL.Append("from " & vNomeEsquema & "tbos ")
         SQL.Append("left join " & vNomeEsquema & "tbtipoequipamento on tbos.codtipoequipamento = tbtipoequipamento.codtipoequipamento ")
         SQL.Append("left join " & vNomeEsquema & "tbmotivosnaprov on tbos.motivonaoaprovacao = tbmotivosnaprov.idmotivonaprov ")
-        SQL.Append("where tbos." & campo & " " & parametro & " " & valor & " order by tbos.idos desc")
+        SQL.Append("where tbos." & campo & " " & parametro & " @p0 order by tbos.idos desc")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString)
+        Return dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>As contas a receber do cliente (aba Financeiro do cadastro).</summary>
@@ -303,9 +303,9 @@ Public Class clnclientes
         SQL.Append("tbcontacorrente.juros, tbcontacorrente.desconto, tbcontacorrente.atualizacao, tbcontacorrente.valorpago, tbcontacorrente.datapgamento ")
         SQL.Append("from " & vNomeEsquema & "tbcontacorrente ")
         SQL.Append("left join " & vNomeEsquema & "tbcodcontabil on tbcontacorrente.codcontabil = tbcodcontabil.codcontabil ")
-        SQL.Append("where tbcontacorrente.tipo = 'R' and tbcontacorrente." & campo & " " & parametro & " " & valor & " order by tbcontacorrente.vencimento")
+        SQL.Append("where tbcontacorrente.tipo = 'R' and tbcontacorrente." & campo & " " & parametro & " @p0 order by tbcontacorrente.vencimento")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString)
+        Return dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>Os produtos vendidos ao cliente (aba Produtos do cadastro e relatório), entre as duas datas quando são datas.</summary>
@@ -318,11 +318,11 @@ Public Class clnclientes
         SQL.Append("left join " & vNomeEsquema & "tbprodutos c on b.codproduto = c.codproduto ")
         SQL.Append("left join " & vNomeEsquema & "tbunidades d on c.undvenda = d.codunidade ")
         SQL.Append("left join " & vNomeEsquema & "tbcontacorrente e on e.idorcamento = a.idorcamento and e.tipo = 'R' ")
-        SQL.Append("where " & campo & " " & parametro & " " & valor)
-        If IsDate(pDataInicial) And IsDate(pDataFinal) Then SQL.Append(" and a.dataorcamento between @p0 and @p1")
+        SQL.Append("where " & campo & " " & parametro & " @p0")
+        If IsDate(pDataInicial) And IsDate(pDataFinal) Then SQL.Append(" and a.dataorcamento between @p1 and @p2")
         SQL.Append(" order by a.dataorcamento desc, a.idorcamento desc")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString, If(IsDate(pDataInicial), CDate(pDataInicial), Nothing), If(IsDate(pDataFinal), CDate(pDataFinal), Nothing))
+        Return dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor), If(IsDate(pDataInicial), CDate(pDataInicial), Nothing), If(IsDate(pDataFinal), CDate(pDataFinal), Nothing))
     End Function
 
 End Class

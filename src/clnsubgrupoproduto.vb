@@ -43,14 +43,14 @@ Public Class clnsubgrupoproduto
     Public Function consultar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select a.codsubgrupoproduto as Codigo, a.descricao as Descricao, b.descricao as Grupo from " & vNomeEsquema & "tbsubgrupoproduto as a " &
-                                  "inner join " & vNomeEsquema & "tbgrupoproduto as b on a.codgrupoproduto = b.codgrupoproduto where " & campo & " " & parametro & " " & valor)
+                                  "inner join " & vNomeEsquema & "tbgrupoproduto as b on a.codgrupoproduto = b.codgrupoproduto where " & campo & " " & parametro & " @p0", clsDados.ValorDoLiteral(valor))
     End Function
 
     Public Function pesquisarRpt(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select tbsubgrupoproduto.*, tbgrupoproduto.descricao as grupo from " & vNomeEsquema & "tbsubgrupoproduto " &
                                   "left join " & vNomeEsquema & "tbgrupoproduto on tbsubgrupoproduto.codgrupoproduto = tbgrupoproduto.codgrupoproduto " &
-                                  "where tbsubgrupoproduto." & campo & " " & parametro & " " & valor & " order by tbgrupoproduto.descricao, tbsubgrupoproduto.descricao")
+                                  "where tbsubgrupoproduto." & campo & " " & parametro & " @p0 order by tbgrupoproduto.descricao, tbsubgrupoproduto.descricao", clsDados.ValorDoLiteral(valor))
     End Function
 
 End Class
