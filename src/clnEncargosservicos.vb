@@ -29,7 +29,7 @@ Public Class clnEncargosservicos
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbencargosservicos (descricao, percentual, percentualbasecalc" & If(vGerarCodigo, ", idencargosservicos", "") &
-                                     ") values (@p0, @p1, @p2" & If(vGerarCodigo, ", @p3", "") & "); " & If(vSGBD = 0, "select lastval()", "select last_insert_id()"),
+                                     ") values (@p0, @p1, @p2" & If(vGerarCodigo, ", @p3", "") & "); select " & If(vGerarCodigo, "@p3", If(vSGBD = 0, "lastval()", "last_insert_id()")),
                                      descricao, percentual, percentualbasecalc, idencargosservicos)
     End Function
 

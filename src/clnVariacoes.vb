@@ -24,7 +24,7 @@ Public Class clnVariacoes
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbvariacoes (descricao" & If(vGerarCodigo, ", idvariacao", "") & ") values (@p0" & If(vGerarCodigo, ", @p1", "") & "); " &
-                                     If(vSGBD = 0, "select lastval()", "select last_insert_id()"), descricao, idvariacao)
+                                     "select " & If(vGerarCodigo, "@p1", If(vSGBD = 0, "lastval()", "last_insert_id()")), descricao, idvariacao)
     End Function
 
     Public Sub Editar()
