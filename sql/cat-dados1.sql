@@ -396,3 +396,33 @@ create table if not exists tbetiquetas (
   bf5 tinyint(1) default 0,
   bf6 tinyint(1) default 0
 );
+
+create table if not exists tblotes (
+  idlote int not null auto_increment primary key,
+  numerolote varchar(30) default '',
+  codproduto int default 0,
+  codfornecedor int default 0,
+  dataaquisicao date,
+  datafabricacao date,
+  datavalidade date,
+  numeronfe varchar(20) default '',
+  localizacao varchar(60) default '',
+  qtdadquirida decimal(15,3) default 0,
+  prazoaviso int default 0,
+  ativo tinyint(1) default 1
+);
+
+create table if not exists tbemprestimos (
+  idemprestimo int not null auto_increment primary key,
+  codcliente int default 0,
+  data date
+);
+
+create table if not exists tbemprestimositens (
+  idemprestimoitem int not null auto_increment primary key,
+  idemprestimo int default 0,
+  codproduto int default 0,
+  qtd decimal(15,3) default 0,
+  qtddevolvida decimal(15,3) default 0,
+  datadevolucao date
+);
