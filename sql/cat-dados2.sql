@@ -1,7 +1,8 @@
 -- Tabelas das classes de dados de vendas, ordens de serviço, chamados, contratos, financeiro e caixa (issue 4):
--- tbcaixa tbcaixamovimento tbchamados tbclientecontratoitens tbclientecontratos tbcodcontabil 
--- tbcontacorrente tbhistorico tborcamentos tborcamentosfpg tborcamentositens tborcamentosserv 
--- tborcamentosservprod tbosadiantamentosfpg tboscliente tbosintervencoes tbospreventivas tbvales 
+-- tbcaixa tbcaixadetalhes tbcaixamovimento tbchamados tbclientecontratoitens tbclientecontratos 
+-- tbcodcontabil tbcodserv tbcodservpecas tbcomissoes tbcondicionantes tbcondicoespgto tbcontacorrente 
+-- tbhistorico tborcamentos tborcamentosfpg tborcamentositens tborcamentosserv tborcamentosservprod 
+-- tbosadiantamentosfpg tboscliente tbosintervencoes tbospreventivas tbvales 
 
 CREATE TABLE IF NOT EXISTS tbcaixa (
   idcaixa int NOT NULL AUTO_INCREMENT PRIMARY KEY,
@@ -24,6 +25,15 @@ CREATE TABLE IF NOT EXISTS tbcaixa (
   operadorfechamento int NOT NULL DEFAULT 0,
   supervisorfechamento int NOT NULL DEFAULT 0,
   KEY dataabertura (dataabertura)
+);
+
+CREATE TABLE IF NOT EXISTS tbcaixadetalhes (
+  idcaixadetalhe int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idcaixa int NOT NULL DEFAULT 0,
+  idformaefetivapg int NOT NULL DEFAULT 0,
+  saldoinicial decimal(15,2) NOT NULL DEFAULT 0,
+  saldofinal decimal(15,2) NOT NULL DEFAULT 0,
+  KEY idcaixa (idcaixa)
 );
 
 CREATE TABLE IF NOT EXISTS tbcaixamovimento (
@@ -128,6 +138,66 @@ CREATE TABLE IF NOT EXISTS tbcodcontabil (
   codcontabil int NOT NULL AUTO_INCREMENT PRIMARY KEY,
   descricao varchar(100) NOT NULL DEFAULT '',
   retirada tinyint(1) NOT NULL DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS tbcodserv (
+  idcodserv int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  iddefeito int NOT NULL DEFAULT 0,
+  idsolucao int NOT NULL DEFAULT 0,
+  idcausa int NOT NULL DEFAULT 0,
+  valormediosolucao decimal(15,2) NOT NULL DEFAULT 0,
+  tempomediosolucao varchar(8) NOT NULL DEFAULT ''
+);
+
+CREATE TABLE IF NOT EXISTS tbcodservpecas (
+  idcodservpecas int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idcodserv int NOT NULL DEFAULT 0,
+  codproduto int NOT NULL DEFAULT 0,
+  qtd decimal(15,4) NOT NULL DEFAULT 0,
+  KEY idcodserv (idcodserv)
+);
+
+CREATE TABLE IF NOT EXISTS tbcomissoes (
+  idcomissao int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idprofissional int NOT NULL DEFAULT 0,
+  tipo varchar(2) NOT NULL DEFAULT '',
+  idorcamento int NOT NULL DEFAULT 0,
+  idos int NOT NULL DEFAULT 0,
+  idchamado int NOT NULL DEFAULT 0,
+  historico varchar(200) NOT NULL DEFAULT '',
+  datadoc date NULL,
+  datalancamento date NULL,
+  valorbase decimal(15,2) NOT NULL DEFAULT 0,
+  percentual decimal(15,4) NOT NULL DEFAULT 0,
+  valor decimal(15,2) NOT NULL DEFAULT 0,
+  pago tinyint(1) NOT NULL DEFAULT 0,
+  datapagamento date NULL,
+  KEY idprofissional (idprofissional)
+);
+
+CREATE TABLE IF NOT EXISTS tbcondicionantes (
+  idcondicionante int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  idparametro int NOT NULL DEFAULT 1,
+  descricao varchar(200) NOT NULL DEFAULT ''
+);
+
+CREATE TABLE IF NOT EXISTS tbcondicoespgto (
+  codcondicoespgto int NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  descricao varchar(100) NOT NULL DEFAULT '',
+  prazomaximo int NOT NULL DEFAULT 0,
+  valorminimo decimal(15,2) NOT NULL DEFAULT 0,
+  qtdparcelas int NOT NULL DEFAULT 0,
+  intervaloparcelas int NOT NULL DEFAULT 0,
+  venctoparcela1 int NOT NULL DEFAULT 0,
+  diafixomes int NOT NULL DEFAULT 0,
+  entrada tinyint(1) NOT NULL DEFAULT 0,
+  acrescimopecas decimal(15,2) NOT NULL DEFAULT 0,
+  descontopecas decimal(15,2) NOT NULL DEFAULT 0,
+  acrescimomaodeobra decimal(15,2) NOT NULL DEFAULT 0,
+  descontomaodeobra decimal(15,2) NOT NULL DEFAULT 0,
+  codcontabil int NOT NULL DEFAULT 0,
+  aplicavela char(1) NOT NULL DEFAULT '0',
+  imprimir tinyint(1) NOT NULL DEFAULT 1
 );
 
 CREATE TABLE IF NOT EXISTS tbcontacorrente (
