@@ -1,8 +1,8 @@
 -- Tabelas das classes de dados de vendas, ordens de serviço, chamados, contratos, financeiro e caixa (issue 4):
 -- tbcaixa tbcaixadetalhes tbcaixamovimento tbchamados tbclientecontratoitens tbclientecontratos 
--- tbcodcontabil tbcodserv tbcodservpecas tbcomissoes tbcondicionantes tbcondicoespgto tbcontacorrente 
--- tbhistorico tborcamentos tborcamentosfpg tborcamentositens tborcamentosserv tborcamentosservprod 
--- tbosadiantamentosfpg tboscliente tbosintervencoes tbospreventivas tbvales 
+-- tbcodcontabil tbcodserv tbcodservpecas tbcondicionantes tbcondicoespgto tbcontacorrente tbhistorico 
+-- tborcamentos tborcamentosfpg tborcamentositens tborcamentosserv tborcamentosservprod tbosadiantamentosfpg 
+-- tboscliente tbosintervencoes tbospreventivas tbvales 
 
 CREATE TABLE IF NOT EXISTS tbcaixa (
   idcaixa int NOT NULL AUTO_INCREMENT PRIMARY KEY,
@@ -155,24 +155,6 @@ CREATE TABLE IF NOT EXISTS tbcodservpecas (
   codproduto int NOT NULL DEFAULT 0,
   qtd decimal(15,4) NOT NULL DEFAULT 0,
   KEY idcodserv (idcodserv)
-);
-
-CREATE TABLE IF NOT EXISTS tbcomissoes (
-  idcomissao int NOT NULL AUTO_INCREMENT PRIMARY KEY,
-  idprofissional int NOT NULL DEFAULT 0,
-  tipo varchar(2) NOT NULL DEFAULT '',
-  idorcamento int NOT NULL DEFAULT 0,
-  idos int NOT NULL DEFAULT 0,
-  idchamado int NOT NULL DEFAULT 0,
-  historico varchar(200) NOT NULL DEFAULT '',
-  datadoc date NULL,
-  datalancamento date NULL,
-  valorbase decimal(15,2) NOT NULL DEFAULT 0,
-  percentual decimal(15,4) NOT NULL DEFAULT 0,
-  valor decimal(15,2) NOT NULL DEFAULT 0,
-  pago tinyint(1) NOT NULL DEFAULT 0,
-  datapagamento date NULL,
-  KEY idprofissional (idprofissional)
 );
 
 CREATE TABLE IF NOT EXISTS tbcondicionantes (
