@@ -5,7 +5,7 @@ Partial Public Class clnParametros
     ''' Booleans False and numbers 0. idparametro is the only auto-implemented property; the rest
     ''' use an explicit backing field with the same pass-through get and set.
     ''' </summary>
-    Property idparametro As Integer
+    ' Property idparametro As Integer: idparametro is declared in clnParametros.vb; this repeat stays out of the build.
 
     Property imprimircontrato() As Boolean
         Get

@@ -1,5 +1,6 @@
 Imports MySql.Data.MySqlClient
 Imports Npgsql
+Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Acesso ao banco de dados cat: MariaDB/MySQL (MySql.Data) quando vSGBD = 1, PostgreSQL (Npgsql) quando vSGBD = 0,
@@ -14,17 +15,24 @@ Public Class clsDados
         Return New MySqlConnection(strConexao)
     End Function
 
-    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection) As Common.DbCommand
+    ''' <summary>Comando sobre a conexão; os valores vão como parâmetros @p0, @p1, ... na ordem dada.</summary>
+    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal ParamArray Valores() As Object) As Common.DbCommand
         Dim Comando As Common.DbCommand = Conexao.CreateCommand()
         Comando.CommandText = SQL
+        For i As Integer = 0 To Valores.Length - 1
+            Dim Parametro As Common.DbParameter = Comando.CreateParameter()
+            Parametro.ParameterName = "@p" & i
+            Parametro.Value = If(Valores(i), DBNull.Value)
+            Comando.Parameters.Add(Parametro)
+        Next
         Return Comando
     End Function
 
-    Public Function RetornarDataSet(ByVal SQL As String) As DataSet
+    Public Function RetornarDataSet(ByVal SQL As String, ByVal ParamArray Valores() As Object) As DataSet
         Dim ds As New DataSet
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao)
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
                 Using Leitor As Common.DbDataReader = Comando.ExecuteReader()
                     Do
                         Dim Tabela As New DataTable
@@ -35,13 +43,16 @@ Public Class clsDados
             End Using
         End Using
         If ds.Tables.Count = 0 Then ds.Tables.Add(New DataTable)
+        ' A primeira tabela leva o nome da tabela do From, como lê FrmCep: ds.Tables("TbMunicipio").
+        Dim Origem As Match = Regex.Match(SQL, "\bfrom\s+(?:\w+\.)?(\w+)", RegexOptions.IgnoreCase)
+        If Origem.Success AndAlso Not ds.Tables.Contains(Origem.Groups(1).Value) Then ds.Tables(0).TableName = Origem.Groups(1).Value
         Return ds
     End Function
 
-    Public Function ExecutarComando(ByVal SQL As String) As Integer
+    Public Function ExecutarComando(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao)
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
                 Return Comando.ExecuteNonQuery()
             End Using
         End Using
@@ -57,6 +68,88 @@ Public Class clsDados
                 Return CInt(Valor)
             End Using
         End Using
+    End Function
+
+    ''' <summary>Conexão aberta com o MariaDB/MySQL, para quem monta o próprio MySqlCommand.</summary>
+    Public Function AbrirBancoMy() As MySqlConnection
+        Dim Conexao As New MySqlConnection(strConexao)
+        Conexao.Open()
+        Return Conexao
+    End Function
+
+    ''' <summary>
+    ''' Grava o conteúdo do arquivo no campo blob do registro pValorChave de pTabela; quando informados,
+    ''' pCampoArquivo recebe o caminho do arquivo e pCampoTamanho o seu tamanho em bytes. Devolve False,
+    ''' sem gravar, quando o arquivo não existe, passa de vTamanhoMaximoImagens ou o caminho passa de 254 caracteres.
+    ''' </summary>
+    Public Function gravaBlobDeArquivoMy(ByVal pTabela As String, ByVal pCampoChave As String, ByVal pCampoBlob As String,
+                                         ByVal pCampoArquivo As String, ByVal pCampoTamanho As String,
+                                         ByVal pValorChave As Object, ByVal pArquivo As String) As Boolean
+        Dim Conteudo() As Byte = LerArquivo(pArquivo)
+        If Conteudo Is Nothing Then Return False
+        Dim SQL As String = "update " & vNomeEsquema & pTabela & " set " & pCampoBlob & " = @p0"
+        If pCampoArquivo <> "" Then SQL &= ", " & pCampoArquivo & " = @p2"
+        If pCampoTamanho <> "" Then SQL &= ", " & pCampoTamanho & " = @p3"
+        ExecutarComando(SQL & " where " & pCampoChave & " = @p1", Conteudo, pValorChave, pArquivo, Conteudo.Length)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Grava o arquivo como imagem em tbimagens (campo logo): com pImagemId = 0 cria a imagem pOrdem da
+    ''' entidade (pEntidade, pIdEntidade); senão substitui a imagem da linha pImagemId.
+    ''' </summary>
+    Public Function gravaBlobDeArquivoMyTbImagens(ByVal pLegenda As String, ByVal pMomento As Integer, ByVal pImagemId As Integer,
+                                                  ByVal pEntidade As String, ByVal pIdEntidade As Object, ByVal pOrdem As Object,
+                                                  ByVal pArquivo As String) As Boolean
+        Dim Conteudo() As Byte = LerArquivo(pArquivo)
+        If Conteudo Is Nothing Then Return False
+        If pImagemId = 0 Then
+            ExecutarComando("insert into " & vNomeEsquema & "tbimagens (legenda, momento, entidade, identidade, ordem, arquivoimagem, logo) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6)",
+                            pLegenda, pMomento, pEntidade, pIdEntidade, pOrdem, pArquivo, Conteudo)
+        Else
+            ExecutarComando("update " & vNomeEsquema & "tbimagens set legenda = @p0, momento = @p1, arquivoimagem = @p2, logo = @p3 where imagemid = @p4",
+                            pLegenda, pMomento, pArquivo, Conteudo, pImagemId)
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Mostra em pImagem a imagem guardada no campo blob: a do registro pValorChave de pTabela ou, com
+    ''' pOrdem, a imagem de ordem pOrdem que tbimagens guarda para a entidade pTabela. False quando não há imagem.
+    ''' </summary>
+    Public Function retornaBlobDeArquivoMy(ByVal pTabela As String, ByVal pCampoChave As String, ByVal pValorChave As Object,
+                                           ByVal pCampoBlob As String, Optional ByVal pOrdem As String = "",
+                                           Optional ByVal pImagem As PictureBox = Nothing) As Boolean
+        Dim Fluxo As IO.MemoryStream = retornaBlobDeArquivoImagemMyEmStream(pTabela, pCampoChave, pValorChave, pCampoBlob, pOrdem)
+        If Fluxo Is Nothing Then Return False
+        Try
+            If pImagem IsNot Nothing Then pImagem.Image = Image.FromStream(Fluxo)
+        Catch ex As ArgumentException
+            Return False
+        End Try
+        Return True
+    End Function
+
+    ''' <summary>A imagem do blob (como em retornaBlobDeArquivoMy) num MemoryStream; Nothing quando não há imagem.</summary>
+    Public Function retornaBlobDeArquivoImagemMyEmStream(ByVal pTabela As String, ByVal pCampoChave As String, ByVal pValorChave As Object,
+                                                         ByVal pCampoBlob As String, Optional ByVal pOrdem As String = "") As IO.MemoryStream
+        Dim ds As DataSet
+        If pOrdem = "" Then
+            ds = RetornarDataSet("select " & pCampoBlob & " from " & vNomeEsquema & pTabela & " where " & pCampoChave & " = @p0", pValorChave)
+        Else
+            ds = RetornarDataSet("select " & pCampoBlob & " from " & vNomeEsquema & "tbimagens where entidade = @p0 and " & pCampoChave & " = @p1 and ordem = @p2 order by imagemid desc",
+                                 pTabela, pValorChave, pOrdem)
+        End If
+        If ds.Tables(0).Rows.Count = 0 OrElse Not TypeOf ds.Tables(0).Rows(0)(0) Is Byte() Then Return Nothing
+        Dim Conteudo() As Byte = CType(ds.Tables(0).Rows(0)(0), Byte())
+        If Conteudo.Length = 0 Then Return Nothing
+        Return New IO.MemoryStream(Conteudo)
+    End Function
+
+    Private Function LerArquivo(ByVal pArquivo As String) As Byte()
+        If pArquivo Is Nothing OrElse pArquivo.Length > 254 OrElse Not IO.File.Exists(pArquivo) Then Return Nothing
+        If vTamanhoMaximoImagens > 0 AndAlso New IO.FileInfo(pArquivo).Length > vTamanhoMaximoImagens Then Return Nothing
+        Return IO.File.ReadAllBytes(pArquivo)
     End Function
 
 End Class
