@@ -22,7 +22,7 @@ Public Class clnUsuario
     Private mfoto As String
     Private mNumRegistros As Double
     Private mtmpfoto01 As String
-    Private marquivoimagem As String
+    Private marquivoimagem As String = ""
     Private mcomissaoprodos As Boolean
     Private mpodedesconto As Boolean
     Private midgrupousuario As Integer
