@@ -15,14 +15,14 @@ Public Class clsDados
         Return New MySqlConnection(strConexao)
     End Function
 
-    ''' <summary>Comando sobre a conexão; os valores vão como parâmetros @p0, @p1, ... na ordem dada.</summary>
-    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal ParamArray Valores() As Object) As Common.DbCommand
+    ''' <summary>Os valores vão como parâmetros @p0, @p1, ... na ordem dada; Nothing e data vazia (Date.MinValue) vão como null.</summary>
+    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal Valores() As Object) As Common.DbCommand
         Dim Comando As Common.DbCommand = Conexao.CreateCommand()
         Comando.CommandText = SQL
-        For i As Integer = 0 To Valores.Length - 1
+        For i As Integer = 0 To If(Valores Is Nothing, 0, Valores.Length) - 1
             Dim Parametro As Common.DbParameter = Comando.CreateParameter()
             Parametro.ParameterName = "@p" & i
-            Parametro.Value = If(Valores(i), DBNull.Value)
+            Parametro.Value = If(Valores(i) Is Nothing OrElse (TypeOf Valores(i) Is Date AndAlso CDate(Valores(i)) = Date.MinValue), DBNull.Value, Valores(i))
             Comando.Parameters.Add(Parametro)
         Next
         Return Comando
@@ -59,10 +59,10 @@ Public Class clsDados
     End Function
 
     ''' <summary>O primeiro campo da primeira linha que a consulta devolve, como número; 0 quando não há linha.</summary>
-    Public Function RetornarIdNumerico(ByVal SQL As String) As Integer
+    Public Function RetornarIdNumerico(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao)
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
                 Dim Valor As Object = Comando.ExecuteScalar()
                 If Valor Is Nothing OrElse IsDBNull(Valor) Then Return 0
                 Return CInt(Valor)

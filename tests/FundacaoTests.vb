@@ -73,25 +73,26 @@ Public Class FundacaoTests
 
     <Fact>
     Public Sub Sem_licenca_registrada_e_em_vigor_a_versao_e_FREE()
-        Executar("delete from cat.tbparametros")
-        Executar("insert into cat.tbparametros (idparametro, nomerazao, chaveproduto, validade, qtdws, perfil) values (1, 'EMPRESA TESTE', 'VERSÃO DEMONSTRAÇÃO', '2099-12-31', 5, 0)")
+        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE', chaveproduto = 'VERSÃO DEMONSTRAÇÃO', validade = '2099-12-31', perfil = 0 where idparametro = 1")
         carregaparametros()
         Assert.True(vParametrosAtivos)
         Assert.Equal("EMPRESA TESTE", vNomeRazao)
         Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set chaveproduto = 'REGISTRADA', validade = '2000-01-01'")
+        Executar("update cat.tbparametros set chaveproduto = 'REGISTRADA', validade = '2000-01-01' where idparametro = 1")
         configPerf()
         Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set validade = '2099-12-31', perfil = 4")
+        Executar("update cat.tbparametros set validade = '2099-12-31', perfil = 4 where idparametro = 1")
         configPerf()
         Assert.Equal("SINGLE", versaoComercial())
-        Executar("delete from cat.tbparametros")
+        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0 where idparametro = 1")
         configPerf()
     End Sub
 
     <Fact>
     Public Sub gravaLog_registra_a_acao_e_os_campos_alterados()
         Executar("delete from cat.tblog where formulario = 'frmTesteLog'")
+        ' tblogregistro comes with clnLogregistro (sql of the data classes); until then the test makes it.
+        Executar("create table if not exists cat.tblogregistro (idlogregistro int auto_increment primary key, idlog int, tabela varchar(100), campo varchar(100), antes text, depois text)")
         Dim grupo As New GroupBox
         Dim descricao As New TextBox With {.Name = "txtdescricao", .Text = "antes"}
         grupo.Controls.Add(descricao)
