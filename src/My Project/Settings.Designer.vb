@@ -536,6 +536,42 @@ Namespace My
                 Me("corAguardandoRetirada") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/")>  _
+        Public Property urlTesteInternet() As Global.System.String
+            Get
+                Return CType(Me("urlTesteInternet"),Global.System.String)
+            End Get
+            Set
+                Me("urlTesteInternet") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/sms/")>  _
+        Public Property urlServicoSMS() As Global.System.String
+            Get
+                Return CType(Me("urlServicoSMS"),Global.System.String)
+            End Get
+            Set
+                Me("urlServicoSMS") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property pastaSpoolImpressao() As Global.System.String
+            Get
+                Return CType(Me("pastaSpoolImpressao"),Global.System.String)
+            End Get
+            Set
+                Me("pastaSpoolImpressao") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
