@@ -252,7 +252,8 @@ Public Module modServicos
 
     ''' <summary>
     ''' Reduz o nome a pTamanho caracteres abreviando as palavras depois da primeira, da última para
-    ''' trás, a três letras e ponto ("PARAFUSO SEXTAVADO INOXIDAVEL" vira "PARAFUSO SEXTAVADO INO.").
+    ''' trás, a três letras e ponto ("PARAFUSO SEXTAVADO INOXIDAVEL" vira "PARAFUSO SEXTAVADO INO."), e
+    ''' corta no tamanho se ainda passar.
     ''' </summary>
     Public Function reduznome(ByVal pNome As String, ByVal pTamanho As Integer) As String
         Dim vPalavras As List(Of String) = pNome.Trim.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries).ToList
@@ -260,7 +261,7 @@ Public Module modServicos
             If String.Join(" ", vPalavras).Length <= pTamanho Then Exit For
             If vPalavras(i).Length > 4 And Not IsNumeric(vPalavras(i)) Then vPalavras(i) = vPalavras(i).Substring(0, 3) & "."
         Next
-        Return String.Join(" ", vPalavras)
+        Return Left(String.Join(" ", vPalavras), pTamanho)
     End Function
 
     ''' <summary>Nome de arquivo único: o hash MD5, em hexadecimal, da data, da hora e do tipo.</summary>
