@@ -638,10 +638,10 @@ Public Module modMileRo
         PreencheLista(pColuna.Items, "select " & pCampoDescricao & ", " & pCampoCodigo & " from cat." & pTabela & " order by " & pOrdem, 0)
     End Sub
 
-    ''' <summary>The defects registered for the equipment type pCodTipoEquipamento (all defects when it is not a code).</summary>
+    ''' <summary>The defects of the equipment type pCodTipoEquipamento and those of every type (all defects when it is not a code).</summary>
     Public Sub PopulaComboDefeito(ByVal pCombo As ComboBox, ByVal pCodTipoEquipamento As Object)
         If IsNumeric(pCodTipoEquipamento) Then
-            PreencheLista(pCombo.Items, "select descricao from cat.tbdefeitos where codtipoequipamento = @p0 order by descricao", 0, pCodTipoEquipamento)
+            PreencheLista(pCombo.Items, "select descricao from cat.tbdefeitos where codtipoequipamento in (@p0, 0) order by descricao", 0, pCodTipoEquipamento)
         Else
             PreencheLista(pCombo.Items, "select descricao from cat.tbdefeitos order by descricao", 0)
         End If
@@ -814,6 +814,120 @@ Public Module modMileRo
 
     Private Function DataInformada(ByVal pData As Object) As Boolean
         Return pData IsNot Nothing AndAlso Not IsDBNull(pData) AndAlso IsDate(pData) AndAlso Year(CDate(pData)) > 1900
+    End Function
+
+    ''' <summary>
+    ''' Commission of the seller of sale/quote pIdOrcamento (tborcamentos.codvendedor), when pMomento is the
+    ''' seller's moment (tbusuario.momentocomissaoprod: 1 sale concluded, 2 fully paid, 3 instalment paid):
+    ''' comissaovendas percent of the sale total (of pValor, an instalment, when given). pEstorno removes it.
+    ''' </summary>
+    Public Sub atualizacomissaovendedor(ByVal pIdOrcamento As Object, ByVal pMomento As Object, ByVal pEstorno As Boolean, ByVal pValor As Decimal)
+        Dim ds As DataSet = New clsDados().RetornarDataSet("select o.codvendedor, o.valortotal, u.comissaovendas, u.momentocomissaoprod from cat.tborcamentos o " &
+                                                           "join cat.tbusuario u on u.codusuario = o.codvendedor where o.idorcamento = @p0", pIdOrcamento)
+        For Each Linha As DataRow In ds.Tables(0).Rows
+            If Val(Linha("momentocomissaoprod").ToString) = Val(pMomento) Then
+                LancaComissao(Linha("codvendedor"), "idorcamento", pIdOrcamento, If(pValor > 0, pValor, Linha("valortotal")),
+                              Linha("comissaovendas"), pEstorno, pValor > 0, "Venda " & pIdOrcamento.ToString)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Commissions of the technicians of service order pIdOs: each one's interventions (tbosintervencoes)
+    ''' at comissaoservicos percent, when pMomento is the technician's moment (momentocomissaoserv:
+    ''' 1 concluded, 2 delivered, 3 fully paid, 4 instalment paid). pEstorno removes them.
+    ''' </summary>
+    Public Sub atualizacomissaotecnico(ByVal pIdOs As Object, ByVal pMomento As Object, ByVal pEstorno As Boolean)
+        Dim ds As DataSet = New clsDados().RetornarDataSet("select i.codtecnico, sum(i.valor) as valor, u.comissaoservicos, u.momentocomissaoserv from cat.tbosintervencoes i " &
+                                                           "join cat.tbusuario u on u.codusuario = i.codtecnico where i.idos = @p0 " &
+                                                           "group by i.codtecnico, u.comissaoservicos, u.momentocomissaoserv", pIdOs)
+        For Each Linha As DataRow In ds.Tables(0).Rows
+            If Val(Linha("momentocomissaoserv").ToString) = Val(pMomento) Then
+                LancaComissao(Linha("codtecnico"), "idos", pIdOs, Linha("valor"), Linha("comissaoservicos"), pEstorno, False, "O.S. " & pIdOs.ToString)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>As atualizacomissaotecnico, for the technician of service call pIdChamado over the amount charged.</summary>
+    Public Sub atualizacomissaotecnicoRAT(ByVal pIdChamado As Object, ByVal pMomento As Object, ByVal pEstorno As Boolean)
+        Dim ds As DataSet = New clsDados().RetornarDataSet("select c.codtecnico, c.valorcobrado, u.comissaoservicos, u.momentocomissaoserv from cat.tbchamados c " &
+                                                           "join cat.tbusuario u on u.codusuario = c.codtecnico where c.idchamado = @p0", pIdChamado)
+        For Each Linha As DataRow In ds.Tables(0).Rows
+            If Val(Linha("momentocomissaoserv").ToString) = Val(pMomento) Then
+                LancaComissao(Linha("codtecnico"), "idchamado", pIdChamado, Linha("valorcobrado"), Linha("comissaoservicos"), pEstorno, False, "Atendimento " & pIdChamado.ToString)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Replaces the unpaid commission of the user on the record (an instalment adds to it) in tbcomissoes.</summary>
+    Private Sub LancaComissao(ByVal pCodUsuario As Object, ByVal pCampo As String, ByVal pId As Object, ByVal pBase As Object,
+                              ByVal pPercentual As Object, ByVal pEstorno As Boolean, ByVal pParcela As Boolean, ByVal pHistorico As String)
+        Dim Dados As New clsDados
+        If pEstorno OrElse Not pParcela Then
+            Dados.ExecutarComando("delete from cat.tbcomissoes where " & pCampo & " = @p0 and codusuario = @p1 and pago = 0", pId, pCodUsuario)
+        End If
+        If pEstorno OrElse IsDBNull(pPercentual) OrElse CDec(pPercentual) = 0 OrElse IsDBNull(pBase) Then Exit Sub
+        Dados.ExecutarComando("insert into cat.tbcomissoes (codusuario, data, " & pCampo & ", historico, valorbase, percentual, valor) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6)",
+                              pCodUsuario, Date.Today, pId, pHistorico, CDec(pBase), CDec(pPercentual), Math.Round(CDec(pBase) * CDec(pPercentual) / 100, 2))
+    End Sub
+
+    ''' <summary>
+    ''' Balance of messages of the SMS services, asked at the service address of the settings
+    ''' (urlServicoSMS, as the sending) with the account of the parameters; "0" when it does not answer.
+    ''' </summary>
+    Public Function consultarSaldoSMSVia_SMSbarato(ByVal pChave As String) As String
+        Return SaldoSMS("smsbarato", 1, pChave)
+    End Function
+
+    Public Function consultarSaldoSMSVia_SMSLegal() As String
+        Return SaldoSMS("smslegal", 2, Nothing)
+    End Function
+
+    Public Function consultarSaldoSMSVia_LocaSMS() As String
+        Return SaldoSMS("locasms", 3, Nothing)
+    End Function
+
+    Public Function consultarSaldoSMSVia_COMTELE() As String
+        Return SaldoSMS("comtele", 1, Nothing)
+    End Function
+
+    Private Function SaldoSMS(ByVal pServico As String, ByVal pConta As Integer, ByVal pChave As String) As String
+        Dim Conta As DataRow = New clsDados().RetornarDataSet("select chavesms" & pConta & ", usuariosms" & pConta & ", senhausuariosms" & pConta &
+                                                              " from cat.tbparametros where idparametro = 1").Tables(0).Rows(0)
+        Dim Campos As New Specialized.NameValueCollection
+        Campos.Add("chave", If(pChave, Conta(0).ToString))
+        Campos.Add("usuario", Conta(1).ToString)
+        Campos.Add("senha", UnEncryptStr(Conta(2).ToString, "CAT"))
+        Try
+            Using Cliente As New Net.WebClient
+                Return Text.Encoding.UTF8.GetString(Cliente.UploadValues(My.Settings.urlServicoSMS.TrimEnd("/"c) & "/" & pServico & "/saldo", "POST", Campos)).Trim
+            End Using
+        Catch ex As Net.WebException
+            Return "0"
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The service order pIdOs as plain text for the serial/text printers of frmImpSerial (pImpressora is
+    ''' the printer chosen there; the text is the same for each): the text itself or, with pGerarArquivo,
+    ''' the name of the file it was written to. "" when there is no such order.
+    ''' </summary>
+    Public Function impOSTextoGenerico(ByVal pIdOs As String, ByVal pGerarArquivo As Boolean, ByVal pImpressora As String) As String
+        Dim ds As DataSet = New clsDados().RetornarDataSet("select o.idos, o.dataentrada, c.nomerazao, o.descmarca, o.nrserie, o.descdefeito from cat.tbos o " &
+                                                           "left join cat.tbclientes c on c.codcliente = o.codcliente where o.idos = @p0", pIdOs)
+        If ds.Tables(0).Rows.Count = 0 Then Return ""
+        Dim Os As DataRow = ds.Tables(0).Rows(0)
+        Dim Texto As New Text.StringBuilder
+        Texto.AppendLine(vNomeFantasia).AppendLine(New String("-"c, 40))
+        Texto.AppendLine("ORDEM DE SERVICO No. " & Os("idos").ToString)
+        Texto.AppendLine("Entrada: " & If(IsDBNull(Os("dataentrada")), "", FormatDateTime(CDate(Os("dataentrada")), DateFormat.ShortDate)))
+        Texto.AppendLine("Cliente: " & Os("nomerazao").ToString)
+        Texto.AppendLine("Equipamento: " & Os("descmarca").ToString & " " & Os("nrserie").ToString)
+        Texto.AppendLine("Defeito: " & Os("descdefeito").ToString).AppendLine(New String("-"c, 40))
+        If Not pGerarArquivo Then Return Texto.ToString
+        Dim Arquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "os" & Os("idos").ToString & ".txt")
+        IO.File.WriteAllText(Arquivo, Texto.ToString)
+        Return Arquivo
     End Function
 
 End Module
