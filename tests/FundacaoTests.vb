@@ -91,8 +91,6 @@ Public Class FundacaoTests
     <Fact>
     Public Sub gravaLog_registra_a_acao_e_os_campos_alterados()
         Executar("delete from cat.tblog where formulario = 'frmTesteLog'")
-        ' tblogregistro comes with clnLogregistro (sql of the data classes); until then the test makes it.
-        Executar("create table if not exists cat.tblogregistro (idlogregistro int auto_increment primary key, idlog int, tabela varchar(100), campo varchar(100), antes text, depois text)")
         Dim grupo As New GroupBox
         Dim descricao As New TextBox With {.Name = "txtdescricao", .Text = "antes"}
         grupo.Controls.Add(descricao)
@@ -102,5 +100,20 @@ Public Class FundacaoTests
         Dim idlog As Object = Valor("select idlog from cat.tblog where formulario = 'frmTesteLog' and acao = 3 and idregistro = 12")
         Assert.NotNull(idlog)
         Assert.Equal("depois", Valor("select depois from cat.tblogregistro where idlog = " & idlog & " and campo = 'descricao' and antes = 'antes'"))
+    End Sub
+    <Fact>
+    Public Sub Comissao_do_vendedor_no_momento_dele_e_estorno()
+        Executar("delete from cat.tbusuario where usuario = 'VENDTESTE'")
+        Executar("insert into cat.tbusuario (usuario, nome, comissaovendas, momentocomissaoprod) values ('VENDTESTE', 'Vendedor', 5, '1')")
+        Dim vendedor As Object = Valor("select codusuario from cat.tbusuario where usuario = 'VENDTESTE'")
+        Executar("insert into cat.tborcamentos (tipooperacao, codvendedor, valortotal) values (2, " & vendedor & ", 200)")
+        Dim venda As Object = Valor("select max(idorcamento) from cat.tborcamentos")
+        atualizacomissaovendedor(venda, 2, False, 0)
+        Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
+        atualizacomissaovendedor(venda, "1", False, 0)
+        atualizacomissaovendedor(venda, "1", False, 0)
+        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and codusuario = " & vendedor)))
+        atualizacomissaovendedor(venda, "1", True, 0)
+        Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
     End Sub
 End Class
