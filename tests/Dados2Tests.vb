@@ -158,6 +158,30 @@ Public Class Dados2Tests
     End Sub
 
     <Fact>
+    Public Sub Situacao_da_OS_do_orcamento_a_entrega()
+        Executar("insert into cat.tbos (nomecontato) values ('TESTE STATUS')")
+        Dim idos As Integer = CInt(Valor("select max(idos) from cat.tbos"))
+        Dim os As New clnOs
+        Dim semOrcamento As String = os.StatusOS(idos)
+        Executar("insert into cat.tbosintervencoes (idos, pendente) values (" & idos & ", 1)")
+        Dim pecaPendente As String = os.StatusOS(idos)
+        os.idos = idos
+        os.aprovado = True
+        os.dataaprovacao = Date.Today
+        os.AtualizaAprovacao()
+        Dim aprovada As String = os.StatusOS(idos)
+        Executar("update cat.tbos set dataconclusao = curdate(), entregarnocampo = 1 where idos = " & idos)
+        Dim concluida As String = os.StatusOS(idos)
+        os.dataentrega = Date.Today
+        os.AtualizaEntrega()
+        Dim entregue As String = os.StatusOS(idos)
+        Executar("delete from cat.tbosintervencoes where idos = " & idos)
+        Executar("delete from cat.tbos where idos = " & idos)
+
+        Assert.Equal({"0", "2", "5", "9", "10"}, {semOrcamento, pecaPendente, aprovada, concluida, entregue})
+    End Sub
+
+    <Fact>
     Public Sub Recalculo_poe_multa_e_juros_so_nas_contas_vencidas_em_aberto()
         Executar("delete from cat.tbcontacorrente where historico = 'TESTE JUROS'")
         Executar("insert into cat.tbcontacorrente (tipo, historico, valor, multaperc, jurosperc, vencimento, valorpago) values " &
