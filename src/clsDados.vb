@@ -1,6 +1,5 @@
 Imports MySql.Data.MySqlClient
 Imports Npgsql
-Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Acesso ao banco de dados cat: MariaDB/MySQL (MySql.Data) quando vSGBD = 1, PostgreSQL (Npgsql) quando vSGBD = 0,
@@ -44,7 +43,7 @@ Public Class clsDados
         End Using
         If ds.Tables.Count = 0 Then ds.Tables.Add(New DataTable)
         ' A primeira tabela leva o nome da tabela do From, como lê FrmCep: ds.Tables("TbMunicipio").
-        Dim Origem As Match = Regex.Match(SQL, "\bfrom\s+(?:\w+\.)?(\w+)", RegexOptions.IgnoreCase)
+        Dim Origem As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(SQL, "\bfrom\s+(?:\w+\.)?(\w+)", Text.RegularExpressions.RegexOptions.IgnoreCase)
         If Origem.Success AndAlso Not ds.Tables.Contains(Origem.Groups(1).Value) Then ds.Tables(0).TableName = Origem.Groups(1).Value
         Return ds
     End Function

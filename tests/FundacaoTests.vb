@@ -89,6 +89,19 @@ Public Class FundacaoTests
     End Sub
 
     <Fact>
+    Public Sub Estacoes_ativas_nao_passam_das_licenciadas()
+        Executar("delete from cat.tbworkstations")
+        Executar("insert into cat.tbworkstations (descricao, dataultimoacesso, horarioultimomovimento) values ('OUTRA', current_date, date_format(now(), '%H:%i:%s'))")
+        vQtdWsSistema = 0
+        Assert.False(chechaestacao(True))
+        vQtdWsSistema = 2
+        Assert.True(chechaestacao(False))
+        Assert.Equal(2, CInt(Valor("select count(*) from cat.tbworkstations")))
+        Executar("delete from cat.tbworkstations where descricao = 'OUTRA'")
+        vQtdWsSistema = 0
+    End Sub
+
+    <Fact>
     Public Sub gravaLog_registra_a_acao_e_os_campos_alterados()
         Executar("delete from cat.tblog where formulario = 'frmTesteLog'")
         Dim grupo As New GroupBox
