@@ -56,6 +56,10 @@ Public Class FundacaoTests
         Assert.Equal("0", FormatoDecimalSql(""))
         Assert.Equal("'2024-12-31'", FormatoDataSql("31/12/2024"))
         Assert.Equal("null", FormatoDataSql("  /  /"))
+        Dim valor As New TextBox With {.Text = "12,345"}
+        Assert.Equal("123,45", FormataNum(valor, 12, New KeyEventArgs(Keys.D5), 2))
+        valor.Text = "1.234.567,891"
+        Assert.Equal("1.234,56", FormataNum(valor, 6, New KeyEventArgs(Keys.D1), 2))
     End Sub
 
     <Fact>
