@@ -2,11 +2,13 @@
 -- Loaded after cat.sql (run inside database cat).
 
 -- Commissions of sellers and technicians (atualizacomissaovendedor, atualizacomissaotecnico,
--- atualizacomissaotecnicoRAT): one row per user and sale/order/call; pago marks those already settled.
+-- atualizacomissaotecnicoRAT; read by clnComissoes): one row per professional and sale/order/call, with the
+-- document's date and the posting's; pago marks those already settled.
 CREATE TABLE IF NOT EXISTS tbcomissoes (
   idcomissao INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
-  codusuario INT NOT NULL DEFAULT 0,
-  data DATE NULL DEFAULT NULL,
+  idprofissional INT NOT NULL DEFAULT 0,
+  datadoc DATE NULL DEFAULT NULL,
+  datalancamento DATE NULL DEFAULT NULL,
   idorcamento INT NOT NULL DEFAULT 0,
   idos INT NOT NULL DEFAULT 0,
   idchamado INT NOT NULL DEFAULT 0,
@@ -16,7 +18,7 @@ CREATE TABLE IF NOT EXISTS tbcomissoes (
   valor DECIMAL(15,2) NOT NULL DEFAULT 0,
   pago TINYINT(1) NOT NULL DEFAULT 0,
   datapagamento DATE NULL DEFAULT NULL,
-  KEY codusuario (codusuario)
+  KEY idprofissional (idprofissional)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 -- The defects offered for an equipment type (PopulaComboDefeito); 0 = for every type.

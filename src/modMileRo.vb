@@ -822,11 +822,11 @@ Public Module modMileRo
     ''' comissaovendas percent of the sale total (of pValor, an instalment, when given). pEstorno removes it.
     ''' </summary>
     Public Sub atualizacomissaovendedor(ByVal pIdOrcamento As Object, ByVal pMomento As Object, ByVal pEstorno As Boolean, ByVal pValor As Decimal)
-        Dim ds As DataSet = New clsDados().RetornarDataSet("select o.codvendedor, o.valortotal, u.comissaovendas, u.momentocomissaoprod from cat.tborcamentos o " &
+        Dim ds As DataSet = New clsDados().RetornarDataSet("select o.codvendedor, o.dataorcamento, o.valortotal, u.comissaovendas, u.momentocomissaoprod from cat.tborcamentos o " &
                                                            "join cat.tbusuario u on u.codusuario = o.codvendedor where o.idorcamento = @p0", pIdOrcamento)
         For Each Linha As DataRow In ds.Tables(0).Rows
             If Val(Linha("momentocomissaoprod").ToString) = Val(pMomento) Then
-                LancaComissao(Linha("codvendedor"), "idorcamento", pIdOrcamento, If(pValor > 0, pValor, Linha("valortotal")),
+                LancaComissao(Linha("codvendedor"), "idorcamento", pIdOrcamento, Linha("dataorcamento"), If(pValor > 0, pValor, Linha("valortotal")),
                               Linha("comissaovendas"), pEstorno, pValor > 0, "Venda " & pIdOrcamento.ToString)
             End If
         Next
@@ -838,37 +838,40 @@ Public Module modMileRo
     ''' 1 concluded, 2 delivered, 3 fully paid, 4 instalment paid). pEstorno removes them.
     ''' </summary>
     Public Sub atualizacomissaotecnico(ByVal pIdOs As Object, ByVal pMomento As Object, ByVal pEstorno As Boolean)
-        Dim ds As DataSet = New clsDados().RetornarDataSet("select i.codtecnico, sum(i.valor) as valor, u.comissaoservicos, u.momentocomissaoserv from cat.tbosintervencoes i " &
-                                                           "join cat.tbusuario u on u.codusuario = i.codtecnico where i.idos = @p0 " &
-                                                           "group by i.codtecnico, u.comissaoservicos, u.momentocomissaoserv", pIdOs)
+        Dim ds As DataSet = New clsDados().RetornarDataSet("select i.codtecnico, o.dataconclusao, sum(i.valor) as valor, u.comissaoservicos, u.momentocomissaoserv from cat.tbosintervencoes i " &
+                                                           "join cat.tbos o on o.idos = i.idos join cat.tbusuario u on u.codusuario = i.codtecnico where i.idos = @p0 " &
+                                                           "group by i.codtecnico, o.dataconclusao, u.comissaoservicos, u.momentocomissaoserv", pIdOs)
         For Each Linha As DataRow In ds.Tables(0).Rows
             If Val(Linha("momentocomissaoserv").ToString) = Val(pMomento) Then
-                LancaComissao(Linha("codtecnico"), "idos", pIdOs, Linha("valor"), Linha("comissaoservicos"), pEstorno, False, "O.S. " & pIdOs.ToString)
+                LancaComissao(Linha("codtecnico"), "idos", pIdOs, Linha("dataconclusao"), Linha("valor"), Linha("comissaoservicos"), pEstorno, False, "O.S. " & pIdOs.ToString)
             End If
         Next
     End Sub
 
     ''' <summary>As atualizacomissaotecnico, for the technician of service call pIdChamado over the amount charged.</summary>
     Public Sub atualizacomissaotecnicoRAT(ByVal pIdChamado As Object, ByVal pMomento As Object, ByVal pEstorno As Boolean)
-        Dim ds As DataSet = New clsDados().RetornarDataSet("select c.codtecnico, c.valorcobrado, u.comissaoservicos, u.momentocomissaoserv from cat.tbchamados c " &
+        Dim ds As DataSet = New clsDados().RetornarDataSet("select c.codtecnico, c.dataatendimento, c.valorcobrado, u.comissaoservicos, u.momentocomissaoserv from cat.tbchamados c " &
                                                            "join cat.tbusuario u on u.codusuario = c.codtecnico where c.idchamado = @p0", pIdChamado)
         For Each Linha As DataRow In ds.Tables(0).Rows
             If Val(Linha("momentocomissaoserv").ToString) = Val(pMomento) Then
-                LancaComissao(Linha("codtecnico"), "idchamado", pIdChamado, Linha("valorcobrado"), Linha("comissaoservicos"), pEstorno, False, "Atendimento " & pIdChamado.ToString)
+                LancaComissao(Linha("codtecnico"), "idchamado", pIdChamado, Linha("dataatendimento"), Linha("valorcobrado"), Linha("comissaoservicos"), pEstorno, False, "Atendimento " & pIdChamado.ToString)
             End If
         Next
     End Sub
 
-    ''' <summary>Replaces the unpaid commission of the user on the record (an instalment adds to it) in tbcomissoes.</summary>
-    Private Sub LancaComissao(ByVal pCodUsuario As Object, ByVal pCampo As String, ByVal pId As Object, ByVal pBase As Object,
+    ''' <summary>
+    ''' Replaces the unpaid commission of the professional on the record (an instalment adds to it) in
+    ''' tbcomissoes, dated by the document (pDataDoc) and by today's posting.
+    ''' </summary>
+    Private Sub LancaComissao(ByVal pCodUsuario As Object, ByVal pCampo As String, ByVal pId As Object, ByVal pDataDoc As Object, ByVal pBase As Object,
                               ByVal pPercentual As Object, ByVal pEstorno As Boolean, ByVal pParcela As Boolean, ByVal pHistorico As String)
         Dim Dados As New clsDados
         If pEstorno OrElse Not pParcela Then
-            Dados.ExecutarComando("delete from cat.tbcomissoes where " & pCampo & " = @p0 and codusuario = @p1 and pago = 0", pId, pCodUsuario)
+            Dados.ExecutarComando("delete from cat.tbcomissoes where " & pCampo & " = @p0 and idprofissional = @p1 and pago = 0", pId, pCodUsuario)
         End If
         If pEstorno OrElse IsDBNull(pPercentual) OrElse CDec(pPercentual) = 0 OrElse IsDBNull(pBase) Then Exit Sub
-        Dados.ExecutarComando("insert into cat.tbcomissoes (codusuario, data, " & pCampo & ", historico, valorbase, percentual, valor) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6)",
-                              pCodUsuario, Date.Today, pId, pHistorico, CDec(pBase), CDec(pPercentual), Math.Round(CDec(pBase) * CDec(pPercentual) / 100, 2))
+        Dados.ExecutarComando("insert into cat.tbcomissoes (idprofissional, datadoc, datalancamento, " & pCampo & ", historico, valorbase, percentual, valor) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)",
+                              pCodUsuario, If(IsDBNull(pDataDoc), Date.Today, pDataDoc), Date.Today, pId, pHistorico, CDec(pBase), CDec(pPercentual), Math.Round(CDec(pBase) * CDec(pPercentual) / 100, 2))
     End Sub
 
     ''' <summary>

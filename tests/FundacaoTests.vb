@@ -129,7 +129,7 @@ Public Class FundacaoTests
         Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
         atualizacomissaovendedor(venda, "1", False, 0)
         atualizacomissaovendedor(venda, "1", False, 0)
-        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and codusuario = " & vendedor)))
+        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and idprofissional = " & vendedor)))
         atualizacomissaovendedor(venda, "1", True, 0)
         Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
     End Sub
