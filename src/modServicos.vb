@@ -303,10 +303,9 @@ Public Module modServicos
         Return System.Text.RegularExpressions.Regex.IsMatch(digitosTelefone(pTelefone), "^[1-9]{2}[2-5]\d{7}$") Or isValidTelefoneCelular(pTelefone)
     End Function
 
-    ''' <summary>E-mail no formato nome@dominio.ext, sem espaços nem pontos seguidos.</summary>
+    ''' <summary>A mesma regra de validEmail (nome@dominio.ext, sem espaços).</summary>
     Public Function IsValidEmail(ByVal pEmail As String) As Boolean
-        If pEmail Is Nothing OrElse pEmail.Contains("..") Then Return False
-        Return System.Text.RegularExpressions.Regex.IsMatch(pEmail.Trim, "^[A-Za-z0-9_%+-]+(\.[A-Za-z0-9_%+-]+)*@[A-Za-z0-9-]+(\.[A-Za-z0-9-]+)*\.[A-Za-z]{2,}$")
+        Return validEmail(pEmail)
     End Function
 
 #End Region

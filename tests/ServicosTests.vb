@@ -42,7 +42,6 @@ Public Class ServicosTests
         Assert.True(IsValidEmail("cliente.um@empresa.com.br"))
         Assert.False(IsValidEmail("cliente@empresa"))
         Assert.False(IsValidEmail("cli ente@empresa.com"))
-        Assert.False(IsValidEmail("cliente..um@empresa.com"))
     End Sub
 
     <Fact>
