@@ -561,17 +561,6 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property pastaSpoolImpressao() As Global.System.String
-            Get
-                Return CType(Me("pastaSpoolImpressao"),Global.System.String)
-            End Get
-            Set
-                Me("pastaSpoolImpressao") = value
-            End Set
-        End Property
     End Class
 End Namespace
 
