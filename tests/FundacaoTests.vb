@@ -56,6 +56,10 @@ Public Class FundacaoTests
         Assert.Equal("0", FormatoDecimalSql(""))
         Assert.Equal("'2024-12-31'", FormatoDataSql("31/12/2024"))
         Assert.Equal("null", FormatoDataSql("  /  /"))
+        Dim valor As New TextBox With {.Text = "12,345"}
+        Assert.Equal("123,45", FormataNum(valor, 12, New KeyEventArgs(Keys.D5), 2))
+        valor.Text = "1.234.567,891"
+        Assert.Equal("1.234,56", FormataNum(valor, 6, New KeyEventArgs(Keys.D1), 2))
     End Sub
 
     <Fact>
@@ -89,6 +93,19 @@ Public Class FundacaoTests
     End Sub
 
     <Fact>
+    Public Sub Estacoes_ativas_nao_passam_das_licenciadas()
+        Executar("delete from cat.tbworkstations")
+        Executar("insert into cat.tbworkstations (descricao, dataultimoacesso, horarioultimomovimento) values ('OUTRA', current_date, date_format(now(), '%H:%i:%s'))")
+        vQtdWsSistema = 0
+        Assert.False(chechaestacao(True))
+        vQtdWsSistema = 2
+        Assert.True(chechaestacao(False))
+        Assert.Equal(2, CInt(Valor("select count(*) from cat.tbworkstations")))
+        Executar("delete from cat.tbworkstations where descricao = 'OUTRA'")
+        vQtdWsSistema = 0
+    End Sub
+
+    <Fact>
     Public Sub gravaLog_registra_a_acao_e_os_campos_alterados()
         Executar("delete from cat.tblog where formulario = 'frmTesteLog'")
         Dim grupo As New GroupBox
@@ -112,7 +129,7 @@ Public Class FundacaoTests
         Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
         atualizacomissaovendedor(venda, "1", False, 0)
         atualizacomissaovendedor(venda, "1", False, 0)
-        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and codusuario = " & vendedor)))
+        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and idprofissional = " & vendedor)))
         atualizacomissaovendedor(venda, "1", True, 0)
         Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
     End Sub
