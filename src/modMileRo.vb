@@ -272,23 +272,12 @@ Public Module modMileRo
         vperfil = If(IsNumeric(Linha("perfil")), CInt(Linha("perfil")), 0)
     End Sub
 
-    ''' <summary>True while a licence is registered and within its validity date.</summary>
-    Private Function LicencaRegistrada() As Boolean
-        Return vChaveProduto.Trim <> "" AndAlso Not vChaveProduto.ToUpper.Contains("DEMONSTRA") AndAlso vValidadeCopia >= Date.Today
-    End Function
-
     ''' <summary>
-    ''' The edition in use: "PRO", "SINGLE" or "FREE". Without a registered licence in force it is
-    ''' "FREE"; with one, the edition of its profile (vperfil indexes the profiles of frmParametros:
-    ''' 0-2 PRO, 3-5 SINGLE, 6-8 FREE). No key is checked or made here: only the registration
-    ''' (frmRegistro, through the licence server) writes the licence columns.
+    ''' The edition in use: "PRO", "SINGLE" or "FREE". A key is checked only by the maker's licence
+    ''' server, which frmRegistro asks (here a stand-in that always refuses); this program holds no
+    ''' way to check a key, so no key, date or profile stored in tbparametros makes it other than FREE.
     ''' </summary>
     Public Function versaoComercial() As String
-        If Not LicencaRegistrada() Then Return "FREE"
-        Select Case vperfil
-            Case 0 To 2 : Return "PRO"
-            Case 3 To 5 : Return "SINGLE"
-        End Select
         Return "FREE"
     End Function
 
@@ -343,7 +332,8 @@ Public Module modMileRo
         If Estacao.NumRegistros = 0 Then Estacao.Gravar() Else Estacao.Editar()
         vECF = Estacao.ecf & ""
         Estacao.BuscaUsuariosAtivos(Date.Today.ToString, "10")
-        Return Estacao.QtdUsuariosAtivos <= Math.Max(vQtdWsSistema, 1)
+        ' Workstations are part of the licence: without one (FREE) a single station.
+        Return Estacao.QtdUsuariosAtivos <= If(versaoComercial() = "FREE", 1, Math.Max(vQtdWsSistema, 1))
     End Function
 
     ''' <summary>Minutes from pHoraInicial to pHoraFinal (times of day, "HH:mm:ss").</summary>

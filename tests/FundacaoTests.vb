@@ -76,33 +76,21 @@ Public Class FundacaoTests
     End Sub
 
     <Fact>
-    Public Sub Sem_licenca_registrada_e_em_vigor_a_versao_e_FREE()
-        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE', chaveproduto = 'VERSÃO DEMONSTRAÇÃO', validade = '2099-12-31', perfil = 0 where idparametro = 1")
+    Public Sub Sem_licenca_confirmada_pelo_servidor_a_versao_e_FREE()
+        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE', chaveproduto = 'QUALQUER CHAVE', validade = '2099-12-31', perfil = 0, qtdws = 5 where idparametro = 1")
         carregaparametros()
         Assert.True(vParametrosAtivos)
         Assert.Equal("EMPRESA TESTE", vNomeRazao)
         Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set chaveproduto = 'REGISTRADA', validade = '2000-01-01' where idparametro = 1")
-        configPerf()
-        Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set validade = '2099-12-31', perfil = 4 where idparametro = 1")
-        configPerf()
-        Assert.Equal("SINGLE", versaoComercial())
-        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0 where idparametro = 1")
-        configPerf()
-    End Sub
-
-    <Fact>
-    Public Sub Estacoes_ativas_nao_passam_das_licenciadas()
+        ' Sem licença, uma só estação: outra ativa agora já esgota o limite, qualquer que seja qtdws.
         Executar("delete from cat.tbworkstations")
         Executar("insert into cat.tbworkstations (descricao, dataultimoacesso, horarioultimomovimento) values ('OUTRA', current_date, date_format(now(), '%H:%i:%s'))")
-        vQtdWsSistema = 0
         Assert.False(chechaestacao(True))
-        vQtdWsSistema = 2
-        Assert.True(chechaestacao(False))
         Assert.Equal(2, CInt(Valor("select count(*) from cat.tbworkstations")))
         Executar("delete from cat.tbworkstations where descricao = 'OUTRA'")
-        vQtdWsSistema = 0
+        Assert.True(chechaestacao(False))
+        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0, qtdws = 0 where idparametro = 1")
+        configPerf()
     End Sub
 
     <Fact>
