@@ -71,7 +71,8 @@ create table if not exists tbclientes (
   codmunibge varchar(10) default '',
   diamesnascimento varchar(5) default '',
   chaveacessoos varchar(30) default '',
-  idtipodocumento int default 0
+  idtipodocumento int default 0,
+  usuarioultimaalteracao int default 0
 );
 
 create table if not exists tbclientereferencias (

@@ -2,6 +2,7 @@
 Public Class clnclientereferencias
 
     Public Property codclientereferencia As Integer
+    Public Property codcliente As Integer
     Public Property nomereferencia As String = ""
     Public Property tiporeferencia As String = ""
     Public Property nomecontato As String = ""
@@ -21,6 +22,7 @@ Public Class clnclientereferencias
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros = 0 Then Exit Sub
         Dim r As DataRow = ds.Tables(0).Rows(0)
+        If Not IsDBNull(r("codcliente")) Then codcliente = r("codcliente")
         If Not IsDBNull(r("nomereferencia")) Then nomereferencia = r("nomereferencia")
         If Not IsDBNull(r("tiporeferencia")) Then tiporeferencia = r("tiporeferencia")
         If Not IsDBNull(r("nomecontato")) Then nomecontato = r("nomecontato")
@@ -34,9 +36,40 @@ Public Class clnclientereferencias
         If Not IsDBNull(r("dataadmissao")) Then dataadmissao = r("dataadmissao")
     End Sub
 
+    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    Public Function buscarcod() As Integer
+        Dim dd As New clsDados
+        Return dd.RetornarIdNumerico("select max(codclientereferencia) from " & vNomeEsquema & "tbclientereferencias") + 1
+    End Function
+
+    ' Valores de gravar e editar, na ordem das colunas; o último (@p12) é codclientereferencia.
+    Private Function Valores() As Object()
+        Return New Object() {codcliente, nomereferencia, tiporeferencia, nomecontato, departamento, cargo, telefone, email, tiporeferenciadada,
+                             datacontato, valor, dataadmissao, codclientereferencia}
+    End Function
+
+    Public Sub gravar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("insert into " & vNomeEsquema & "tbclientereferencias (codcliente, nomereferencia, tiporeferencia, nomecontato, departamento, cargo, telefone, " &
+                           "email, tiporeferenciadada, datacontato, valor, dataadmissao" & If(vGerarCodigo, ", codclientereferencia", "") &
+                           ") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11" & If(vGerarCodigo, ", @p12", "") & ")", Valores())
+    End Sub
+
+    Public Sub editar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("update " & vNomeEsquema & "tbclientereferencias set codcliente=@p0, nomereferencia=@p1, tiporeferencia=@p2, nomecontato=@p3, departamento=@p4, " &
+                           "cargo=@p5, telefone=@p6, email=@p7, tiporeferenciadada=@p8, datacontato=@p9, valor=@p10, dataadmissao=@p11 where codclientereferencia=@p12", Valores())
+    End Sub
+
     Public Sub excluir()
         Dim dd As New clsDados
         dd.ExecutarComando("delete from " & vNomeEsquema & "tbclientereferencias where codclientereferencia=@p0", codclientereferencia)
     End Sub
+
+    Public Function pesquisar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
+        Dim dd As New clsDados
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientereferencias where " & campo & " " & parametro & " @p0 order by nomereferencia",
+                                  clsDados.ValorDoLiteral(valor))
+    End Function
 
 End Class

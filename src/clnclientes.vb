@@ -63,6 +63,7 @@ Public Class clnclientes
     Public Property diamesnascimento As String = ""
     Public Property chaveacessoos As String = ""
     Public Property idtipodocumento As Integer
+    Public Property usuarioultimaalteracao As Integer
     Public Property NumRegistros As Integer
 
     Private Sub Carregar(ByVal r As DataRow)
@@ -128,6 +129,7 @@ Public Class clnclientes
             If Not IsDBNull(r("diamesnascimento")) Then diamesnascimento = r("diamesnascimento")
             If Not IsDBNull(r("chaveacessoos")) Then chaveacessoos = r("chaveacessoos")
             If Not IsDBNull(r("idtipodocumento")) Then idtipodocumento = r("idtipodocumento")
+            If Not IsDBNull(r("usuarioultimaalteracao")) Then usuarioultimaalteracao = r("usuarioultimaalteracao")
     End Sub
 
     ''' <summary>Busca o cliente de codcliente; NumRegistros diz se achou.</summary>
@@ -152,7 +154,7 @@ Public Class clnclientes
         Return dd.RetornarIdNumerico("select max(codcliente) from " & vNomeEsquema & "tbclientes") + 1
     End Function
 
-    ' Valores de gravar e editar, na ordem das colunas; o último (@p61) é codcliente.
+    ' Valores de gravar e editar, na ordem das colunas; o último (@p62) é codcliente.
     Private Function Valores() As Object()
         Return New Object() {
                 Mid(naturezajuridica, 1, 1), cnpj, cpf, inscricaoestadual, inscricaomunicipal, nomerazao, nomefantasia, sexo,
@@ -162,7 +164,7 @@ Public Class clnclientes
                 cidadef, telefonegeral, telefonefax, telefonecelular, codramoatuacao, codtransportadorapref, enderecoweb, emailgeral,
                 observacoes, status, motivobloqueio, databloqueio, dataatucadastral, dataanalisecr, codusuarioanalisecr, codcondicoespgto,
                 limitecredito, limitecreditousado, usuarioinclusao, datainclusao, dataultimaalteracao, enviartwitter, utilizachamados, tipoatendimento,
-                suframa, codmunibge, diamesnascimento, chaveacessoos, idtipodocumento,
+                suframa, codmunibge, diamesnascimento, chaveacessoos, idtipodocumento, usuarioultimaalteracao,
                 codcliente}
     End Function
 
@@ -175,10 +177,10 @@ Public Class clnclientes
         SQL.Append("complementof, uff, cidadef, telefonegeral, telefonefax, telefonecelular, codramoatuacao, codtransportadorapref, enderecoweb, emailgeral, ")
         SQL.Append("observacoes, status, motivobloqueio, databloqueio, dataatucadastral, dataanalisecr, codusuarioanalisecr, codcondicoespgto, limitecredito, limitecreditousado, ")
         SQL.Append("usuarioinclusao, datainclusao, dataultimaalteracao, enviartwitter, utilizachamados, tipoatendimento, suframa, codmunibge, diamesnascimento, chaveacessoos, ")
-        SQL.Append("idtipodocumento")
+        SQL.Append("idtipodocumento, usuarioultimaalteracao")
         If vGerarCodigo Then SQL.Append(", codcliente")
-        SQL.Append(") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, @p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37, @p38, @p39, @p40, @p41, @p42, @p43, @p44, @p45, @p46, @p47, @p48, @p49, @p50, @p51, @p52, @p53, @p54, @p55, @p56, @p57, @p58, @p59, @p60")
-        If vGerarCodigo Then SQL.Append(", @p61")
+        SQL.Append(") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, @p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37, @p38, @p39, @p40, @p41, @p42, @p43, @p44, @p45, @p46, @p47, @p48, @p49, @p50, @p51, @p52, @p53, @p54, @p55, @p56, @p57, @p58, @p59, @p60, @p61")
+        If vGerarCodigo Then SQL.Append(", @p62")
         SQL.Append(")")
         Dim dd As New clsDados
         dd.ExecutarComando(SQL.ToString, Valores())
@@ -197,8 +199,8 @@ Public Class clnclientes
         SQL.Append("motivobloqueio=@p42, databloqueio=@p43, dataatucadastral=@p44, dataanalisecr=@p45, codusuarioanalisecr=@p46, codcondicoespgto=@p47, ")
         SQL.Append("limitecredito=@p48, limitecreditousado=@p49, usuarioinclusao=@p50, datainclusao=@p51, dataultimaalteracao=@p52, enviartwitter=@p53, ")
         SQL.Append("utilizachamados=@p54, tipoatendimento=@p55, suframa=@p56, codmunibge=@p57, diamesnascimento=@p58, chaveacessoos=@p59, ")
-        SQL.Append("idtipodocumento=@p60")
-        SQL.Append(" where codcliente=@p61")
+        SQL.Append("idtipodocumento=@p60, usuarioultimaalteracao=@p61")
+        SQL.Append(" where codcliente=@p62")
         Dim dd As New clsDados
         dd.ExecutarComando(SQL.ToString, Valores())
     End Sub
