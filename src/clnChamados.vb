@@ -8,6 +8,31 @@ Public Class clnChamados
     Private mcodcliente As Integer
     Private mNumRegistros As Double
 
+    Public Property data As Date
+    Public Property horario As String = ""
+    Public Property nomecontato As String = ""
+    Public Property telefonecontato As String = ""
+    Public Property emailcontato As String = ""
+    Public Property dataprevista As Date
+    Public Property horarioprevisto As String = ""
+    Public Property codtecnico As Integer
+    Public Property confirmado As Boolean
+    Public Property atendimentogarantia As Boolean
+    Public Property localparaatendimento As String = ""
+    Public Property cidade As String = ""
+    Public Property instrucoes As String = ""
+    Public Property numerochamadoaux As String = ""
+    Public Property protocolo As String = ""
+    Public Property idclientecontratoitem As Integer
+    Public Property dataatendimento As Date
+    Public Property horarioatendimento As String = ""
+    Public Property valordeslocamento As Decimal
+    Public Property valorcobrado As Decimal
+    Public Property pago As Boolean
+    Public Property cancelado As Boolean
+    Public Property datacancelamento As Date
+    Public Property motivocancelamento As String = ""
+
     Public Property idchamado() As Integer
         Get
             Return midchamado
@@ -38,6 +63,30 @@ Public Class clnChamados
     Private Sub CarregarLinha(ByVal Linha As DataRow)
         If Not IsDBNull(Linha("idchamado")) Then midchamado = Linha("idchamado")
         If Not IsDBNull(Linha("codcliente")) Then mcodcliente = Linha("codcliente")
+        If Not IsDBNull(Linha("data")) Then data = Linha("data")
+        horario = Linha("horario").ToString
+        nomecontato = Linha("nomecontato").ToString
+        telefonecontato = Linha("telefonecontato").ToString
+        emailcontato = Linha("emailcontato").ToString
+        If Not IsDBNull(Linha("dataprevista")) Then dataprevista = Linha("dataprevista")
+        horarioprevisto = Linha("horarioprevisto").ToString
+        codtecnico = Linha("codtecnico")
+        confirmado = Linha("confirmado")
+        atendimentogarantia = Linha("atendimentogarantia")
+        localparaatendimento = Linha("localparaatendimento").ToString
+        cidade = Linha("cidade").ToString
+        instrucoes = Linha("instrucoes").ToString
+        numerochamadoaux = Linha("numerochamadoaux").ToString
+        protocolo = Linha("protocolo").ToString
+        idclientecontratoitem = Linha("idclientecontratoitem")
+        If Not IsDBNull(Linha("dataatendimento")) Then dataatendimento = Linha("dataatendimento")
+        horarioatendimento = Linha("horarioatendimento").ToString
+        valordeslocamento = Linha("valordeslocamento")
+        valorcobrado = Linha("valorcobrado")
+        pago = Linha("pago")
+        cancelado = Linha("cancelado")
+        If Not IsDBNull(Linha("datacancelamento")) Then datacancelamento = Linha("datacancelamento")
+        motivocancelamento = Linha("motivocancelamento").ToString
     End Sub
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
@@ -45,6 +94,38 @@ Public Class clnChamados
         Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbchamados Where " & Campo & " = @p0", clsDados.ValorDoLiteral(ValorAProcurar))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    Private Function Valores() As Object()
+        Return {codcliente, data, horario, nomecontato, telefonecontato, emailcontato, dataprevista, horarioprevisto, codtecnico, confirmado,
+                atendimentogarantia, localparaatendimento, cidade, instrucoes, numerochamadoaux, protocolo, idclientecontratoitem, dataatendimento,
+                horarioatendimento, valordeslocamento, valorcobrado, pago, cancelado, datacancelamento, motivocancelamento, idchamado}
+    End Function
+
+    Private Const Campos As String = "codcliente, data, horario, nomecontato, telefonecontato, emailcontato, dataprevista, horarioprevisto, codtecnico, confirmado, " &
+        "atendimentogarantia, localparaatendimento, cidade, instrucoes, numerochamadoaux, protocolo, idclientecontratoitem, dataatendimento, " &
+        "horarioatendimento, valordeslocamento, valorcobrado, pago, cancelado, datacancelamento, motivocancelamento"
+
+    ''' <summary>Grava o chamado e devolve o seu número.</summary>
+    Public Function Gravar() As Integer
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Insert Into cat.tbchamados (" & Campos & ") Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, " &
+                              "@p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24)", Valores())
+        Return Dados.RetornarIdNumerico("Select max(idchamado) From cat.tbchamados")
+    End Function
+
+    Public Sub Editar()
+        Dim Sql As String = "Update cat.tbchamados Set "
+        Dim Nomes() As String = Campos.Split(","c)
+        For i As Integer = 0 To Nomes.Length - 1
+            Sql &= If(i > 0, ", ", "") & Nomes(i).Trim & " = @p" & i
+        Next
+        Call New clsDados().ExecutarComando(Sql & " Where idchamado = @p" & Nomes.Length, Valores())
+    End Sub
+
+    ''' <summary>Exclui o chamado com os seus itens.</summary>
+    Public Sub Excluir()
+        Call New clsDados().ExecutarComando("Delete From cat.tbchamadositens Where idchamado = @p0; Delete From cat.tbchamados Where idchamado = @p0", idchamado)
     End Sub
 
     ''' <summary>

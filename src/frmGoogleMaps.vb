@@ -65,8 +65,9 @@ Public Class frmGoogleMaps
                     txtRua.Text = txtRua.Text.Trim & ", " & cliente.numeroc
                 End If
             End If
-            txtCidade.Text = cliente.cidadec
+            ' The state first: choosing it refills the city list, which under Mono also empties the city.
             txtEstado.Text = cliente.ufc
+            txtCidade.Text = cliente.cidadec
             txtCep.Text = cliente.cepc
 
         End If
@@ -80,42 +81,8 @@ Public Class frmGoogleMaps
         If VerificaNavegador() Then
 
             Try
-                Dim rua As String = String.Empty
-                Dim cidade As String = String.Empty
-                Dim estado As String = String.Empty
-                Dim cep As String = String.Empty
-
-                Dim adrss As New StringBuilder
-
-                ' Spaces become '+' and parts are joined by ",+", with the postal code last, e.g.
-                ' "Rua A, 10", "Recife", "PE", "50000000" gives q=Rua+A,+10,+Recife,+PE,+50000000.
-                adrss.Append("https://maps.google.com/maps?q=")
-
-                If txtRua.Text <> System.String.Empty Then
-                    rua = txtRua.Text.Replace(" ", "+")
-                    adrss.Append(rua & ",+")
-                End If
-
-                If txtCidade.Text <> System.String.Empty Then
-                    cidade = txtCidade.Text.Replace(" ", "+")
-                    adrss.Append(cidade & ",+")
-                End If
-
-                If txtEstado.Text <> System.String.Empty Then
-                    estado = txtEstado.Text.Replace(" ", "+")
-                    adrss.Append(estado & ",+")
-                End If
-
-                If txtCep.Text <> System.String.Empty Then
-                    ' The ExcludePromptAndLiterals mask format makes Text hold digits only, with
-                    ' no comma or dash.
-                    cep = txtCep.Text.ToString
-                    adrss.Append(cep)
-                End If
-
-
                 'Abre a pagina no browser 
-                webb1.Navigate(adrss.ToString())
+                webb1.Navigate(urlEndereco())
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString(), "Não foi possível obter o Mapa")
@@ -132,14 +99,51 @@ Public Class frmGoogleMaps
 
     End Sub
 
+    ''' <summary>The map address of the fields on screen (street, city, state, CEP).</summary>
+    Public Function urlEndereco() As String
+        Dim rua As String = String.Empty
+        Dim cidade As String = String.Empty
+        Dim estado As String = String.Empty
+        Dim cep As String = String.Empty
+
+        Dim adrss As New StringBuilder
+
+        ' Spaces become '+' and parts are joined by ",+", with the postal code last, e.g.
+        ' "Rua A, 10", "Recife", "PE", "50000000" gives q=Rua+A,+10,+Recife,+PE,+50000000.
+        adrss.Append("https://maps.google.com/maps?q=")
+
+        If txtRua.Text <> System.String.Empty Then
+            rua = txtRua.Text.Replace(" ", "+")
+            adrss.Append(rua & ",+")
+        End If
+
+        If txtCidade.Text <> System.String.Empty Then
+            cidade = txtCidade.Text.Replace(" ", "+")
+            adrss.Append(cidade & ",+")
+        End If
+
+        If txtEstado.Text <> System.String.Empty Then
+            estado = txtEstado.Text.Replace(" ", "+")
+            adrss.Append(estado & ",+")
+        End If
+
+        If txtCep.Text <> System.String.Empty Then
+            ' The ExcludePromptAndLiterals mask format makes Text hold digits only, with
+            ' no comma or dash.
+            cep = txtCep.Text.ToString
+            adrss.Append(cep)
+        End If
+        Return adrss.ToString()
+    End Function
+
     Private Function VerificaNavegador() As Boolean
         Try
             Dim version As Integer
             Dim webBrowserValue As Integer
 
-            Using web As New WebBrowser
-                version = web.Version.Major
-            End Using
+            ' The form's own browser answers: under Mono a second WebBrowser made and disposed here
+            ' leaves webb1 unable to navigate while the form loads.
+            version = webb1.Version.Major
 
             ' The value tells the WebBrowser control which Internet Explorer mode to emulate,
             ' matched to the installed major version.
@@ -159,7 +163,7 @@ Public Class frmGoogleMaps
 
             ' The setting is per user and keyed by this process's executable name, so renaming the
             ' exe needs a new entry.
-            reg = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION", True)
+            reg = Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION")
             reg.SetValue(System.Diagnostics.Process.GetCurrentProcess.ProcessName & ".exe", webBrowserValue,
              Microsoft.Win32.RegistryValueKind.DWord)
             reg.Close()
@@ -167,8 +171,7 @@ Public Class frmGoogleMaps
             Return True
 
         Catch ex As Exception
-            ' Any failure, a missing key included, makes both map buttons show the
-            ' incompatible-browser message.
+            ' Any failure makes both map buttons show the incompatible-browser message.
             Return False
         End Try
 
@@ -236,7 +239,7 @@ Public Class frmGoogleMaps
                 If My.Computer.Network.IsAvailable Then
                     Try
                         Dim ds As New DataSet
-                        Dim url As String = "http://cep.republicavirtual.com.br/web_cep.php?cep=@cep&formato=xml".Replace("@cep", txtCep.Text)
+                        Dim url As String = My.Settings.urlServicoCepMapa.Replace("@cep", txtCep.Text)
                         Dim settings As New XmlReaderSettings
                         ' DTD processing is prohibited because the reply comes from an outside
                         ' service.

@@ -561,6 +561,18 @@ Namespace My
             End Set
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/web_cep.php?cep=@cep&formato=xml")>  _
+        Public Property urlServicoCepMapa() As Global.System.String
+            Get
+                Return CType(Me("urlServicoCepMapa"),Global.System.String)
+            End Get
+            Set
+                Me("urlServicoCepMapa") = value
+            End Set
+        End Property
+
     End Class
 End Namespace
 
