@@ -292,7 +292,7 @@ Partial Public Class frmChamados
             txtemailcontato.Text = chamado.emailcontato
             If chamado.dataprevista > Date.MinValue Then dtpdataprevista.Value = chamado.dataprevista
             mskhorarioprevisto.Text = chamado.horarioprevisto
-            cboHorario.Text = chamado.horarioprevisto
+            cboHorario.SelectedItem = chamado.horarioprevisto
             cbocodtecnico.Text = ""
             lblcodtecnico.Text = ""
             If BuscaDescricao(cbocodtecnico, "tbusuario", "codusuario", chamado.codtecnico, "usuario") Then lblcodtecnico.Text = chamado.codtecnico

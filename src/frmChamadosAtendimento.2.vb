@@ -146,7 +146,6 @@ Partial Public Class frmChamadosAtendimento
     End Sub
 
     Private Sub frmChamadosAtendimento_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Tag = "TBCHAMADOS"
         ConfigForm(Me)
         EncheCombo(cboTipoEquipamento, "tbtipoequipamento", "descricao", 0, 1)
         EncheCombo(cbocodtecnico, "tbusuario", "codusuario", 0, 1)
@@ -179,7 +178,7 @@ Partial Public Class frmChamadosAtendimento
         CType(sender, Control).BackColor = vCorDestaqueCampo
     End Sub
 
-    Private Sub campos_LostFocus(sender As Object, e As EventArgs) Handles cboDefeitoPadrao.LostFocus, mskvalor.LostFocus, txtCodigo.LostFocus,
+    Private Sub campos_LostFocus(sender As Object, e As EventArgs) Handles cboDefeitoPadrao.LostFocus, mskvalor.LostFocus,
         txtdescacessorios.LostFocus, txtdescdefeitoconstatado.LostFocus, txtmotivocancelamento.LostFocus, txtnrlacre.LostFocus, txtnrpatrimonio.LostFocus,
         txtnrserie.LostFocus, txtqtdacessorios.LostFocus, txttensaochegada.LostFocus
         CType(sender, Control).BackColor = vCorPadraoCampo
@@ -227,9 +226,14 @@ Partial Public Class frmChamadosAtendimento
         If cbodefeitoconstatado.Text.Trim = "" Then lbliddefeitoconstatado.Text = ""
     End Sub
 
-    ''' <summary>The call whose number frmChamados (or the user) puts in txtCodigo.</summary>
+    ''' <summary>The call whose number frmChamados puts in txtCodigo; one typed here is shown on leaving the field.</summary>
     Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
-        If IsNumeric(txtCodigo.Text) Then carregaChamado()
+        If IsNumeric(txtCodigo.Text) And Not txtCodigo.Focused Then carregaChamado()
+    End Sub
+
+    Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
+        txtCodigo.BackColor = vCorPadraoCampo
+        If IsNumeric(txtCodigo.Text) And txtCodigo.Enabled Then carregaChamado()
     End Sub
 
     Private Sub carregaChamado()

@@ -76,7 +76,7 @@ Public Class ChamadosTests
         C(f, "txtcidade").Text = "RECIFE"
         C(f, "cbocodtecnico").Text = "TEC" & Sufixo
         CType(C(f, "dtpdataprevista"), DateTimePicker).Value = Date.Today.AddDays(2)
-        C(f, "cboHorario").Text = "14:30"
+        CType(C(f, "cboHorario"), ComboBox).SelectedItem = "14:30"
         C(f, "mskvalordeslocamento").Text = "35,50"
         C(f, "btnConfirmarOperacao").PerformClick()
         Dim id As Integer = CInt(C(f, "txtCodigo").Text)
@@ -117,7 +117,7 @@ Public Class ChamadosTests
     Public Sub Atendimento_registra_o_defeito_achado_o_valor_de_cada_item_e_o_cancelamento()
         Dim id As Integer = NovoChamado()
         Dim f = Abre(Of frmChamadosAtendimento)()
-        C(f, "txtCodigo").Text = id.ToString
+        Digita(f, "txtCodigo", id.ToString, "txtnrserie")
         Dim grade = CType(C(f, "dtvItens"), DataGridView)
         Assert.Equal("CLIENTE " & Sufixo, C(f, "lblNomeRazao").Text)
         Assert.Equal(2, grade.Rows.Count)
