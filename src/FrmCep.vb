@@ -61,11 +61,11 @@ Public Class FrmCep
                 vCep.editar()
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message)
-                Limpar(GroupBox1)
+                LimparForm(GroupBox1)
                 Exit Sub
             End Try
             MsgBox("Cadastro Alterado com Sucesso", MsgBoxStyle.Information, "Aviso")
-            Limpar(GroupBox1)
+            LimparForm(GroupBox1)
             Liberar(GroupBox2)
             txtCEP.Enabled = True
             txtCEP.Focus()
@@ -93,13 +93,13 @@ Public Class FrmCep
             Else
                 MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
             End If
-            Limpar(GroupBox1)
+            LimparForm(GroupBox1)
             Liberar(GroupBox2)
             txtCEP.Enabled = True
         End If
     End Sub
     Private Sub cmdCancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
-        Limpar(GroupBox1)
+        LimparForm(GroupBox1)
         Liberar(GroupBox2)
         LblUF.ImageIndex = 0
         txtCEP.Enabled = True
@@ -141,11 +141,11 @@ Public Class FrmCep
                 vCep.gravar()
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message)
-                Limpar(GroupBox1)
+                LimparForm(GroupBox1)
                 Exit Sub
             End Try
             MsgBox("CEP Cadastrado com o código:" & vCep.cep, MsgBoxStyle.Information, "Sucesso")
-            Limpar(GroupBox1)
+            LimparForm(GroupBox1)
             Liberar(GroupBox2)
             txtCEP.Enabled = True
             txtCEP.Focus()
