@@ -616,7 +616,7 @@ Partial Public Class FrmConsulta
         Select Case UCase(Me.Tag)
 
             Case "TBCODCONTABIL"
-                cmbCampo.Text = "descrcicao"
+                cmbCampo.Text = "descricao"
                 Exit Select
             Case "TBAVISODEBAIXA"
                 cmbCampo.Text = "idcodbaixa"
@@ -735,9 +735,7 @@ Partial Public Class FrmConsulta
         ' Focus moves to the search box so the user can type right away.
         TxtBusca.Focus()
 
-        ' The minus one discounts the blank new-record row the grid shows when adding rows is
-        ' allowed. For example, 50 loaded records give a RowCount of 51 and a total of 50.
-        qtdReg = Dgv1C.RowCount - 1
+        qtdReg = Dgv1C.RowCount
 
         lblTotRegistros.Text = "Total de Registros: " & qtdReg.ToString
 

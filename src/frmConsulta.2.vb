@@ -581,7 +581,7 @@ Partial Public Class FrmConsulta
                     Dgv1C.DataSource = ds.Tables(0)
             End Select
             zebraDataGrid(Dgv1C)
-            qtdReg = Dgv1C.RowCount - 1
+            qtdReg = Dgv1C.RowCount
             lblTotRegistros.Text = "Total de Registros: " & qtdReg.ToString
 
         End If
