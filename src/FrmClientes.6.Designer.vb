@@ -476,10 +476,12 @@ Partial Class FrmClientes
         Me.mskCPF.Location = New System.Drawing.Point(452, 66)
         Me.mskCPF.Size = New System.Drawing.Size(100, 20)
         Me.mskCPF.Mask = "999,999,999-99"
+        Me.mskCPF.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.mskCPF.Name = "mskCPF"
         Me.mskCNPJ.Location = New System.Drawing.Point(452, 66)
         Me.mskCNPJ.Size = New System.Drawing.Size(120, 20)
         Me.mskCNPJ.Mask = "99,999,999/9999-99"
+        Me.mskCNPJ.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.mskCNPJ.Name = "mskCNPJ"
         Me.Label48.AutoSize = True
         Me.Label48.Location = New System.Drawing.Point(580, 50)
@@ -537,6 +539,7 @@ Partial Class FrmClientes
         Me.msktelefonefixo.Location = New System.Drawing.Point(6, 150)
         Me.msktelefonefixo.Size = New System.Drawing.Size(100, 20)
         Me.msktelefonefixo.Mask = "(99) 0000-0000"
+        Me.msktelefonefixo.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.msktelefonefixo.Name = "msktelefonefixo"
         Me.Label42.AutoSize = True
         Me.Label42.Location = New System.Drawing.Point(112, 134)
@@ -545,6 +548,7 @@ Partial Class FrmClientes
         Me.mskcelular1.Location = New System.Drawing.Point(112, 150)
         Me.mskcelular1.Size = New System.Drawing.Size(106, 20)
         Me.mskcelular1.Mask = "(99) 00000-0000"
+        Me.mskcelular1.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.mskcelular1.Name = "mskcelular1"
         Me.Label41.AutoSize = True
         Me.Label41.Location = New System.Drawing.Point(224, 134)
@@ -619,6 +623,7 @@ Partial Class FrmClientes
         Me.mskCEPC.Location = New System.Drawing.Point(6, 20)
         Me.mskCEPC.Size = New System.Drawing.Size(70, 20)
         Me.mskCEPC.Mask = "99,999-999"
+        Me.mskCEPC.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.mskCEPC.Name = "mskCEPC"
         Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(82, 4)
@@ -695,6 +700,7 @@ Partial Class FrmClientes
         Me.mskCEPF.Location = New System.Drawing.Point(6, 20)
         Me.mskCEPF.Size = New System.Drawing.Size(70, 20)
         Me.mskCEPF.Mask = "99,999-999"
+        Me.mskCEPF.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.mskCEPF.Name = "mskCEPF"
         Me.Label55.AutoSize = True
         Me.Label55.Location = New System.Drawing.Point(82, 4)
@@ -772,6 +778,7 @@ Partial Class FrmClientes
         Me.mskCepE.Location = New System.Drawing.Point(6, 20)
         Me.mskCepE.Size = New System.Drawing.Size(70, 20)
         Me.mskCepE.Mask = "99,999-999"
+        Me.mskCepE.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.mskCepE.Name = "mskCepE"
         Me.Label62.AutoSize = True
         Me.Label62.Location = New System.Drawing.Point(82, 4)
@@ -949,6 +956,7 @@ Partial Class FrmClientes
         Me.msksuframa.Location = New System.Drawing.Point(548, 88)
         Me.msksuframa.Size = New System.Drawing.Size(100, 20)
         Me.msksuframa.Mask = "999999999"
+        Me.msksuframa.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.msksuframa.Name = "msksuframa"
         Me.Label71.AutoSize = True
         Me.Label71.Location = New System.Drawing.Point(6, 114)
@@ -1210,6 +1218,7 @@ Partial Class FrmClientes
         Me.mskTelefoneTbCont.Location = New System.Drawing.Point(189, 74)
         Me.mskTelefoneTbCont.Size = New System.Drawing.Size(106, 20)
         Me.mskTelefoneTbCont.Mask = "(99) 00000-0000"
+        Me.mskTelefoneTbCont.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.mskTelefoneTbCont.Name = "mskTelefoneTbCont"
         Me.Label87.AutoSize = True
         Me.Label87.Location = New System.Drawing.Point(301, 58)
