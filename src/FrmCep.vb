@@ -200,7 +200,7 @@ Public Class FrmCep
             If conectadoInternet() Then
                 Try
                     Dim vArquivo As New DataSet
-                    Dim vUrl = "http://viacep.com.br/ws/@cep/xml/".Replace("@cep", txtCEP.Text)
+                    Dim vUrl = My.Settings.urlServicoCep.Replace("@cep", txtCEP.Text)
                     vArquivo.ReadXml(vUrl)
                     ' A reply without these columns or rows throws here, and the Catch below
                     ' clears the fields for manual entry.

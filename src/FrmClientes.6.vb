@@ -324,7 +324,6 @@ Partial Public Class FrmClientes
 
         objClientes.usuarioinclusao = varCodUsuario
         objClientes.datainclusao = DataInclusao
-        objClientes.usuarioultimaalteracao = varCodUsuario
         objClientes.dataultimaalteracao = Date.Today
 
         Try

@@ -572,6 +572,18 @@ Namespace My
                 Me("pastaSpoolImpressao") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/cep/@cep/xml/")>  _
+        Public Property urlServicoCep() As Global.System.String
+            Get
+                Return CType(Me("urlServicoCep"),Global.System.String)
+            End Get
+            Set
+                Me("urlServicoCep") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
