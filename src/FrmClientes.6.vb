@@ -389,11 +389,15 @@ Partial Public Class FrmClientes
     End Sub
 
     Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
-        Dim PreviewDlg As New PrintPreviewDialog
-        PreviewDlg.Document = PrintDocument1
-        PreviewDlg.Text = Me.Text & " - " & txtNomeRazao.Text
-        PreviewDlg.WindowState = FormWindowState.Maximized
-        PreviewDlg.ShowDialog()
+        Try
+            Dim PreviewDlg As New PrintPreviewDialog
+            PreviewDlg.Document = PrintDocument1
+            PreviewDlg.Text = Me.Text & " - " & txtNomeRazao.Text
+            PreviewDlg.WindowState = FormWindowState.Maximized
+            PreviewDlg.ShowDialog()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+        End Try
     End Sub
 
     ''' <summary>

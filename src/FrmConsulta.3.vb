@@ -9,6 +9,13 @@ Partial Public Class FrmConsulta
     Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
 
         Try
+            ' Under Mono the dialog leaves the other open forms disabled, and a box on a disabled form
+            ' reads Enabled = False; the owner (and its MDI parent) are enabled again so that the
+            ' checks below see the caller's box itself.
+            If Owner IsNot Nothing Then
+                Owner.Enabled = True
+                If Owner.MdiParent IsNot Nothing Then Owner.MdiParent.Enabled = True
+            End If
             ' UCase makes the tag match case-insensitive. A tag with no Case below falls to Case
             ' Else and writes into FrmTabelas.
             Select Case UCase(Tag)
