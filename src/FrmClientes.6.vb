@@ -13,6 +13,7 @@ Partial Public Class FrmClientes
         MontaUf(cboUFC)
         MontaUf(cboUfF)
         MontaUf(cboUfE)
+        cboNaturezaJuridica.SelectedIndex = My.Settings.NaturezaJuridicaPadrao
         gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
     End Sub
 
