@@ -364,9 +364,9 @@ Partial Public Class clnOs
         Dim dd As New clsDados
         dd.ExecutarComando(sql.ToString)
 
-        ' last_insert_id() is tracked per connection in MySQL. This query only returns the new id
-        ' if it runs on the same connection as the insert above.
-        Dim ds As DataSet = dd.RetornarDataSet("Select last_insert_id()")
+        ' clsDados opens a connection per command, so last_insert_id() would not see the insert
+        ' above; the new order is the highest idos.
+        Dim ds As DataSet = dd.RetornarDataSet("Select max(idos) From cat.tbos")
         ' The value is converted implicitly to Integer; an id above Integer.MaxValue would throw
         ' OverflowException.
         Dim iid As Integer = ds.Tables(0).Rows(0).Item(0)
