@@ -563,18 +563,6 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property pastaSpoolImpressao() As Global.System.String
-            Get
-                Return CType(Me("pastaSpoolImpressao"),Global.System.String)
-            End Get
-            Set
-                Me("pastaSpoolImpressao") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/cep/@cep/xml/")>  _
         Public Property urlServicoCep() As Global.System.String
             Get
