@@ -121,4 +121,17 @@ Public Class FundacaoTests
         atualizacomissaovendedor(venda, "1", True, 0)
         Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
     End Sub
+    <Fact>
+    Public Sub Gravar_uma_configuracao_mantem_as_outras()
+        Dim Configuracoes = MileRo.My.MySettings.Default
+        Dim Anterior As String = Configuracoes.usuariologin
+        Configuracoes.usuariologin = "FULANO"
+        Configuracoes.Save()
+        Configuracoes.Reload()
+        Assert.Equal("FULANO", Configuracoes.usuariologin)
+        Assert.Equal("localhost", Configuracoes.servidor)
+        Assert.Equal(Drawing.SystemColors.Control.ToArgb, Configuracoes.vcorfundoform.ToArgb)
+        Configuracoes.usuariologin = Anterior
+        Configuracoes.Save()
+    End Sub
 End Class
