@@ -563,6 +563,18 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/cep/@cep/xml/")>  _
+        Public Property urlServicoCep() As Global.System.String
+            Get
+                Return CType(Me("urlServicoCep"),Global.System.String)
+            End Get
+            Set
+                Me("urlServicoCep") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/web_cep.php?cep=@cep&formato=xml")>  _
         Public Property urlServicoCepMapa() As Global.System.String
             Get
@@ -572,7 +584,6 @@ Namespace My
                 Me("urlServicoCepMapa") = value
             End Set
         End Property
-
     End Class
 End Namespace
 
