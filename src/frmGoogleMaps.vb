@@ -100,7 +100,7 @@ Public Class frmGoogleMaps
     End Sub
 
     ''' <summary>The map address of the fields on screen (street, city, state, CEP).</summary>
-    Public Function urlEndereco() As String
+    Friend Function urlEndereco() As String
         Dim rua As String = String.Empty
         Dim cidade As String = String.Empty
         Dim estado As String = String.Empty

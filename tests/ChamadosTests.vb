@@ -248,16 +248,9 @@ Public Class ChamadosTests
     ' Fora do build até frmOrdemServico (ordens de serviço) e FrmClientes (pessoas) entrarem nele: o mapa
     ' e a consulta dos itens do chamado leem essas telas.
 
-    ''' <summary>A instância padrão da tela (My.Forms), a que as telas do programa leem.</summary>
-    Private Shared Function Padrao(pNome As String) As Form
-        Dim tipo = GetType(frmChamados).Assembly.GetType("MileRo.My.MyProject")
-        Dim telas = tipo.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Return CType(telas.GetType.GetProperty(pNome).GetValue(telas), Form)
-    End Function
-
     <Fact>
     Public Sub Mapa_do_chamado_montado_com_o_endereco_do_cliente()
-        Dim chamados = Padrao("frmChamados")
+        Dim chamados = Global.MileRo.My.MyProject.Forms.frmChamados
         Abertas.Add(chamados)
         C(chamados, "txtcodcliente").Text = CodCliente.ToString
         Dim mapa As New frmGoogleMaps
@@ -286,7 +279,7 @@ Public Class ChamadosTests
         Assert.Equal(1, grade.Rows.Count)
         grade.CurrentCell = grade.Rows(0).Cells("descricao")
         C(consulta, "cmdOk").PerformClick()
-        Dim os = Padrao("frmOrdemServico")
+        Dim os = Global.MileRo.My.MyProject.Forms.frmOrdemServico
         Abertas.Add(os)
         Assert.Equal("S2", C(os, "txtnrserie").Text)
         Assert.Equal("220", C(os, "txttensaochegada").Text)
