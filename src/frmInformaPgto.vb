@@ -141,6 +141,12 @@ Public Class frmInformaPgto
         Me.Cursor = Cursors.Default
     End Sub
 
+    ''' <summary>The receipt chosen is sent attached (lblArquivo).</summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim Dialogo As New OpenFileDialog
+        If Dialogo.ShowDialog() = DialogResult.OK Then lblArquivo.Text = Dialogo.FileName
+    End Sub
+
     Private Sub msktotal_GotFocus(sender As Object, e As EventArgs) Handles msktotal.GotFocus
         Call apagaValorZero(msktotal)
         msktotal.SelectAll()

@@ -1,4 +1,5 @@
 Public Class frmLinkVenda
+    ' The shop's address comes from the setting urlLoja (this machine by default).
     Dim vlinkCompra As String = ""
     Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
         Me.Close()
@@ -9,14 +10,14 @@ Public Class frmLinkVenda
     End Sub
 
     Private Sub btnSingle_Click(sender As Object, e As EventArgs) Handles btnSingle.Click
-        vlinkCompra = "https://loja.example/produto/cat-single"
+        vlinkCompra = My.Settings.urlLoja & "produto/cat-single"
         ' Passing a URL to Process.Start opens the default browser because .NET Framework uses
         ' shell execution by default.
         System.Diagnostics.Process.Start(vlinkCompra)
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        vlinkCompra = "http://loja.example/produto/cat-pro"
+        vlinkCompra = My.Settings.urlLoja & "produto/cat-pro"
         System.Diagnostics.Process.Start(vlinkCompra)
     End Sub
 

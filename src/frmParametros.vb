@@ -53,7 +53,7 @@ Partial Public Class frmParametros
         Me.Close()
     End Sub
 
-    Private Sub frmParametros_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub frmParametros_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' Enter (char 13) moves focus to the next control, as Tab would.
         If e.KeyChar = Convert.ToChar(13) Then
             e.Handled = True
@@ -67,7 +67,7 @@ Partial Public Class frmParametros
         End If
     End Sub
 
-    Private Sub frmParametros_Load(sender As Object, e As EventArgs)
+    Private Sub frmParametros_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.TabControl1.TabPages.Remove(TabPage2)
         Me.TabControl2.TabPages.Remove(TabPage17)
         ConfigForm(Me)

@@ -584,6 +584,18 @@ Namespace My
                 Me("urlServicoCepMapa") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/loja/")>  _
+        Public Property urlLoja() As Global.System.String
+            Get
+                Return CType(Me("urlLoja"),Global.System.String)
+            End Get
+            Set
+                Me("urlLoja") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
