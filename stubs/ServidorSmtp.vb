@@ -67,7 +67,7 @@ Public Class ServidorSmtp
                     Do
                         Dim Parte As String = Leitor.ReadLine()
                         If Parte Is Nothing OrElse Parte = "." Then Exit Do
-                        Texto.AppendLine(If(Parte.StartsWith(".."), Parte.Substring(1), Parte))
+                        Texto.Append(If(Parte.StartsWith(".."), Parte.Substring(1), Parte)).Append(vbCrLf)
                     Loop
                     Atual.Dados = Texto.ToString
                     SyncLock Recebidas
