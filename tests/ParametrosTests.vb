@@ -59,6 +59,7 @@ Public Class ParametrosTests
         vUsuario = "TESTE"
         vOperador = "Teste"
         Executar("insert into cat.tbparametros (idparametro) select 1 from dual where not exists (select 1 from cat.tbparametros where idparametro = 1)")
+        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE' where idparametro = 1 and coalesce(nomerazao, '') = ''")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -220,6 +221,135 @@ Public Class ParametrosTests
             Assert.Contains("1.234,50", Corpo)
             Assert.Contains("cliente@exemplo.com", Corpo)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Sem_parametros_a_primeira_gravacao_pede_a_razao_social_e_entao_os_cria_e_ativa()
+        Executar("delete from cat.tbparametros where idparametro = 1")
+        carregaparametros()
+        Assert.False(vParametrosAtivos)
+        Dim f = Abre(Of frmParametros)()
+        f.txtNomeRazao.Text = ""
+        Using j As New Janelas
+            f.Button4.PerformClick()
+            Assert.Equal({"Informe o Nome/Razão social da empresa"}, j.Textos)
+        End Using
+        Assert.Null(Coluna("idparametro"))
+        Assert.False(vParametrosAtivos)
+        f.txtNomeRazao.Text = "PRIMEIRA " & Sufixo
+        f.Button4.PerformClick()
+        Assert.Equal("PRIMEIRA " & Sufixo, Coluna("nomerazao"))
+        Assert.True(vParametrosAtivos)
+    End Sub
+
+    <Fact>
+    Public Sub Credenciais_de_SMS_ficam_com_o_provedor_escolhido()
+        Executar("update cat.tbparametros set chavesms2 = 'CHAVE2', usuariosms2 = 'usuario2' where idparametro = 1")
+        Dim f = Abre(Of frmParametros)()
+        f.chkenviarsms.Checked = True
+        f.cbometodoenviosms.SelectedIndex = 1
+        f.txtchaveapisms.Text = "CHAVE" & Sufixo
+        f.txtusuariosms.Text = "usuario" & Sufixo
+        f.txtsenhausuariosms.Text = "senha" & Sufixo
+        f.Button4.PerformClick()
+        Assert.Equal(1, CInt(Coluna("metodoenviosms")))
+        Assert.Equal("CHAVE" & Sufixo, Coluna("chavesms1"))
+        Assert.Equal("usuario" & Sufixo, Coluna("usuariosms1"))
+        Assert.Equal("usuario2", Coluna("usuariosms2"))
+        Dim g = Abre(Of frmParametros)()
+        Assert.True(g.cbometodoenviosms.Enabled)
+        Assert.Equal(1, g.cbometodoenviosms.SelectedIndex)
+        Assert.Equal("senha" & Sufixo, g.txtsenhausuariosms.Text)
+        g.cbometodoenviosms.SelectedIndex = 2
+        Assert.Equal("usuario2", g.txtusuariosms.Text)
+        Assert.Equal("", g.txtsenhausuariosms.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Logo_e_imagem_de_fundo_gravados_e_a_imagem_de_fundo_removida()
+        vTamanhoMaximoImagens = 0
+        Dim Arquivos As New List(Of String)
+        For Each Cor As Drawing.Color In {Drawing.Color.Red, Drawing.Color.Blue}
+            Dim Arquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "img" & Sufixo & Cor.Name & ".png")
+            Using Imagem As New Drawing.Bitmap(4, 4)
+                Imagem.SetPixel(0, 0, Cor)
+                Imagem.Save(Arquivo, Drawing.Imaging.ImageFormat.Png)
+            End Using
+            Arquivos.Add(Arquivo)
+        Next
+        Dim f = Abre(Of frmParametros)()
+        f.txtFoto01.Text = Arquivos(0)
+        f.txtFoto1.Text = Arquivos(1)
+        f.Button4.PerformClick()
+        Dim IdLogo As Integer = CInt(Coluna("logo"))
+        Dim IdFundo As Integer = CInt(Coluna("foto01"))
+        Assert.Equal(Arquivos(0), Valor("select arquivoimagem from cat.tbimagens where imagemid = " & IdLogo))
+        Assert.Equal(1, CInt(Valor("select ordem from cat.tbimagens where entidade = 'tbparametros' and imagemid = " & IdFundo)))
+        Assert.Equal(Arquivos(1), Coluna("arquivofoto1"))
+
+        Dim g = Abre(Of frmParametros)()
+        Assert.Equal(Arquivos(0), g.txtFoto01.Text)
+        Assert.NotNull(g.picFoto01.Image)
+        Assert.NotNull(g.picfoto1.Image)
+        g.TabControl1.SelectedTab = g.TabPage6
+        g.TabControl3.SelectedTab = g.TabPage8
+        Using j As New Janelas
+            g.cmdRemoveF1.PerformClick()
+            Assert.Equal({"Deseja remover a imagem 1 ?"}, j.Textos)
+        End Using
+        Assert.Equal(0, CInt(Coluna("foto01")))
+        Assert.Null(Valor("select imagemid from cat.tbimagens where imagemid = " & IdFundo))
+        Assert.Null(g.picfoto1.Image)
+        Assert.Equal(IdLogo, CInt(Coluna("logo")))
+    End Sub
+
+    <Fact>
+    Public Sub Condicoes_da_garantia_incluidas_alteradas_e_removidas()
+        Dim f = Abre(Of frmParametros)()
+        f.TabControl1.SelectedTab = f.TabPage5
+        f.TabControl4.SelectedTab = f.TabPage15
+        f.btnAddtbcondicionantes.PerformClick()
+        f.txtdescricaoCond.Text = "MAU USO " & Sufixo
+        f.btnSavetbcondicionantes.PerformClick()
+        Dim Id As Integer = Valor("select idcondicionante from cat.tbcondicionantes where idparametro = 1 and descricao = 'MAU USO " & Sufixo & "'")
+        Dim Escolhe = Sub()
+                          f.dgvtbcondicionantes.CurrentCell = Nothing
+                          f.dgvtbcondicionantes.CurrentCell = f.dgvtbcondicionantes.Rows.Cast(Of DataGridViewRow).First(Function(l) CInt(l.Cells("idcondicionante").Value) = Id).Cells("nome_razao")
+                      End Sub
+        Escolhe()
+        Assert.Equal("MAU USO " & Sufixo, f.txtdescricaoCond.Text)
+        f.txtdescricaoCond.Text = "QUEDA " & Sufixo
+        f.btnSavetbcondicionantes.PerformClick()
+        Assert.Equal("QUEDA " & Sufixo, Valor("select descricao from cat.tbcondicionantes where idcondicionante = " & Id))
+        Escolhe()
+        Using j As New Janelas
+            f.btnRemovetbcondicionantes.PerformClick()
+        End Using
+        Assert.Null(Valor("select idcondicionante from cat.tbcondicionantes where idcondicionante = " & Id))
+        Assert.DoesNotContain(f.dgvtbcondicionantes.Rows.Cast(Of DataGridViewRow), Function(l) CInt(l.Cells("idcondicionante").Value) = Id)
+    End Sub
+
+    <Fact>
+    Public Sub Proximo_numero_de_OS_informado_vale_para_a_OS_seguinte()
+        Dim f = Abre(Of frmParametros)()
+        f.TabControl1.SelectedTab = f.TabPage4
+        Dim Proximo As Integer = CInt(f.mskUltimaOS.Text) + 100
+        f.mskUltimaOS.Text = Proximo.ToString
+        f.btnAtualizarOS.PerformClick()
+        Executar("insert into cat.tbos (codcliente) values (0)")
+        Assert.Equal(Proximo, CInt(Valor("select max(idos) from cat.tbos")))
+        Executar("delete from cat.tbos where idos = " & Proximo)
+    End Sub
+
+    <Fact>
+    Public Sub No_perfil_de_vendas_os_campos_de_servicos_ficam_desligados()
+        vperfil = 1
+        Dim f = Abre(Of frmParametros)()
+        Assert.False(f.cborptos.Enabled)
+        Assert.False(f.mskgarantiaservicosdias.Enabled)
+        Assert.False(f.TabPage15.Enabled)
+        Assert.True(f.cborptorcvendas.Enabled)
+        Assert.True(f.mskjurospadrao.Enabled)
     End Sub
 
     ''' <summary>The text of a mail as it was sent (its body decoded from base64 when so sent).</summary>
