@@ -118,4 +118,18 @@ Public Class clnOsintervencoes
         Return Dados.RetornarDataSet("Select * From cat.tbosintervencoes Where " & Campo & " " & Parametro & " @p0 Order By data, idosintervencoes", clsDados.ValorDoLiteral(Valor))
     End Function
 
+    ''' <summary>Grava a intervenção (o serviço feito) e devolve o seu código (idosintervencoes).</summary>
+    Public Function Gravar() As Integer
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, valor) " &
+                              "Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)", midos, mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor)
+        Return Dados.RetornarIdNumerico("Select max(idosintervencoes) From cat.tbosintervencoes Where idos = @p0", midos)
+    End Function
+
+    Public Sub Editar(ByVal pIdOsIntervencoes As Integer)
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbosintervencoes Set codtecnico = @p0, data = @p1, iddefeitoconstatado = @p2, descdefeitoconstatado = @p3, descsolucao = @p4, valor = @p5 " &
+                              "Where idosintervencoes = @p6", mcodtecnico, mdata, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, pIdOsIntervencoes)
+    End Sub
+
 End Class

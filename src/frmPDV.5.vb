@@ -12,7 +12,7 @@ Partial Public Class frmPDV
     ''' Draws one page of the sale receipt from dsPrint: header, two lines per item, totals,
     ''' payments received, payment terms, QR image and closing message.
     ''' </summary>
-    Private Sub rptCupom(ByVal sender As Object, ByVal Relatorio As PrintPageEventArgs)
+    Private Sub rptCupom(ByVal sender As Object, ByVal Relatorio As PrintPageEventArgs) Handles pdoc.PrintPage
 
         Dim vMaxCaracteresPermitido As Integer
 
@@ -347,7 +347,7 @@ Partial Public Class frmPDV
     ''' Runs when printing starts and asks for a printer unless MostrarCaixaDeImpressoras was False
     ''' for this job. Cancelling the dialog cancels the whole job.
     ''' </summary>
-    Private Sub InicializaRelatorio(ByVal sender As Object, ByVal Relatorio As PrintEventArgs)
+    Private Sub InicializaRelatorio(ByVal sender As Object, ByVal Relatorio As PrintEventArgs) Handles pdoc.BeginPrint
 
         If MostrarCaixaDeImpressoras = True Then
             Dim dialogo As New PrintDialog

@@ -32,7 +32,7 @@ Partial Public Class frmPDV
     End Sub
 
     ''' <summary>
-    ''' Returns True only in the FREE edition once the record count passes 10. Other editions get
+    ''' Returns True only in the FREE edition once the record count reaches 10. Other editions get
     ''' False and no message. The FREE edition shows a warning on every call.
     ''' </summary>
     Private Function qtdTesteAtingido() As Boolean
@@ -41,9 +41,9 @@ Partial Public Class frmPDV
             Dim vOs As New clnOrcamentos
             Dim vQtd As Integer = 0
             vQtd = vOs.qtDRegistros
-            ' More than 10 saved records blocks the caller; up to 10 only warns, e.g. 7 records
-            ' gives "Restam apenas 3".
-            If vQtd > 10 Then
+            ' 10 saved records block the caller; fewer only warn, e.g. 7 records gives "Restam
+            ' apenas 3".
+            If vQtd >= 10 Then
                 MsgBox("Desculpe, a versão FREE do Cat possui apenas Ordem de Serviço ilimitada. " & Chr(13) & "Os orçamentos/vendas estão limitados a 10 registros." & Chr(13) & "Caso deseje adquirir uma versao paga, contacte: suporte@vendas.example", vbExclamation, "Adquira a Versão Completa do Sistema!")
                 vOs = Nothing
                 qtdTesteAtingido = True
