@@ -153,6 +153,8 @@ Partial Public Class frmPDV
     End Sub
 
     Private Sub chkImpressora_CheckedChanged(sender As Object, e As EventArgs) Handles chkImpressora.CheckedChanged
+        ' The designer's default (checked) must not overwrite the user's saved choice.
+        If Not IsHandleCreated Then Exit Sub
         Try
             My.Settings.impdiretopdv = chkImpressora.Checked
             My.Settings.Save()

@@ -57,6 +57,7 @@ Public Class VendasTests
         vAdmin = "3"
         vUsuario = "TESTE"
         vOperador = "Teste"
+        MileRo.My.MySettings.Default.impdiretopdv = False
         ' The FREE edition keeps 10 sales/quotes: each test starts with none.
         Executar("delete from cat.tborcamentositens")
         Executar("delete from cat.tborcamentos")
@@ -94,21 +95,15 @@ Public Class VendasTests
         Next
     End Sub
 
-    ''' <summary>The form's default instance (the one the program's forms write back into).</summary>
-    Private Shared Function Padrao(ByVal pNome As String) As Form
-        Dim Formularios As Object = GetType(clsDados).Assembly.GetType("MileRo.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Return CType(Formularios.GetType.GetProperty(pNome).GetValue(Formularios), Form)
-    End Function
-
     Private Shared Function C(ByVal pForm As Form, ByVal pNome As String) As Object
         Return pForm.Controls.Find(pNome, True)(0)
     End Function
 
     ''' <summary>Leaves a box as the user does: focus in, then out to pProximo.</summary>
-    Private Shared Sub Sai(ByVal pForm As Form, ByVal pCampo As String, ByVal pProximo As String)
-        C(pForm, pCampo).Focus()
+    Private Shared Sub Sai(ByVal pCampo As Control, ByVal pProximo As Control)
+        pCampo.Focus()
         Application.DoEvents()
-        C(pForm, pProximo).Focus()
+        pProximo.Focus()
         Application.DoEvents()
     End Sub
 
@@ -118,19 +113,34 @@ Public Class VendasTests
         Return Valor("select max(codproduto) from cat.tbprodutos")
     End Function
 
-    Private Function AbrePDV() As Form
-        Dim f As Form = Padrao("frmPDV")
+    Private Function AbrePDV() As frmPDV
+        Dim f As frmPDV = MileRo.My.MyProject.Forms.frmPDV
         f.Show()
         Application.DoEvents()
         Return f
     End Function
 
     ''' <summary>The product typed or scanned (with "qtd*" before it) and put in the sale.</summary>
-    Private Sub Insere(ByVal f As Form, ByVal pTexto As String, Optional ByVal pDesconto As String = "0,00")
-        C(f, "txtPesquisaProduto").Text = pTexto
-        Sai(f, "txtPesquisaProduto", "cmdAdicionaProduto")
-        C(f, "mskDescontoProduto").Text = pDesconto
-        C(f, "cmdAdicionaProduto").PerformClick()
+    Private Sub Insere(ByVal f As frmPDV, ByVal pTexto As String, Optional ByVal pDesconto As String = "0,00")
+        f.txtPesquisaProduto.Text = pTexto
+        Sai(f.txtPesquisaProduto, f.mskQtdProduto)
+        f.mskDescontoProduto.Text = pDesconto
+        f.cmdAdicionaProduto.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Closes the sale on screen (F10): frmFechaVenda receives pReceber with the method pForma and confirms.</summary>
+    Private Sub Conclui(ByVal j As Janelas, ByVal f As frmPDV, ByVal pForma As String, ByVal pReceber As String, Optional ByVal pAntes As Action(Of frmFechaVenda) = Nothing)
+        j.Quando("frmFechaVenda", Sub(fv)
+                                      Dim vFecha As frmFechaVenda = fv
+                                      vFecha.cboFormaefetivapg.SelectedItem = pForma
+                                      vFecha.mskValorRecebido.Text = pReceber
+                                      vFecha.btnGravar.PerformClick()
+                                      If pAntes IsNot Nothing Then pAntes(vFecha)
+                                      vFecha.cmdConfirmarOperacao.PerformClick()
+                                  End Sub)
+        j.Quando("frmImprimeVenda", Sub(iv) CType(iv, frmImprimeVenda).btnSair.PerformClick())
+        f.cmdConfirmarOperacao.PerformClick()
         Application.DoEvents()
     End Sub
 
@@ -141,19 +151,47 @@ Public Class VendasTests
         Executar("insert into cat.tblotes (numerolote, codproduto, datavalidade, qtdadquirida, ativo) values ('L" & Sufixo & "', " & vPerecivel & ", '2030-01-01', 20, 1)")
         Dim vLote As Integer = Valor("select max(idlote) from cat.tblotes")
         Using j As New Janelas
-            j.Quando("frmConsultaLote", Sub(l) C(l, "btnOk").PerformClick())
-            Dim f As Form = AbrePDV()
+            j.Quando("frmConsultaLote", Sub(l) CType(l, frmConsultaLote).btnOk.PerformClick())
+            Dim f As frmPDV = AbrePDV()
             Insere(f, "2*" & vProduto, "1,00")
-            Assert.Equal("18,00", C(f, "lblValorTotalOperacao").Text)
+            Assert.Equal("18,00", f.lblValorTotalOperacao.Text)
             Insere(f, CStr(vPerecivel))
-            Dim vVenda As Integer = CInt(C(f, "txtCodigo").Text)
-            Assert.Equal("22,00", C(f, "lblValorTotalOperacao").Text)
-            Assert.Equal(2, CType(C(f, "dtvProdutos"), DataGridView).Rows.Count)
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Assert.Equal("22,00", f.lblValorTotalOperacao.Text)
+            Assert.Equal(2, f.dtvProdutos.Rows.Count)
             Assert.Equal(vLote, CInt(Valor("select idlote from cat.tborcamentositens where idorcamento = " & vVenda & " and codproduto = " & vPerecivel)))
             Assert.Equal(2D, CDec(Valor("select qtd from cat.tborcamentositens where idorcamento = " & vVenda & " and codproduto = " & vProduto)))
             Assert.Equal(1D, CDec(Valor("select desconto from cat.tborcamentositens where idorcamento = " & vVenda & " and codproduto = " & vProduto)))
             Assert.Equal(22D, CDec(Valor("select valortotal from cat.tborcamentos where idorcamento = " & vVenda)))
-            Assert.Equal("CLIENTE " & Sufixo, C(f, "lblNomeRazao").Text)
+            Assert.Equal("CLIENTE " & Sufixo, f.lblNomeRazao.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Fechamento_da_venda_com_troco_caixa_estoque_e_venda_encontrada()
+        Dim vProduto As Integer = NovoProduto(10, 50)
+        Using j As New Janelas
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "2*" & vProduto, "1,00")
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Dim vTroco As String = ""
+            Conclui(j, f, "DINHEIRO " & Sufixo, "50,00", Sub(fv) vTroco = fv.lblTroco.Text)
+            Assert.Equal("32,00", vTroco)
+            Assert.Equal(2, CInt(Valor("select tipooperacao from cat.tborcamentos where idorcamento = " & vVenda)))
+            Assert.Equal(50D, CDec(Valor("select valor from cat.tborcamentosfpg where idorcamento = " & vVenda)))
+            Assert.Equal(32D, CDec(Valor("select troco from cat.tborcamentosfpg where idorcamento = " & vVenda)))
+            Assert.Equal(18D, CDec(Valor("select sum(valor) from cat.tbcaixamovimento where idorcamento = " & vVenda)))
+            Assert.Equal(48D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & vProduto)))
+            Assert.Equal("", f.txtCodigo.Text)
+            ' Found again (F3): the search writes its code back and the closed sale comes back, locked.
+            j.Quando("FrmConsulta", Sub(fc)
+                                        f.txtCodigo.Text = vVenda.ToString
+                                        fc.Close()
+                                    End Sub)
+            f.cmdPesquisaOperacao.PerformClick()
+            Assert.Equal(1, f.dtvProdutos.Rows.Count)
+            Assert.Equal("18,00", f.lblValorTotalPg.Text)
+            Assert.False(f.cmdAdicionaProduto.Enabled)
         End Using
     End Sub
 
