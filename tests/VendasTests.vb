@@ -195,4 +195,29 @@ Public Class VendasTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Pix_mostra_o_QR_da_forma_e_o_cupom_leva_o_QR_do_valor()
+        Dim vFigura As New IO.MemoryStream
+        Call New Drawing.Bitmap(40, 40).Save(vFigura, Drawing.Imaging.ImageFormat.Png)
+        Call New clsDados().ExecutarComando("update cat.tbformaefetivapg set logo = @p0 where idformaefetivapg = @p1", vFigura.ToArray, CodPix)
+        Dim vProduto As Integer = NovoProduto(10, 50)
+        Using j As New Janelas
+            Dim vMostrou As Boolean = False
+            j.Quando("frmQrcodePix", Sub(q)
+                                         vMostrou = CType(q, frmQrcodePix).PicturePix.Image IsNot Nothing
+                                         CType(q, frmQrcodePix).Button1.PerformClick()
+                                     End Sub)
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "2*" & vProduto, "1,00")
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Conclui(j, f, "PIX " & Sufixo, "18,00", Sub(fv) Sai(fv.cboFormaefetivapg, fv.mskValorRecebido))
+            Assert.True(vMostrou)
+            Assert.Contains("Confirme o recebimento", String.Join("|", j.Textos))
+            Assert.Equal(CodPix, CInt(Valor("select idformaefetivapg from cat.tbcaixamovimento where idorcamento = " & vVenda)))
+            Dim vLido = New ZXing.BarcodeReader().Decode(CType(f.picImagem.Image, Drawing.Bitmap))
+            Assert.StartsWith("Operação Nº " & vVenda & " Data: ", vLido.Text)
+            Assert.EndsWith("Cliente: CLIENTE " & Sufixo & " Valor: 18,00", vLido.Text)
+        End Using
+    End Sub
+
 End Class
