@@ -220,4 +220,32 @@ Public Class VendasTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Impressora_de_cupom_recebe_os_comandos_da_gaveta_e_a_venda_vai_para_a_impressao()
+        Executar("insert into cat.tbcomandosgaveta (descricao, comando1, comando2, comando3, comando4, comando5) values ('MODELO " & Sufixo & "', '27', '112', '0', '25', '250')")
+        Using j As New Janelas
+            Dim c As New frmImpressoraCupom
+            c.Show()
+            Application.DoEvents()
+            c.cboImpCupom.Text = "CUPOM " & Sufixo
+            c.cbodescricao.Text = "MODELO " & Sufixo
+            Sai(c.cbodescricao, c.txtnomecompimpcupom)
+            c.Button1.PerformClick()
+            Assert.Equal("CUPOM " & Sufixo, RawPrinterHelper.Sent.Last.Key)
+            Assert.Equal(ChrW(27) & ChrW(112) & ChrW(0) & ChrW(25) & ChrW(250), RawPrinterHelper.Sent.Last.Value)
+            c.Close()
+            ' F11 on the sale on screen, with direct printing off, asks how to print it.
+            Dim vImpressa As String = ""
+            j.Quando("frmImprimeVenda", Sub(iv)
+                                            vImpressa = CType(iv, frmImprimeVenda).lblidorcamento.Text
+                                            CType(iv, frmImprimeVenda).btnSair.PerformClick()
+                                        End Sub)
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "1*" & NovoProduto(10, 5))
+            f.cmdImprimir.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(f.txtCodigo.Text, vImpressa)
+        End Using
+    End Sub
+
 End Class
