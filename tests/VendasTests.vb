@@ -248,4 +248,35 @@ Public Class VendasTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Orcamento_rapido_de_servico_com_pecas_totais_e_gravado()
+        Executar("insert into cat.tbusuario (usuario, nome) values ('T" & Sufixo & "', 'TECNICO " & Sufixo & "')")
+        Dim vTecnico As Integer = Valor("select max(codusuario) from cat.tbusuario")
+        Executar("insert into cat.tbos (codcliente) values (" & CodCliente & ")")
+        Dim vOs As Integer = Valor("select max(idos) from cat.tbos")
+        Executar("insert into cat.tbsolucoes (descricao) values ('TROCA DA PLACA " & Sufixo & "')")
+        Executar("insert into cat.tbcodserv (idsolucao, valormediosolucao) values (" & Valor("select max(idsolucao) from cat.tbsolucoes") & ", 80)")
+        Dim vServico As Integer = Valor("select max(idcodserv) from cat.tbcodserv")
+        Executar("insert into cat.tbcodservpecas (idcodserv, codproduto, qtd) values (" & vServico & ", " & NovoProduto(15, 10) & ", 2)")
+        Using j As New Janelas
+            Dim o As New frmOrcamentoServicoRapido
+            o.txtCodigo.Text = vOs.ToString
+            o.Show()
+            Application.DoEvents()
+            o.cbocodtecnico.SelectedItem = "T" & Sufixo
+            o.txtIdCodServico.Text = vServico.ToString
+            Sai(o.txtIdCodServico, o.txtdescsolucao)
+            Assert.Equal("TROCA DA PLACA " & Sufixo, o.txtdescsolucao.Text)
+            Assert.Equal("80,00", o.mskValor.Text)
+            o.cmdAlterar.PerformClick()
+            Application.DoEvents()
+            Assert.Equal("110,00", o.lblTotalGeral.Text)
+            Assert.Equal(vTecnico, CInt(Valor("select codtecnico from cat.tbosintervencoes where idos = " & vOs)))
+            Assert.Equal(2D, CDec(Valor("select p.qtd from cat.tborcamentosservprod p join cat.tbosintervencoes i on i.idosintervencoes = p.idosintervencoes where i.idos = " & vOs)))
+            Assert.Equal(80D, CDec(Valor("select valorservicos from cat.tborcamentosserv where idos = " & vOs)))
+            Assert.Equal(30D, CDec(Valor("select valorprodutos from cat.tborcamentosserv where idos = " & vOs)))
+            Assert.Equal(110D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+        End Using
+    End Sub
+
 End Class
