@@ -107,6 +107,11 @@ Public Class VendasTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The key pTecla released in pCampo, as the user typing it.</summary>
+    Private Shared Sub Tecla(ByVal pCampo As Control, ByVal pTecla As Keys)
+        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pCampo, {New KeyEventArgs(pTecla)})
+    End Sub
+
     Private Function NovoProduto(ByVal pPreco As Decimal, ByVal pEstoque As Decimal, Optional ByVal pPerecivel As Boolean = False) As Integer
         Executar("insert into cat.tbprodutos (descricao, descricaored, undvenda, statusproduto, precodevenda, precocusto, qtdestoqueatual, descontomaximo, perecivel) values ('PRODUTO " &
                  Sufixo & "', 'PROD " & Sufixo & "', " & CodUnidade & ", '1', " & FormatoDecimalSql(pPreco) & ", 1, " & FormatoDecimalSql(pEstoque) & ", 5, " & IIf(pPerecivel, 1, 0) & ")")
@@ -276,6 +281,64 @@ Public Class VendasTests
             Assert.Equal(80D, CDec(Valor("select valorservicos from cat.tborcamentosserv where idos = " & vOs)))
             Assert.Equal(30D, CDec(Valor("select valorprodutos from cat.tborcamentosserv where idos = " & vOs)))
             Assert.Equal(110D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Totais_com_desconto_da_condicao_e_acrescimo_digitado()
+        Executar("insert into cat.tbcondicoespgto (descricao, prazomaximo, qtdparcelas, descontopecas) values ('DESC10 " & Sufixo & "', 0, 1, 10)")
+        Dim vCondicao As Integer = Valor("select max(codcondicoespgto) from cat.tbcondicoespgto")
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & vCondicao & ", " & CodDinheiro & ")")
+        Using j As New Janelas
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "10*" & NovoProduto(10, 50))
+            f.btnCondPgto.PerformClick()
+            f.cboCodCondicaoPagamento.SelectedItem = "DESC10 " & Sufixo
+            Assert.Equal("90,00", f.lblValorTotalPg.Text)
+            Assert.Equal("10,00", f.mskDescontoPg.Text)
+            f.mskAcrescimoPg.Text = "5,00"
+            Tecla(f.mskAcrescimoPg, Keys.D0)
+            Assert.Equal("5,00", f.lblPercAcrescimoPg.Text)
+            Assert.Equal("95,00", f.lblValorTotalPg.Text)
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Assert.Equal(95D, CDec(Valor("select valortotal from cat.tborcamentos where idorcamento = " & vVenda)))
+            Dim vAPagar As String = ""
+            Conclui(j, f, "DINHEIRO " & Sufixo, "95,00", Sub(fv) vAPagar = fv.lblValorTotalPg.Text)
+            Assert.Equal("95,00", vAPagar)
+            Assert.Equal(95D, CDec(Valor("select sum(valor) from cat.tbcaixamovimento where idorcamento = " & vVenda)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Venda_a_prazo_em_parcelas_editadas_que_fecham_o_total()
+        Executar("insert into cat.tbclientes (nomerazao, naturezajuridica, cpf, limitecredito) values ('COMPRADOR " & Sufixo & "', 'F', '98765432100', 1000)")
+        Dim vComprador As Integer = Valor("select max(codcliente) from cat.tbclientes")
+        Using j As New Janelas
+            Dim vTotal As String = ""
+            j.Quando("frmEditaParcelas", Sub(ep)
+                                             Dim p As frmEditaParcelas = ep
+                                             vTotal = p.lblValorTotal.Text
+                                             p.dgvParcelas.Rows(0).Cells("valor").Value = "40,00"
+                                             p.btnGravar.PerformClick()
+                                             p.dgvParcelas.Rows(1).Cells("valor").Value = "26,66"
+                                             p.dgvParcelas.Rows(0).Cells("vencimento").Value = Date.Today.AddDays(10).ToString("dd/MM/yyyy")
+                                             p.btnGravar.PerformClick()
+                                         End Sub)
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "10*" & NovoProduto(10, 50))
+            f.lblCodCliente.Text = vComprador.ToString
+            f.btnCondPgto.PerformClick()
+            f.cboCodCondicaoPagamento.SelectedItem = "3X " & Sufixo
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Conclui(j, f, "DINHEIRO " & Sufixo, "100,00")
+            Assert.Equal("100,00", vTotal)
+            Assert.Contains("A soma das parcelas (106,67) deve ser igual ao total (100,00)", j.Textos)
+            Dim vParcelas As DataTable = New clsDados().RetornarDataSet("select parcela, vencimento, valor, idpessoa from cat.tbcontacorrente where tipo = 'R' and idorcamento = @p0 order by parcela", vVenda).Tables(0)
+            Assert.Equal({1, 2, 3}, vParcelas.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("parcela"))))
+            Assert.Equal({40D, 26.66D, 33.34D}, vParcelas.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("valor"))))
+            Assert.Equal({Date.Today.AddDays(10), Date.Today.AddDays(60), Date.Today.AddDays(90)}, vParcelas.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("vencimento"))))
+            Assert.Equal(vComprador, CInt(vParcelas.Rows(0)("idpessoa")))
+            Assert.Equal(0, CInt(Valor("select count(*) from cat.tbcaixamovimento where idorcamento = " & vVenda)))
         End Using
     End Sub
 
