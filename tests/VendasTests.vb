@@ -342,4 +342,71 @@ Public Class VendasTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Pagamento_menor_que_o_total_recusado_e_cancelar_desfaz_a_venda()
+        Using j As New Janelas
+            j.Quando("frmFechaVenda", Sub(fv)
+                                          Dim vFecha As frmFechaVenda = fv
+                                          vFecha.cboFormaefetivapg.SelectedItem = "DINHEIRO " & Sufixo
+                                          vFecha.mskValorRecebido.Text = "10,00"
+                                          vFecha.btnGravar.PerformClick()
+                                          vFecha.cmdConfirmarOperacao.PerformClick()
+                                          vFecha.cmdSair.PerformClick()
+                                      End Sub)
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "2*" & NovoProduto(10, 50))
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            f.cmdConfirmarOperacao.PerformClick()
+            Application.DoEvents()
+            Assert.Contains("Valor a receber não confere" & Chr(13) & "Verifique se você incluiu os recebimentos", j.Textos)
+            Assert.Contains("Operação não confirmada ", j.Textos)
+            Assert.Equal(1, CInt(Valor("select tipooperacao from cat.tborcamentos where idorcamento = " & vVenda)))
+            Assert.Equal(0, CInt(Valor("select count(*) from cat.tborcamentosfpg where idorcamento = " & vVenda)))
+            Assert.Equal(0, CInt(Valor("select count(*) from cat.tbcaixamovimento where idorcamento = " & vVenda)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Venda_fechada_cancelada_devolve_estoque_e_caixa()
+        Dim vProduto As Integer = NovoProduto(10, 50)
+        Using j As New Janelas
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "3*" & vProduto)
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Conclui(j, f, "DINHEIRO " & Sufixo, "30,00")
+            Assert.Equal(47D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & vProduto)))
+            j.Quando("FrmConsulta", Sub(fc)
+                                        f.txtCodigo.Text = vVenda.ToString
+                                        fc.Close()
+                                    End Sub)
+            f.cmdPesquisaOperacao.PerformClick()
+            f.chkCancelar.Checked = True
+            Application.DoEvents()
+            Assert.Equal(50D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & vProduto)))
+            Assert.Equal(0, CInt(Valor("select count(*) from cat.tbcaixamovimento where idorcamento = " & vVenda)))
+            Assert.Equal(1, CInt(Valor("select tipooperacao from cat.tborcamentos where idorcamento = " & vVenda)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Item_recusado_sem_quantidade_e_alem_do_limite_FREE()
+        Using j As New Janelas
+            Dim f As frmPDV = AbrePDV()
+            Dim vProduto As Integer = NovoProduto(10, 50)
+            f.txtPesquisaProduto.Text = CStr(vProduto)
+            Sai(f.txtPesquisaProduto, f.mskQtdProduto)
+            f.mskQtdProduto.Text = "0,00"
+            f.cmdAdicionaProduto.PerformClick()
+            Assert.Contains("Informe a quantidade do produto" & Chr(13), j.Textos)
+            Assert.Equal(0, CInt(Valor("select count(*) from cat.tborcamentos")))
+            For i As Integer = 1 To 10
+                Executar("insert into cat.tborcamentos (dataorcamento, tipooperacao) values (curdate(), 1)")
+            Next
+            j.Textos.Clear()
+            Insere(f, CStr(vProduto))
+            Assert.Contains("limitados a 10 registros", String.Join("|", j.Textos))
+            Assert.Equal(10, CInt(Valor("select count(*) from cat.tborcamentos")))
+        End Using
+    End Sub
+
 End Class
