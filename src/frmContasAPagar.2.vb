@@ -37,7 +37,7 @@ Partial Public Class frmContasAPagar
         ConfigForm(Me)
         EncheComboCondicao(cboCodContabil, "tbcodcontabil", "descricao", 0, 1, "tipo", "=", "'D '")
 
-        EncheComboDesc(cboidbanco, "tbbancos", "descricao", "idbanco", "descricao")
+        EncheComboDesc(cboidbanco, "tbbancos", "descricao", "codbanco", "descricao")
         EncheComboDesc(cbocodfornecedor, "tbfornecedores", "nomerazao", "codfornecedor", "nomerazao")
         EncheCombo(cboNumBanco, "tbbancos", "numbanco", 0, 1)
         EncheCombo(cboespecie, "tbformaefetivapg", "descricao", 0, 1)
@@ -99,7 +99,7 @@ Partial Public Class frmContasAPagar
             mskjuros.Text = objRegistro.juros
             mskmulta.Text = objRegistro.multa
             mskvalorpago.Text = objRegistro.valorpago
-            mskdatapgamento.Text = objRegistro.datapgamento
+            mskdatapgamento.Text = If(Year(objRegistro.datapgamento) > 1, objRegistro.datapgamento, Date.Today)
             mskreferencia.Text = objRegistro.referencia
             txtnossonumero.Text = objRegistro.nossonumero
             txtnossonumero.Text = txtnossonumero.Text.Trim

@@ -15,7 +15,7 @@ Partial Public Class frmContasAReceber
         EncheComboCondicao(cboCodContabil, "tbcodcontabil", "descricao", 0, 1, "tipo", "=", "'C'")
 
         'cboidbanco - gera combo bancos codigo
-        EncheComboDesc(cboidbanco, "tbbancos", "descricao", "idbanco", "descricao")
+        EncheComboDesc(cboidbanco, "tbbancos", "descricao", "codbanco", "descricao")
 
         'cboNumBanco
         EncheCombo(cboNumBanco, "tbbancos", "numbanco", 0, 1)
@@ -266,7 +266,7 @@ Partial Public Class frmContasAReceber
             mskencargosperc.Text = FormatNumber(cont.encargosperc, 2)
             mskmulta.Text = FormatNumber(cont.multa, 2)
             mskvalorpago.Text = FormatNumber(cont.valorpago, 2)
-            mskdatapgamento.Text = cont.datapgamento
+            mskdatapgamento.Text = If(Year(cont.datapgamento) > 1, cont.datapgamento, Date.Today)
             mskreferencia.Text = cont.referencia
             txtnossonumero.Text = cont.nossonumero
             txtnossonumero.Text = txtnossonumero.Text.Trim
