@@ -261,4 +261,11 @@ Public Class clnCaixaAbertura
             "saldofinaldinheiro = @p4, saldofinalcheque = @p5, saldofinaloutros = @p6, saldofinaltotal = @p7 Where idcaixa = @p8", DataFechamento, mhorarioabertura, moperadorabertura, msupervisorabertura, msaldofinaldinheiro, msaldofinalcheque, msaldofinaloutros, msaldofinaltotal, midcaixa)
     End Sub
 
+    ''' <summary>Apaga a abertura do caixa idcaixa com os seus saldos por forma de pagamento.</summary>
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbcaixadetalhes Where idcaixa = @p0", midcaixa)
+        Dados.ExecutarComando("Delete From cat.tbcaixa Where idcaixa = @p0", midcaixa)
+    End Sub
+
 End Class

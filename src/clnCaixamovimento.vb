@@ -361,4 +361,15 @@ Public Class clnCaixamovimento
         Return Consulta(Campo, Parametro, Valor, "", 0)
     End Function
 
+    ''' <summary>
+    ''' As entradas (operação C) e as saídas (D) do dia pData por espécie e forma de pagamento, sem os
+    ''' movimentos estornados.
+    ''' </summary>
+    Public Function ResumoDoDia(ByVal pData As Date) As DataSet
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet("Select especie, idformaefetivapg, sum(case when operacao = 'C' then valor else 0 end) as entradas, " & _
+            "sum(case when operacao = 'D' then valor else 0 end) as saidas From cat.tbcaixamovimento Where datamovimento = @p0 And estornado = 0 " & _
+            "Group By especie, idformaefetivapg", pData.Date)
+    End Function
+
 End Class

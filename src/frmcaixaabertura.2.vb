@@ -46,7 +46,7 @@ Partial Public Class frmcaixaabertura
         End If
         dtpdataabertura.Format = DateTimePickerFormat.Custom
         dtpdataabertura.CustomFormat = " "
-        dtpdataabertura.Text = Date.Today()
+        dtpdataabertura.Value = Date.Today()
         dtpdataabertura.Format = DateTimePickerFormat.Short
         ' The log button is shown only when vAdmin is "3".
         btnLog.Visible = If(vAdmin = "3", True, False)
@@ -58,7 +58,7 @@ Partial Public Class frmcaixaabertura
             dtpdataabertura.Enabled = False
             cmdCancelar.Enabled = False
             cmdPesquisar.Enabled = False
-            txtCodigo_GotFocus(sender, e)
+            cbooperadorabertura.Focus()
         End If
     End Sub
 

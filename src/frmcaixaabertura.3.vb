@@ -3,7 +3,7 @@ Partial Public Class frmcaixaabertura
 
 
     Private Sub dgvtbcaixadetalhes_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvtbcaixadetalhes.RowsRemoved
-        If dgvtbcaixadetalhes.RowCount > 0 Then
+        If dgvtbcaixadetalhes.RowCount > e.RowIndex Then
             If dgvtbcaixadetalhes.Rows(e.RowIndex).Cells("saldofinal").Value > 0 Then
                 MsgBox("Existe um saldo final informado para esse item. Remoção não permitida!", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
                 carregaGridtbcaixadetalhes()
