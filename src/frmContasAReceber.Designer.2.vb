@@ -7,6 +7,8 @@ Partial Class frmContasAReceber
     ''' </summary>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        ' The size comes first: the buttons anchored to the bottom keep their distance to it.
+        Me.ClientSize = New Size(610, 330)
         ImageList1 = New ImageList(Me.components)
         ImageList2 = New ImageList(Me.components)
         ToolTip1 = New ToolTip(Me.components)
@@ -124,7 +126,6 @@ Partial Class frmContasAReceber
         ToolTip1.SetToolTip(btnLog, "Log de alterações")
         ToolTip1.SetToolTip(btnRepetir, "Repete a conta nos próximos meses")
 
-        Me.ClientSize = New Size(610, 330)
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.Name = "frmContasAReceber"
         Me.Text = "Contas a Receber"
