@@ -73,7 +73,7 @@ Partial Public Class frmcaixamovimento
     Private Sub AtualizaGridMovimento()
         Dim vEntradas, vSaidas As Decimal
         dtvMovimentoCaixa.Rows.Clear()
-        For Each Linha As DataRow In New clnCaixamovimento().Pesquisar("tbcaixamovimento.datamovimento", "=", dtpdatamovimento.Value.Date, "System.DateTime").Tables(0).Rows
+        For Each Linha As DataRow In New clnCaixamovimento().Pesquisar("tbcaixamovimento.datamovimento", "=", FormatoDataSql(dtpdatamovimento.Value.Date), "System.DateTime").Tables(0).Rows
             dtvMovimentoCaixa.Rows.Add(Linha("idcaixamovimento"), Linha("historico"), Linha("codcontabil"), Linha("vlentrada"), Linha("vlsaida"))
             If Not Linha("estornado") Then
                 vEntradas += Linha("vlentrada")

@@ -327,4 +327,268 @@ Public Class FinancasTests
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tblog where idregistro = " & cliente & " and descoutraacao like 'Envio SMS - Lembrete de Cobrança%'")))
     End Sub
 
+    <Fact>
+    Public Sub Conta_a_pagar_incluida_repetida_nos_meses_seguintes_paga_e_achada_na_consulta()
+        Dim m As String = Marca()
+        Novo("tbfornecedores", "naturezajuridica, nomerazao", "'1', 'FORNECEDOR " & m & "'", "codfornecedor")
+        Novo("tbcodcontabil", "descricao, tipo", "'DESPESA " & m & "', 'D'", "codcontabil")
+        Novo("tbformaefetivapg", "descricao", "'DINHEIRO " & m & "'", "idformaefetivapg")
+        Dim vencimento As Date = Date.Today.AddDays(3)
+        Dim tela As Form = New frmContasAPagar With {.Tag = "TBCONTASAPAGAR"}
+        Abre(tela)
+        Clica(tela, "cmdAdd")
+        Escolhe(tela, "cbocodfornecedor", "FORNECEDOR " & m)
+        Escolhe(tela, "cboCodContabil", "DESPESA " & m)
+        Escolhe(tela, "cboformacobranca", "0 - Carteira")
+        Campo(tela, "txthistorico").Text = "ALUGUEL " & m
+        Campo(tela, "mskvalor").Text = "1.500,00"
+        Campo(tela, "mskparcela").Text = "1"
+        Campo(tela, "mskvencimento").Value = vencimento
+        Using msg As New Respostas
+            Clica(tela, "cmdIncluir")
+            Assert.Equal({"Registro cadastrado com sucesso"}, msg.Textos)
+        End Using
+        Dim idcc As Integer = CInt(Valor("select idcc from cat.tbcontacorrente where tipo = 'P' and historico = 'ALUGUEL " & m & "'"))
+
+        Using repetir As New QuandoAbrir("frmRepetirConta", Sub(f)
+                                                                 Campo(f, "txtmeses").Text = "2"
+                                                                 Clica(f, "cmdOk")
+                                                             End Sub), msg As New Respostas
+            Clica(tela, "btnRepetir")
+            Assert.Equal({"Conta repetida em 2 mes(es)"}, msg.Textos)
+        End Using
+        Dim parcelas As DataTable = New clsDados().RetornarDataSet("select parcela, vencimento, valor from cat.tbcontacorrente where tipo = 'P' and historico = 'ALUGUEL " & m & "' order by parcela").Tables(0)
+        Assert.Equal({1, 2, 3}, parcelas.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("parcela"))).ToArray)
+        Assert.Equal({vencimento, vencimento.AddMonths(1), vencimento.AddMonths(2)}, parcelas.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("vencimento"))).ToArray)
+
+        Clica(tela, "cmdPgto")
+        Escolhe(tela, "cbotipobaixa", "0 - Total")
+        Escolhe(tela, "cboformapagamento", "0 - Caixa da Empresa")
+        Escolhe(tela, "cboespecie", "DINHEIRO " & m)
+        Campo(tela, "mskvalorpago").Text = "1.500,00"
+        Using msg As New Respostas
+            Clica(tela, "cmdAlterar")
+            Assert.Equal({"Cadastro Alterado com Sucesso"}, msg.Textos)
+        End Using
+        tela.Close()
+        Assert.Equal(1500D, CDec(Valor("select valorpago from cat.tbcontacorrente where idcc = " & idcc)))
+        Assert.Equal("D 1500.00", Valor("select concat(operacao, ' ', valor) from cat.tbcaixamovimento where idcc = " & idcc).ToString)
+
+        Dim consulta As Form = Abre(New frmConsultaContasAPagar)
+        Campo(consulta, "mskvencimentoinicial").Value = Date.Today
+        Campo(consulta, "mskvencimentofinal").Value = Date.Today.AddMonths(3).AddDays(5)
+        Campo(consulta, "TxtBusca").Text = "FORNECEDOR " & m
+        Clica(consulta, "cmdFiltrar")
+        Assert.Equal(3, CType(Campo(consulta, "Dgv1"), DataGridView).RowCount)
+        Assert.Equal({"3.000,00", "1.500,00"}, {Campo(consulta, "lblAPagar").Text, Campo(consulta, "lblPago").Text})
+        Escolhe(consulta, "cboStatus", "Pagas")
+        Assert.Equal(1, CType(Campo(consulta, "Dgv1"), DataGridView).RowCount)
+        consulta.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Repetir_a_conta_vence_no_mesmo_dia_dos_meses_seguintes_ou_no_ultimo_dia_do_mes_mais_curto()
+        Dim m As String = Marca()
+        Dim idcc As Integer = Novo("tbcontacorrente", "tipo, idpessoa, historico, valor, vencimento, parcela, referencia, valorpago, datapgamento",
+                                   "'R', 0, 'REPETIR " & m & "', 80, '2031-01-31', 4, '01/2031', 80, '2031-01-30'", "idcc")
+        Dim tela As Form = Abre(New frmRepetirConta)
+        Campo(tela, "lbltipo").Text = "R"
+        Campo(tela, "lblIdcc").Text = idcc.ToString
+        Campo(tela, "txtmeses").Text = "3"
+        Using msg As New Respostas
+            Clica(tela, "cmdOk")
+        End Using
+        Dim copias As DataTable = New clsDados().RetornarDataSet("select vencimento, parcela, referencia, valorpago, datapgamento from cat.tbcontacorrente where historico = 'REPETIR " & m & "' and idcc <> " & idcc & " order by vencimento").Tables(0)
+        Assert.Equal({#2/28/2031#, #3/31/2031#, #4/30/2031#}, copias.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("vencimento"))).ToArray)
+        Assert.Equal({"5 02/2031", "6 03/2031", "7 04/2031"}, copias.Rows.Cast(Of DataRow).Select(Function(r) r("parcela") & " " & r("referencia")).ToArray)
+        ' The copies are still to be paid.
+        Assert.All(copias.Rows.Cast(Of DataRow), Sub(r)
+                                                     Assert.Equal(0D, CDec(r("valorpago")))
+                                                     Assert.True(IsDBNull(r("datapgamento")))
+                                                 End Sub)
+    End Sub
+
+    ''' <summary>A user with its login and password, stored as the login screen keeps it.</summary>
+    Private Shared Function NovoUsuario(ByVal pUsuario As String, ByVal pSenha As String, Optional ByVal pPerfil As String = "0") As Integer
+        Return Novo("tbusuario", "usuario, nome, perfilsistema, perfilempresa, senhausuario", "'" & pUsuario & "', 'NOME " & pUsuario & "', '" & pPerfil & "', '0', '" &
+                    New ClsCrypto().clsCrypto(pSenha, True, pUsuario, True) & "'", "codusuario")
+    End Function
+
+    ''' <summary>A day of its own, long past (the movement screen takes days up to 2030), for a cash no other test touches.</summary>
+    Private Shared Function DiaDoCaixa() As Date
+        Return #1/1/1996#.AddDays(New Random().Next(0, 6900))
+    End Function
+
+    Private Shared Function NovoCaixa(ByVal pDia As Date, ByVal pDinheiro As Decimal, Optional ByVal pFechado As Boolean = False) As Integer
+        Return Novo("tbcaixa", "dataabertura, saldoinicialdinheiro, saldoinicialtotal, datafechamento, saldofinaldinheiro, saldofinalcheque, saldofinaloutros, saldofinaltotal",
+                    "'" & Format(pDia, "yyyy-MM-dd") & "', " & Str(pDinheiro) & ", " & Str(pDinheiro) & ", " & If(pFechado, "'" & Format(pDia, "yyyy-MM-dd") & "', 100, 50, 10, 160", "null, 0, 0, 0, 0"), "idcaixa")
+    End Function
+
+    <Fact>
+    Public Sub Caixa_aberto_com_as_senhas_do_operador_e_do_supervisor_e_os_saldos_do_ultimo_fechamento()
+        Dim m As String = Marca()
+        Dim operador As Integer = NovoUsuario("OPE" & m, "abc")
+        Dim supervisor As Integer = NovoUsuario("SUP" & m, "xyz", "1")
+        Dim forma As Integer = Novo("tbformaefetivapg", "descricao", "'DINHEIRO " & m & "'", "idformaefetivapg")
+        Dim dia As Date = DiaDoCaixa()
+        Dim anterior As Integer = NovoCaixa(dia.AddDays(-1), 90, True)
+        Executar("insert into cat.tbcaixadetalhes (idcaixa, idformaefetivapg, saldoinicial, saldofinal) values (" & anterior & ", " & forma & ", 90, 100)")
+        vAberturaCaixa = 1
+        Dim tela As Form = Abre(New frmcaixaabertura)
+        Campo(tela, "dtpdataabertura").Value = dia
+        Assert.Equal({"100,00", "50,00", "10,00", "160,00"}, {Campo(tela, "msksaldoinicialdinheiro").Text, Campo(tela, "msksaldoinicialcheque").Text, Campo(tela, "msksaldoinicialoutros").Text, Campo(tela, "lblsaldoinicialtotal").Text})
+        Assert.Equal("DINHEIRO " & m & " 100,00", Campo(tela, "dgvtbcaixadetalhes").Rows(0).Cells("descricao").Value & " " & Campo(tela, "dgvtbcaixadetalhes").Rows(0).Cells("saldoinicial").Value)
+        Escolhe(tela, "cbooperadorabertura", "OPE" & m)
+        Escolhe(tela, "cbosupervisorabertura", "SUP" & m)
+        Assert.Equal({operador.ToString, supervisor.ToString}, {Campo(tela, "lbloperadorabertura").Text, Campo(tela, "lblsupervisorabertura").Text})
+        ' A wrong password is refused and cleared; the right ones stay.
+        Using msg As New Respostas
+            Digita(tela, "txtsenhaoperador", "errada", "txtsenhasupervisor")
+            Assert.Equal({"Senha incorreta!"}, msg.Textos)
+        End Using
+        Assert.Equal("", Campo(tela, "txtsenhaoperador").Text)
+        Digita(tela, "txtsenhaoperador", "ABC", "txtsenhasupervisor")
+        Digita(tela, "txtsenhasupervisor", "xyz", "txtnumerocaixa")
+        Campo(tela, "txtnumerocaixa").Text = "2"
+        Using msg As New Respostas
+            Clica(tela, "cmdIncluir")
+            Assert.Equal({"Caixa aberto com sucesso"}, msg.Textos)
+        End Using
+        tela.Close()
+        Dim caixa As DataRow = New clsDados().RetornarDataSet("select * from cat.tbcaixa where dataabertura = @p0", dia).Tables(0).Rows(0)
+        Assert.Equal({operador, supervisor}, {CInt(caixa("operadorabertura")), CInt(caixa("supervisorabertura"))})
+        Assert.Equal({100D, 50D, 10D, 160D}, {CDec(caixa("saldoinicialdinheiro")), CDec(caixa("saldoinicialcheque")), CDec(caixa("saldoinicialoutros")), CDec(caixa("saldoinicialtotal"))})
+        Assert.True(IsDBNull(caixa("datafechamento")))
+        Assert.Equal(100D, CDec(Valor("select saldoinicial from cat.tbcaixadetalhes where idcaixa = " & caixa("idcaixa") & " and idformaefetivapg = " & forma)))
+    End Sub
+
+    <Fact>
+    Public Sub Caixa_nao_abre_com_o_caixa_anterior_ainda_aberto()
+        Dim m As String = Marca()
+        NovoUsuario("OPE" & m, "abc")
+        NovoUsuario("SUP" & m, "xyz", "1")
+        Dim dia As Date = DiaDoCaixa()
+        NovoCaixa(dia.AddDays(-2), 10)
+        vAberturaCaixa = 1
+        Dim tela As Form = Abre(New frmcaixaabertura)
+        Campo(tela, "dtpdataabertura").Value = dia
+        Escolhe(tela, "cbooperadorabertura", "OPE" & m)
+        Escolhe(tela, "cbosupervisorabertura", "SUP" & m)
+        Digita(tela, "txtsenhaoperador", "abc", "txtsenhasupervisor")
+        Digita(tela, "txtsenhasupervisor", "xyz", "txtnumerocaixa")
+        Using msg As New Respostas
+            Clica(tela, "cmdIncluir")
+            Assert.StartsWith("O caixa de " & dia.AddDays(-2).ToShortDateString & " ainda não foi fechado.", msg.Textos.Single)
+        End Using
+        tela.Close()
+        Assert.Null(Valor("select idcaixa from cat.tbcaixa where dataabertura = '" & Format(dia, "yyyy-MM-dd") & "'"))
+    End Sub
+
+    ''' <summary>A movement of the cash of pDia.</summary>
+    Private Shared Sub NovoMovimento(ByVal pDia As Date, ByVal pOperacao As String, ByVal pEspecie As String, ByVal pForma As Integer, ByVal pValor As Decimal, Optional ByVal pEstornado As Integer = 0)
+        Executar("insert into cat.tbcaixamovimento (datamovimento, operacao, especie, idformaefetivapg, valor, historico, estornado) values ('" & Format(pDia, "yyyy-MM-dd") & "', '" &
+                 pOperacao & "', '" & pEspecie & "', " & pForma & ", " & Str(pValor) & ", 'TESTE', " & pEstornado & ")")
+    End Sub
+
+    <Fact>
+    Public Sub Caixa_fechado_com_o_saldo_inicial_mais_entradas_menos_saidas_de_cada_especie()
+        Dim m As String = Marca()
+        Dim operador As Integer = NovoUsuario("OPE" & m, "abc")
+        NovoUsuario("SUP" & m, "xyz", "1")
+        Dim dinheiro As Integer = Novo("tbformaefetivapg", "descricao", "'DINHEIRO " & m & "'", "idformaefetivapg")
+        Dim cheque As Integer = Novo("tbformaefetivapg", "descricao", "'CHEQUE " & m & "'", "idformaefetivapg")
+        Dim dia As Date = DiaDoCaixa()
+        Dim idcaixa As Integer = NovoCaixa(dia, 100)
+        Executar("insert into cat.tbcaixadetalhes (idcaixa, idformaefetivapg, saldoinicial) values (" & idcaixa & ", " & dinheiro & ", 100)")
+        NovoMovimento(dia, "C", "DI", dinheiro, 50)
+        NovoMovimento(dia, "D", "DI", dinheiro, 20)
+        NovoMovimento(dia, "C", "CH", cheque, 30)
+        NovoMovimento(dia, "C", "PI", 0, 5)
+        ' A reversed movement does not count.
+        NovoMovimento(dia, "D", "DI", dinheiro, 999, 1)
+        Dim tela As Form = Abre(New frmcaixafechamento)
+        Campo(tela, "dtpdataabertura").Value = dia
+        Assert.Equal({"130,00", "30,00", "5,00", "165,00"}, {Campo(tela, "msksaldofinaldinheiro").Text, Campo(tela, "msksaldofinalcheque").Text, Campo(tela, "msksaldofinaloutros").Text, Campo(tela, "lblsaldofinaltotal").Text})
+        Escolhe(tela, "cbooperador", "OPE" & m)
+        Escolhe(tela, "cbosupervisor", "SUP" & m)
+        Digita(tela, "txtsenhaoperador", "abc", "txtsenhasupervisor")
+        Digita(tela, "txtsenhasupervisor", "xyz", "msksaldofinaldinheiro")
+        Using msg As New Respostas
+            Clica(tela, "cmdFechar")
+            Assert.Equal({"Caixa fechado com sucesso"}, msg.Textos)
+        End Using
+        Assert.False(Campo(tela, "cmdFechar").Enabled)
+        tela.Close()
+        Dim caixa As DataRow = New clsDados().RetornarDataSet("select * from cat.tbcaixa where idcaixa = @p0", idcaixa).Tables(0).Rows(0)
+        Assert.Equal(Date.Today, CDate(caixa("datafechamento")))
+        Assert.Equal(operador, CInt(caixa("operadorfechamento")))
+        Assert.Equal({130D, 30D, 5D, 165D}, {CDec(caixa("saldofinaldinheiro")), CDec(caixa("saldofinalcheque")), CDec(caixa("saldofinaloutros")), CDec(caixa("saldofinaltotal"))})
+        ' Each form of payment's closing balance is kept for the next opening.
+        Assert.Equal(130D, CDec(Valor("select saldofinal from cat.tbcaixadetalhes where idcaixa = " & idcaixa & " and idformaefetivapg = " & dinheiro)))
+        Assert.Equal(30D, CDec(Valor("select saldofinal from cat.tbcaixadetalhes where idcaixa = " & idcaixa & " and idformaefetivapg = " & cheque)))
+    End Sub
+
+    <Fact>
+    Public Sub Movimento_manual_do_caixa_entra_na_grade_e_no_saldo_do_dia()
+        Dim cliente As Integer, contabil As String = "", especie As String = ""
+        Dim m As String = Cadastros(cliente, contabil, especie)
+        Dim dia As Date = DiaDoCaixa()
+        NovoCaixa(dia, 100)
+        Dim tela As Form = Abre(New frmcaixamovimento)
+        Campo(tela, "dtpdatamovimento").Value = dia
+        Clica(tela, "cmdAdd")
+        Assert.Equal("<AUT>", Campo(tela, "txtCodigo").Text)
+        Escolhe(tela, "cbotipodoc", "0 - Outros")
+        Escolhe(tela, "cbooperacao", "CRÉDITO")
+        Escolhe(tela, "cbocodcontabil", contabil)
+        Escolhe(tela, "cboespecie", especie)
+        Campo(tela, "txthistorico").Text = "SUPRIMENTO " & m
+        Campo(tela, "mskvalor").Text = "25,00"
+        Using msg As New Respostas
+            Clica(tela, "cmdIncluir")
+            Assert.Equal({"Movimento do caixa cadastrado com sucesso"}, msg.Textos)
+        End Using
+        Dim grade As DataGridView = Campo(tela, "dtvMovimentoCaixa")
+        Assert.Equal("SUPRIMENTO " & m, grade.Rows.Cast(Of DataGridViewRow).Single.Cells("historico").Value)
+        Assert.Equal({"25,00", "0,00", "125,00"}, {Campo(tela, "lblentradas").Text, Campo(tela, "lblsaidas").Text, Campo(tela, "lblSaldoFinalDinheiro").Text})
+        tela.Close()
+        Assert.Equal("C DI 25.00", Valor("select concat(operacao, ' ', especie, ' ', valor) from cat.tbcaixamovimento where historico = 'SUPRIMENTO " & m & "'").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Movimento_manual_so_entra_em_caixa_aberto()
+        Dim cliente As Integer, contabil As String = "", especie As String = ""
+        Dim m As String = Cadastros(cliente, contabil, especie)
+        Dim dia As Date = DiaDoCaixa()
+        NovoCaixa(dia, 100, True)
+        Dim tela As Form = Abre(New frmcaixamovimento)
+        Campo(tela, "dtpdatamovimento").Value = dia
+        Clica(tela, "cmdAdd")
+        Escolhe(tela, "cbotipodoc", "0 - Outros")
+        Escolhe(tela, "cbooperacao", "DÉBITO")
+        Escolhe(tela, "cbocodcontabil", contabil)
+        Escolhe(tela, "cboespecie", especie)
+        Campo(tela, "txthistorico").Text = "SANGRIA " & m
+        Campo(tela, "mskvalor").Text = "5,00"
+        Using msg As New Respostas
+            Clica(tela, "cmdIncluir")
+            Assert.Equal({"O caixa de " & dia.ToShortDateString & " não está aberto"}, msg.Textos)
+        End Using
+        tela.Close()
+        Assert.Null(Valor("select idcaixamovimento from cat.tbcaixamovimento where historico = 'SANGRIA " & m & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub Fluxo_de_caixa_do_ano_previsto_pelos_vencimentos_e_realizado_pelos_pagamentos()
+        Executar("delete from cat.tbcontacorrente where year(vencimento) = 2015 or year(datapgamento) = 2015")
+        Executar("insert into cat.tbcontacorrente (tipo, valor, vencimento, valorpago, datapgamento, somar) values " &
+                 "('R', 300, '2015-03-10', 200, '2015-03-12', 1), ('R', 50, '2015-04-10', 0, null, 1), ('P', 120, '2015-05-01', 0, null, 1), ('P', 80, '2015-06-01', 80, '2015-06-02', 1), ('R', 999, '2015-07-01', 0, null, 0)")
+        Dim tela As Form = Abre(New frmFluxodeCaixa)
+        Escolhe(tela, "cboAno", "2015")
+        Assert.Equal({"350,00", "200,00"}, {Campo(tela, "lblentradas").Text, Campo(tela, "lblsaidas").Text})
+        Campo(tela, "rbRealizado").Checked = True
+        Assert.Equal({"200,00", "80,00"}, {Campo(tela, "lblentradas").Text, Campo(tela, "lblsaidas").Text})
+        tela.Close()
+    End Sub
+
 End Class
