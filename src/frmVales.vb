@@ -1166,8 +1166,8 @@ Public Class frmVales
                 lcl.Gravar()
 
             Else
-                ''passa o id do caixamovimento para excluir tb do fornecedor e telar comentario de alteracao
-                lcl.idcc = CInt(lblidcaixamovimento.Text)
+                ''exclui a conta a receber do vale
+                lcl.idcc = CInt(lblidcc.Text)
                 lcl.Excluir()
             End If
 

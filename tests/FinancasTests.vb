@@ -591,4 +591,131 @@ Public Class FinancasTests
         tela.Close()
     End Sub
 
+    ''' <summary>
+    ''' A voucher of pValor to a new professional on pDia, with what saving it left: the cash exit
+    ''' (idcaixamovimento) and the receivable of the professional's internal client (idcc).
+    ''' </summary>
+    Private Shared Function NovoVale(ByVal pDia As Date, ByVal pValor As Decimal, ByRef pEspecie As String, ByRef pIdcc As Integer, ByRef pProfissional As Integer) As Integer
+        Dim m As String = Marca()
+        pEspecie = "DINHEIRO " & m
+        Dim forma As Integer = Novo("tbformaefetivapg", "descricao", "'" & pEspecie & "'", "idformaefetivapg")
+        vCodCondicaoPgtoAVista = Novo("tbcondicoespgto", "descricao", "'A VISTA " & m & "'", "codcondicoespgto")
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & vCodCondicaoPgtoAVista & ", " & forma & ")")
+        pProfissional = Novo("tbusuario", "usuario, nome", "'P" & m & "', 'PROFISSIONAL " & m & "'", "codusuario")
+        Dim cliente As Integer = Novo("tbclientes", "naturezajuridica, nomerazao", "'2', 'PROFISSIONAL " & m & " (USO INTERNO)'", "codcliente")
+        Dim dia As String = "'" & Format(pDia, "yyyy-MM-dd") & "'"
+        Dim movimento As Integer = Novo("tbcaixamovimento", "datamovimento, tipodoc, operacao, especie, idformaefetivapg, valor, historico", dia & ", '5', 'D', 'DI', " & forma & ", " & Str(pValor) & ", 'VALE'", "idcaixamovimento")
+        pIdcc = Novo("tbcontacorrente", "tipo, tipodoc, idpessoa, historico, valor, vencimento, somar", "'R', '5', " & cliente & ", 'REF. VALE', " & Str(pValor) & ", current_date + interval 30 day, 1", "idcc")
+        Return Novo("tbvales", "data, status, valor, idprofissional, idcaixamovimento, idcc", dia & ", 0, " & Str(pValor) & ", " & pProfissional & ", " & movimento & ", " & pIdcc, "idvale")
+    End Function
+
+    <Fact>
+    Public Sub Vale_compensado_quita_a_conta_a_receber_e_entra_no_caixa()
+        Dim especie As String = "", idcc, profissional As Integer
+        Dim idvale As Integer = NovoVale(Date.Today, 150, especie, idcc, profissional)
+        vcodcontabilcompensacaovale = Novo("tbcodcontabil", "descricao", "'COMPENSACAO " & Marca() & "'", "codcontabil")
+        vCaixaAberto = True
+        Dim vales As Form = Padrao("frmVales")
+        Campo(vales, "txtCodigo").Text = idvale.ToString
+        Abre(vales)
+        Assert.Equal("150,00", Campo(vales, "mskvalor").Text)
+        Assert.Equal(idcc.ToString, Campo(vales, "lblidcc").Text)
+        Using acerto As New QuandoAbrir("frmValesAcerto", Sub(f)
+                                                             Escolhe(f, "cboespecie", especie)
+                                                             Clica(f, "cmdAlterar")
+                                                         End Sub)
+            Clica(vales, "btnDescontar")
+        End Using
+        vales.Close()
+        Assert.Equal(150D, CDec(Valor("select valorpago from cat.tbcontacorrente where idcc = " & idcc)))
+        Assert.Equal(Date.Today, CDate(Valor("select datapgamento from cat.tbcontacorrente where idcc = " & idcc)))
+        Assert.Equal("C 150.00 " & idcc, Valor("select concat(operacao, ' ', valor, ' ', idcc) from cat.tbcaixamovimento where tipodoc = '5' and numerodoc = '" & idvale & "'").ToString)
+        Assert.Equal(1, CInt(Valor("select status from cat.tbvales where idvale = " & idvale)))
+        Assert.Equal(Date.Today, CDate(Valor("select datacompensacao from cat.tbvales where idvale = " & idvale)))
+    End Sub
+
+    <Fact>
+    Public Sub Vale_nao_se_compensa_com_o_caixa_do_dia_fechado()
+        Dim especie As String = "", idcc, profissional As Integer
+        Dim idvale As Integer = NovoVale(Date.Today, 70, especie, idcc, profissional)
+        vcodcontabilcompensacaovale = Novo("tbcodcontabil", "descricao", "'COMPENSACAO " & Marca() & "'", "codcontabil")
+        vCaixaAberto = False
+        Dim vales As Form = Padrao("frmVales")
+        Campo(vales, "txtCodigo").Text = idvale.ToString
+        Abre(vales)
+        Using acerto As New QuandoAbrir("frmValesAcerto", Sub(f)
+                                                             Escolhe(f, "cboespecie", especie)
+                                                             Clica(f, "cmdAlterar")
+                                                             Clica(f, "cmdCancelar")
+                                                         End Sub), msg As New Respostas
+            Clica(vales, "btnDescontar")
+            Assert.StartsWith("O caixa diário não está aberto.", msg.Textos.Single)
+        End Using
+        vales.Close()
+        Assert.Equal(0D, CDec(Valor("select valorpago from cat.tbcontacorrente where idcc = " & idcc)))
+        Assert.Equal(0, CInt(Valor("select status from cat.tbvales where idvale = " & idvale)))
+    End Sub
+
+    <Fact>
+    Public Sub Vale_novo_so_na_versao_PRO()
+        Dim m As String = Marca()
+        Novo("tbusuario", "usuario, nome", "'P" & m & "', 'PROFISSIONAL " & m & "'", "codusuario")
+        Dim vales As Form = Abre(New frmVales)
+        Escolhe(vales, "cboidprofissional", "PROFISSIONAL " & m)
+        Campo(vales, "mskvalor").Text = "40,00"
+        Using msg As New Respostas
+            Clica(vales, "cmdIncluir")
+            Assert.StartsWith("Desculpe, opção disponível apenas para versão PRO.", msg.Textos.Single)
+        End Using
+        vales.Close()
+        Assert.Equal(0, CInt(Valor("select count(*) from cat.tbvales v join cat.tbusuario u on u.codusuario = v.idprofissional where u.usuario = 'P" & m & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub Vale_excluido_leva_a_saida_do_caixa_e_a_conta_a_receber()
+        Dim especie As String = "", idcc, profissional As Integer
+        Dim dia As Date = DiaDoCaixa()
+        NovoCaixa(dia, 0)
+        Dim idvale As Integer = NovoVale(dia, 90, especie, idcc, profissional)
+        Dim movimento As Object = Valor("select idcaixamovimento from cat.tbvales where idvale = " & idvale)
+        Dim vales As Form = Padrao("frmVales")
+        Campo(vales, "txtCodigo").Text = idvale.ToString
+        Abre(vales)
+        Using msg As New Respostas("Yes")
+            Clica(vales, "cmdExcluir")
+            Assert.Equal({"Confirma ?", "Registro Excluído com Sucesso"}, msg.Textos)
+        End Using
+        vales.Close()
+        Assert.Null(Valor("select idvale from cat.tbvales where idvale = " & idvale))
+        Assert.Null(Valor("select idcaixamovimento from cat.tbcaixamovimento where idcaixamovimento = " & movimento))
+        Assert.Null(Valor("select idcc from cat.tbcontacorrente where idcc = " & idcc))
+    End Sub
+
+    <Fact>
+    Public Sub Comissoes_de_vendas_nao_detectadas_sao_lancadas_e_listadas_com_os_vales_do_profissional()
+        Dim m As String = Marca()
+        Dim vendedor As Integer = Novo("tbusuario", "usuario, nome, comissaovendas, momentocomissaoprod", "'V" & m & "', 'VENDEDOR " & m & "', 5, '1'", "codusuario")
+        Dim venda As Integer = Novo("tborcamentos", "dataorcamento, tipooperacao, codvendedor, valortotal", "current_date, 2, " & vendedor & ", 200", "idorcamento")
+        Dim orcamento As Integer = Novo("tborcamentos", "dataorcamento, tipooperacao, codvendedor, valortotal", "current_date, 1, " & vendedor & ", 900", "idorcamento")
+        Executar("insert into cat.tbvales (data, status, valor, idprofissional) values (current_date, 0, 3, " & vendedor & ")")
+        Dim lancar As Form = Abre(New frmLancarComissoes)
+        Campo(lancar, "rbVendas").Checked = True
+        Escolhe(lancar, "cbocodusuario", "VENDEDOR " & m)
+        Using msg As New Respostas
+            Clica(lancar, "cmdPesquisar")
+            Assert.Equal({"Procedimento concluído"}, msg.Textos)
+        End Using
+        lancar.Close()
+        ' The sale's 5%, and nothing for the quote.
+        Assert.Equal(10D, CDec(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda)))
+        Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & orcamento))
+
+        Dim lista As Form = Abre(New frmComissoes)
+        Escolhe(lista, "cboprofissional", "VENDEDOR " & m)
+        Clica(lista, "cmdPesquisar")
+        Assert.Equal("Venda " & venda, CType(Campo(lista, "dgvComissoes"), DataGridView).Rows.Cast(Of DataGridViewRow).Single.Cells("historico").Value)
+        Assert.Equal({"10,00", "3,00", "3,00", "7,00"}, {Campo(lista, "lblsaldocomissoes").Text, Campo(lista, "lbltotalvales").Text, Campo(lista, "lblsaldovales").Text, Campo(lista, "lblsaldoprofissional").Text})
+        lista.Close()
+    End Sub
+
 End Class
