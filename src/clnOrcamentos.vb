@@ -271,6 +271,8 @@ Public Class clnOrcamentos
 
     ''' <summary>Relação de vendas/orçamentos do período para o relatório.</summary>
     Public Function ImprimeRelVendas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
+        ' An empty Valor asks for every operation, sales and quotes together.
+        If Valor = "" Then Return Consulta("1", "=", "1", "", pDataInicial, pDataFinal)
         Return Consulta(Campo, Parametro, Valor, "", pDataInicial, pDataFinal)
     End Function
 

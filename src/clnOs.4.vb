@@ -225,7 +225,8 @@ Partial Public Class clnOs
 
     ''' <summary>O resumo das O.S. por técnico ou por cliente, com os mesmos filtros de PesquisarRPTOSTecnico.</summary>
     Public Function PesquisarRPTOsSinteticoTec(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoData As Integer) As DataSet
-        Return PesquisarRPTOSTecnico(Campo, Parametro, Valor, pDataInicial, pDataFinal, pCampoData)
+        ' The technician's name (tbusuario.nome) is the view's nome.
+        Return PesquisarRPTOSTecnico(Campo.Replace("tbusuario.", "vis_os_tecnico."), Parametro, Valor, pDataInicial, pDataFinal, pCampoData)
     End Function
 
 End Class

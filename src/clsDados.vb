@@ -31,14 +31,12 @@ Public Class clsDados
         Dim ds As New DataSet
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
-                Using Leitor As Common.DbDataReader = Comando.ExecuteReader()
-                    Do
-                        Dim Tabela As New DataTable
-                        Tabela.Load(Leitor)
-                        ds.Tables.Add(Tabela)
-                    Loop While Not Leitor.IsClosed AndAlso Leitor.NextResult()
-                End Using
+            ' Filled without keys: DataTable.Load keyed the rows on the table's primary key and merged
+            ' the lines of a join that repeat it (an order with several interventions came back as one).
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores),
+                  Adaptador As Common.DbDataAdapter = Common.DbProviderFactories.GetFactory(Conexao).CreateDataAdapter()
+                Adaptador.SelectCommand = Comando
+                Adaptador.Fill(ds)
             End Using
         End Using
         If ds.Tables.Count = 0 Then ds.Tables.Add(New DataTable)
