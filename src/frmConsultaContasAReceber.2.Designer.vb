@@ -50,7 +50,7 @@ Partial Class frmConsultaContasAReceber
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents cboOrdem As System.Windows.Forms.ComboBox
     Friend WithEvents chkOrdem As System.Windows.Forms.CheckBox
-    Friend WithEvents PortaSerialCR As System.IO.Ports.SerialPort
+    Friend WithEvents PortaSerialCR As PortaSerial
     Friend WithEvents pBar As System.Windows.Forms.ProgressBar
     Friend WithEvents btnNext As System.Windows.Forms.Button
     Friend WithEvents btnPrev As System.Windows.Forms.Button

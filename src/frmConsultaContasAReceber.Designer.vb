@@ -101,7 +101,7 @@ Partial Class frmConsultaContasAReceber
         Me.lblRecebido = New System.Windows.Forms.Label()
         Me.lblTotalAReceber = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
-        Me.PortaSerialCR = New System.IO.Ports.SerialPort(Me.components)
+        Me.PortaSerialCR = New PortaSerial(Me.components)
         Me.pBar = New System.Windows.Forms.ProgressBar()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.btnSair = New System.Windows.Forms.Button()

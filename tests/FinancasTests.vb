@@ -718,4 +718,35 @@ Public Class FinancasTests
         lista.Close()
     End Sub
 
+    <Fact>
+    Public Sub Lembrete_por_SMS_pelo_modem_GPRS_na_porta_dos_parametros()
+        Dim cliente As Integer, contabil As String = "", especie As String = ""
+        Dim m As String = Cadastros(cliente, contabil, especie)
+        Executar("update cat.tbclientes set telefonecelular = '(11) 91234-5678' where codcliente = " & cliente)
+        NovaConta("R", cliente, "VENCIDA " & m, 80, -3)
+        vSMS = True
+        Dim tela As Form = Abre(New frmConsultaContasAReceber)
+        Campo(tela, "mskvencimentoinicial").Value = Date.Today.AddDays(-30)
+        Escolhe(tela, "cmbCampo", "Cliente")
+        Campo(tela, "TxtBusca").Text = "CLIENTE " & m
+        Clica(tela, "cmdFiltrar")
+        CType(Campo(tela, "Dgv1"), DataGridView).Rows(0).Cells("selecao").Value = True
+        Dim antes As DataRow = New clsDados().RetornarDataSet("select metodoenviosms, smscobranca from cat.tbparametros where idparametro = 1").Tables(0).Rows(0)
+        Executar("update cat.tbparametros set metodoenviosms = 0, smscobranca = '#Cliente#: #Total# vencido' where idparametro = 1")
+        Dim modem As New ModemGPRS
+        vPortaModemSMS = "MODEM " & m
+        DispositivoSerial.Conectar(vPortaModemSMS, modem)
+        Try
+            Using msg As New Respostas
+                Clica(tela, "btnSMS")
+                Assert.Equal({"Procedimento concluído!"}, msg.Textos)
+            End Using
+        Finally
+            Call New clsDados().ExecutarComando("update cat.tbparametros set metodoenviosms = @p0, smscobranca = @p1 where idparametro = 1", antes(0), antes(1))
+        End Try
+        tela.Close()
+        Assert.Contains("AT+CMGF=1", modem.Recebido.ToString)
+        Assert.Equal({New KeyValuePair(Of String, String)("11912345678", "CLIENTE " & m & ": 80,00 vencido")}, modem.Enviadas)
+    End Sub
+
 End Class
