@@ -46,6 +46,8 @@ Public Class frmConsultaContasAPagar
         frmContasAPagar.Tag = pIdcc
         frmContasAPagar.txtCodigo.Text = pIdcc
         frmContasAPagar.ShowDialog()
+        ' A dialog closed is only hidden: the next account opens in a new screen, whose Load reads it.
+        frmContasAPagar.Dispose()
         cmdFiltrar_Click(Nothing, Nothing)
     End Sub
 
