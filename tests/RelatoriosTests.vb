@@ -411,6 +411,16 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub RAT_do_chamado_com_os_itens()
+        Dim Chamado As Integer = Id("insert into cat.tbchamados (codcliente, data, instrucoes) values (" & NovoCliente("CLIENTE DO RAT") & ", curdate(), 'VISITA')")
+        Executar("insert into cat.tbchamadositens (idchamado, descdefeitoreclamado) values (" & Chamado & ", 'NAO IMPRIME'), (" & Chamado & ", 'PAPEL ENROSCA')")
+        Imp.lblCod1.Text = Chamado.ToString
+        Mostra("RAT - Relatório de Atendimento Técnico", "frmChamados")
+        Assert.Equal({"CLIENTE DO RAT"}, Coluna("dsChamado", "Nome"))
+        Assert.Equal({"NAO IMPRIME", "PAPEL ENROSCA"}, Coluna("dsItens", "descdefeitoreclamado"))
+    End Sub
+
+    <Fact>
     Public Sub Agenda_do_periodo()
         Executar("insert into cat.tbagenda (data, horario, observacao, codcliente) values (" & Dia(3) & ", '09:00', 'VISITA AGENDADA', " & NovoCliente("CLIENTE DA AGENDA") & ")")
         Imp.dpDataInicial.Value = Date.Today.AddDays(2)
