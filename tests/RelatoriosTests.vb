@@ -18,8 +18,8 @@ Public Class RelatoriosTests
         vAdmin = "3"
         vUsuario = "TESTE"
         vEmitirOSPreenchida = True
-        Executar("delete from cat.tbparametros")
-        Executar("insert into cat.tbparametros (idparametro, nomerazao, nomefantasia, uf, telefone) values (1, 'EMPRESA TESTE LTDA', 'EMPRESA TESTE', 'SP', '(11) 3333-4444')")
+        Executar("insert into cat.tbparametros (idparametro) select 1 from dual where not exists (select 1 from cat.tbparametros where idparametro = 1)")
+        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE LTDA', nomefantasia = 'EMPRESA TESTE', uf = 'SP', telefone = '(11) 3333-4444' where idparametro = 1")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -192,6 +192,7 @@ Public Class RelatoriosTests
         Assert.Equal("143,00", Parametro("pValor"))
         Assert.Equal("010000", Parametro("pStringMostra"))
         Assert.Equal("1", Parametro("pPreencher"))
+        vMostrarImei = False
     End Sub
 
     <Fact>
@@ -399,6 +400,7 @@ Public Class RelatoriosTests
         Assert.Equal({"PROFISSIONAL DO VALE"}, Coluna("dsVales", "nome"))
         Assert.Equal("QUARENTA E CINCO REAIS", Parametro("pExtenso"))
         Assert.Equal("CAMPINAS", Parametro("pCidade"))
+        vCidade = ""
     End Sub
 
     <Fact>
