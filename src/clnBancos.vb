@@ -29,12 +29,16 @@ Public Class clnbancos
         End Set
     End Property
 
+    ' Quantas linhas a última busca achou.
+    Public Property numregistros As Integer
+
     Public Sub buscar()
         Dim sql As String
         sql = "select * from " & vNomeEsquema & "tbbancos where codbanco=" & mcodbanco & ""
         Dim ds As DataSet
         Dim obj As New clsDados
         ds = obj.RetornarDataSet(sql)
+        numregistros = ds.Tables(0).Rows.Count
         descricao = ""
         If (ds.Tables(0).Rows.Count > 0) Then
             codbanco = ds.Tables(0).Rows(0).Item(0)

@@ -1,0 +1,380 @@
+Imports System.Reflection
+
+''' <summary>
+''' Cadastro das tabelas simples de código e descrição; a tabela vem no Tag (TBFABRICANTE,
+''' TBUNIDADES, TBDEPARTAMENTO, TBMETODOFORMPRECO, TBBANCOS, TBRAMOATUACAO, TBCAUSAS, TBSOLUCOES
+''' ou outra tabela cat.tb* com código na primeira coluna e descricao). Os cadastros das outras
+''' tabelas pequenas herdam este formulário: acrescentam seus campos ao GroupBox1 e dizem como
+''' buscar, incluir, alterar e excluir pela sua classe de dados (Carregar, Incluir, Alterar, Excluir).
+''' </summary>
+Public Class FrmTabelas
+
+    Protected vdadosoriginais As Array
+    Protected vdadosatuais As Array
+
+#Region "O que cada cadastro diz"
+
+    ''' <summary>Título e campos a mais de cada tabela do Tag.</summary>
+    Protected Overridable Sub Preparar()
+        Select Case UCase(Tag)
+            Case "TBFABRICANTE"
+                Text = "Fabricantes"
+                ' clnfabricante chama a descrição de nomefabricante.
+                txtDescricao.Name = "txtnomefabricante"
+            Case "TBUNIDADES"
+                Text = "Unidades de Medida"
+                Campo(Of TextBox)("txtsigla", "Sigla:", 10, 100, 80)
+                Campo(Of TextBox)("txtcasasdecimais", "Casas decimais:", 100, 100, 80)
+                Campo(Of CheckBox)("chkfracionado", "Fracionado", 200, 100, 100)
+                Campo(Of CheckBox)("chkunidadedearea", "Unidade de área", 310, 100, 130)
+            Case "TBDEPARTAMENTO"
+                Text = "Departamentos"
+            Case "TBMETODOFORMPRECO"
+                Text = "Métodos de Formação de Preço"
+                Campo(Of TextBox)("txtdetalhamento", "Detalhamento:", 10, 100, 510)
+            Case "TBBANCOS"
+                Text = "Bancos"
+                Campo(Of TextBox)("txtnumbanco", "Número do banco:", 10, 100, 80)
+            Case "TBRAMOATUACAO"
+                Text = "Ramos de Atuação"
+            Case "TBCAUSAS"
+                Text = "Causas de Danos Padrão"
+            Case "TBSOLUCOES"
+                Text = "Soluções de Danos/Defeitos Padrão"
+            Case Else
+                Text = "Tabela " & LCase(Tag)
+        End Select
+    End Sub
+
+    ''' <summary>Um objeto novo da classe de dados da tabela.</summary>
+    Protected Overridable Function NovoDados() As Object
+        Select Case UCase(Tag)
+            Case "TBFABRICANTE"
+                Return New clnfabricante With {.arquivoimagem = ""}
+            Case "TBUNIDADES"
+                Return New clnunidades
+            Case "TBDEPARTAMENTO"
+                Return New clndepartamento
+            Case "TBMETODOFORMPRECO"
+                Return New clnmetodoformpreco
+            Case "TBBANCOS"
+                Return New clnBancos
+        End Select
+        Return New clnTabelas(Tag)
+    End Function
+
+    Private mCampoChave As String
+
+    ''' <summary>A chave da tabela do Tag: sua primeira coluna, que a classe de dados traz com o mesmo nome.</summary>
+    Protected Overridable ReadOnly Property CampoChave() As String
+        Get
+            If mCampoChave Is Nothing Then
+                Dim dd As New clsDados
+                mCampoChave = dd.RetornarDataSet("select * from " & vNomeEsquema & LCase(Tag) & " where 1 = 0").Tables(0).Columns(0).ColumnName
+            End If
+            Return mCampoChave
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Lê o registro do código na classe de dados. As classes das tabelas do próprio FrmTabelas buscam
+    ''' pelo código dado antes; as dos cadastros que o herdam recebem campo e valor.
+    ''' </summary>
+    Protected Overridable Sub Buscar(ByVal Dados As Object, ByVal Codigo As String)
+        If TypeOf Dados Is clnTabelas Then
+            Dados.codigo = CInt(Codigo)
+            Dados.Buscar()
+        ElseIf Me.GetType Is GetType(FrmTabelas) Then
+            CallByName(Dados, CampoChave, CallType.Let, CInt(Codigo))
+            Dados.buscar()
+        Else
+            CallByName(Dados, CampoChave, CallType.Let, CInt(Codigo))
+            Dados.Buscar(CampoChave, CInt(Codigo))
+        End If
+    End Sub
+
+    ''' <summary>Busca o registro do código e mostra seus dados; False quando não existe.</summary>
+    Protected Overridable Function Carregar(ByVal Codigo As String) As Boolean
+        Dim Dados As Object = NovoDados()
+        Buscar(Dados, Codigo)
+        If Dados.NumRegistros = 0 Then Return False
+        MostraDados(Dados)
+        Return True
+    End Function
+
+    ''' <summary>Grava um registro novo com os dados da tela e devolve o código que ele recebeu.</summary>
+    Protected Overridable Function Incluir() As Integer
+        Dim Dados As Object = NovoDados()
+        PegaDados(Dados)
+        If CodigoInformado Then CallByName(Dados, CampoChave, CallType.Let, txtCodigo.Text.Trim)
+        Dados.Gravar()
+        If CodigoInformado Then Return CInt(txtCodigo.Text)
+        Return Dados.BuscarCod()
+    End Function
+
+    ''' <summary>Grava os dados da tela no registro do código; o que a tela não mostra fica como estava.</summary>
+    Protected Overridable Sub Alterar(ByVal Codigo As String)
+        Dim Dados As Object = NovoDados()
+        Buscar(Dados, Codigo)
+        PegaDados(Dados)
+        Dados.Editar()
+    End Sub
+
+    Protected Overridable Sub Excluir(ByVal Codigo As String)
+        Dim Dados As Object = NovoDados()
+        Buscar(Dados, Codigo)
+        Dados.Excluir()
+    End Sub
+
+    ''' <summary>Vazia quando os dados podem ser gravados; senão as mensagens, uma por linha.</summary>
+    Protected Overridable Function Critica() As String
+        If txtDescricao.Text.Trim = "" Then Return "Descrição é obrigatório" & Environment.NewLine
+        Return ""
+    End Function
+
+    ''' <summary>True nas tabelas cujo código o usuário digita (município: código do IBGE) em vez de o banco dar.</summary>
+    Protected CodigoInformado As Boolean = False
+
+#End Region
+
+#Region "Campos pelo nome"
+
+    ''' <summary>
+    ''' Acrescenta ao GroupBox1 um campo com seu rótulo em cima (a caixa de marcar leva o rótulo
+    ''' como texto) e estica o formulário quando o campo passa do fim do GroupBox1.
+    ''' </summary>
+    Protected Function Campo(Of T As {Control, New})(ByVal Nome As String, ByVal Rotulo As String, ByVal X As Integer, ByVal Y As Integer, ByVal Largura As Integer) As T
+        Dim Controle As New T
+        Controle.Name = Nome
+        If TypeOf Controle Is CheckBox Then
+            Controle.Text = Rotulo
+        Else
+            GroupBox1.Controls.Add(New Label With {.Text = Rotulo, .AutoSize = True, .Location = New Point(X - 2, Y)})
+        End If
+        Controle.Location = New Point(X, Y + 16)
+        Controle.Width = Largura
+        GroupBox1.Controls.Add(Controle)
+        Dim Falta As Integer = Controle.Bottom + 10 - GroupBox1.Height
+        If Falta > 0 Then ClientSize = New Size(ClientSize.Width, ClientSize.Height + Falta)
+        Return Controle
+    End Function
+
+    ''' <summary>Os controles do GroupBox1, também os que estão dentro de outros.</summary>
+    Protected Function Campos(ByVal Pai As Control) As List(Of Control)
+        Dim Lista As New List(Of Control)
+        For Each Controle As Control In Pai.Controls
+            Lista.Add(Controle)
+            Lista.AddRange(Campos(Controle))
+        Next
+        Return Lista
+    End Function
+
+    ''' <summary>A propriedade da classe de dados que tem o nome do campo sem o prefixo (txt, msk, cbo, chk).</summary>
+    Private Function Propriedade(ByVal Dados As Object, ByVal Controle As Control) As PropertyInfo
+        If Controle Is txtCodigo OrElse Controle.Name.Length < 4 Then Return Nothing
+        Select Case Controle.Name.Substring(0, 3).ToLower
+            Case "txt", "msk", "cbo", "chk"
+                Return Dados.GetType.GetProperty(Controle.Name.Substring(3), BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>Mostra cada propriedade da classe de dados no campo de mesmo nome.</summary>
+    Protected Sub MostraDados(ByVal Dados As Object)
+        For Each Controle As Control In Campos(GroupBox1)
+            Dim Prop As PropertyInfo = Propriedade(Dados, Controle)
+            If Prop Is Nothing Then Continue For
+            Dim Valor As Object = Prop.GetValue(Dados, Nothing)
+            If TypeOf Controle Is CheckBox Then
+                CType(Controle, CheckBox).Checked = Valor IsNot Nothing AndAlso Not IsDBNull(Valor) AndAlso CBool(Valor)
+            ElseIf TypeOf Controle Is ComboBox AndAlso CType(Controle, ComboBox).DataSource IsNot Nothing Then
+                CType(Controle, ComboBox).SelectedValue = Valor
+            Else
+                Controle.Text = If(Valor Is Nothing, "", Valor.ToString.Trim)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Passa cada campo para a propriedade de mesmo nome da classe de dados.</summary>
+    Protected Sub PegaDados(ByVal Dados As Object)
+        For Each Controle As Control In Campos(GroupBox1)
+            Dim Prop As PropertyInfo = Propriedade(Dados, Controle)
+            If Prop Is Nothing OrElse Not Prop.CanWrite Then Continue For
+            Dim Valor As Object = Controle.Text.Trim
+            If TypeOf Controle Is CheckBox Then
+                Valor = CType(Controle, CheckBox).Checked
+                If Prop.PropertyType IsNot GetType(Boolean) Then Valor = If(CBool(Valor), 1, 0)
+            ElseIf TypeOf Controle Is ComboBox AndAlso CType(Controle, ComboBox).DataSource IsNot Nothing Then
+                Valor = If(CType(Controle, ComboBox).SelectedValue, 0)
+            ElseIf Prop.PropertyType IsNot GetType(String) AndAlso Valor = "" Then
+                Valor = 0
+            End If
+            Prop.SetValue(Dados, Convert.ChangeType(Valor, Prop.PropertyType), Nothing)
+        Next
+    End Sub
+
+    ''' <summary>FrmTabelas pede acesso pela tabela, como o menu; os cadastros que o herdam, pelo nome do formulário.</summary>
+    Private Function NomeAcesso() As String
+        If Me.GetType Is GetType(FrmTabelas) Then Return UCase(Tag)
+        Return Name
+    End Function
+
+#End Region
+
+    Private Sub FrmTabelas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Preparar()
+        ConfigForm(Me)
+        For Each Controle As Control In Campos(GroupBox1)
+            If TypeOf Controle Is TextBoxBase OrElse TypeOf Controle Is ComboBox Then
+                AddHandler Controle.GotFocus, Sub(c, a) CType(c, Control).BackColor = vCorDestaqueCampo
+                AddHandler Controle.LostFocus, Sub(c, a) CType(c, Control).BackColor = vCorPadraoCampo
+            End If
+        Next
+        Liberar(GroupBox2)
+        gravaLog(vUsuario, vOperador, Name, Text, 1, "", 0, vdadosoriginais, vdadosatuais, LCase(Tag))
+    End Sub
+
+    Private Sub FrmTabelas_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+        If e.KeyChar = Convert.ToChar(Keys.Return) AndAlso Not (TypeOf ActiveControl Is TextBox AndAlso CType(ActiveControl, TextBox).Multiline) Then
+            e.Handled = True
+            SendKeys.Send("{TAB}")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' O código digitado é buscado ao sair do campo; o que outro formulário escreve nele (FrmConsulta)
+    ''' é buscado logo, pois o campo não está com o foco.
+    ''' </summary>
+    Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
+        If Not txtCodigo.Focused And Not Buscando Then BuscaCodigo()
+    End Sub
+
+    Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
+        If txtCodigo.Enabled Then BuscaCodigo()
+    End Sub
+
+    Private Buscando As Boolean
+
+    Private Sub BuscaCodigo()
+        If txtCodigo.Text.Trim = "" OrElse Not IsNumeric(txtCodigo.Text) Then Exit Sub
+        Buscando = True
+        txtCodigo.Enabled = False
+        Dim Codigo As String = txtCodigo.Text.Trim
+        If Carregar(Codigo) Then
+            ParaAlterar(GroupBox2)
+            vdadosoriginais = dadosatuais(GroupBox1)
+        Else
+            ' Código que não existe: o formulário fica pronto para um registro novo.
+            LimparForm(GroupBox1)
+            txtCodigo.Text = If(CodigoInformado, Codigo, "<AUT>")
+            ParaGravar(GroupBox2)
+        End If
+        Buscando = False
+    End Sub
+
+    Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
+        LimparForm(GroupBox1)
+        ParaGravar(GroupBox2)
+        If CodigoInformado Then
+            txtCodigo.Enabled = True
+            txtCodigo.Focus()
+        Else
+            txtCodigo.Text = "<AUT>"
+            txtCodigo.Enabled = False
+            txtDescricao.Focus()
+        End If
+    End Sub
+
+    Private Sub cmdIncluir_Click(sender As Object, e As EventArgs) Handles cmdIncluir.Click
+        If Not PodeIncluir(NomeAcesso) Then
+            MsgBox("Você não tem permissão para essa operação neste local", MsgBoxStyle.Exclamation, Text)
+            Exit Sub
+        End If
+        If CodigoInformado And Not IsNumeric(txtCodigo.Text) Then
+            MsgBox("Necessário informar o Código", MsgBoxStyle.Critical, "Erro")
+            Exit Sub
+        End If
+        Dim Erros As String = Critica()
+        If Erros <> "" Then
+            MsgBox(Erros, MsgBoxStyle.Information, Text)
+            Exit Sub
+        End If
+        Dim Codigo As Integer
+        Try
+            Codigo = Incluir()
+            vdadosatuais = dadosatuais(GroupBox1)
+            gravaLog(vUsuario, vOperador, Name, Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, LCase(Tag))
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message & " ao tentar gravar o registro", MsgBoxStyle.Critical, Text)
+            Exit Sub
+        End Try
+        ' O registro gravado volta à tela com o código que recebeu.
+        txtCodigo.Text = ""
+        txtCodigo.Text = Codigo
+    End Sub
+
+    Private Sub cmdAlterar_Click(sender As Object, e As EventArgs) Handles cmdAlterar.Click
+        If Not PodeAlterar(NomeAcesso) Then
+            MsgBox("Você não tem permissão para essa operação neste local", MsgBoxStyle.Exclamation, Text)
+            Exit Sub
+        End If
+        If Not IsNumeric(txtCodigo.Text) Then
+            MsgBox("Informe o Código a pesquisar", MsgBoxStyle.Critical, "Erro")
+            Exit Sub
+        End If
+        Dim Erros As String = Critica()
+        If Erros <> "" Then
+            MsgBox(Erros, MsgBoxStyle.Information, Text)
+            Exit Sub
+        End If
+        Try
+            Alterar(txtCodigo.Text.Trim)
+            vdadosatuais = dadosatuais(GroupBox1)
+            gravaLog(vUsuario, vOperador, Name, Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, LCase(Tag))
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message & " ao tentar alterar o registro", MsgBoxStyle.Critical, Text)
+            Exit Sub
+        End Try
+        cmdCancelar_Click(sender, e)
+    End Sub
+
+    Private Sub cmdExcluir_Click(sender As Object, e As EventArgs) Handles cmdExcluir.Click
+        If Not PodeExcluir(NomeAcesso) Then
+            MsgBox("Você não tem permissão para essa operação neste local", MsgBoxStyle.Exclamation, Text)
+            Exit Sub
+        End If
+        If Not IsNumeric(txtCodigo.Text) Then
+            MsgBox("Informe o Código", MsgBoxStyle.Critical, "Erro")
+            Exit Sub
+        End If
+        If MsgBox("Confirma ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            Excluir(txtCodigo.Text.Trim)
+            gravaLog(vUsuario, vOperador, Name, Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, LCase(Tag))
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message & " ao tentar excluir o registro", MsgBoxStyle.Critical, Text)
+            Exit Sub
+        End Try
+        cmdCancelar_Click(sender, e)
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        LimparForm(GroupBox1)
+        Liberar(GroupBox2)
+        txtCodigo.Enabled = True
+        txtCodigo.Focus()
+    End Sub
+
+    Private Sub cmdPesquisar_Click(sender As Object, e As EventArgs) Handles cmdPesquisar.Click
+        cmdCancelar_Click(sender, e)
+        FrmConsulta.Owner = Me
+        FrmConsulta.Text = "Pesquisa"
+        FrmConsulta.Tag = Tag
+        FrmConsulta.ShowDialog()
+    End Sub
+
+    Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
+        Close()
+    End Sub
+
+End Class
