@@ -42,7 +42,7 @@ Public Class FrmTabelas
             Case "TBSOLUCOES"
                 Text = "Soluções de Danos/Defeitos Padrão"
             Case Else
-                Text = "Tabela " & LCase(Tag)
+                If Me.GetType Is GetType(FrmTabelas) Then Text = "Tabela " & LCase(Tag)
         End Select
     End Sub
 
@@ -159,6 +159,14 @@ Public Class FrmTabelas
         Return Controle
     End Function
 
+    ''' <summary>Caixas de marcar chk + nome, com o nome por rótulo, quatro por linha a partir de Y; devolve o Y seguinte.</summary>
+    Protected Function Marcas(ByVal Y As Integer, ByVal ParamArray Nomes() As String) As Integer
+        For i As Integer = 0 To Nomes.Length - 1
+            Campo(Of CheckBox)("chk" & Nomes(i), Nomes(i), 10 + (i Mod 4) * 128, Y - 16 + (i \ 4) * 24, 125)
+        Next
+        Return Y + ((Nomes.Length + 3) \ 4) * 24
+    End Function
+
     ''' <summary>Os controles do GroupBox1, também os que estão dentro de outros.</summary>
     Protected Function Campos(ByVal Pai As Control) As List(Of Control)
         Dim Lista As New List(Of Control)
@@ -186,7 +194,9 @@ Public Class FrmTabelas
             If Prop Is Nothing Then Continue For
             Dim Valor As Object = Prop.GetValue(Dados, Nothing)
             If TypeOf Controle Is CheckBox Then
-                CType(Controle, CheckBox).Checked = Valor IsNot Nothing AndAlso Not IsDBNull(Valor) AndAlso CBool(Valor)
+                ' Marcado: True, 1 (ou -1) e "S".
+                Dim Marca As String = If(Valor Is Nothing, "", UCase(Valor.ToString.Trim))
+                CType(Controle, CheckBox).Checked = Marca = "TRUE" Or Marca = "1" Or Marca = "-1" Or Marca = "S"
             ElseIf TypeOf Controle Is ComboBox AndAlso CType(Controle, ComboBox).DataSource IsNot Nothing Then
                 CType(Controle, ComboBox).SelectedValue = Valor
             Else
