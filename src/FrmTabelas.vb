@@ -109,7 +109,7 @@ Public Class FrmTabelas
         If CodigoInformado Then CallByName(Dados, CampoChave, CallType.Let, txtCodigo.Text.Trim)
         Dados.Gravar()
         If CodigoInformado Then Return CInt(txtCodigo.Text)
-        Return Dados.BuscarCod()
+        Return New clsDados().RetornarIdNumerico("select max(" & CampoChave & ") from " & vNomeEsquema & LCase(Tag))
     End Function
 
     ''' <summary>Grava os dados da tela no registro do código; o que a tela não mostra fica como estava.</summary>
@@ -167,6 +167,34 @@ Public Class FrmTabelas
         Return Y + ((Nomes.Length + 3) \ 4) * 24
     End Function
 
+    ''' <summary>
+    ''' Combo com as descrições de Tabela e, ao lado, o rótulo lbl + CampoCodigo com o código da escolhida,
+    ''' que é o que se grava; mostrar um código no rótulo escolhe sua descrição. O combo se enche no Load.
+    ''' </summary>
+    Protected Function Lista(ByVal Rotulo As String, ByVal X As Integer, ByVal Y As Integer, ByVal Largura As Integer,
+                             ByVal Tabela As String, ByVal CampoCodigo As String, ByVal CampoDescricao As String) As ComboBox
+        Dim Combo As ComboBox = Campo(Of ComboBox)("cbo" & CampoCodigo, Rotulo, X, Y, Largura)
+        Combo.DropDownStyle = ComboBoxStyle.DropDownList
+        Combo.Tag = New String() {Tabela, CampoCodigo, CampoDescricao}
+        Dim Codigo As New Label With {.Name = "lbl" & CampoCodigo, .AutoSize = True, .Location = New Point(X + Largura + 6, Y + 19)}
+        GroupBox1.Controls.Add(Codigo)
+        AddHandler Combo.SelectedIndexChanged, Sub()
+                                                   If Combo.SelectedIndex < 0 Then
+                                                       Codigo.Text = ""
+                                                   Else
+                                                       BuscaCodigoLabel(Codigo, Tabela, CampoDescricao, Combo.Text, CampoCodigo)
+                                                   End If
+                                               End Sub
+        AddHandler Codigo.TextChanged, Sub()
+                                           If Codigo.Text = "" Then
+                                               Combo.SelectedIndex = -1
+                                           ElseIf Not BuscaDescricao(Combo, Tabela, CampoCodigo, Codigo.Text, CampoDescricao) Then
+                                               Combo.SelectedIndex = -1
+                                           End If
+                                       End Sub
+        Return Combo
+    End Function
+
     ''' <summary>Os controles do GroupBox1, também os que estão dentro de outros.</summary>
     Protected Function Campos(ByVal Pai As Control) As List(Of Control)
         Dim Lista As New List(Of Control)
@@ -177,11 +205,11 @@ Public Class FrmTabelas
         Return Lista
     End Function
 
-    ''' <summary>A propriedade da classe de dados que tem o nome do campo sem o prefixo (txt, msk, cbo, chk).</summary>
+    ''' <summary>A propriedade da classe de dados que tem o nome do campo sem o prefixo (txt, msk, chk, lbl).</summary>
     Private Function Propriedade(ByVal Dados As Object, ByVal Controle As Control) As PropertyInfo
         If Controle Is txtCodigo OrElse Controle.Name.Length < 4 Then Return Nothing
         Select Case Controle.Name.Substring(0, 3).ToLower
-            Case "txt", "msk", "cbo", "chk"
+            Case "txt", "msk", "chk", "lbl"
                 Return Dados.GetType.GetProperty(Controle.Name.Substring(3), BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
         End Select
         Return Nothing
@@ -197,8 +225,6 @@ Public Class FrmTabelas
                 ' Marcado: True, 1 (ou -1) e "S".
                 Dim Marca As String = If(Valor Is Nothing, "", UCase(Valor.ToString.Trim))
                 CType(Controle, CheckBox).Checked = Marca = "TRUE" Or Marca = "1" Or Marca = "-1" Or Marca = "S"
-            ElseIf TypeOf Controle Is ComboBox AndAlso CType(Controle, ComboBox).DataSource IsNot Nothing Then
-                CType(Controle, ComboBox).SelectedValue = Valor
             Else
                 Controle.Text = If(Valor Is Nothing, "", Valor.ToString.Trim)
             End If
@@ -214,8 +240,6 @@ Public Class FrmTabelas
             If TypeOf Controle Is CheckBox Then
                 Valor = CType(Controle, CheckBox).Checked
                 If Prop.PropertyType IsNot GetType(Boolean) Then Valor = If(CBool(Valor), 1, 0)
-            ElseIf TypeOf Controle Is ComboBox AndAlso CType(Controle, ComboBox).DataSource IsNot Nothing Then
-                Valor = If(CType(Controle, ComboBox).SelectedValue, 0)
             ElseIf Prop.PropertyType IsNot GetType(String) AndAlso Valor = "" Then
                 Valor = 0
             End If
@@ -235,6 +259,10 @@ Public Class FrmTabelas
         Preparar()
         ConfigForm(Me)
         For Each Controle As Control In Campos(GroupBox1)
+            If TypeOf Controle.Tag Is String() Then
+                Dim Lista() As String = Controle.Tag
+                EncheComboDesc(Controle, Lista(0), Lista(2), Lista(1), Lista(2))
+            End If
             If TypeOf Controle Is TextBoxBase OrElse TypeOf Controle Is ComboBox Then
                 AddHandler Controle.GotFocus, Sub(c, a) CType(c, Control).BackColor = vCorDestaqueCampo
                 AddHandler Controle.LostFocus, Sub(c, a) CType(c, Control).BackColor = vCorPadraoCampo
