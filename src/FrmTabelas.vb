@@ -281,10 +281,16 @@ Public Class FrmTabelas
 
     ''' <summary>
     ''' O código digitado é buscado ao sair do campo; o que outro formulário escreve nele (FrmConsulta)
-    ''' é buscado logo, pois o campo não está com o foco.
+    ''' é buscado logo.
     ''' </summary>
     Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
-        If Not txtCodigo.Focused And Not Buscando Then BuscaCodigo()
+        If Not Digitado And Not Buscando Then BuscaCodigo()
+    End Sub
+
+    Private Digitado As Boolean
+
+    Private Sub txtCodigo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigo.KeyPress
+        Digitado = True
     End Sub
 
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
@@ -294,6 +300,7 @@ Public Class FrmTabelas
     Private Buscando As Boolean
 
     Private Sub BuscaCodigo()
+        Digitado = False
         If txtCodigo.Text.Trim = "" OrElse Not IsNumeric(txtCodigo.Text) Then Exit Sub
         Buscando = True
         txtCodigo.Enabled = False
