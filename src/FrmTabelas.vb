@@ -205,45 +205,70 @@ Public Class FrmTabelas
         Return Lista
     End Function
 
-    ''' <summary>A propriedade da classe de dados que tem o nome do campo sem o prefixo (txt, msk, chk, lbl).</summary>
-    Private Function Propriedade(ByVal Dados As Object, ByVal Controle As Control) As PropertyInfo
+    ''' <summary>
+    ''' O tipo do campo da classe de dados a que o controle se liga pelo nome, sem o prefixo (txt, msk,
+    ''' chk, lbl): uma propriedade da classe ou, em clnTabelas, uma coluna da tabela fora a chave.
+    ''' Nothing quando o controle não se liga a nenhum.
+    ''' </summary>
+    Private Function TipoDoCampo(ByVal Dados As Object, ByVal Controle As Control) As Type
         If Controle Is txtCodigo OrElse Controle.Name.Length < 4 Then Return Nothing
         Select Case Controle.Name.Substring(0, 3).ToLower
             Case "txt", "msk", "chk", "lbl"
-                Return Dados.GetType.GetProperty(Controle.Name.Substring(3), BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+            Case Else
+                Return Nothing
         End Select
-        Return Nothing
+        Dim Nome As String = Controle.Name.Substring(3)
+        If TypeOf Dados Is clnTabelas Then
+            Dim Colunas As DataColumnCollection = CType(Dados, clnTabelas).Colunas
+            If Colunas.IndexOf(Nome) < 1 Then Return Nothing
+            Return Colunas(Nome).DataType
+        End If
+        Dim Prop As PropertyInfo = Dados.GetType.GetProperty(Nome, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+        If Prop Is Nothing OrElse Not Prop.CanWrite Then Return Nothing
+        Return Prop.PropertyType
     End Function
 
-    ''' <summary>Mostra cada propriedade da classe de dados no campo de mesmo nome.</summary>
+    ''' <summary>Mostra cada campo da classe de dados no controle de mesmo nome.</summary>
     Protected Sub MostraDados(ByVal Dados As Object)
         For Each Controle As Control In Campos(GroupBox1)
-            Dim Prop As PropertyInfo = Propriedade(Dados, Controle)
-            If Prop Is Nothing Then Continue For
-            Dim Valor As Object = Prop.GetValue(Dados, Nothing)
+            If TipoDoCampo(Dados, Controle) Is Nothing Then Continue For
+            Dim Nome As String = Controle.Name.Substring(3)
+            Dim Valor As Object
+            If TypeOf Dados Is clnTabelas Then
+                Valor = CType(Dados, clnTabelas)(Nome)
+            Else
+                Valor = CallByName(Dados, Nome, CallType.Get)
+            End If
             If TypeOf Controle Is CheckBox Then
                 ' Marcado: True, 1 (ou -1) e "S".
                 Dim Marca As String = If(Valor Is Nothing, "", UCase(Valor.ToString.Trim))
                 CType(Controle, CheckBox).Checked = Marca = "TRUE" Or Marca = "1" Or Marca = "-1" Or Marca = "S"
+            ElseIf TypeOf Valor Is Date Then
+                Controle.Text = If(CDate(Valor) = Date.MinValue, "", Format(Valor, "dd/MM/yyyy"))
             Else
                 Controle.Text = If(Valor Is Nothing, "", Valor.ToString.Trim)
             End If
         Next
     End Sub
 
-    ''' <summary>Passa cada campo para a propriedade de mesmo nome da classe de dados.</summary>
+    ''' <summary>Passa cada controle para o campo de mesmo nome da classe de dados.</summary>
     Protected Sub PegaDados(ByVal Dados As Object)
         For Each Controle As Control In Campos(GroupBox1)
-            Dim Prop As PropertyInfo = Propriedade(Dados, Controle)
-            If Prop Is Nothing OrElse Not Prop.CanWrite Then Continue For
+            Dim Tipo As Type = TipoDoCampo(Dados, Controle)
+            If Tipo Is Nothing Then Continue For
             Dim Valor As Object = Controle.Text.Trim
             If TypeOf Controle Is CheckBox Then
                 Valor = CType(Controle, CheckBox).Checked
-                If Prop.PropertyType IsNot GetType(Boolean) Then Valor = If(CBool(Valor), 1, 0)
-            ElseIf Prop.PropertyType IsNot GetType(String) AndAlso Valor = "" Then
-                Valor = 0
+                If Tipo IsNot GetType(Boolean) Then Valor = If(CBool(Valor), 1, 0)
+            ElseIf Tipo IsNot GetType(String) AndAlso Valor = "" Then
+                Valor = If(Tipo Is GetType(Date), Nothing, 0)
             End If
-            Prop.SetValue(Dados, Convert.ChangeType(Valor, Prop.PropertyType), Nothing)
+            If Valor IsNot Nothing Then Valor = Convert.ChangeType(Valor, Tipo)
+            If TypeOf Dados Is clnTabelas Then
+                CType(Dados, clnTabelas)(Controle.Name.Substring(3)) = Valor
+            Else
+                CallByName(Dados, Controle.Name.Substring(3), CallType.Let, Valor)
+            End If
         Next
     End Sub
 

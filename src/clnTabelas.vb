@@ -1,35 +1,27 @@
 ''' <summary>
-''' Tabelas simples de código e descrição que não têm classe própria (tbramoatuacao, tbcausas,
-''' tbsolucoes, tbdefeitos, tbgrupousuarios ...): a tabela vem pelo nome, o código é a primeira
-''' coluna dela e a descrição a coluna descricao.
+''' Registro de uma tabela dada pelo nome, com os campos pelo nome das colunas (Item); a chave é a
+''' primeira coluna. Serve as tabelas simples que não têm classe própria (tbramoatuacao, tbcausas,
+''' tbsolucoes, tbdefeitos, tbgrupousuarios ...) e é a base das classes das tabelas pequenas.
 ''' </summary>
 Public Class clnTabelas
 
     Private mtabela As String
-    Private mcampocodigo As String
+    Private mcolunas As DataColumnCollection
+    Private mcampos As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
     Private mcodigo As Integer
-    Private mdescricao As String
     Private mNumRegistros As Double
 
     Public Sub New(ByVal pTabela As String)
         mtabela = pTabela.ToLower
     End Sub
 
+    ''' <summary>O valor da chave do registro.</summary>
     Public Property codigo() As Integer
         Get
             Return mcodigo
         End Get
         Set(ByVal value As Integer)
             mcodigo = value
-        End Set
-    End Property
-
-    Public Property descricao() As String
-        Get
-            Return mdescricao
-        End Get
-        Set(ByVal value As String)
-            mdescricao = value
         End Set
     End Property
 
@@ -42,14 +34,32 @@ Public Class clnTabelas
         End Set
     End Property
 
-    ''' <summary>Nome da primeira coluna da tabela, a do código.</summary>
+    ''' <summary>O valor de uma coluna (Nothing quando nula ou não lida); só as colunas dadas vão para Gravar e Editar.</summary>
+    Default Public Property Item(ByVal Coluna As String) As Object
+        Get
+            Dim Valor As Object = Nothing
+            mcampos.TryGetValue(Coluna, Valor)
+            Return Valor
+        End Get
+        Set(ByVal value As Object)
+            mcampos(Coluna) = value
+        End Set
+    End Property
+
+    ''' <summary>As colunas da tabela; a primeira é a chave.</summary>
+    Public ReadOnly Property Colunas() As DataColumnCollection
+        Get
+            If mcolunas Is Nothing Then
+                Dim dd As New clsDados
+                mcolunas = dd.RetornarDataSet("select * from " & vNomeEsquema & mtabela & " where 1 = 0").Tables(0).Columns
+            End If
+            Return mcolunas
+        End Get
+    End Property
+
     Public ReadOnly Property campocodigo() As String
         Get
-            If mcampocodigo Is Nothing Then
-                Dim dd As New clsDados
-                mcampocodigo = dd.RetornarDataSet("select * from " & vNomeEsquema & mtabela & " where 1 = 0").Tables(0).Columns(0).ColumnName
-            End If
-            Return mcampocodigo
+            Return Colunas(0).ColumnName
         End Get
     End Property
 
@@ -57,9 +67,11 @@ Public Class clnTabelas
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & mtabela & " where " & campocodigo & " = @p0", mcodigo)
         NumRegistros = ds.Tables(0).Rows.Count
+        mcampos.Clear()
         If NumRegistros > 0 Then
-            descricao = ""
-            If Not IsDBNull(ds.Tables(0).Rows(0)("descricao")) Then descricao = ds.Tables(0).Rows(0)("descricao")
+            For Each Coluna As DataColumn In ds.Tables(0).Columns
+                If Not IsDBNull(ds.Tables(0).Rows(0)(Coluna)) Then mcampos(Coluna.ColumnName) = ds.Tables(0).Rows(0)(Coluna)
+            Next
         End If
     End Sub
 
@@ -69,19 +81,33 @@ Public Class clnTabelas
         Return dd.RetornarIdNumerico("select max(" & campocodigo & ") from " & vNomeEsquema & mtabela)
     End Function
 
+    ''' <summary>Insere os campos dados; a chave vem do banco, ou da tabela quando vGerarCodigo.</summary>
     Public Sub Gravar()
-        Dim dd As New clsDados
+        mcampos.Remove(campocodigo)
         If vGerarCodigo Then
             mcodigo = BuscarCod() + 1
-            dd.ExecutarComando("insert into " & vNomeEsquema & mtabela & " (" & campocodigo & ", descricao) values (@p0, @p1)", mcodigo, mdescricao)
-        Else
-            dd.ExecutarComando("insert into " & vNomeEsquema & mtabela & " (descricao) values (@p0)", mdescricao)
+            mcampos(campocodigo) = mcodigo
         End If
+        Dim Nomes As New List(Of String)(mcampos.Keys)
+        Dim Parametros As New List(Of String)
+        For i As Integer = 0 To Nomes.Count - 1
+            Parametros.Add("@p" & i)
+        Next
+        Dim dd As New clsDados
+        dd.ExecutarComando("insert into " & vNomeEsquema & mtabela & " (" & String.Join(", ", Nomes) & ") values (" & String.Join(", ", Parametros) & ")", New List(Of Object)(mcampos.Values).ToArray)
     End Sub
 
+    ''' <summary>Grava os campos dados no registro do código.</summary>
     Public Sub Editar()
+        mcampos.Remove(campocodigo)
+        Dim Atribuicoes As New List(Of String)
+        Dim Valores As New List(Of Object)(mcampos.Values)
+        For Each Nome As String In mcampos.Keys
+            Atribuicoes.Add(Nome & " = @p" & Atribuicoes.Count)
+        Next
+        Valores.Add(mcodigo)
         Dim dd As New clsDados
-        dd.ExecutarComando("update " & vNomeEsquema & mtabela & " set descricao = @p0 where " & campocodigo & " = @p1", mdescricao, mcodigo)
+        dd.ExecutarComando("update " & vNomeEsquema & mtabela & " set " & String.Join(", ", Atribuicoes) & " where " & campocodigo & " = @p" & Atribuicoes.Count, Valores.ToArray)
     End Sub
 
     Public Sub Excluir()
