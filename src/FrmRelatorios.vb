@@ -1,0 +1,7 @@
+Public Class FrmRelatorios
+
+    Protected Overrides Function NovoDados() As Object
+        Return New clnTabelas("tbrelatorios")
+    End Function
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmEncargos
+
+    Protected Overrides Function NovoDados() As Object
+        Return New clnEncargos
+    End Function
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmTipi
+
+    Protected Overrides Function NovoDados() As Object
+        Return New clnTipi
+    End Function
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmTipoEquipamento
+
+    Protected Overrides Function NovoDados() As Object
+        Return New clnTipoEquipamento
+    End Function
+
+End Class

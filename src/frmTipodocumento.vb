@@ -1,0 +1,7 @@
+Public Class frmTipodocumento
+
+    Protected Overrides Function NovoDados() As Object
+        Return New clnTipodocumento
+    End Function
+
+End Class
