@@ -1,0 +1,39 @@
+''' <summary>
+''' Check-list de uma ordem de serviço: o código é o da OS (a pesquisa TBOSCHK lista as OS), e a lista
+''' traz os itens do seu tipo de equipamento para marcar. Alterar grava as marcas; Excluir as apaga.
+''' </summary>
+Public Class frmOrdemServicochk
+
+    Protected Overrides Function Carregar(ByVal Codigo As String) As Boolean
+        Dim Chk As New clnOschk
+        Chk.BuscarOs(CInt(Codigo))
+        If Chk.NumRegistros = 0 Then Return False
+        Label2.Text = Chk.cliente & " - " & Chk.equipamento
+        dgvItens.DataSource = Chk.Pesquisar(CInt(Codigo)).Tables(0)
+        Return True
+    End Function
+
+    Protected Overrides Sub Alterar(ByVal Codigo As String)
+        dgvItens.EndEdit()
+        Dim Chk As New clnOschk
+        Chk.Gravar(CInt(Codigo), dgvItens.DataSource)
+    End Sub
+
+    Protected Overrides Sub Excluir(ByVal Codigo As String)
+        Dim Chk As New clnOschk
+        Chk.Excluir(CInt(Codigo))
+    End Sub
+
+    Protected Overrides Function Critica() As String
+        Return ""
+    End Function
+
+    ''' <summary>Sem OS na tela, a lista fica vazia.</summary>
+    Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
+        If Not IsNumeric(txtCodigo.Text) Then
+            Label2.Text = ""
+            dgvItens.DataSource = Nothing
+        End If
+    End Sub
+
+End Class
