@@ -1,6 +1,5 @@
 Imports MySql.Data.MySqlClient
 Imports Npgsql
-Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Acesso ao banco de dados cat: MariaDB/MySQL (MySql.Data) quando vSGBD = 1, PostgreSQL (Npgsql) quando vSGBD = 0,
@@ -15,14 +14,14 @@ Public Class clsDados
         Return New MySqlConnection(strConexao)
     End Function
 
-    ''' <summary>Comando sobre a conexão; os valores vão como parâmetros @p0, @p1, ... na ordem dada.</summary>
-    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal ParamArray Valores() As Object) As Common.DbCommand
+    ''' <summary>Os valores vão como parâmetros @p0, @p1, ... na ordem dada; Nothing e data vazia (Date.MinValue) vão como null.</summary>
+    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal Valores() As Object) As Common.DbCommand
         Dim Comando As Common.DbCommand = Conexao.CreateCommand()
         Comando.CommandText = SQL
-        For i As Integer = 0 To Valores.Length - 1
+        For i As Integer = 0 To If(Valores Is Nothing, 0, Valores.Length) - 1
             Dim Parametro As Common.DbParameter = Comando.CreateParameter()
             Parametro.ParameterName = "@p" & i
-            Parametro.Value = If(Valores(i), DBNull.Value)
+            Parametro.Value = If(Valores(i) Is Nothing OrElse (TypeOf Valores(i) Is Date AndAlso CDate(Valores(i)) = Date.MinValue), DBNull.Value, Valores(i))
             Comando.Parameters.Add(Parametro)
         Next
         Return Comando
@@ -44,7 +43,7 @@ Public Class clsDados
         End Using
         If ds.Tables.Count = 0 Then ds.Tables.Add(New DataTable)
         ' A primeira tabela leva o nome da tabela do From, como lê FrmCep: ds.Tables("TbMunicipio").
-        Dim Origem As Match = Regex.Match(SQL, "\bfrom\s+(?:\w+\.)?(\w+)", RegexOptions.IgnoreCase)
+        Dim Origem As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(SQL, "\bfrom\s+(?:\w+\.)?(\w+)", Text.RegularExpressions.RegexOptions.IgnoreCase)
         If Origem.Success AndAlso Not ds.Tables.Contains(Origem.Groups(1).Value) Then ds.Tables(0).TableName = Origem.Groups(1).Value
         Return ds
     End Function
@@ -59,10 +58,10 @@ Public Class clsDados
     End Function
 
     ''' <summary>O primeiro campo da primeira linha que a consulta devolve, como número; 0 quando não há linha.</summary>
-    Public Function RetornarIdNumerico(ByVal SQL As String) As Integer
+    Public Function RetornarIdNumerico(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao)
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
                 Dim Valor As Object = Comando.ExecuteScalar()
                 If Valor Is Nothing OrElse IsDBNull(Valor) Then Return 0
                 Return CInt(Valor)
@@ -150,6 +149,16 @@ Public Class clsDados
         If pArquivo Is Nothing OrElse pArquivo.Length > 254 OrElse Not IO.File.Exists(pArquivo) Then Return Nothing
         If vTamanhoMaximoImagens > 0 AndAlso New IO.FileInfo(pArquivo).Length > vTamanhoMaximoImagens Then Return Nothing
         Return IO.File.ReadAllBytes(pArquivo)
+    End Function
+
+    ''' <summary>Um valor que o chamador já escreveu como literal do SQL ('texto', '%texto%', 'aaaa-mm-dd', 10, null), devolvido como valor de parâmetro.</summary>
+    Public Shared Function ValorDoLiteral(ByVal Literal As Object) As Object
+        If Literal Is Nothing OrElse IsDBNull(Literal) Then Return DBNull.Value
+        If Not TypeOf Literal Is String Then Return Literal
+        Dim Texto As String = CStr(Literal).Trim
+        If Texto.ToLower = "null" Then Return DBNull.Value
+        If Texto.Length >= 2 AndAlso Texto.StartsWith("'") AndAlso Texto.EndsWith("'") Then Return Texto.Substring(1, Texto.Length - 2).Replace("''", "'")
+        Return Texto
     End Function
 
 End Class
