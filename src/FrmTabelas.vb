@@ -261,7 +261,7 @@ Public Class FrmTabelas
                 Valor = CType(Controle, CheckBox).Checked
                 If Tipo IsNot GetType(Boolean) Then Valor = If(CBool(Valor), 1, 0)
             ElseIf Tipo IsNot GetType(String) AndAlso Valor = "" Then
-                Valor = If(Tipo Is GetType(Date), Nothing, 0)
+                Valor = If(Tipo Is GetType(Date), Nothing, CObj(0))
             End If
             If Valor IsNot Nothing Then Valor = Convert.ChangeType(Valor, Tipo)
             If TypeOf Dados Is clnTabelas Then

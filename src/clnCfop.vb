@@ -1,5 +1,11 @@
 ''' <summary>Códigos fiscais de operação (CFOP) (tabela tbcfop).</summary>
 Public Class clnCfop
+    Inherits clnTabelas
+
+    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmCfop).
+    Public Sub New()
+        MyBase.New("tbcfop")
+    End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados

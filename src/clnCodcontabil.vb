@@ -34,9 +34,13 @@ Public Class clnCodcontabil
         End Set
     End Property
 
+    ' A conta é de retirada (saída de dinheiro do caixa).
+    Public Property retirada As Boolean
+
     Private Sub CarregarLinha(ByVal Linha As DataRow)
         If Not IsDBNull(Linha("codcontabil")) Then mcodcontabil = Linha("codcontabil")
         If Not IsDBNull(Linha("descricao")) Then mdescricao = Linha("descricao")
+        If Not IsDBNull(Linha("retirada")) Then retirada = Linha("retirada")
     End Sub
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
@@ -44,6 +48,21 @@ Public Class clnCodcontabil
         Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcodcontabil Where " & Campo & " = @p0", clsDados.ValorDoLiteral(ValorAProcurar))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
+    End Sub
+
+    Public Sub Gravar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Insert Into cat.tbcodcontabil (descricao, retirada) Values (@p0, @p1)", mdescricao, retirada)
+    End Sub
+
+    Public Sub Editar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbcodcontabil Set descricao = @p0, retirada = @p1 Where codcontabil = @p2", mdescricao, retirada, mcodcontabil)
+    End Sub
+
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbcodcontabil Where codcontabil = @p0", mcodcontabil)
     End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

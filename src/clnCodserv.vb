@@ -25,8 +25,36 @@ Public Class clnCodserv
         End Set
     End Property
 
+    Public Property iddefeito As Integer
+    Public Property idsolucao As Integer
+    Public Property idcausa As Integer
+    Public Property valormediosolucao As Decimal
+    Public Property tempomediosolucao As String = ""
+
     Private Sub CarregarLinha(ByVal Linha As DataRow)
         If Not IsDBNull(Linha("idcodserv")) Then midcodserv = Linha("idcodserv")
+        If Not IsDBNull(Linha("iddefeito")) Then iddefeito = Linha("iddefeito")
+        If Not IsDBNull(Linha("idsolucao")) Then idsolucao = Linha("idsolucao")
+        If Not IsDBNull(Linha("idcausa")) Then idcausa = Linha("idcausa")
+        If Not IsDBNull(Linha("valormediosolucao")) Then valormediosolucao = Linha("valormediosolucao")
+        If Not IsDBNull(Linha("tempomediosolucao")) Then tempomediosolucao = Linha("tempomediosolucao")
+    End Sub
+
+    Public Sub Gravar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Insert Into cat.tbcodserv (iddefeito, idsolucao, idcausa, valormediosolucao, tempomediosolucao) Values (@p0, @p1, @p2, @p3, @p4)",
+                              iddefeito, idsolucao, idcausa, valormediosolucao, tempomediosolucao)
+    End Sub
+
+    Public Sub Editar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbcodserv Set iddefeito = @p0, idsolucao = @p1, idcausa = @p2, valormediosolucao = @p3, tempomediosolucao = @p4 Where idcodserv = @p5",
+                              iddefeito, idsolucao, idcausa, valormediosolucao, tempomediosolucao, midcodserv)
+    End Sub
+
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbcodserv Where idcodserv = @p0", midcodserv)
     End Sub
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)

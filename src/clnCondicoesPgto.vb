@@ -179,6 +179,27 @@ Public Class clnCondicoesPgto
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
+    Public Sub Gravar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Insert Into cat.tbcondicoespgto (descricao, prazomaximo, valorminimo, qtdparcelas, intervaloparcelas, venctoparcela1, diafixomes, entrada, " & _
+            "acrescimopecas, descontopecas, acrescimomaodeobra, descontomaodeobra, codcontabil) Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)",
+            mdescricao, mprazomaximo, mvalorminimo, mqtdparcelas, mintervaloparcelas, mvenctoparcela1, mdiafixomes, mentrada,
+            macrescimopecas, mdescontopecas, macrescimomaodeobra, mdescontomaodeobra, mcodcontabil)
+    End Sub
+
+    Public Sub Editar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbcondicoespgto Set descricao = @p0, prazomaximo = @p1, valorminimo = @p2, qtdparcelas = @p3, intervaloparcelas = @p4, venctoparcela1 = @p5, " & _
+            "diafixomes = @p6, entrada = @p7, acrescimopecas = @p8, descontopecas = @p9, acrescimomaodeobra = @p10, descontomaodeobra = @p11, codcontabil = @p12 Where codcondicoespgto = @p13",
+            mdescricao, mprazomaximo, mvalorminimo, mqtdparcelas, mintervaloparcelas, mvenctoparcela1, mdiafixomes, mentrada,
+            macrescimopecas, mdescontopecas, macrescimomaodeobra, mdescontomaodeobra, mcodcontabil, mcodcondicoespgto)
+    End Sub
+
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbcondicoespgto Where codcondicoespgto = @p0", mcodcondicoespgto)
+    End Sub
+
     ''' <summary>As condições de pagamento com a descrição da conta contábil, para a tabela impressa.</summary>
     Public Function PesquisarRPT(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados

@@ -1,5 +1,11 @@
 ''' <summary>Cores dos equipamentos e produtos (tabela tbcores).</summary>
 Public Class clnCores
+    Inherits clnTabelas
+
+    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmCores).
+    Public Sub New()
+        MyBase.New("tbcores")
+    End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados

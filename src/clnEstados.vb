@@ -1,5 +1,11 @@
 ''' <summary>Estados (unidades da federação) (tabela tbestados).</summary>
 Public Class clnEstados
+    Inherits clnTabelas
+
+    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmEstados).
+    Public Sub New()
+        MyBase.New("tbestados")
+    End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados

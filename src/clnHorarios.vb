@@ -1,11 +1,44 @@
 ''' <summary>Horários de atendimento da agenda e dos chamados (tabela tbhorarios), cada um com seu período de vigência.</summary>
 Public Class clnHorarios
 
+    Public Property idhorario As Integer
     Public Property horario As String = ""
+    Public Property vigenciainicial As Date
+    Public Property vigenciafinal As Date
     Public Property NumRegistros As Integer
 
     ' Vigente no dia: sem data inicial ou iniciada até o dia, e sem data final ou terminada depois dele.
     Private Const Vigente As String = " (vigenciainicial is null or vigenciainicial <= @p0) and (vigenciafinal is null or vigenciafinal >= @p0) "
+
+    Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
+        Dim dd As New clsDados
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbhorarios where " & Campo & " = @p0", ValorAProcurar)
+        NumRegistros = ds.Tables(0).Rows.Count
+        If NumRegistros = 0 Then Exit Sub
+        Dim r As DataRow = ds.Tables(0).Rows(0)
+        idhorario = r("idhorario")
+        If Not IsDBNull(r("horario")) Then horario = r("horario")
+        If Not IsDBNull(r("vigenciainicial")) Then vigenciainicial = r("vigenciainicial")
+        If Not IsDBNull(r("vigenciafinal")) Then vigenciafinal = r("vigenciafinal")
+    End Sub
+
+    ' Uma vigência sem data (Date.MinValue) fica nula: o horário vale desde sempre ou para sempre.
+    Public Sub Gravar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("insert into " & vNomeEsquema & "tbhorarios (horario, vigenciainicial, vigenciafinal) values (@p0, @p1, @p2)",
+                           horario, If(vigenciainicial = Date.MinValue, Nothing, CObj(vigenciainicial)), If(vigenciafinal = Date.MinValue, Nothing, CObj(vigenciafinal)))
+    End Sub
+
+    Public Sub Editar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("update " & vNomeEsquema & "tbhorarios set horario = @p0, vigenciainicial = @p1, vigenciafinal = @p2 where idhorario = @p3",
+                           horario, If(vigenciainicial = Date.MinValue, Nothing, CObj(vigenciainicial)), If(vigenciafinal = Date.MinValue, Nothing, CObj(vigenciafinal)), idhorario)
+    End Sub
+
+    Public Sub Excluir()
+        Dim dd As New clsDados
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbhorarios where idhorario = @p0", idhorario)
+    End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados

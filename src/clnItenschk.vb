@@ -1,5 +1,11 @@
 ''' <summary>Itens da lista de checagem de cada tipo de equipamento (tabela tbitenschk).</summary>
 Public Class clnItenschk
+    Inherits clnTabelas
+
+    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmItenschk).
+    Public Sub New()
+        MyBase.New("tbitenschk")
+    End Sub
 
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
         Dim dd As New clsDados

@@ -1,5 +1,11 @@
 ''' <summary>Status manuais das ordens de serviço (tabela tbstatus).</summary>
 Public Class clnStatus
+    Inherits clnTabelas
+
+    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmStatus).
+    Public Sub New()
+        MyBase.New("tbstatus")
+    End Sub
 
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
         Dim dd As New clsDados

@@ -1,5 +1,11 @@
 ''' <summary>Tabela de incidência do IPI (TIPI), por NCM (tabela tbtipi).</summary>
 Public Class clnTipi
+    Inherits clnTabelas
+
+    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmTipi).
+    Public Sub New()
+        MyBase.New("tbtipi")
+    End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados

@@ -35,6 +35,17 @@ Public Class clnTipoEquipamento
                            descricao, valor_hora, tempo_medio, tempo, arquivoimagem)
     End Sub
 
+    Public Sub Editar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("update " & vNomeEsquema & "tbtipoequipamento set descricao = @p0, valor_hora = @p1, tempo_medio = @p2, tempo = @p3, arquivoimagem = @p4 where codtipoequipamento = @p5",
+                           descricao, valor_hora, tempo_medio, tempo, arquivoimagem, codtipoequipamento)
+    End Sub
+
+    Public Sub Excluir()
+        Dim dd As New clsDados
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbtipoequipamento where codtipoequipamento = @p0", codtipoequipamento)
+    End Sub
+
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select codtipoequipamento, descricao, valor_hora, tempo_medio, tempo from " & vNomeEsquema & "tbtipoequipamento where " & Campo & " " & Parametro & " @p0 limit " & pLinhas, clsDados.ValorDoLiteral(Valor))

@@ -1,5 +1,11 @@
 ''' <summary>Tributações de COFINS, como as de PIS em tbtribpis (tabela tbtribcofins).</summary>
 Public Class clnTribcofins
+    Inherits clnTabelas
+
+    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmTribcofins).
+    Public Sub New()
+        MyBase.New("tbtribcofins")
+    End Sub
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados

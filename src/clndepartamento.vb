@@ -38,6 +38,7 @@ Public Class clndepartamento
         Dim dt As DataSet
         Dim objDados As New clsDados
         dt = objDados.RetornarDataSet(SQL)
+        numregistros = dt.Tables(0).Rows.Count
 
         If dt.Tables(0).Rows.Count > 0 Then
             coddepartamento = CInt(dt.Tables(0).Rows(0)(0))

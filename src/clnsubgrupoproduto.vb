@@ -39,6 +39,16 @@ Public Class clnsubgrupoproduto
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbsubgrupoproduto (codgrupoproduto, descricao, idgenero) values (@p0, @p1, @p2)", codgrupoproduto, descricao, idgenero)
     End Sub
 
+    Public Sub editar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("update " & vNomeEsquema & "tbsubgrupoproduto set codgrupoproduto = @p0, descricao = @p1, idgenero = @p2 where codsubgrupoproduto = @p3", codgrupoproduto, descricao, idgenero, codsubgrupoproduto)
+    End Sub
+
+    Public Sub excluir()
+        Dim dd As New clsDados
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbsubgrupoproduto where codsubgrupoproduto = @p0", codsubgrupoproduto)
+    End Sub
+
     ''' <summary>A lista da tela de consulta: código, descrição e grupo (campos de a = subgrupo, b = grupo).</summary>
     Public Function consultar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
