@@ -1,7 +1,10 @@
 Imports System.Globalization
 Imports System.Threading
 
-''' <summary>Tabelas pequenas: FrmTabelas, frmTabelasFilhas e os cadastros que herdam FrmTabelas.</summary>
+''' <summary>
+''' Tabelas pequenas (issue 6): FrmTabelas, frmTabelasFilhas e os cadastros que herdam FrmTabelas, usados
+''' como o usuário os usa (as mensagens respondidas por Mensagens, a pesquisa por QuandoAbrir), contra o MariaDB.
+''' </summary>
 Public Class TabelasTests
     Public Sub New()
         Conectar()
@@ -9,63 +12,231 @@ Public Class TabelasTests
         vAdmin = "3"
     End Sub
 
-    ''' <summary>O controle do formulário com esse nome (os controles são Friend no programa).</summary>
-    Private Shared Function Campo(ByVal Tela As Form, ByVal Nome As String) As Control
-        Return Tela.Controls.Find(Nome, True)(0)
+    ''' <summary>Abre o cadastro como o menu: a instância padrão, com a tabela no Tag.</summary>
+    Private Shared Function Abre(Of T As FrmTabelas)(ByVal pTela As T, Optional ByVal pTabela As String = Nothing) As T
+        If pTabela IsNot Nothing Then pTela.Tag = pTabela
+        pTela.Show()
+        Application.DoEvents()
+        Return pTela
     End Function
 
-    Private Shared Sub Clica(ByVal Tela As Form, ByVal Nome As String)
-        CType(Campo(Tela, Nome), Button).PerformClick()
+    ''' <summary>Acha pela pesquisa (FrmConsulta) a linha cuja coluna pColuna vale pValor e a devolve ao cadastro.</summary>
+    Private Shared Sub Pesquisa(ByVal pCadastro As FrmTabelas, ByVal pColuna As String, ByVal pValor As String)
+        Using Consulta As New QuandoAbrir("FrmConsulta",
+                Sub(f)
+                    Dim Grade As DataGridView = f.Controls.Find("Dgv1C", True)(0)
+                    For Each Linha As DataGridViewRow In Grade.Rows
+                        If CStr(Linha.Cells(pColuna).Value) = pValor Then Grade.CurrentCell = Linha.Cells(0)
+                    Next
+                    CType(f.Controls.Find("cmdOk", True)(0), Button).PerformClick()
+                End Sub)
+            pCadastro.cmdPesquisar.PerformClick()
+        End Using
+        Application.DoEvents()
     End Sub
 
-    ''' <summary>Responde a próxima caixa de mensagem (a confirmação da exclusão) como o usuário.</summary>
-    Private Shared Sub Responder(ByVal Resposta As DialogResult)
-        Dim Relogio As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler Relogio.Tick, Sub()
-                                     For Each Aberta As Form In Application.OpenForms
-                                         If Aberta.Modal Then
-                                             Relogio.Stop()
-                                             Aberta.DialogResult = Resposta
-                                             Exit For
-                                         End If
-                                     Next
-                                 End Sub
-        Relogio.Start()
+    ''' <summary>Escolhe no combo de uma tabela-mãe o item de texto pTexto.</summary>
+    Private Shared Sub Escolhe(ByVal pCadastro As FrmTabelas, ByVal pCombo As String, ByVal pTexto As String)
+        Dim Combo As ComboBox = pCadastro.GroupBox1.Controls(pCombo)
+        Combo.SelectedIndex = Combo.FindStringExact(pTexto)
     End Sub
 
     <Fact>
-    Public Sub FrmTabelas_inclui_altera_acha_e_exclui_em_causas_e_em_bancos()
+    Public Sub FrmTabelas_inclui_altera_acha_e_exclui_causas_e_bancos()
         Executar("delete from cat.tbcausas where descricao like 'CAUSA TESTE%'")
         Executar("delete from cat.tbbancos where descricao like 'BANCO TESTE%'")
         For Each Tabela As String In {"TBCAUSAS", "TBBANCOS"}
             Dim Chave As String = If(Tabela = "TBCAUSAS", "idcausa", "codbanco")
             Dim Nome As String = If(Tabela = "TBCAUSAS", "CAUSA TESTE", "BANCO TESTE")
-            Dim Tela As New FrmTabelas With {.Tag = Tabela}
-            Tela.Show()
-            Clica(Tela, "cmdAdd")
-            Campo(Tela, "txtDescricao").Text = Nome
-            If Tabela = "TBBANCOS" Then Campo(Tela, "txtnumbanco").Text = "999"
-            Clica(Tela, "cmdIncluir")
+            Dim Tela As FrmTabelas = Abre(Global.MileRo.My.MyProject.Forms.FrmTabelas, Tabela)
+            Tela.cmdAdd.PerformClick()
+            Tela.txtDescricao.Text = Nome
+            If Tabela = "TBBANCOS" Then Tela.GroupBox1.Controls("txtnumbanco").Text = "999"
+            Tela.cmdIncluir.PerformClick()
             Dim Codigo As Object = Valor("select " & Chave & " from cat." & Tabela & " where descricao = '" & Nome & "'")
             Assert.NotNull(Codigo)
-            ' O registro gravado volta à tela pelo código que recebeu.
-            Assert.Equal(CStr(Codigo), Campo(Tela, "txtCodigo").Text)
+            ' O registro gravado volta à tela com o código que recebeu.
+            Assert.Equal(CStr(Codigo), Tela.txtCodigo.Text)
             If Tabela = "TBBANCOS" Then Assert.Equal("999", Valor("select numbanco from cat.tbbancos where codbanco = " & Codigo))
 
-            Campo(Tela, "txtDescricao").Text = Nome & " 2"
-            Clica(Tela, "cmdAlterar")
+            Tela.txtDescricao.Text = Nome & " 2"
+            Tela.cmdAlterar.PerformClick()
             Assert.Equal(Nome & " 2", Valor("select descricao from cat." & Tabela & " where " & Chave & " = " & Codigo))
-            Assert.Equal("", Campo(Tela, "txtCodigo").Text)
+            Assert.Equal("", Tela.txtCodigo.Text)
 
-            ' A pesquisa devolve o código escolhido em txtCodigo, e o registro aparece.
-            Campo(Tela, "txtCodigo").Text = CStr(Codigo)
-            Assert.Equal(Nome & " 2", Campo(Tela, "txtDescricao").Text)
+            Pesquisa(Tela, "descricao", Nome & " 2")
+            Assert.Equal(CStr(Codigo), Tela.txtCodigo.Text)
+            Assert.Equal(Nome & " 2", Tela.txtDescricao.Text)
 
-            Responder(DialogResult.Yes)
-            Clica(Tela, "cmdExcluir")
+            Using Msg As New Mensagens("Y")
+                Tela.cmdExcluir.PerformClick()
+                Assert.Equal({"Confirma ?"}, Msg.Textos)
+            End Using
             Assert.Null(Valor("select " & Chave & " from cat." & Tabela & " where " & Chave & " = " & Codigo))
             Tela.Close()
         Next
+    End Sub
+
+    <Fact>
+    Public Sub Modelo_so_se_grava_com_o_fabricante_e_volta_com_ele()
+        Executar("delete from cat.tbmarcamodelo where descricao = 'MODELO TESTE'")
+        Executar("delete from cat.tbfabricante where nomefabricante = 'FABRICANTE TESTE'")
+        Executar("insert into cat.tbfabricante (nomefabricante) values ('FABRICANTE TESTE')")
+        Dim Fabricante As Object = Valor("select codfabricante from cat.tbfabricante where nomefabricante = 'FABRICANTE TESTE'")
+        Dim Tela As frmTabelasFilhas = Abre(Global.MileRo.My.MyProject.Forms.frmTabelasFilhas, "TBMARCAMODELO")
+        Tela.cmdAdd.PerformClick()
+        Tela.txtDescricao.Text = "MODELO TESTE"
+        Using Msg As New Mensagens
+            Tela.cmdIncluir.PerformClick()
+            Assert.Equal({"Fabricante é obrigatório" & Environment.NewLine}, Msg.Textos)
+        End Using
+        Assert.Null(Valor("select codmarcamodelo from cat.tbmarcamodelo where descricao = 'MODELO TESTE'"))
+
+        Escolhe(Tela, "cbocodfabricante", "FABRICANTE TESTE")
+        Tela.cmdIncluir.PerformClick()
+        Assert.Equal(Fabricante, Valor("select codfabricante from cat.tbmarcamodelo where descricao = 'MODELO TESTE'"))
+
+        Tela.cmdCancelar.PerformClick()
+        Pesquisa(Tela, "Descricao", "MODELO TESTE")
+        Assert.Equal("FABRICANTE TESTE", Tela.GroupBox1.Controls("cbocodfabricante").Text)
+        Tela.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Condicao_de_pagamento_pede_o_intervalo_de_mais_de_uma_parcela_e_grava_os_numeros()
+        Executar("delete from cat.tbcondicoespgto where descricao = 'CONDICAO TESTE'")
+        Executar("delete from cat.tbcodcontabil where descricao = 'CONTA TESTE'")
+        Executar("insert into cat.tbcodcontabil (descricao) values ('CONTA TESTE')")
+        Dim Tela As frmcondicoespgto = Abre(New frmcondicoespgto)
+        Dim Campos As Control.ControlCollection = Tela.GroupBox1.Controls
+        Tela.cmdAdd.PerformClick()
+        Tela.txtDescricao.Text = "CONDICAO TESTE"
+        Campos("txtqtdparcelas").Text = "3"
+        Using Msg As New Mensagens
+            Tela.cmdIncluir.PerformClick()
+            Assert.Equal({"Informe o intervalo em dias entre as parcelas" & Environment.NewLine}, Msg.Textos)
+        End Using
+        Campos("txtintervaloparcelas").Text = "30"
+        CType(Campos("chkentrada"), CheckBox).Checked = True
+        Campos("txtacrescimopecas").Text = "2,50"
+        Escolhe(Tela, "cbocodcontabil", "CONTA TESTE")
+        Tela.cmdIncluir.PerformClick()
+        Dim Gravada As DataRow = New clsDados().RetornarDataSet("select * from cat.tbcondicoespgto where descricao = 'CONDICAO TESTE'").Tables(0).Rows(0)
+        Assert.Equal(3, CInt(Gravada("qtdparcelas")))
+        Assert.Equal(30, CInt(Gravada("intervaloparcelas")))
+        Assert.True(CBool(Gravada("entrada")))
+        Assert.Equal(2.5D, CDec(Gravada("acrescimopecas")))
+        Assert.Equal(Valor("select codcontabil from cat.tbcodcontabil where descricao = 'CONTA TESTE'"), Gravada("codcontabil"))
+        Tela.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CFOP_e_UF_fora_do_formato_sao_recusados()
+        Executar("delete from cat.tbcfop where descricao = 'CFOP TESTE'")
+        Executar("delete from cat.tbestados where descricao = 'ESTADO TESTE'")
+        Dim Cfop As frmCfop = Abre(New frmCfop)
+        Cfop.cmdAdd.PerformClick()
+        Cfop.txtDescricao.Text = "CFOP TESTE"
+        Cfop.txtcfop.Text = "510"
+        Dim Estado As frmEstados = Abre(New frmEstados)
+        Estado.cmdAdd.PerformClick()
+        Estado.txtDescricao.Text = "ESTADO TESTE"
+        Estado.txtuf.Text = "S1"
+        Using Msg As New Mensagens
+            Cfop.cmdIncluir.PerformClick()
+            Estado.cmdIncluir.PerformClick()
+            Assert.Equal({"CFOP deve ter quatro algarismos" & Environment.NewLine, "UF deve ter duas letras" & Environment.NewLine}, Msg.Textos)
+        End Using
+        Cfop.txtcfop.Text = "5.102"
+        Cfop.cmdIncluir.PerformClick()
+        Estado.txtuf.Text = "SP"
+        Estado.cmdIncluir.PerformClick()
+        Assert.Equal("5.102", Valor("select cfop from cat.tbcfop where descricao = 'CFOP TESTE'"))
+        Assert.Equal("SP", Valor("select uf from cat.tbestados where descricao = 'ESTADO TESTE'"))
+        Cfop.Close()
+        Estado.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Municipio_novo_fica_com_o_codigo_do_IBGE_digitado()
+        Executar("delete from cat.tbmunicipio where codmunibge = '9999998'")
+        Dim Tela As frmMunicipio = Abre(New frmMunicipio)
+        Tela.cmdAdd.PerformClick()
+        Tela.txtCodigo.Text = "9999998"
+        Assert.Equal("9999998", Tela.txtCodigo.Text)
+        Tela.txtDescricao.Text = "MUNICIPIO TESTE"
+        Tela.txtcoduf.Text = "99"
+        Tela.cmdIncluir.PerformClick()
+        Assert.Equal("MUNICIPIO TESTE", Valor("select descricao from cat.tbmunicipio where codmunibge = '9999998' and coduf = '99'"))
+        Assert.True(Tela.cmdAlterar.Enabled)
+        Tela.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Horario_sem_fim_de_vigencia_continua_vigente()
+        Executar("delete from cat.tbhorarios where horario = '23:59'")
+        Dim Tela As frmHorarios = Abre(New frmHorarios)
+        Tela.cmdAdd.PerformClick()
+        Tela.txtDescricao.Text = "23:59"
+        Tela.GroupBox1.Controls("txtvigenciainicial").Text = "01/01/2020"
+        Tela.cmdIncluir.PerformClick()
+        Assert.Equal(New Date(2020, 1, 1), Valor("select vigenciainicial from cat.tbhorarios where horario = '23:59'"))
+        Dim Vigentes As DataTable = New clnHorarios().PesquisarVigente(Date.Today.ToString).Tables(0)
+        Assert.Contains("23:59", Vigentes.Rows.Cast(Of DataRow).Select(Function(h) CStr(h("horario"))))
+        Tela.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Grupo_de_usuarios_da_ao_usuario_as_permissoes_marcadas()
+        Executar("delete from cat.tbalcadasgrupo where idgrupousuario in (select idgrupousuario from cat.tbgrupousuarios where descricao = 'GRUPO TESTE')")
+        Executar("delete from cat.tbgrupousuarios where descricao = 'GRUPO TESTE'")
+        If Valor("select idformulario from cat.tbformularios where nomeform = 'frmCores'") Is Nothing Then
+            Executar("insert into cat.tbformularios (descricaoform, nomeform) values ('Cores', 'frmCores')")
+        End If
+        Dim Tela As frmGrupousuarios = Abre(New frmGrupousuarios)
+        Tela.cmdAdd.PerformClick()
+        Tela.txtDescricao.Text = "GRUPO TESTE"
+        Tela.cmdIncluir.PerformClick()
+        Dim Grupo As Integer = CInt(Tela.txtCodigo.Text)
+        ' O grupo novo tem uma linha, sem nada permitido, para cada formulário.
+        Assert.Equal(CInt(Valor("select count(*) from cat.tbformularios")), Tela.dgvAlcadas.Rows.Count)
+        For Each Linha As DataGridViewRow In Tela.dgvAlcadas.Rows
+            If CStr(Linha.Cells("descricaoform").Value) = "Cores" Then Linha.Cells("incluir").Value = 1
+        Next
+        Tela.cmdAlterar.PerformClick()
+        Tela.Close()
+
+        Executar("delete from cat.tbalcada where codusuario = 9902")
+        Executar("delete from cat.tbusuario where codusuario = 9902")
+        Executar("insert into cat.tbusuario (codusuario, usuario, idgrupousuario) values (9902, 'TESTEGRUPO', " & Grupo & ")")
+        vAdmin = ""
+        varCodUsuario = 9902
+        Assert.True(PodeIncluir("frmCores"))
+        Assert.False(PodeExcluir("frmCores"))
+    End Sub
+
+    <Fact>
+    Public Sub Check_list_da_OS_traz_os_itens_do_equipamento_e_grava_as_marcas()
+        Executar("delete from cat.tbtipoequipamento where descricao = 'EQUIPAMENTO CHK'")
+        Executar("insert into cat.tbtipoequipamento (descricao) values ('EQUIPAMENTO CHK')")
+        Dim Tipo As Object = Valor("select codtipoequipamento from cat.tbtipoequipamento where descricao = 'EQUIPAMENTO CHK'")
+        Executar("insert into cat.tbitenschk (codtipoequipamento, descricao) values (" & Tipo & ", 'LIGA'), (" & Tipo & ", 'TELA')")
+        Executar("insert into cat.tbitensencontrados (codtipoequipamento, descricao) values (" & Tipo & ", 'CARREGADOR')")
+        Executar("insert into cat.tbos (codcliente, codtipoequipamento) values (0, " & Tipo & ")")
+        Dim Os As Object = Valor("select max(idos) from cat.tbos")
+        Dim Tela As frmOrdemServicochk = Abre(New frmOrdemServicochk)
+        Tela.txtCodigo.Text = CStr(Os)
+        Assert.Equal(3, Tela.dgvItens.Rows.Count)
+        For Each Linha As DataGridViewRow In Tela.dgvItens.Rows
+            If CStr(Linha.Cells("descricao").Value) = "CARREGADOR" Then Linha.Cells("marcado").Value = 1L
+        Next
+        Tela.cmdAlterar.PerformClick()
+        Assert.Equal(1, CInt(Valor("select count(*) from cat.tboschk where idos = " & Os & " and marcado = 1 and tipo = 'E'")))
+        Assert.Equal(3, CInt(Valor("select count(*) from cat.tboschk where idos = " & Os)))
+
+        Tela.txtCodigo.Text = CStr(Os)
+        Assert.Equal({"CARREGADOR"}, Tela.dgvItens.Rows.Cast(Of DataGridViewRow).Where(Function(l) CLng(l.Cells("marcado").Value) = 1).Select(Function(l) CStr(l.Cells("descricao").Value)))
+        Tela.Close()
     End Sub
 
 End Class
