@@ -54,21 +54,18 @@ Public Class clnOschk
         Dim SQL As New System.Text.StringBuilder
         For Each Itens As String() In {New String() {"C", "tbitenschk", "iditemchk"}, New String() {"E", "tbitensencontrados", "iditemencontrado"}}
             If SQL.Length > 0 Then SQL.Append(" union all ")
-            SQL.Append("select '" & Itens(0) & "' as tipo, i." & Itens(2) & " as iditem, i.descricao, cast(coalesce(k.marcado, 0) as signed) as marcado, coalesce(k.observacao, '') as observacao ")
+            SQL.Append("select '" & Itens(0) & "' as tipo, i." & Itens(2) & " as iditem, i.descricao, coalesce(k.marcado, 0) as marcado, coalesce(k.observacao, '') as observacao ")
             SQL.Append("from " & vNomeEsquema & "tbos s join " & vNomeEsquema & Itens(1) & " i on i.codtipoequipamento = s.codtipoequipamento ")
             SQL.Append("left join " & vNomeEsquema & "tboschk k on k.idos = s.idos and k.tipo = '" & Itens(0) & "' and k.iditem = i." & Itens(2) & " where s.idos = @p0")
         Next
         Return dd.RetornarDataSet(SQL.ToString & " order by tipo, descricao", pIdOs)
     End Function
 
-    ''' <summary>Grava o check-list da OS com os itens dados (colunas de Pesquisar).</summary>
-    Public Sub Gravar(ByVal pIdOs As Integer, ByVal pItens As DataTable)
-        Excluir(pIdOs)
+    ''' <summary>Grava um item do check-list da OS.</summary>
+    Public Sub Gravar(ByVal pIdOs As Integer, ByVal pTipo As String, ByVal pIdItem As Integer, ByVal pMarcado As Boolean, ByVal pObservacao As String)
         Dim dd As New clsDados
-        For Each Item As DataRow In pItens.Rows
-            dd.ExecutarComando("insert into " & vNomeEsquema & "tboschk (idos, tipo, iditem, marcado, observacao) values (@p0, @p1, @p2, @p3, @p4)",
-                               pIdOs, Item("tipo"), Item("iditem"), CBool(Item("marcado")), Item("observacao") & "")
-        Next
+        dd.ExecutarComando("insert into " & vNomeEsquema & "tboschk (idos, tipo, iditem, marcado, observacao) values (@p0, @p1, @p2, @p3, @p4)",
+                           pIdOs, pTipo, pIdItem, pMarcado, pObservacao)
     End Sub
 
     Public Sub Excluir(ByVal pIdOs As Integer)

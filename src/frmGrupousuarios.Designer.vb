@@ -7,16 +7,16 @@ Partial Class frmGrupousuarios
         Me.dgvAlcadas = New System.Windows.Forms.DataGridView()
         Me.dgvAlcadas.AllowUserToAddRows = False
         Me.dgvAlcadas.AllowUserToDeleteRows = False
-        Me.dgvAlcadas.AutoGenerateColumns = False
         Me.dgvAlcadas.Location = New System.Drawing.Point(10, 102)
         Me.dgvAlcadas.Name = "dgvAlcadas"
         Me.dgvAlcadas.RowHeadersVisible = False
         Me.dgvAlcadas.Size = New System.Drawing.Size(510, 260)
-        Me.dgvAlcadas.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "descricaoform", .DataPropertyName = "descricaoform", .HeaderText = "Formulário", .ReadOnly = True, .Width = 180})
+        Me.dgvAlcadas.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "idalcadagrupo", .Visible = False})
+        Me.dgvAlcadas.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "descricaoform", .HeaderText = "Formulário", .ReadOnly = True, .Width = 180})
         For Each Operacao As String In {"acessar", "incluir", "alterar", "excluir", "imprimir", "outro"}
-            Me.dgvAlcadas.Columns.Add(New System.Windows.Forms.DataGridViewCheckBoxColumn With {.Name = Operacao, .DataPropertyName = Operacao, .HeaderText = StrConv(Operacao, VbStrConv.ProperCase), .TrueValue = 1, .FalseValue = 0, .Width = 55})
+            Me.dgvAlcadas.Columns.Add(New System.Windows.Forms.DataGridViewCheckBoxColumn With {.Name = Operacao, .HeaderText = StrConv(Operacao, VbStrConv.ProperCase), .Width = 55})
         Next
-        Me.dgvAlcadas.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "descricaooutro", .DataPropertyName = "descricaooutro", .HeaderText = "Outra operação", .ReadOnly = True, .Width = 120})
+        Me.dgvAlcadas.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "descricaooutro", .HeaderText = "Outra operação", .ReadOnly = True, .Width = 120})
         Me.GroupBox1.Controls.Add(Me.dgvAlcadas)
         Me.ClientSize = New System.Drawing.Size(Me.ClientSize.Width, Me.ClientSize.Height + 270)
         Me.Name = "frmGrupousuarios"

@@ -21,7 +21,11 @@ Public Class frmGrupousuarios
             Alcada.Gravar()
         Next
         Dim Alcadas As New clnAlcadasgrupo
-        dgvAlcadas.DataSource = Alcadas.PesquisarGridAlcadaGrupo("tbalcadasgrupo.idgrupousuario", "=", CInt(Codigo).ToString, "System.Integer").Tables(0)
+        dgvAlcadas.Rows.Clear()
+        For Each Alcada As DataRow In Alcadas.PesquisarGridAlcadaGrupo("tbalcadasgrupo.idgrupousuario", "=", CInt(Codigo).ToString, "System.Integer").Tables(0).Rows
+            dgvAlcadas.Rows.Add(Alcada("idalcadagrupo"), Alcada("descricaoform"), CBool(Alcada("acessar")), CBool(Alcada("incluir")), CBool(Alcada("alterar")),
+                                CBool(Alcada("excluir")), CBool(Alcada("imprimir")), CBool(Alcada("outro")), Alcada("descricaooutro"))
+        Next
         Return True
     End Function
 
@@ -30,21 +34,20 @@ Public Class frmGrupousuarios
         dgvAlcadas.EndEdit()
         For Each Linha As DataGridViewRow In dgvAlcadas.Rows
             Dim Alcada As New clnAlcadasgrupo
-            Dim Permissoes As DataRowView = Linha.DataBoundItem
-            Alcada.acessar = Permissoes("acessar")
-            Alcada.incluir = Permissoes("incluir")
-            Alcada.alterar = Permissoes("alterar")
-            Alcada.excluir = Permissoes("excluir")
-            Alcada.imprimir = Permissoes("imprimir")
-            Alcada.outro = Permissoes("outro")
-            Alcada.Editar(Permissoes("idalcadagrupo").ToString)
+            Alcada.acessar = If(CBool(Linha.Cells("acessar").Value), 1, 0)
+            Alcada.incluir = If(CBool(Linha.Cells("incluir").Value), 1, 0)
+            Alcada.alterar = If(CBool(Linha.Cells("alterar").Value), 1, 0)
+            Alcada.excluir = If(CBool(Linha.Cells("excluir").Value), 1, 0)
+            Alcada.imprimir = If(CBool(Linha.Cells("imprimir").Value), 1, 0)
+            Alcada.outro = If(CBool(Linha.Cells("outro").Value), 1, 0)
+            Alcada.Editar(Linha.Cells("idalcadagrupo").Value.ToString)
         Next
     End Sub
 
     Protected Overrides Sub Excluir(ByVal Codigo As String)
         For Each Linha As DataGridViewRow In dgvAlcadas.Rows
             Dim Alcada As New clnAlcadasgrupo
-            Alcada.idalcadagrupo = CType(Linha.DataBoundItem, DataRowView)("idalcadagrupo")
+            Alcada.idalcadagrupo = Linha.Cells("idalcadagrupo").Value
             Alcada.ExcluirReg()
         Next
         MyBase.Excluir(Codigo)
@@ -52,7 +55,7 @@ Public Class frmGrupousuarios
 
     ''' <summary>Sem grupo na tela, a lista de permissões fica vazia.</summary>
     Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
-        If Not IsNumeric(txtCodigo.Text) Then dgvAlcadas.DataSource = Nothing
+        If Not IsNumeric(txtCodigo.Text) Then dgvAlcadas.Rows.Clear()
     End Sub
 
 End Class

@@ -9,14 +9,20 @@ Public Class frmOrdemServicochk
         Chk.BuscarOs(CInt(Codigo))
         If Chk.NumRegistros = 0 Then Return False
         Label2.Text = Chk.cliente & " - " & Chk.equipamento
-        dgvItens.DataSource = Chk.Pesquisar(CInt(Codigo)).Tables(0)
+        dgvItens.Rows.Clear()
+        For Each Item As DataRow In Chk.Pesquisar(CInt(Codigo)).Tables(0).Rows
+            dgvItens.Rows.Add(Item("tipo"), Item("iditem"), Item("descricao"), CBool(Item("marcado")), Item("observacao"))
+        Next
         Return True
     End Function
 
     Protected Overrides Sub Alterar(ByVal Codigo As String)
         dgvItens.EndEdit()
         Dim Chk As New clnOschk
-        Chk.Gravar(CInt(Codigo), dgvItens.DataSource)
+        Chk.Excluir(CInt(Codigo))
+        For Each Item As DataGridViewRow In dgvItens.Rows
+            Chk.Gravar(CInt(Codigo), Item.Cells("tipo").Value, Item.Cells("iditem").Value, CBool(Item.Cells("marcado").Value), Item.Cells("observacao").Value & "")
+        Next
     End Sub
 
     Protected Overrides Sub Excluir(ByVal Codigo As String)
@@ -32,7 +38,7 @@ Public Class frmOrdemServicochk
     Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
         If Not IsNumeric(txtCodigo.Text) Then
             Label2.Text = ""
-            dgvItens.DataSource = Nothing
+            dgvItens.Rows.Clear()
         End If
     End Sub
 

@@ -201,7 +201,7 @@ Public Class TabelasTests
         ' O grupo novo tem uma linha, sem nada permitido, para cada formulário.
         Assert.Equal(CInt(Valor("select count(*) from cat.tbformularios")), Tela.dgvAlcadas.Rows.Count)
         For Each Linha As DataGridViewRow In Tela.dgvAlcadas.Rows
-            If CStr(Linha.Cells("descricaoform").Value) = "Cores" Then Linha.Cells("incluir").Value = 1
+            If CStr(Linha.Cells("descricaoform").Value) = "Cores" Then Linha.Cells("incluir").Value = True
         Next
         Tela.cmdAlterar.PerformClick()
         Tela.Close()
@@ -228,14 +228,14 @@ Public Class TabelasTests
         Tela.txtCodigo.Text = CStr(Os)
         Assert.Equal(3, Tela.dgvItens.Rows.Count)
         For Each Linha As DataGridViewRow In Tela.dgvItens.Rows
-            If CStr(Linha.Cells("descricao").Value) = "CARREGADOR" Then Linha.Cells("marcado").Value = 1L
+            If CStr(Linha.Cells("descricao").Value) = "CARREGADOR" Then Linha.Cells("marcado").Value = True
         Next
         Tela.cmdAlterar.PerformClick()
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tboschk where idos = " & Os & " and marcado = 1 and tipo = 'E'")))
         Assert.Equal(3, CInt(Valor("select count(*) from cat.tboschk where idos = " & Os)))
 
         Tela.txtCodigo.Text = CStr(Os)
-        Assert.Equal({"CARREGADOR"}, Tela.dgvItens.Rows.Cast(Of DataGridViewRow).Where(Function(l) CLng(l.Cells("marcado").Value) = 1).Select(Function(l) CStr(l.Cells("descricao").Value)))
+        Assert.Equal({"CARREGADOR"}, Tela.dgvItens.Rows.Cast(Of DataGridViewRow).Where(Function(l) CBool(l.Cells("marcado").Value)).Select(Function(l) CStr(l.Cells("descricao").Value)))
         Tela.Close()
     End Sub
 
