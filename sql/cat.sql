@@ -414,13 +414,14 @@ CREATE TABLE tbmotivosnaprov (
   inviavel INT NULL DEFAULT 0
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
--- EncheComboCondicao(txtCidade, "tbmunicipio", "descricao", 1, 2, ...) reads columns 1 (code) and 2 (name).
+-- EncheComboCondicao(txtCidade, "tbmunicipio", "descricao", 1, 2, ...) reads columns 1 (code) and 2 (name);
+-- FrmConsulta (TBMUNICIPIO) hands columns 1 (code) and 3 (coduf) to frmMunicipio.
 CREATE TABLE tbmunicipio (
-  coduf VARCHAR(2) NULL DEFAULT '',
+  siglauf VARCHAR(2) NULL DEFAULT '',
   codmunibge VARCHAR(10) NOT NULL PRIMARY KEY,
   descricao VARCHAR(150) NULL DEFAULT '',
-  nomeuf VARCHAR(50) NULL DEFAULT '',
-  siglauf VARCHAR(2) NULL DEFAULT ''
+  coduf VARCHAR(2) NULL DEFAULT '',
+  nomeuf VARCHAR(50) NULL DEFAULT ''
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 CREATE TABLE tbnfeitens (

@@ -447,4 +447,35 @@ Public Class FrmTabelas
         Close()
     End Sub
 
+    ' Sem borda (vFlatForm), o formulário se arrasta pelo fundo e mostra o título na margem esquerda.
+    Private isMouseDown As Boolean = False
+    Private mouseOffset As Point
+
+    Private Sub FrmTabelas_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            mouseOffset = New Point(-e.X, -e.Y)
+            isMouseDown = True
+        End If
+    End Sub
+
+    Private Sub FrmTabelas_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
+        If isMouseDown Then
+            Dim mousePos As Point = MousePosition
+            mousePos.Offset(mouseOffset.X, mouseOffset.Y)
+            Location = mousePos
+        End If
+    End Sub
+
+    Private Sub FrmTabelas_MouseUp(sender As Object, e As MouseEventArgs) Handles MyBase.MouseUp
+        If e.Button = Windows.Forms.MouseButtons.Left Then isMouseDown = False
+    End Sub
+
+    Private Sub FrmTabelas_Paint(sender As Object, e As PaintEventArgs) Handles MyBase.Paint
+        If vFlatForm Then
+            e.Graphics.TranslateTransform(0, ClientSize.Height - 15)
+            e.Graphics.RotateTransform(-90)
+            e.Graphics.DrawString(Text.ToUpper, New Font("Arial", 8, FontStyle.Bold), Brushes.White, 0, 0, StringFormat.GenericTypographic)
+        End If
+    End Sub
+
 End Class

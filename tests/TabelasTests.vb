@@ -160,7 +160,7 @@ Public Class TabelasTests
     <Fact>
     Public Sub Municipio_novo_fica_com_o_codigo_do_IBGE_digitado()
         Executar("delete from cat.tbmunicipio where codmunibge = '9999998'")
-        Dim Tela As frmMunicipio = Abre(New frmMunicipio)
+        Dim Tela As frmMunicipio = Abre(Global.MileRo.My.MyProject.Forms.frmMunicipio)
         Tela.cmdAdd.PerformClick()
         Tela.txtCodigo.Text = "9999998"
         Assert.Equal("9999998", Tela.txtCodigo.Text)
@@ -169,6 +169,13 @@ Public Class TabelasTests
         Tela.cmdIncluir.PerformClick()
         Assert.Equal("MUNICIPIO TESTE", Valor("select descricao from cat.tbmunicipio where codmunibge = '9999998' and coduf = '99'"))
         Assert.True(Tela.cmdAlterar.Enabled)
+
+        ' A pesquisa devolve o código do IBGE e o da UF.
+        Tela.cmdCancelar.PerformClick()
+        Pesquisa(Tela, "codmunibge", "9999998")
+        Assert.Equal("9999998", Tela.txtCodigo.Text)
+        Assert.Equal("MUNICIPIO TESTE", Tela.txtDescricao.Text)
+        Assert.Equal("99", Tela.txtcoduf.Text)
         Tela.Close()
     End Sub
 
