@@ -4,7 +4,7 @@ Partial Class FrmDefeitos
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-
+        Lista("Tipo de equipamento:", 10, 100, 300, "tbtipoequipamento", "codtipoequipamento", "descricao")
         Me.Name = "FrmDefeitos"
         Me.Tag = "TBDEFEITOS"
         Me.Text = "Defeitos Padrão"

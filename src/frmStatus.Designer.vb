@@ -4,7 +4,6 @@ Partial Class frmStatus
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-
         Me.Name = "frmStatus"
         Me.Tag = "TBSTATUS"
         Me.Text = "Status das Ordens de Serviço"

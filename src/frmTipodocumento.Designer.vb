@@ -4,7 +4,6 @@ Partial Class frmTipodocumento
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-
         Me.Name = "frmTipodocumento"
         Me.Tag = "TBTIPODOCUMENTO"
         Me.Text = "Tipos de Documento"
