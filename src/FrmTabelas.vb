@@ -4,8 +4,10 @@ Imports System.Reflection
 ''' Cadastro das tabelas simples de código e descrição; a tabela vem no Tag (TBFABRICANTE,
 ''' TBUNIDADES, TBDEPARTAMENTO, TBMETODOFORMPRECO, TBBANCOS, TBRAMOATUACAO, TBCAUSAS, TBSOLUCOES
 ''' ou outra tabela cat.tb* com código na primeira coluna e descricao). Os cadastros das outras
-''' tabelas pequenas herdam este formulário: acrescentam seus campos ao GroupBox1 e dizem como
-''' buscar, incluir, alterar e excluir pela sua classe de dados (Carregar, Incluir, Alterar, Excluir).
+''' tabelas pequenas herdam este formulário: dão sua classe de dados (NovoDados) e acrescentam ao
+''' GroupBox1 seus campos, que se ligam pelo nome (txt, msk, chk ou lbl + campo) às propriedades da
+''' classe ou às colunas da tabela; onde a classe busca ou grava de outro modo, trocam Buscar,
+''' Carregar, Alterar ou Excluir. O código achado pela pesquisa (FrmConsulta) chega em txtCodigo.
 ''' </summary>
 Public Class FrmTabelas
 
