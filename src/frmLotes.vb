@@ -565,7 +565,7 @@ Public Class frmLotes
     ''' purchases [A], manual adjustments [B], service orders [C], sales and quotes [D], and loans
     ''' [E]. It does nothing unless lblcodproduto holds a numeric code.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Friend Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If Not IsNumeric(lblcodproduto.Text) Then Exit Sub
         Dim tabelaEstoque As DataSet
         Dim qtddisponivel As Decimal = 0

@@ -1,0 +1,289 @@
+''' <summary>
+''' Consulta de produtos por descrição, código ou código de barras, com filtros de grupo, subgrupo e status.
+''' O produto escolhido (OK ou duplo clique) vai para a tela dona: o código do cadastro de produtos, a pesquisa
+''' da venda ou, aberta pelo menu, um orçamento novo. Aberta como "Reajuste de Preços", o OK reajusta em um
+''' percentual o preço de venda dos produtos marcados (ou de todos os listados).
+''' </summary>
+Partial Public Class frmConsultaProdutos
+
+    Private mouseOffset As Point
+
+    Private Function Reajuste() As Boolean
+        Return Me.Text = "Reajuste de Preços"
+    End Function
+
+    Private Sub frmConsultaProdutos_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Me.BackColor = vcorFundoFormPesq
+        Me.KeyPreview = True
+        EncheCombo(cboCodGrupoProduto, "tbgrupoproduto", "descricao", 0, 1)
+        cboCodGrupoProduto.Items.Insert(0, "TODOS")
+        cboCodGrupoProduto.SelectedIndex = 0
+        If cboStatusProduto.Items.Count = 0 Then cboStatusProduto.Items.AddRange(New Object() {"1 – Ativo", "2 – Inativo", "3 – Bloqueado", "9 – Todos"})
+        cboStatusProduto.SelectedIndex = 0
+        chkTodos.Visible = Reajuste()
+        dtvProdutos.MultiSelect = Reajuste()
+        cmdOk.Text = If(Reajuste(), "Reajustar", "OK")
+        txtPesquisaProduto.Text = If(Me.Tag Is Nothing, "", Me.Tag.ToString)
+        Pesquisa()
+        txtPesquisaProduto.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Lista os produtos do texto pesquisado (descrição que o contenha; número de 8 dígitos ou mais é código de
+    ''' barras, menor é o código), do grupo, do subgrupo e do status escolhidos.
+    ''' </summary>
+    Private Sub Pesquisa(Optional pCampo As String = "", Optional pValor As String = "")
+        If cboStatusProduto.SelectedIndex < 0 Then Exit Sub
+        Dim vTexto As String = Mid(txtPesquisaProduto.Text.Trim, 1, 100)
+        Dim vParametro As String = "="
+        If pCampo = "" And vTexto <> "" Then
+            If IsNumeric(vTexto) = False Then
+                pCampo = vcampoDescricao
+                vParametro = "like"
+                pValor = "'%" & vTexto.Replace("'", "''") & "%'"
+            ElseIf vTexto.Length >= 8 Then
+                pCampo = "tbprodutos.codigodebarras"
+                pValor = "'" & vTexto & "'"
+            Else
+                pCampo = "tbprodutos.codproduto"
+                pValor = CLng(vTexto).ToString
+            End If
+        End If
+        Dim vSemFiltro As New Label
+        ds = New clnprodutos().pesquisarGrid2(pCampo, vParametro, pValor, "", Mid(cboStatusProduto.Text, 1, 1),
+                                              cboCodGrupoProduto, vSemFiltro, cboCodGrupoProduto, lblCodGrupoProduto,
+                                              cboCodSubGrupo, lblCodSubGrupo, cboCodGrupoProduto, lblCodFabricante, 200, 1)
+        dtvProdutos.DataSource = ds.Tables(0)
+        If ds.Tables(0).Rows.Count = 0 Then LimpaItem()
+    End Sub
+
+    Private Sub LimpaItem()
+        For Each vLabel As Label In {lblCodigo, lblDescricaoProduto, lblDescricaoDetalhada, lblGrupo, lblSubGrupo, lblFabricante, lblModelo, lblEan,
+                                     lblUndCompra, lblUndVenda, lblCodUndVenda, lblLocalizacao, lblProdutoEquivalente, lblEstoque, lblPreco,
+                                     lblPrecoPromocional, lblidfoto, lblcodcondicoespgto}
+            vLabel.Text = ""
+        Next
+        picFoto01.Image = Nothing
+        dtvPrecos.DataSource = Nothing
+    End Sub
+
+    ''' <summary>Mostra o produto da linha pLinha da lista, sua imagem e seus preços nas condições de pagamento.</summary>
+    Private Sub mostraItem(pLinha As Integer)
+        If pLinha < 0 Or pLinha >= ds.Tables(0).Rows.Count Then Exit Sub
+        Dim vProduto As DataRow = CType(dtvProdutos.Rows(pLinha).DataBoundItem, DataRowView).Row
+        lblCodigo.Text = vProduto("codproduto").ToString
+        lblDescricaoProduto.Text = vProduto("descricao").ToString
+        lblDescricaoDetalhada.Text = vProduto("descricaoamp").ToString
+        lblGrupo.Text = vProduto("grupo").ToString
+        lblSubGrupo.Text = vProduto("subgrupo").ToString
+        lblFabricante.Text = vProduto("nomefabricante").ToString
+        lblModelo.Text = vProduto("modelo").ToString
+        lblEan.Text = vProduto("codigodebarras").ToString
+        lblUndCompra.Text = vProduto("unidadec").ToString
+        lblUndVenda.Text = vProduto("unidadev").ToString
+        lblCodUndVenda.Text = vProduto("undvenda").ToString
+        lblLocalizacao.Text = vProduto("localizacaoestoque").ToString
+        lblProdutoEquivalente.Text = vProduto("produtoequivalente").ToString
+        Dim vEstoque As Decimal = If(IsDBNull(vProduto("qtdestoqueatual")), 0, vProduto("qtdestoqueatual"))
+        lblEstoque.Text = "Estoque: " & FormatNumber(vEstoque, 2)
+        lblEstoque.ForeColor = If(vEstoque > 0, Color.Black, Color.Red)
+        lblPreco.Text = FormatNumber(If(IsDBNull(vProduto("precodevenda")), 0, vProduto("precodevenda")), 2)
+        lblPrecoPromocional.Text = ""
+        If Not IsDBNull(vProduto("precopromocional")) AndAlso CDec(vProduto("precopromocional")) > 0 Then
+            lblPrecoPromocional.Text = "Promoção: " & FormatNumber(vProduto("precopromocional"), 2)
+        End If
+        lblidfoto.Text = If(IsDBNull(vProduto("foto01")), "0", vProduto("foto01").ToString)
+        picFoto01.Image = Nothing
+        If CInt(lblidfoto.Text) > 0 Then
+            Dim vDados As New clsDados
+            vDados.retornaBlobDeArquivoMy("tbimagens", "imagemid", CInt(lblidfoto.Text), "logo", "", picFoto01)
+        End If
+        dsPrc = New clnprodutos().pesquisarGridPreco("tbprodutos.codproduto", "=", lblCodigo.Text, "", "9")
+        dtvPrecos.DataSource = dsPrc.Tables(0)
+    End Sub
+
+    ''' <summary>Leva o produto escolhido para a tela que abriu a consulta, ou reajusta os preços.</summary>
+    Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
+        If Reajuste() Then
+            ReajustaPrecos()
+            Exit Sub
+        End If
+        If IsNumeric(lblCodigo.Text) = False Then Exit Sub
+        Select Case If(Owner Is Nothing, "", Owner.Name.ToUpper)
+            Case "FRMPRODUTOS"
+                If frmProdutos.txtCodProduto.Enabled Then frmProdutos.txtCodProduto.Text = lblCodigo.Text
+            Case "FRMPDV"
+                frmPDV.txtPesquisaProduto.Text = lblCodigo.Text
+            Case "FRMSAIDAESTOQUE"
+                frmSaidaEstoque.txtPesquisaProduto.Text = lblCodigo.Text
+            Case Else
+                ' Aberta pelo menu: o produto começa um orçamento novo.
+                If PodeAcessar("FRMSAIDAESTOQUE", True) Then
+                    frmSaidaEstoque.Tag = lblCodigo.Text
+                    frmSaidaEstoque.MdiParent = Owner
+                    frmSaidaEstoque.Show()
+                End If
+        End Select
+        Me.Tag = ""
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Pede o percentual e aplica ao preço de venda dos produtos marcados (ou de todos os listados);
+    ''' um percentual negativo reduz o preço.
+    ''' </summary>
+    Private Sub ReajustaPrecos()
+        Dim vLinhas As New List(Of DataGridViewRow)
+        For Each vLinha As DataGridViewRow In dtvProdutos.Rows
+            If chkTodos.Checked Or vLinha.Selected Then vLinhas.Add(vLinha)
+        Next
+        If vLinhas.Count = 0 Then
+            MsgBox("Marque os produtos a reajustar", MsgBoxStyle.Information, Me.Text)
+            Exit Sub
+        End If
+        Dim vResposta As String = InputBox("Percentual de reajuste do preço de venda de " & vLinhas.Count & " produto(s):", Me.Text, "0,00")
+        If IsNumeric(vResposta) = False OrElse CDec(vResposta) = 0 Then Exit Sub
+        pbConsulta.Maximum = vLinhas.Count
+        pbConsulta.Value = 0
+        pbConsulta.Visible = True
+        Dim vProduto As New clnprodutos
+        For Each vLinha As DataGridViewRow In vLinhas
+            Dim vCodigo As Integer = CType(vLinha.DataBoundItem, DataRowView).Row("codproduto")
+            vProduto.reajustaPreco(vCodigo, CDec(vResposta))
+            gravaLog(vUsuario, vOperador, "frmProdutos", Me.Text, 3, "Reajuste de " & vResposta & "% no preço de venda", vCodigo, Nothing, Nothing, "tbprodutos")
+            pbConsulta.Value += 1
+        Next
+        pbConsulta.Visible = False
+        MsgBox("Preço de venda de " & vLinhas.Count & " produto(s) reajustado em " & vResposta & "%", MsgBoxStyle.Information, Me.Text)
+        Pesquisa()
+    End Sub
+
+    Private Sub cmdPesquisaSimilar_Click(sender As Object, e As EventArgs) Handles cmdPesquisaSimilar.Click
+        If lblProdutoEquivalente.Text.Trim = "" Then Exit Sub
+        Pesquisa("tbprodutos.produtoequivalente", "'" & lblProdutoEquivalente.Text.Trim.Replace("'", "''") & "'")
+    End Sub
+
+    Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
+        Me.Tag = ""
+        Me.Close()
+    End Sub
+
+    Private Sub frmConsultaProdutos_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub frmConsultaProdutos_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        pbConsulta.Visible = False
+    End Sub
+
+#Region "Filtros"
+
+    Private Sub txtPesquisaProduto_TextChanged(sender As Object, e As EventArgs) Handles txtPesquisaProduto.TextChanged
+        If txtPesquisaProduto.Text.Trim.Length <> 1 Then Pesquisa()
+    End Sub
+
+    ''' <summary>Enter usa o primeiro produto da lista; seta para baixo passa para a lista.</summary>
+    Private Sub txtPesquisaProduto_KeyUp(sender As Object, e As KeyEventArgs) Handles txtPesquisaProduto.KeyUp
+        If e.KeyCode = Keys.Down And dtvProdutos.Rows.Count > 0 Then dtvProdutos.Focus()
+        If e.KeyCode = Keys.Enter And IsNumeric(lblCodigo.Text) Then cmdOk_Click(sender, e)
+    End Sub
+
+    Private Sub cboCodGrupoProduto_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCodGrupoProduto.SelectedIndexChanged
+        lblCodGrupoProduto.Text = ""
+        If cboCodGrupoProduto.SelectedIndex > 0 Then BuscaCodigoLabel(lblCodGrupoProduto, "tbgrupoproduto", "descricao", cboCodGrupoProduto.Text, "codgrupoproduto")
+        cboCodSubGrupo.Items.Clear()
+        If IsNumeric(lblCodGrupoProduto.Text) Then EncheComboCondicao(cboCodSubGrupo, "tbsubgrupoproduto", "descricao", 0, 2, "codgrupoproduto", "=", CInt(lblCodGrupoProduto.Text))
+        cboCodSubGrupo.Items.Insert(0, "TODOS")
+        cboCodSubGrupo.SelectedIndex = 0
+    End Sub
+
+    Private Sub cboCodSubGrupo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCodSubGrupo.SelectedIndexChanged
+        lblCodSubGrupo.Text = ""
+        If cboCodSubGrupo.SelectedIndex > 0 Then
+            Dim vSubgrupo As New clnsubgrupoproduto
+            vSubgrupo.buscarPorCampo2("descricao", cboCodSubGrupo.Text, CInt(lblCodGrupoProduto.Text))
+            If vSubgrupo.numregistros > 0 Then lblCodSubGrupo.Text = vSubgrupo.codsubgrupoproduto.ToString
+        End If
+        Pesquisa()
+    End Sub
+
+    Private Sub cboStatusProduto_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboStatusProduto.SelectedIndexChanged
+        Pesquisa()
+    End Sub
+
+    Private Sub chkTodos_CheckedChanged(sender As Object, e As EventArgs) Handles chkTodos.CheckedChanged
+        If chkTodos.Checked Then dtvProdutos.SelectAll() Else dtvProdutos.ClearSelection()
+    End Sub
+
+    Private Sub Campo_GotFocus(sender As Object, e As EventArgs) Handles txtPesquisaProduto.GotFocus, cboCodGrupoProduto.GotFocus, cboCodSubGrupo.GotFocus
+        CType(sender, Control).BackColor = vCorDestaqueCampo
+    End Sub
+
+    Private Sub Campo_LostFocus(sender As Object, e As EventArgs) Handles txtPesquisaProduto.LostFocus, cboCodGrupoProduto.LostFocus, cboCodSubGrupo.LostFocus
+        CType(sender, Control).BackColor = vCorPadraoCampo
+    End Sub
+
+#End Region
+
+#Region "Grades"
+
+    Private Sub dtvProdutos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtvProdutos.CellClick, dtvProdutos.CellContentClick
+        mostraItem(e.RowIndex)
+    End Sub
+
+    Private Sub dtvProdutos_CurrentCellChanged(sender As Object, e As EventArgs) Handles dtvProdutos.CurrentCellChanged, dtvProdutos.SelectionChanged
+        If dtvProdutos.CurrentRow IsNot Nothing Then mostraItem(dtvProdutos.CurrentRow.Index)
+    End Sub
+
+    Private Sub dtvProdutos_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtvProdutos.CellDoubleClick
+        If e.RowIndex >= 0 And Reajuste() = False Then cmdOk_Click(sender, e)
+    End Sub
+
+    Private Sub dtvPrecos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtvPrecos.CellClick, dtvPrecos.CellContentClick
+        If e.RowIndex >= 0 Then lblcodcondicoespgto.Text = dtvPrecos.Rows(e.RowIndex).Cells("codcondicoespgto").Value.ToString
+    End Sub
+
+    ''' <summary>Só um produto escolhido pode ser usado.</summary>
+    Private Sub lblCodigo_TextChanged(sender As Object, e As EventArgs) Handles lblCodigo.TextChanged
+        cmdOk.Enabled = IsNumeric(lblCodigo.Text) Or Reajuste()
+    End Sub
+
+    Private Sub SemAcao(sender As Object, e As EventArgs) _
+        Handles GroupBox1.Enter, Label1.Click, lblCodigo.Click, lblProdutoEquivalente.Click, dtvPrecos.CellContentDoubleClick, _
+            dtvProdutos.AllowUserToOrderColumnsChanged, dtvProdutos.BindingContextChanged, dtvProdutos.Click
+    End Sub
+
+#End Region
+
+#Region "Formulário"
+
+    Private Sub frmConsultaProdutos_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
+        If e.Button = MouseButtons.Left Then
+            mouseOffset = New Point(-e.X, -e.Y)
+            isMouseDown = True
+        End If
+    End Sub
+
+    Private Sub frmConsultaProdutos_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+        If isMouseDown Then
+            Dim mousePos = MousePosition
+            mousePos.Offset(mouseOffset.X, mouseOffset.Y)
+            Location = mousePos
+        End If
+    End Sub
+
+    Private Sub frmConsultaProdutos_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
+        If e.Button = MouseButtons.Left Then isMouseDown = False
+    End Sub
+
+    Private Sub frmConsultaProdutos_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
+        If vFlatForm Then
+            e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
+            e.Graphics.RotateTransform(-90)
+            e.Graphics.DrawString(Me.Text.ToUpper, New Font("Arial", 10, FontStyle.Bold), Brushes.White, 0, 0, StringFormat.GenericTypographic)
+        End If
+    End Sub
+
+#End Region
+
+End Class
