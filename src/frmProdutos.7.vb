@@ -270,7 +270,6 @@ Partial Public Class frmProdutos
         btnadd.Enabled = vGravado
         btnremove.Enabled = vGravado
         btnImportaCustos.Enabled = vGravado
-        btnCode39.Enabled = vGravado
     End Sub
 
 #End Region
@@ -494,6 +493,7 @@ Partial Public Class frmProdutos
             Exit Sub
         End If
         browseImageOpenFileDialog.Filter = "Imagens (*.jpg;*.gif;*.bmp;*.png)|*.jpg;*.gif;*.bmp;*.png"
+        browseImageOpenFileDialog.FileName = ""
         If browseImageOpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         pFoto.Text = browseImageOpenFileDialog.FileName
         MostraImagem(pFoto.Text, pImagem)

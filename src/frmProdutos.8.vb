@@ -336,7 +336,15 @@ Partial Public Class frmProdutos
         End If
     End Sub
 
+    ''' <summary>
+    ''' As abas dos tributos (TabControl3) ficam abaixo das abas do produto quando a tela tem altura para as duas
+    ''' (maximizada); na altura de abertura só as do produto aparecem.
+    ''' </summary>
     Private Sub frmProdutos_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+        Dim vAltura As Integer = GroupBox1.Height - TabControl1.Top - 8
+        TabControl3.Visible = vAltura - TabControl3.Height - 4 >= 154
+        TabControl1.Height = If(TabControl3.Visible, vAltura - TabControl3.Height - 4, vAltura)
+        TabControl3.Top = TabControl1.Bottom + 4
     End Sub
 
 #End Region

@@ -46,26 +46,44 @@ Public Class ProdutosTests
         Return f
     End Function
 
+    Private Shared Function Todos(pControle As Control) As List(Of Control)
+        Dim lista As New List(Of Control)
+        For Each filho As Control In pControle.Controls
+            lista.Add(filho)
+            lista.AddRange(Todos(filho))
+        Next
+        Return lista
+    End Function
+
     ''' <summary>
     ''' Roda a ação respondendo, na ordem, às caixas que ela abrir: "Yes", "No" ou "OK" clica o botão; outro
-    ''' texto é digitado na caixa de entrada antes do OK. Devolve o texto de cada caixa de mensagem mostrada.
+    ''' texto é digitado na caixa de entrada antes do OK, ou é o arquivo escolhido na caixa de abrir arquivo. Devolve o texto de cada caixa de mensagem mostrada.
     ''' </summary>
     Private Function Respondendo(acao As Action, ParamArray respostas() As String) As List(Of String)
         Dim mensagens As New List(Of String)
         Dim fila As New Queue(Of String)(respostas)
+        Dim respondidas As New HashSet(Of Form)
         Dim relogio As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler relogio.Tick,
             Sub()
                 For Each caixa As Form In Application.OpenForms.Cast(Of Form).ToArray
-                    If Not (caixa.GetType.Name = "MessageBoxForm" Or caixa.GetType Is GetType(Form)) Then Continue For
-                    Dim texto = caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    mensagens.Add(If(texto Is Nothing, caixa.Text, CStr(texto.GetValue(caixa))))
+                    Dim tipo As String = caixa.GetType.Name
+                    If respondidas.Contains(caixa) Or Not (tipo = "MessageBoxForm" Or tipo = "DialogForm" Or caixa.GetType Is GetType(Form)) Then Continue For
+                    respondidas.Add(caixa)
                     Dim resposta As String = If(fila.Count > 0, fila.Dequeue, "OK")
-                    Dim botoes = caixa.Controls.OfType(Of Button).ToList
-                    If Not {"Yes", "No", "OK"}.Contains(resposta) Then
-                        caixa.Controls.OfType(Of TextBox).First.Text = resposta
+                    Dim campos = Todos(caixa)
+                    If tipo = "DialogForm" Then
+                        For Each nome In campos.OfType(Of ComboBox).Where(Function(c) c.Text = "" And c.GetType Is GetType(ComboBox))
+                            nome.Text = resposta
+                        Next
+                        resposta = "Open"
+                    ElseIf Not {"Yes", "No", "OK"}.Contains(resposta) Then
+                        campos.OfType(Of TextBox).First.Text = resposta
                         resposta = "OK"
                     End If
+                    Dim texto = caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    If tipo = "MessageBoxForm" Then mensagens.Add(CStr(texto.GetValue(caixa)))
+                    Dim botoes = campos.OfType(Of Button).ToList
                     Dim botao = botoes.FirstOrDefault(Function(b) b.Text = resposta)
                     If botao Is Nothing Then botao = botoes.First
                     botao.PerformClick()
@@ -115,6 +133,377 @@ Public Class ProdutosTests
         Assert.Equal(CodGrupo, CInt(Valor("select codgrupoproduto from cat.tbprodutos where codproduto = " & codigo)))
         Assert.Equal(12.5D, CDec(Valor("select precocusto from cat.tbprodutos where codproduto = " & codigo)))
         Assert.Equal(7D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & codigo)))
+    End Sub
+
+
+    <Fact>
+    Public Sub Produto_encontrado_pelo_codigo_alterado_e_excluido()
+        Dim codigo = NovoProduto("PRODUTO ALTERAR " & Sufixo, 10, 15)
+        Dim f = AbreProduto(codigo)
+        Assert.Equal("PRODUTO ALTERAR " & Sufixo, C(f, "txtDescricao").Text)
+        Assert.Equal("UNIDADE " & Sufixo, C(f, "cboUndVenda").Text)
+        Assert.True(C(f, "cmdAlterar").Enabled)
+        C(f, "txtDescricao").Text = "PRODUTO ALTERADO " & Sufixo
+        C(f, "mskPrecoDeVenda").Text = "18,90"
+        Respondendo(Sub() C(f, "cmdAlterar").PerformClick(), "OK")
+        Assert.Equal("PRODUTO ALTERADO " & Sufixo, Valor("select descricao from cat.tbprodutos where codproduto = " & codigo))
+        Assert.Equal(18.9D, CDec(Valor("select precodevenda from cat.tbprodutos where codproduto = " & codigo)))
+        Dim msgs = Respondendo(Sub() C(f, "cmdExcluir").PerformClick(), "Yes", "OK")
+        Assert.Contains("Registro Excluído com Sucesso", msgs)
+        Assert.Null(Valor("select codproduto from cat.tbprodutos where codproduto = " & codigo))
+        Assert.True(C(f, "txtCodProduto").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Produto_sem_descricao_nem_unidade_nao_e_incluido()
+        Dim f = Abre(Of frmProdutos)()
+        C(f, "cmdAdd").PerformClick()
+        Dim antes = Valor("select count(*) from cat.tbprodutos")
+        Dim msgs = Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
+        Assert.Equal(antes, Valor("select count(*) from cat.tbprodutos"))
+        Assert.Contains("Informe a descrição do produto", msgs(0))
+        Assert.Contains("Informe a unidade de venda", msgs(0))
+    End Sub
+
+    ' Custo 100 + embalagem 5 + frete 3 + outros 2 + encargo de 10% sobre 50% do custo (5) = 115.
+    <Fact>
+    Public Sub Preco_de_venda_pelo_custo_margem_e_metodo()
+        Dim codigo = NovoProduto("PRODUTO PRECO " & Sufixo, 100)
+        Executar("update cat.tbprodutos set custoembalagemvenda = 5, frete = 3, custoreposicao = 2, margemdelucro = 25, markup = 40 where codproduto = " & codigo)
+        Executar("insert into cat.tbencargos (descricao) values ('ENCARGO " & Sufixo & "')")
+        Executar("insert into cat.tbprodutosencargos (idencargo, codproduto, percentual, percentualbasedecalculo) values (" & Valor("select max(idencargo) from cat.tbencargos") & ", " & codigo & ", 10, 50)")
+        Dim f = AbreProduto(codigo)
+        CType(C(f, "TabControl1"), TabControl).SelectedTab = C(f, "TabPage3")
+        Application.DoEvents()
+        Dim precos As New List(Of String)
+        For Each metodo In {1, 2, 3}
+            Executar("update cat.tbprodutos set codmetodoformpreco = " & metodo & " where codproduto = " & codigo)
+            C(f, "btnCalcPrecoVenda").PerformClick()
+            precos.Add(C(f, "mskPrecoDeVenda").Text)
+        Next
+        Assert.Equal({"143,75", "153,33", "161,00"}, precos.ToArray)
+        Assert.Equal(Today.ToString("dd/MM/yyyy"), C(f, "mskDataPrecoVenda").Text)
+        Executar("update cat.tbprodutos set codmetodoformpreco = 0 where codproduto = " & codigo)
+        Dim msgs = Respondendo(Sub() C(f, "btnCalcPrecoVenda").PerformClick(), "OK")
+        Assert.Contains("método de formação de preço", msgs(0))
+        Assert.Equal("161,00", C(f, "mskPrecoDeVenda").Text)
+    End Sub
+
+    ' Prazo 10 dias e giro 2 por dia: mínimo 20, ponto de pedido 20 + 20 = 40, máximo 20 + 40 = 60.
+    <Fact>
+    Public Sub Estoque_minimo_ponto_de_pedido_e_maximo()
+        Dim f = AbreProduto(NovoProduto("PRODUTO ESTOQUE " & Sufixo))
+        C(f, "mskPrazoReposicao").Text = "10"
+        C(f, "mskGiroMedio").Text = "2"
+        C(f, "btnCalcEM").PerformClick()
+        C(f, "btnCalcPontoPedido").PerformClick()
+        C(f, "btnEM").PerformClick()
+        Assert.Equal("20", C(f, "mskQtdEstoqueMinimo").Text)
+        Assert.Equal("40", C(f, "mskPontoPedido").Text)
+        Assert.Equal("60", C(f, "mskQtdEstoqueMaximo").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Tributos_icms_ipi_pis_cofins_e_importacao()
+        Executar("insert into cat.tbtribicms (cst, descricao, ativo, simplesnacional) values ('00', 'ICMS " & Sufixo & "', 1, 1)")
+        Executar("insert into cat.tbtribipi (cst, descricao, ativo, simplesnacional) values ('50', 'IPI " & Sufixo & "', 1, 1)")
+        Executar("insert into cat.tbtribpis (cst, descricao, ativo, simplesnacional) values ('01', 'PIS " & Sufixo & "', 1, 1)")
+        Executar("insert into cat.tbtribcofins (cst, descricao, ativo, simplesnacional) values ('01', 'COFINS " & Sufixo & "', 1, 1)")
+        Dim codigo = NovoProduto("PRODUTO TRIBUTOS " & Sufixo)
+        Dim f = AbreProduto(codigo)
+        f.Height += 160
+        Assert.True(C(f, "TabControl3").Visible)
+        Dim abas = CType(C(f, "TabControl3"), TabControl)
+        abas.SelectedTab = C(f, "TabPage11")
+        C(f, "cboididtribicmsProd").Text = "ICMS " & Sufixo
+        C(f, "mskvBC").Text = "100,00"
+        C(f, "mskpICMS").Text = "18,00"
+        C(f, "btnGravaIcms").PerformClick()
+        abas.SelectedTab = C(f, "TabPage12")
+        C(f, "cboidipiprod").Text = "IPI " & Sufixo
+        C(f, "mskvBCIPI").Text = "100,00"
+        C(f, "mskpIPI").Text = "5,00"
+        C(f, "btnGravaIpi").PerformClick()
+        abas.SelectedTab = C(f, "TabPage15")
+        C(f, "cboidtribpisprod").Text = "PIS " & Sufixo
+        C(f, "mskvbcpis").Text = "100,00"
+        C(f, "mskppis").Text = "1,65"
+        C(f, "btnGravaPis").PerformClick()
+        abas.SelectedTab = C(f, "TabPage13")
+        C(f, "cboidtribcofinsprod").Text = "COFINS " & Sufixo
+        C(f, "mskvbccofins").Text = "100,00"
+        C(f, "mskpcofins").Text = "7,60"
+        C(f, "btnGravaCofins").PerformClick()
+        abas.SelectedTab = C(f, "TabPage14")
+        C(f, "mskvbii").Text = "250,00"
+        Respondendo(Sub() C(f, "btnGravaII").PerformClick(), "OK")
+        Assert.Equal(18D, CDec(Valor("select picms from cat.tbprodutosicms where codproduto = " & codigo)))
+        Assert.Equal(5D, CDec(Valor("select pipi from cat.tbprodutosipi where codproduto = " & codigo)))
+        Assert.Equal(1.65D, CDec(Valor("select ppis from cat.tbprodutospis where codproduto = " & codigo)))
+        Assert.Equal(7.6D, CDec(Valor("select pcofins from cat.tbprodutoscofins where codproduto = " & codigo)))
+        Assert.Equal(250D, CDec(Valor("select basecalcii from cat.tbprodutos where codproduto = " & codigo)))
+        Dim g = AbreProduto(codigo)
+        Assert.Equal("ICMS " & Sufixo, C(g, "cboididtribicmsProd").Text)
+        Assert.Equal("00", C(g, "lblcst").Text)
+        Assert.Equal("18,00", C(g, "mskvICMS").Text)
+        Assert.Equal("1,65", C(g, "mskvpis").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Imagem_do_produto_gravada_e_mostrada()
+        Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "produto" & Sufixo & ".png")
+        Using imagem As New Drawing.Bitmap(8, 8)
+            imagem.Save(arquivo, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim codigo = NovoProduto("PRODUTO IMAGEM " & Sufixo)
+        Dim f = AbreProduto(codigo)
+        CType(C(f, "TabControl1"), TabControl).SelectedTab = C(f, "TabPage5")
+        Application.DoEvents()
+        Respondendo(Sub() C(f, "cmdAdicionaFoto01").PerformClick(), arquivo)
+        Respondendo(Sub() C(f, "cmdAlterar").PerformClick(), "OK")
+        Dim g = AbreProduto(codigo)
+        Assert.Equal(arquivo, C(g, "txtFoto01").Text)
+        Assert.NotNull(C(g, "picFoto01").Image)
+        Assert.True(CInt(Valor("select foto01 from cat.tbprodutos where codproduto = " & codigo)) > 0)
+    End Sub
+
+    <Fact>
+    Public Sub Codigo_de_barras_gerado_e_conferido()
+        Dim codigo = NovoProduto("PRODUTO BARRAS " & Sufixo)
+        Dim f = AbreProduto(codigo)
+        C(f, "txtCodigoDeBarras").Text = "7891234567895"
+        C(f, "txtCodigoDeBarras").Focus()
+        Respondendo(Sub() C(f, "txtDescricao").Focus())
+        Assert.NotNull(C(f, "PEan").Image)
+        Respondendo(Sub() C(f, "cmdAlterar").PerformClick(), "OK")
+        Assert.Equal("7891234567895", Valor("select codigodebarras from cat.tbprodutos where codproduto = " & codigo))
+        C(f, "txtCodigoDeBarras").Text = "12345"
+        C(f, "txtCodigoDeBarras").Focus()
+        Dim msgs = Respondendo(Sub() C(f, "txtDescricao").Focus(), "OK")
+        Assert.Contains("8, 12, 13 ou 14 dígitos", msgs(0))
+        Assert.Equal("", C(f, "txtCodigoDeBarras").Text)
+    End Sub
+
+    ' O kit custa a soma dos itens; a grade soma o estoque das linhas no produto.
+    <Fact>
+    Public Sub Kit_e_grade_do_produto()
+        Dim kit = NovoProduto("KIT " & Sufixo)
+        NovoProduto("ITEM A " & Sufixo, 0, 10)
+        NovoProduto("ITEM B " & Sufixo, 0, 4)
+        Executar("update cat.tbprodutos set tipoproduto = 2 where codproduto = " & kit)
+        Dim k As New frmProdutoskit
+        Abertas.Add(k)
+        C(k, "txtCodigo").Text = kit.ToString
+        k.Show()
+        Application.DoEvents()
+        For Each item In {"ITEM A ", "ITEM B "}
+            C(k, "cbocodprodutoitem").Text = item & Sufixo
+            C(k, "mskqtd").Text = "2"
+            C(k, "btnadd").PerformClick()
+        Next
+        Assert.Equal("28,00", C(k, "lblTotal").Text)
+        Assert.Equal(28D, CDec(Valor("select precodevenda from cat.tbprodutos where codproduto = " & kit)))
+
+        Executar("insert into cat.tbvariacoes (descricao) values ('COR " & Sufixo & "'), ('TAMANHO " & Sufixo & "')")
+        Dim cor As Integer = Valor("select idvariacao from cat.tbvariacoes where descricao = 'COR " & Sufixo & "'")
+        Dim tamanho As Integer = Valor("select idvariacao from cat.tbvariacoes where descricao = 'TAMANHO " & Sufixo & "'")
+        Executar("insert into cat.tbvariacoesitens (idvariacao, descricao) values (" & cor & ", 'AZUL'), (" & tamanho & ", 'P'), (" & tamanho & ", 'M')")
+        Dim grade = NovoProduto("CAMISA " & Sufixo)
+        Executar("update cat.tbprodutos set tipoproduto = 3, idvariacaolinha = " & cor & ", idvariacaocoluna = " & tamanho & " where codproduto = " & grade)
+        Dim v As New frmProdutosvariacoes
+        Abertas.Add(v)
+        C(v, "txtCodigo").Text = grade.ToString
+        v.Show()
+        Application.DoEvents()
+        For Each tam In {"P", "M"}
+            C(v, "cboidvariacaoitemlinha").Text = "AZUL"
+            C(v, "cboidvariacaoitemcoluna").Text = tam
+            C(v, "mskestoqueatualitem").Text = If(tam = "P", "3", "5")
+            C(v, "btnadd").PerformClick()
+        Next
+        Assert.Equal(2, CType(C(v, "dgvitens"), DataGridView).Rows.Count)
+        Assert.Equal(8D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & grade)))
+
+        Dim f = AbreProduto(kit)
+        Assert.Equal(2, CType(C(f, "dgvtbprodutoskit"), DataGridView).Rows.Count)
+        Dim g = AbreProduto(grade)
+        Assert.Equal(2, CType(C(g, "dgvtbprodutosvariacoes"), DataGridView).Rows.Count)
+        Assert.Equal("8,00", C(g, "mskQtdEstoqueAtual").Text)
+    End Sub
+
+
+    ' O grupo é gravado e volta para alteração; o encargo do grupo entra na grade e passa aos produtos dele.
+    <Fact>
+    Public Sub Grupo_de_produtos_com_encargos()
+        Executar("insert into cat.tbencargos (descricao) values ('FRETE GRUPO " & Sufixo & "')")
+        Dim f = Abre(Of frmGrupoProduto)()
+        C(f, "cmdAdd").PerformClick()
+        C(f, "txtDescricao").Text = "GRUPO NOVO " & Sufixo
+        Dim msgs = Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
+        Assert.Contains("Registro cadastrado com sucesso", msgs)
+        Dim grupo As Integer = Valor("select codgrupoproduto from cat.tbgrupoproduto where descricao = 'GRUPO NOVO " & Sufixo & "'")
+        Assert.Equal(grupo.ToString, C(f, "txtCodigo").Text)
+        C(f, "cboidencargo").Text = "FRETE GRUPO " & Sufixo
+        C(f, "mskpercentual").Text = "12,00"
+        C(f, "mskpercentualbasedecalculo").Text = "100,00"
+        C(f, "btnadd").PerformClick()
+        Assert.Equal(1, CType(C(f, "Dgv1"), DataGridView).Rows.Count)
+        Assert.Equal(12D, CDec(Valor("select percentual from cat.tbgrupoprodutosencargos where codgrupoproduto = " & grupo)))
+
+        Dim produto = NovoProduto("PRODUTO DO GRUPO " & Sufixo, 50)
+        Executar("update cat.tbprodutos set codgrupoproduto = " & grupo & " where codproduto = " & produto)
+        Dim p = AbreProduto(produto)
+        CType(C(p, "TabControl1"), TabControl).SelectedTab = C(p, "TabPage7")
+        Application.DoEvents()
+        C(p, "btnImportaCustos").PerformClick()
+        Assert.Equal(1, CType(C(p, "dgv2"), DataGridView).Rows.Count)
+        Assert.Equal(12D, CDec(Valor("select percentual from cat.tbprodutosencargos where codproduto = " & produto)))
+    End Sub
+
+    <Fact>
+    Public Sub Genero_incluido()
+        Dim f = Abre(Of frmGeneros)()
+        C(f, "cmdAdd").PerformClick()
+        C(f, "mskcodigogenero").Text = "07"
+        C(f, "txtdescricao").Text = "GENERO " & Sufixo
+        Dim msgs = Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
+        Assert.Contains("Registro cadastrado com sucesso", msgs)
+        Assert.Equal("07", Valor("select codigogenero from cat.tbgeneros where descricao = 'GENERO " & Sufixo & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub Variacao_incluida_com_seus_itens()
+        Dim f = Abre(Of frmVariacoes)()
+        C(f, "cmdAdd").PerformClick()
+        C(f, "txtdescricao").Text = "TAMANHO " & Sufixo
+        Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
+        Dim variacao As Integer = Valor("select idvariacao from cat.tbvariacoes where descricao = 'TAMANHO " & Sufixo & "'")
+        Assert.Equal(variacao.ToString, C(f, "txtCodigo").Text)
+        For Each item In {"P", "G"}
+            C(f, "btnAddtbvariacoesitens").PerformClick()
+            C(f, "txtdescricaoitem").Text = item
+            Respondendo(Sub() C(f, "btnSavetbvariacoesitens").PerformClick(), "OK")
+        Next
+        Assert.Equal(2, CType(C(f, "dgvtbvariacoesitens"), DataGridView).Rows.Count)
+        Assert.Equal(2L, CLng(Valor("select count(*) from cat.tbvariacoesitens where idvariacao = " & variacao)))
+    End Sub
+
+    <Fact>
+    Public Sub Encargo_sobre_servicos_incluido_e_sem_descricao_recusado()
+        Dim f = Abre(Of frmEncargosservicos)()
+        C(f, "cmdAdd").PerformClick()
+        Assert.Equal("100,00", C(f, "mskpercentualbasecalc").Text)
+        Dim msgs = Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
+        Assert.Contains("Descrição é obrigatorio", msgs(0))
+        C(f, "txtdescricao").Text = "ISS " & Sufixo
+        C(f, "mskpercentual").Text = "5,00"
+        Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
+        Assert.Equal(5D, CDec(Valor("select percentual from cat.tbencargosservicos where descricao = 'ISS " & Sufixo & "'")))
+        Assert.True(IsNumeric(C(f, "txtCodigo").Text))
+    End Sub
+
+    ' Os itens unitários do produto: todos, e só os que o filtro de número de série deixa.
+    <Fact>
+    Public Sub Pesquisa_dos_itens_unitarios_do_produto()
+        Dim produto = NovoProduto("PRODUTO SERIADO " & Sufixo)
+        Executar("insert into cat.tbprodutosgrade (codproduto, numserie, lote) values (" & produto & ", 'SN-" & Sufixo & "-1', 'L1'), (" & produto & ", 'SN-" & Sufixo & "-2', 'L1'), (" & produto & ", 'OUTRO-" & Sufixo & "', 'L2')")
+        Dim dona As New Form With {.Name = "frmTeste"}
+        Abertas.Add(dona)
+        Dim f As New frmProdutosGradePesquisa With {.Owner = dona}
+        Abertas.Add(f)
+        C(f, "lbltipo").Text = "0"
+        C(f, "lblcodproduto").Text = produto.ToString
+        f.Show()
+        Application.DoEvents()
+        Dim grade = CType(C(f, "Dgv1"), DataGridView)
+        Assert.Equal(3, grade.Rows.Count)
+        C(f, "cmbCampo").Text = "numserie"
+        C(f, "cmbParam").Text = "Começa com"
+        C(f, "TxtBusca").Text = "SN-"
+        C(f, "cmdFiltrar").PerformClick()
+        Assert.Equal(2, grade.Rows.Count)
+        Assert.Equal("Total de Registros: 2", C(f, "lblTotRegistros").Text)
+    End Sub
+
+    ' Filtros de grupo e status; o produto escolhido mostra seus dados e seus preços nas condições de pagamento.
+    <Fact>
+    Public Sub Consulta_de_produtos_por_filtros()
+        Dim ativo = NovoProduto("CONSULTA ATIVO " & Sufixo, 0, 30)
+        Dim inativo = NovoProduto("CONSULTA INATIVO " & Sufixo, 0, 30)
+        Executar("update cat.tbprodutos set statusproduto = '2' where codproduto = " & inativo)
+        Executar("insert into cat.tbcondicoespgto (descricao, acrescimopecas, descontopecas, aplicavela, imprimir) values ('A PRAZO " & Sufixo & "', 10, 0, '1', 1)")
+        Dim f = Abre(Of frmConsultaProdutos)()
+        C(f, "txtPesquisaProduto").Text = "CONSULTA"
+        C(f, "cboCodGrupoProduto").Text = "GRUPO " & Sufixo
+        Dim lista = CType(C(f, "dtvProdutos"), DataGridView)
+        Assert.Equal(1, lista.Rows.Count)
+        Assert.Equal("CONSULTA ATIVO " & Sufixo, lista.Rows(0).Cells("descricao").Value)
+        CType(C(f, "cboStatusProduto"), ComboBox).SelectedIndex = 3
+        Assert.Equal(2, lista.Rows.Count)
+        lista.CurrentCell = lista.Rows(0).Cells(0)
+        Assert.Equal(ativo.ToString, C(f, "lblCodigo").Text)
+        Assert.Equal("30,00", C(f, "lblPreco").Text)
+        Assert.True(C(f, "cmdOk").Enabled)
+        Dim precos = CType(C(f, "dtvPrecos"), DataGridView)
+        Dim aPrazo = precos.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("DataGridViewTextBoxColumn2").Value = "A PRAZO " & Sufixo)
+        Assert.Equal(33D, CDec(aPrazo.Cells("DataGridViewTextBoxColumn5").Value))
+    End Sub
+
+    ' O reajuste de 10% vale para os produtos marcados (aqui todos os listados), e só para eles.
+    <Fact>
+    Public Sub Reajuste_de_precos_pelos_produtos_listados()
+        Dim p1 = NovoProduto("REAJUSTE UM " & Sufixo, 0, 10)
+        Dim p2 = NovoProduto("REAJUSTE DOIS " & Sufixo, 0, 25)
+        Dim fora = NovoProduto("SEM REAJUSTE " & Sufixo, 0, 10)
+        Dim f As New frmConsultaProdutos With {.Text = "Reajuste de Preços"}
+        Abertas.Add(f)
+        f.Show()
+        Application.DoEvents()
+        C(f, "txtPesquisaProduto").Text = "REAJUSTE"
+        CType(C(f, "chkTodos"), CheckBox).Checked = True
+        Dim msgs = Respondendo(Sub() C(f, "cmdOk").PerformClick(), "10", "OK")
+        Assert.Contains("Preço de venda de 2 produto(s) reajustado em 10%", msgs)
+        Assert.Equal(11D, CDec(Valor("select precodevenda from cat.tbprodutos where codproduto = " & p1)))
+        Assert.Equal(27.5D, CDec(Valor("select precodevenda from cat.tbprodutos where codproduto = " & p2)))
+        Assert.Equal(10D, CDec(Valor("select precodevenda from cat.tbprodutos where codproduto = " & fora)))
+    End Sub
+
+    ' O estoque contado passa ao produto e fica no log do cadastro como alteração do estoque atual.
+    <Fact>
+    Public Sub Atualizacao_do_estoque_pelo_inventario()
+        Dim produto = NovoProduto("INVENTARIO " & Sufixo)
+        Dim f = Abre(Of frmAtuEstoque)()
+        C(f, "cboCodGrupoProduto").Text = "GRUPO " & Sufixo
+        C(f, "btnFiltrar").PerformClick()
+        Dim lista = CType(C(f, "dgvProdutos"), DataGridView)
+        Dim linha = lista.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("codproduto").Value = produto)
+        linha.Cells("qtdestoqueatual").Value = 12D
+        Dim msgs = Respondendo(Sub() C(f, "btnAtualizar").PerformClick(), "OK")
+        Assert.Contains("Estoque de 1 produto(s) atualizado", msgs)
+        Assert.Equal(12D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & produto)))
+        Assert.Equal("12,00", Valor("select r.depois from cat.tblogregistro r join cat.tblog l on l.idlog = r.idlog where l.idregistro = " & produto & " and r.campo = 'QtdEstoqueAtual'"))
+    End Sub
+
+    ' Produto não encontrado na venda: cadastrado ali mesmo e devolvido à tela da venda.
+    <Fact>
+    Public Sub Cadastro_rapido_devolve_o_produto_a_tela_dona()
+        Dim dona As New Form With {.Name = "frmSaidaEstoque"}
+        Dim codigo As New Label With {.Name = "lblCodigoProduto"}
+        Dim unitario As New TextBox With {.Name = "mskUnitarioProduto"}
+        dona.Controls.AddRange({codigo, unitario})
+        Abertas.Add(dona)
+        Dim f As New frmProdutosResumido With {.Owner = dona}
+        Abertas.Add(f)
+        f.Show()
+        Application.DoEvents()
+        C(f, "txtDescricao").Text = "RAPIDO " & Sufixo
+        C(f, "cboUndVenda").Text = "UNIDADE " & Sufixo
+        C(f, "cboCodGrupoProduto").Text = "GRUPO " & Sufixo
+        C(f, "mskPrecoDeVenda").Text = "9,90"
+        C(f, "cmdIncluir").PerformClick()
+        Assert.Equal(CInt(Valor("select codproduto from cat.tbprodutos where descricao = 'RAPIDO " & Sufixo & "'")).ToString, codigo.Text)
+        Assert.Equal("9,90", unitario.Text)
+        Assert.False(f.Visible)
     End Sub
 
 End Class
