@@ -63,6 +63,7 @@ Public Class clnclientes
     Public Property diamesnascimento As String = ""
     Public Property chaveacessoos As String = ""
     Public Property idtipodocumento As Integer
+    Public Property usuarioultimaalteracao As Integer
     Public Property NumRegistros As Integer
 
     Private Sub Carregar(ByVal r As DataRow)
@@ -128,6 +129,7 @@ Public Class clnclientes
             If Not IsDBNull(r("diamesnascimento")) Then diamesnascimento = r("diamesnascimento")
             If Not IsDBNull(r("chaveacessoos")) Then chaveacessoos = r("chaveacessoos")
             If Not IsDBNull(r("idtipodocumento")) Then idtipodocumento = r("idtipodocumento")
+            If Not IsDBNull(r("usuarioultimaalteracao")) Then usuarioultimaalteracao = r("usuarioultimaalteracao")
     End Sub
 
     ''' <summary>Busca o cliente de codcliente; NumRegistros diz se achou.</summary>
@@ -141,7 +143,7 @@ Public Class clnclientes
     ''' <summary>Busca por um campo (pValor já escrito como no SQL, ex.: 'NOME'); carrega o primeiro achado e conta os achados em NumRegistros.</summary>
     Public Sub procurar(ByVal pCampo As String, ByVal pOperador As String, ByVal pValor As String)
         Dim dd As New clsDados
-        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & pCampo & " " & pOperador & " " & pValor)
+        Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & pCampo & " " & pOperador & " @p0", clsDados.ValorDoLiteral(pValor))
         NumRegistros = ds.Tables(0).Rows.Count
         If NumRegistros > 0 Then Carregar(ds.Tables(0).Rows(0))
     End Sub
@@ -152,7 +154,7 @@ Public Class clnclientes
         Return dd.RetornarIdNumerico("select max(codcliente) from " & vNomeEsquema & "tbclientes") + 1
     End Function
 
-    ' Valores de gravar e editar, na ordem das colunas; o último (@p61) é codcliente.
+    ' Valores de gravar e editar, na ordem das colunas; o último (@p62) é codcliente.
     Private Function Valores() As Object()
         Return New Object() {
                 Mid(naturezajuridica, 1, 1), cnpj, cpf, inscricaoestadual, inscricaomunicipal, nomerazao, nomefantasia, sexo,
@@ -162,7 +164,7 @@ Public Class clnclientes
                 cidadef, telefonegeral, telefonefax, telefonecelular, codramoatuacao, codtransportadorapref, enderecoweb, emailgeral,
                 observacoes, status, motivobloqueio, databloqueio, dataatucadastral, dataanalisecr, codusuarioanalisecr, codcondicoespgto,
                 limitecredito, limitecreditousado, usuarioinclusao, datainclusao, dataultimaalteracao, enviartwitter, utilizachamados, tipoatendimento,
-                suframa, codmunibge, diamesnascimento, chaveacessoos, idtipodocumento,
+                suframa, codmunibge, diamesnascimento, chaveacessoos, idtipodocumento, usuarioultimaalteracao,
                 codcliente}
     End Function
 
@@ -175,10 +177,10 @@ Public Class clnclientes
         SQL.Append("complementof, uff, cidadef, telefonegeral, telefonefax, telefonecelular, codramoatuacao, codtransportadorapref, enderecoweb, emailgeral, ")
         SQL.Append("observacoes, status, motivobloqueio, databloqueio, dataatucadastral, dataanalisecr, codusuarioanalisecr, codcondicoespgto, limitecredito, limitecreditousado, ")
         SQL.Append("usuarioinclusao, datainclusao, dataultimaalteracao, enviartwitter, utilizachamados, tipoatendimento, suframa, codmunibge, diamesnascimento, chaveacessoos, ")
-        SQL.Append("idtipodocumento")
+        SQL.Append("idtipodocumento, usuarioultimaalteracao")
         If vGerarCodigo Then SQL.Append(", codcliente")
-        SQL.Append(") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, @p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37, @p38, @p39, @p40, @p41, @p42, @p43, @p44, @p45, @p46, @p47, @p48, @p49, @p50, @p51, @p52, @p53, @p54, @p55, @p56, @p57, @p58, @p59, @p60")
-        If vGerarCodigo Then SQL.Append(", @p61")
+        SQL.Append(") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, @p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37, @p38, @p39, @p40, @p41, @p42, @p43, @p44, @p45, @p46, @p47, @p48, @p49, @p50, @p51, @p52, @p53, @p54, @p55, @p56, @p57, @p58, @p59, @p60, @p61")
+        If vGerarCodigo Then SQL.Append(", @p62")
         SQL.Append(")")
         Dim dd As New clsDados
         dd.ExecutarComando(SQL.ToString, Valores())
@@ -197,8 +199,8 @@ Public Class clnclientes
         SQL.Append("motivobloqueio=@p42, databloqueio=@p43, dataatucadastral=@p44, dataanalisecr=@p45, codusuarioanalisecr=@p46, codcondicoespgto=@p47, ")
         SQL.Append("limitecredito=@p48, limitecreditousado=@p49, usuarioinclusao=@p50, datainclusao=@p51, dataultimaalteracao=@p52, enviartwitter=@p53, ")
         SQL.Append("utilizachamados=@p54, tipoatendimento=@p55, suframa=@p56, codmunibge=@p57, diamesnascimento=@p58, chaveacessoos=@p59, ")
-        SQL.Append("idtipodocumento=@p60")
-        SQL.Append(" where codcliente=@p61")
+        SQL.Append("idtipodocumento=@p60, usuarioultimaalteracao=@p61")
+        SQL.Append(" where codcliente=@p62")
         Dim dd As New clsDados
         dd.ExecutarComando(SQL.ToString, Valores())
     End Sub
@@ -239,17 +241,17 @@ Public Class clnclientes
 
     Public Function pesquisar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & campo & " " & parametro & " " & valor)
+        Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & campo & " " & parametro & " @p0", clsDados.ValorDoLiteral(valor))
     End Function
 
     Private Function Filtro(ByVal campo As String, ByVal parametro As String, ByVal valor As String) As String
         If campo.Trim = "" Then Return ""
-        Return " where " & campo & " " & parametro & " " & valor
+        Return " where " & campo & " " & parametro & " @p0"
     End Function
 
     Public Function pesquisarGrid(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
-        Return dd.RetornarDataSet("select codcliente, nomerazao, cpf, cnpj from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor) & " order by nomerazao")
+        Return dd.RetornarDataSet("select codcliente, nomerazao, cpf, cnpj from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor) & " order by nomerazao", clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>A página pPagina (1, 2, ...) de pRegistrosPorPagina clientes.</summary>
@@ -258,26 +260,26 @@ Public Class clnclientes
         Dim SQL As String = "select codcliente as 'Codigo', nomerazao as 'Nome/Razao Social', cpf as 'CPF', cnpj as 'CNPJ' from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor)
         If pInverterOrdem Then SQL &= " order by codcliente desc"
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL & " limit " & RegInicial & ", " & pRegistrosPorPagina)
+        Return dd.RetornarDataSet(SQL & " limit " & RegInicial & ", " & pRegistrosPorPagina, clsDados.ValorDoLiteral(valor))
     End Function
 
     Public Function pesquisarGridPagNumRegistros(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal pInverterOrdem As Boolean, ByVal pRegistrosPorPagina As Integer, ByVal pPagina As Integer) As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select count(codcliente) from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor))
+        Return dd.RetornarIdNumerico("select count(codcliente) from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor), clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>A lista da tela de consulta (FrmConsulta), até plimite linhas.</summary>
     Public Function pesquisarGridGeral(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal plimite As Integer) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select codcliente, nomerazao, nomefantasia, cpf, cnpj, cidadec, telefonecelular, telefonegeral, emailgeral from " & vNomeEsquema & "tbclientes" &
-                                  Filtro(campo, parametro, valor) & " order by nomerazao limit " & plimite)
+                                  Filtro(campo, parametro, valor) & " order by nomerazao limit " & plimite, clsDados.ValorDoLiteral(valor))
     End Function
 
     Public Function pesquisarRPT(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal plimite As Integer, ByVal pCampoAOrdenar As String, ByVal pInverterOrdem As Boolean) As DataSet
         Dim SQL As String = "select * from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor) & " order by " & pCampoAOrdenar & If(pInverterOrdem, " desc", "")
         If plimite > 0 Then SQL &= " limit " & plimite
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL)
+        Return dd.RetornarDataSet(SQL, clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>As ordens de serviço do cliente (aba O.S. do cadastro), 17 colunas nesta ordem.</summary>
@@ -290,9 +292,9 @@ Public Class clnclientes
         SQL.Append("from " & vNomeEsquema & "tbos ")
         SQL.Append("left join " & vNomeEsquema & "tbtipoequipamento on tbos.codtipoequipamento = tbtipoequipamento.codtipoequipamento ")
         SQL.Append("left join " & vNomeEsquema & "tbmotivosnaprov on tbos.motivonaoaprovacao = tbmotivosnaprov.idmotivonaprov ")
-        SQL.Append("where tbos." & campo & " " & parametro & " " & valor & " order by tbos.idos desc")
+        SQL.Append("where tbos." & campo & " " & parametro & " @p0 order by tbos.idos desc")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString)
+        Return dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>As contas a receber do cliente (aba Financeiro do cadastro).</summary>
@@ -303,9 +305,9 @@ Public Class clnclientes
         SQL.Append("tbcontacorrente.juros, tbcontacorrente.desconto, tbcontacorrente.atualizacao, tbcontacorrente.valorpago, tbcontacorrente.datapgamento ")
         SQL.Append("from " & vNomeEsquema & "tbcontacorrente ")
         SQL.Append("left join " & vNomeEsquema & "tbcodcontabil on tbcontacorrente.codcontabil = tbcodcontabil.codcontabil ")
-        SQL.Append("where tbcontacorrente.tipo = 'R' and tbcontacorrente." & campo & " " & parametro & " " & valor & " order by tbcontacorrente.vencimento")
+        SQL.Append("where tbcontacorrente.tipo = 'R' and tbcontacorrente." & campo & " " & parametro & " @p0 order by tbcontacorrente.vencimento")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString)
+        Return dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>Os produtos vendidos ao cliente (aba Produtos do cadastro e relatório), entre as duas datas quando são datas.</summary>
@@ -318,11 +320,11 @@ Public Class clnclientes
         SQL.Append("left join " & vNomeEsquema & "tbprodutos c on b.codproduto = c.codproduto ")
         SQL.Append("left join " & vNomeEsquema & "tbunidades d on c.undvenda = d.codunidade ")
         SQL.Append("left join " & vNomeEsquema & "tbcontacorrente e on e.idorcamento = a.idorcamento and e.tipo = 'R' ")
-        SQL.Append("where " & campo & " " & parametro & " " & valor)
-        If IsDate(pDataInicial) And IsDate(pDataFinal) Then SQL.Append(" and a.dataorcamento between @p0 and @p1")
+        SQL.Append("where " & campo & " " & parametro & " @p0")
+        If IsDate(pDataInicial) And IsDate(pDataFinal) Then SQL.Append(" and a.dataorcamento between @p1 and @p2")
         SQL.Append(" order by a.dataorcamento desc, a.idorcamento desc")
         Dim dd As New clsDados
-        Return dd.RetornarDataSet(SQL.ToString, If(IsDate(pDataInicial), CDate(pDataInicial), Nothing), If(IsDate(pDataFinal), CDate(pDataFinal), Nothing))
+        Return dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor), If(IsDate(pDataInicial), CDate(pDataInicial), Nothing), If(IsDate(pDataFinal), CDate(pDataFinal), Nothing))
     End Function
 
 End Class

@@ -56,6 +56,10 @@ Public Class FundacaoTests
         Assert.Equal("0", FormatoDecimalSql(""))
         Assert.Equal("'2024-12-31'", FormatoDataSql("31/12/2024"))
         Assert.Equal("null", FormatoDataSql("  /  /"))
+        Dim valor As New TextBox With {.Text = "12,345"}
+        Assert.Equal("123,45", FormataNum(valor, 12, New KeyEventArgs(Keys.D5), 2))
+        valor.Text = "1.234.567,891"
+        Assert.Equal("1.234,56", FormataNum(valor, 6, New KeyEventArgs(Keys.D1), 2))
     End Sub
 
     <Fact>
@@ -72,20 +76,20 @@ Public Class FundacaoTests
     End Sub
 
     <Fact>
-    Public Sub Sem_licenca_registrada_e_em_vigor_a_versao_e_FREE()
-        Executar("delete from cat.tbparametros")
-        Executar("insert into cat.tbparametros (idparametro, nomerazao, chaveproduto, validade, qtdws, perfil) values (1, 'EMPRESA TESTE', 'VERSÃO DEMONSTRAÇÃO', '2099-12-31', 5, 0)")
+    Public Sub Sem_licenca_confirmada_pelo_servidor_a_versao_e_FREE()
+        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE', chaveproduto = 'QUALQUER CHAVE', validade = '2099-12-31', perfil = 0, qtdws = 5 where idparametro = 1")
         carregaparametros()
         Assert.True(vParametrosAtivos)
         Assert.Equal("EMPRESA TESTE", vNomeRazao)
         Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set chaveproduto = 'REGISTRADA', validade = '2000-01-01'")
-        configPerf()
-        Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set validade = '2099-12-31', perfil = 4")
-        configPerf()
-        Assert.Equal("SINGLE", versaoComercial())
-        Executar("delete from cat.tbparametros")
+        ' Sem licença, uma só estação: outra ativa agora já esgota o limite, qualquer que seja qtdws.
+        Executar("delete from cat.tbworkstations")
+        Executar("insert into cat.tbworkstations (descricao, dataultimoacesso, horarioultimomovimento) values ('OUTRA', current_date, date_format(now(), '%H:%i:%s'))")
+        Assert.False(chechaestacao(True))
+        Assert.Equal(2, CInt(Valor("select count(*) from cat.tbworkstations")))
+        Executar("delete from cat.tbworkstations where descricao = 'OUTRA'")
+        Assert.True(chechaestacao(False))
+        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0, qtdws = 0 where idparametro = 1")
         configPerf()
     End Sub
 
@@ -101,5 +105,33 @@ Public Class FundacaoTests
         Dim idlog As Object = Valor("select idlog from cat.tblog where formulario = 'frmTesteLog' and acao = 3 and idregistro = 12")
         Assert.NotNull(idlog)
         Assert.Equal("depois", Valor("select depois from cat.tblogregistro where idlog = " & idlog & " and campo = 'descricao' and antes = 'antes'"))
+    End Sub
+    <Fact>
+    Public Sub Comissao_do_vendedor_no_momento_dele_e_estorno()
+        Executar("delete from cat.tbusuario where usuario = 'VENDTESTE'")
+        Executar("insert into cat.tbusuario (usuario, nome, comissaovendas, momentocomissaoprod) values ('VENDTESTE', 'Vendedor', 5, '1')")
+        Dim vendedor As Object = Valor("select codusuario from cat.tbusuario where usuario = 'VENDTESTE'")
+        Executar("insert into cat.tborcamentos (tipooperacao, codvendedor, valortotal) values (2, " & vendedor & ", 200)")
+        Dim venda As Object = Valor("select max(idorcamento) from cat.tborcamentos")
+        atualizacomissaovendedor(venda, 2, False, 0)
+        Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
+        atualizacomissaovendedor(venda, "1", False, 0)
+        atualizacomissaovendedor(venda, "1", False, 0)
+        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and idprofissional = " & vendedor)))
+        atualizacomissaovendedor(venda, "1", True, 0)
+        Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
+    End Sub
+    <Fact>
+    Public Sub Gravar_uma_configuracao_mantem_as_outras()
+        Dim Configuracoes = MileRo.My.MySettings.Default
+        Dim Anterior As String = Configuracoes.usuariologin
+        Configuracoes.usuariologin = "FULANO"
+        Configuracoes.Save()
+        Configuracoes.Reload()
+        Assert.Equal("FULANO", Configuracoes.usuariologin)
+        Assert.Equal("localhost", Configuracoes.servidor)
+        Assert.Equal(Drawing.SystemColors.Control.ToArgb, Configuracoes.vcorfundoform.ToArgb)
+        Configuracoes.usuariologin = Anterior
+        Configuracoes.Save()
     End Sub
 End Class

@@ -563,13 +563,25 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property pastaSpoolImpressao() As Global.System.String
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/cep/@cep/xml/")>  _
+        Public Property urlServicoCep() As Global.System.String
             Get
-                Return CType(Me("pastaSpoolImpressao"),Global.System.String)
+                Return CType(Me("urlServicoCep"),Global.System.String)
             End Get
             Set
-                Me("pastaSpoolImpressao") = value
+                Me("urlServicoCep") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/web_cep.php?cep=@cep&formato=xml")>  _
+        Public Property urlServicoCepMapa() As Global.System.String
+            Get
+                Return CType(Me("urlServicoCepMapa"),Global.System.String)
+            End Get
+            Set
+                Me("urlServicoCepMapa") = value
             End Set
         End Property
     End Class
