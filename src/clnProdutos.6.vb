@@ -1,4 +1,4 @@
-''' <summary>O que o cadastro de produtos usa além da leitura e gravação: exclusão, imagens e reservas.</summary>
+''' <summary>O que o cadastro de produtos usa além da leitura e gravação: exclusão, imagens, reservas, reajuste e acerto do estoque.</summary>
 Partial Public Class clnprodutos
 
     Public Sub excluir()
@@ -12,11 +12,11 @@ Partial Public Class clnprodutos
         dd.ExecutarComando("update " & vNomeEsquema & "tbprodutos set foto0" & pOrdem & "=0 where codproduto=@p0", mcodproduto)
     End Sub
 
-    ''' <summary>As peças do produto reservadas em ordens de serviço (idorcamento é o número da O.S.).</summary>
+    ''' <summary>Os orçamentos ainda válidos que reservam o produto (os que buscarestoque soma como reservado).</summary>
     Public Function pesquisarReservas(pCodProduto As Integer) As DataSet
-        Return New clsDados().RetornarDataSet("select i.idos as idorcamento, i.data, p.qtd from " & vNomeEsquema & "tborcamentosservprods as p " &
-                                              "join " & vNomeEsquema & "tbosintervencoes as i on i.idosintervencoes = p.idosintervencoes " &
-                                              "where p.codproduto=@p0 and p.estoquereservado = 1 and p.sucata = 0 order by i.data", pCodProduto)
+        Return New clsDados().RetornarDataSet("select o.idorcamento, o.dataorcamento as data, i.qtd from " & vNomeEsquema & "tborcamentositens as i " &
+                                              "join " & vNomeEsquema & "tborcamentos as o on o.idorcamento = i.idorcamento " &
+                                              "where i.codproduto=@p0 and o.tipooperacao = 1 and (o.validade is null or o.validade >= @p1) order by o.dataorcamento", pCodProduto, Today)
     End Function
 
     ''' <summary>Reajusta em pPercentual o preço de venda do produto, com a data do preço de hoje.</summary>

@@ -105,7 +105,7 @@ Public Class clngrupoproduto
         End If
         Dim cd As Int32
         With New clsDados : cd = .RetornarIdNumerico(strSQL) : End With
-        If cd = 0 Then cd = 1
+        cd += 1
         Return cd
     End Function
 

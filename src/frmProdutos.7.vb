@@ -486,8 +486,11 @@ Partial Public Class frmProdutos
         Next
     End Sub
 
-    ''' <summary>Escolhe a imagem pOrdem do produto; ela é gravada com o produto (Alterar).</summary>
-    Private Sub AdicionaFoto(pFoto As TextBox, pImagem As PictureBox)
+    ''' <summary>
+    ''' Escolhe a imagem pOrdem do produto e a guarda em tbimagens (caminho e conteúdo); ao gravar o produto
+    ''' (Alterar), ele passa a apontar para ela.
+    ''' </summary>
+    Private Sub AdicionaFoto(pOrdem As Integer, pFoto As TextBox, pImagem As PictureBox)
         If IsNumeric(txtCodProduto.Text) = False Then
             MsgBox("Grave o produto antes de adicionar imagens", MsgBoxStyle.Exclamation, Me.Text)
             Exit Sub
@@ -495,6 +498,14 @@ Partial Public Class frmProdutos
         browseImageOpenFileDialog.Filter = "Imagens (*.jpg;*.gif;*.bmp;*.png)|*.jpg;*.gif;*.bmp;*.png"
         browseImageOpenFileDialog.FileName = ""
         If browseImageOpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim vObjeto As New clnprodutos
+        vObjeto.codproduto = CInt(txtCodProduto.Text)
+        If vObjeto.salvaimagemfoto(pOrdem, browseImageOpenFileDialog.FileName) = False Then Exit Sub
+        Dim vDados As New clsDados
+        If vDados.gravaBlobDeArquivoMy("tbimagens", "imagemid", "logo", "", "", vObjeto.BuscaIdFoto(pOrdem), browseImageOpenFileDialog.FileName) = False Then
+            MsgBox("A imagem " & pOrdem & " não será gravada" & Chr(13) & "Tamanho máximo imagem: " & vTamanhoMaximoImagens / 1024 & " kb", MsgBoxStyle.Exclamation, Me.Text)
+            Exit Sub
+        End If
         pFoto.Text = browseImageOpenFileDialog.FileName
         MostraImagem(pFoto.Text, pImagem)
         vHouveAlteracaoFoto = True
@@ -513,23 +524,23 @@ Partial Public Class frmProdutos
     End Sub
 
     Private Sub cmdAdicionaFoto01_Click(sender As Object, e As EventArgs) Handles cmdAdicionaFoto01.Click
-        AdicionaFoto(txtFoto01, picFoto01)
+        AdicionaFoto(1, txtFoto01, picFoto01)
     End Sub
 
     Private Sub cmdAdicionaFoto02_Click(sender As Object, e As EventArgs) Handles cmdAdicionaFoto02.Click
-        AdicionaFoto(txtFoto02, picFoto02)
+        AdicionaFoto(2, txtFoto02, picFoto02)
     End Sub
 
     Private Sub cmdAdicionaFoto03_Click(sender As Object, e As EventArgs) Handles cmdAdicionaFoto03.Click
-        AdicionaFoto(txtFoto03, picFoto03)
+        AdicionaFoto(3, txtFoto03, picFoto03)
     End Sub
 
     Private Sub cmdAdicionaFoto04_Click(sender As Object, e As EventArgs) Handles cmdAdicionaFoto04.Click
-        AdicionaFoto(txtFoto04, picFoto04)
+        AdicionaFoto(4, txtFoto04, picFoto04)
     End Sub
 
     Private Sub cmdAdicionaFoto05_Click(sender As Object, e As EventArgs) Handles cmdAdicionaFoto05.Click
-        AdicionaFoto(txtFoto05, picFoto05)
+        AdicionaFoto(5, txtFoto05, picFoto05)
     End Sub
 
     Private Sub cmdRemoveFoto01_Click(sender As Object, e As EventArgs) Handles cmdRemoveFoto01.Click

@@ -281,13 +281,13 @@ Partial Public Class frmProdutos
         ajudaContextual(Me, "Formação do preço de venda", vTexto.ToString)
     End Sub
 
-    ''' <summary>Lista as ordens de serviço que reservam peças do produto.</summary>
+    ''' <summary>Lista os orçamentos que reservam o produto.</summary>
     Private Sub btnReservados_Click(sender As Object, e As EventArgs) Handles btnReservados.Click
         If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
         Dim vObjeto As New clnprodutos
         Dim vTexto As New StringBuilder
         For Each vLinha As DataRow In vObjeto.pesquisarReservas(CInt(txtCodProduto.Text)).Tables(0).Rows
-            vTexto.Append("O.S. Nº " & vLinha("idorcamento").ToString & " - " & CDate(vLinha("data")).ToShortDateString & " - Qtd.: " & FormatNumber(vLinha("qtd"), vCasasDecimais)).Append(Environment.NewLine)
+            vTexto.Append("Orçamento Nº " & vLinha("idorcamento").ToString & " - " & CDate(vLinha("data")).ToShortDateString & " - Qtd.: " & FormatNumber(vLinha("qtd"), vCasasDecimais)).Append(Environment.NewLine)
         Next
         ajudaContextual(Me, "Reservas de " & txtDescricao.Text.Trim, vTexto.ToString)
     End Sub

@@ -1,6 +1,3 @@
-' Fora do build até as telas de produtos entrarem nele: elas chamam telas de outras partes (FrmConsulta,
-' frmConsultaLog, frmEncargos, frmPDV, frmSaidaEstoque, frmOrcamentoServ) que ainda não compilam.
-#If PRODUTOS Then
 Imports System.Globalization
 Imports System.Threading
 
@@ -268,15 +265,16 @@ Public Class ProdutosTests
     End Sub
 
     <Fact>
-    Public Sub Codigo_de_barras_gerado_e_conferido()
+    Public Sub Codigo_de_barras_conferido_e_mostrado()
         Dim codigo = NovoProduto("PRODUTO BARRAS " & Sufixo)
+        Dim barras As String = (DateTime.Now.Ticks Mod 10000000000000L).ToString("0000000000000")
         Dim f = AbreProduto(codigo)
-        C(f, "txtCodigoDeBarras").Text = "7891234567895"
+        C(f, "txtCodigoDeBarras").Text = barras
         C(f, "txtCodigoDeBarras").Focus()
         Respondendo(Sub() C(f, "txtDescricao").Focus())
         Assert.NotNull(C(f, "PEan").Image)
         Respondendo(Sub() C(f, "cmdAlterar").PerformClick(), "OK")
-        Assert.Equal("7891234567895", Valor("select codigodebarras from cat.tbprodutos where codproduto = " & codigo))
+        Assert.Equal(barras, Valor("select codigodebarras from cat.tbprodutos where codproduto = " & codigo))
         C(f, "txtCodigoDeBarras").Text = "12345"
         C(f, "txtCodigoDeBarras").Focus()
         Dim msgs = Respondendo(Sub() C(f, "txtDescricao").Focus(), "OK")
@@ -452,14 +450,14 @@ Public Class ProdutosTests
     ' O reajuste de 10% vale para os produtos marcados (aqui todos os listados), e só para eles.
     <Fact>
     Public Sub Reajuste_de_precos_pelos_produtos_listados()
-        Dim p1 = NovoProduto("REAJUSTE UM " & Sufixo, 0, 10)
-        Dim p2 = NovoProduto("REAJUSTE DOIS " & Sufixo, 0, 25)
-        Dim fora = NovoProduto("SEM REAJUSTE " & Sufixo, 0, 10)
+        Dim p1 = NovoProduto("UM REAJUSTE " & Sufixo, 0, 10)
+        Dim p2 = NovoProduto("DOIS REAJUSTE " & Sufixo, 0, 25)
+        Dim fora = NovoProduto("FIXO " & Sufixo, 0, 10)
         Dim f As New frmConsultaProdutos With {.Text = "Reajuste de Preços"}
         Abertas.Add(f)
         f.Show()
         Application.DoEvents()
-        C(f, "txtPesquisaProduto").Text = "REAJUSTE"
+        C(f, "txtPesquisaProduto").Text = "REAJUSTE " & Sufixo
         CType(C(f, "chkTodos"), CheckBox).Checked = True
         Dim msgs = Respondendo(Sub() C(f, "cmdOk").PerformClick(), "10", "OK")
         Assert.Contains("Preço de venda de 2 produto(s) reajustado em 10%", msgs)
@@ -507,4 +505,3 @@ Public Class ProdutosTests
     End Sub
 
 End Class
-#End If
