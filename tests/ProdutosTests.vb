@@ -504,4 +504,41 @@ Public Class ProdutosTests
         Assert.False(f.Visible)
     End Sub
 
+
+    ' A validade antes da fabricação é recusada; corrigida, o lote do produto perecível é gravado.
+    <Fact>
+    Public Sub Lote_com_validade_do_produto_perecivel()
+        Dim produto = NovoProduto("PERECIVEL " & Sufixo)
+        Executar("update cat.tbprodutos set perecivel = 1 where codproduto = " & produto)
+        Dim f = Abre(Of frmLotes)()
+        C(f, "cmdAdd").PerformClick()
+        C(f, "cbocodproduto").Text = "PERECIVEL " & Sufixo
+        C(f, "txtnumerolote").Text = "L-" & Sufixo
+        C(f, "mskdatafabricacao").Text = "01/06/2030"
+        C(f, "mskdatavalidade").Text = "01/01/2030"
+        C(f, "mskqtdadquirida").Text = "10"
+        C(f, "mskprazoaviso").Text = "30"
+        Dim msgs = Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
+        Assert.Contains("A data de validade não pode ser menor que a data de fabricação", msgs(0))
+        C(f, "mskdatavalidade").Text = "31/12/2030"
+        Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
+        Assert.Equal(New Date(2030, 12, 31), CDate(Valor("select datavalidade from cat.tblotes where numerolote = 'L-" & Sufixo & "'")))
+        Assert.Equal(produto, CInt(Valor("select codproduto from cat.tblotes where numerolote = 'L-" & Sufixo & "'")))
+    End Sub
+
+    ' O preço do produto pesquisado, com o acréscimo da condição de pagamento escolhida.
+    <Fact>
+    Public Sub Consulta_de_preco_na_condicao_de_pagamento()
+        NovoProduto("PRECO CONSULTADO " & Sufixo, 0, 50)
+        Executar("insert into cat.tbcondicoespgto (descricao, acrescimopecas, descontopecas, aplicavela, imprimir) values ('CARTAO " & Sufixo & "', 10, 0, '0', 1)")
+        Dim f = Abre(Of frmConsultaPrecos)()
+        C(f, "txtPesquisaProduto").Focus()
+        C(f, "txtPesquisaProduto").Text = "PRECO CONSULTADO " & Sufixo
+        C(f, "cboCodCondicaoPagamento").Focus()
+        Application.DoEvents()
+        Assert.Equal("PRECO CONSULTADO " & Sufixo, C(f, "lblDescricaoProduto").Text)
+        C(f, "cboCodCondicaoPagamento").Text = "CARTAO " & Sufixo
+        Assert.Equal("R$ 55,00", C(f, "lblpreco").Text)
+    End Sub
+
 End Class
