@@ -109,23 +109,17 @@ Partial Public Class frmConsultaProdutos
             Exit Sub
         End If
         If IsNumeric(lblCodigo.Text) = False Then Exit Sub
-        Select Case If(Owner Is Nothing, "", Owner.Name.ToUpper)
-            Case "FRMPRODUTOS"
-                If frmProdutos.txtCodProduto.Enabled Then frmProdutos.txtCodProduto.Text = lblCodigo.Text
-            Case "FRMPDV"
-                frmPDV.txtPesquisaProduto.Text = lblCodigo.Text
-            Case "FRMSAIDAESTOQUE"
-                frmSaidaEstoque.txtPesquisaProduto.Text = lblCodigo.Text
-            Case Else
-                ' Aberta pelo menu: o produto começa um orçamento novo.
-                If PodeAcessar("FRMSAIDAESTOQUE", True) Then
-                    frmSaidaEstoque.Tag = lblCodigo.Text
-                    frmSaidaEstoque.MdiParent = Owner
-                    frmSaidaEstoque.Show()
-                End If
-        End Select
+        If Owner IsNot Nothing AndAlso Owner.Name.ToUpper = "FRMPRODUTOS" Then
+            If frmProdutos.txtCodProduto.Enabled Then frmProdutos.txtCodProduto.Text = lblCodigo.Text
+        Else
+            DevolveProduto()
+        End If
         Me.Tag = ""
         Me.Close()
+    End Sub
+
+    ''' <summary>O produto escolhido para as telas de venda, ou um orçamento novo (frmConsultaProdutos.3.vb).</summary>
+    Partial Private Sub DevolveProduto()
     End Sub
 
     ''' <summary>

@@ -244,24 +244,8 @@ Partial Public Class frmProdutos
         txtCodProduto.Focus()
     End Sub
 
-    Private Sub cmdPesquisar_Click(sender As Object, e As EventArgs) Handles cmdPesquisar.Click
-        cmdCancelar_Click(sender, e)
-        FrmConsulta.Owner = Me
-        FrmConsulta.Text = "Pesquisa Produtos"
-        FrmConsulta.Tag = "TBPRODUTOS"
-        FrmConsulta.ShowDialog()
-    End Sub
-
     Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
         Me.Close()
-    End Sub
-
-    Private Sub btnLog_Click(sender As Object, e As EventArgs) Handles btnLog.Click
-        If IsNumeric(txtCodProduto.Text) Then
-            frmConsultaLog.Owner = Me
-            frmConsultaLog.Tag = Me.Name
-            frmConsultaLog.ShowDialog()
-        End If
     End Sub
 
     ''' <summary>Os encargos e o botão do código de barras só valem para um produto já gravado.</summary>
@@ -443,13 +427,6 @@ Partial Public Class frmProdutos
         cboidencargo.Text = ""
         mskpercentual.Text = "0,00"
         mskpercentualbasedecalculo.Text = "0,00"
-    End Sub
-
-    ''' <summary>Abre o cadastro de encargos para um encargo novo e recarrega a lista ao voltar.</summary>
-    Private Sub btnAddEncargo_Click(sender As Object, e As EventArgs) Handles btnAddEncargo.Click
-        frmEncargos.Owner = Me
-        frmEncargos.ShowDialog()
-        EncheCombo(cboidencargo, "tbencargos", "descricao", 0, 1)
     End Sub
 
 #End Region

@@ -234,23 +234,9 @@ Partial Public Class frmProdutos
         atualizaGridGrade()
     End Sub
 
-    ''' <summary>Abre a pesquisa dos itens unitários do produto; o item escolhido fica marcado na lista.</summary>
-    Private Sub btnDetalhes_Click(sender As Object, e As EventArgs) Handles btnDetalhes.Click
-        If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
-        frmProdutosGradePesquisa.Owner = Me
-        frmProdutosGradePesquisa.lbltipo.Text = "0"
-        frmProdutosGradePesquisa.lblcodproduto.Text = txtCodProduto.Text
-        frmProdutosGradePesquisa.ShowDialog()
-        atualizaGridGrade()
-    End Sub
-
-    Private Sub btnEditarGrade_Click(sender As Object, e As EventArgs) Handles btnEditarGrade.Click
-        btnDetalhes_Click(sender, e)
-    End Sub
-
 #End Region
 
-#Region "Ajuda, reservas e histórico"
+#Region "Ajuda e reservas"
 
     Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
         Dim vTexto As New StringBuilder
@@ -290,16 +276,6 @@ Partial Public Class frmProdutos
             vTexto.Append("Orçamento Nº " & vLinha("idorcamento").ToString & " - " & CDate(vLinha("data")).ToShortDateString & " - Qtd.: " & FormatNumber(vLinha("qtd"), vCasasDecimais)).Append(Environment.NewLine)
         Next
         ajudaContextual(Me, "Reservas de " & txtDescricao.Text.Trim, vTexto.ToString)
-    End Sub
-
-    ''' <summary>O histórico do estoque do produto, o mesmo que o cadastro de lotes mostra.</summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
-        Using vLotes As New frmLotes
-            vLotes.lblcodproduto.Text = txtCodProduto.Text
-            vLotes.cbocodproduto.Text = txtDescricao.Text
-            vLotes.Button1_Click(sender, e)
-        End Using
     End Sub
 
 #End Region
