@@ -79,6 +79,7 @@ Public Class frmAtuEstoque
         dgvProdutos.Columns("descricao").HeaderText = "Descrição"
         dgvProdutos.Columns("descricao").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         dgvProdutos.Columns("qtdestoqueatual").HeaderText = "Estoque"
+        dgvProdutos.Columns("qtdestoqueatual").DefaultCellStyle.Format = "N2"
     End Sub
 
     ''' <summary>Grava o estoque dos produtos (ou das linhas da grade) cuja quantidade foi mudada.</summary>

@@ -14,13 +14,13 @@ Partial Class frmProdutosResumido
         Me.txtDescricao = New TextBox With {.Name = "txtDescricao", .Location = New Point(110, 12), .Size = New Size(330, 20), .MaxLength = 150, .CharacterCasing = CharacterCasing.Upper, .TabIndex = 0}
         Me.Label2 = New Label With {.Name = "Label2", .Text = "Und. venda:", .Location = New Point(12, 45), .AutoSize = True}
         Me.cboUndVenda = New ComboBox With {.Name = "cboUndVenda", .Location = New Point(110, 42), .Size = New Size(160, 21), .DropDownStyle = ComboBoxStyle.DropDownList, .TabIndex = 1}
-        Me.lblUndVenda = New Label With {.Name = "lblUndVenda", .Location = New Point(280, 45), .Size = New Size(0, 13), .Visible = False}
+        Me.lblUndVenda = New Label With {.Name = "lblUndVenda", .Location = New Point(280, 45), .Size = New Size(0, 16), .Visible = False}
         Me.Label3 = New Label With {.Name = "Label3", .Text = "Grupo:", .Location = New Point(12, 75), .AutoSize = True}
         Me.cboCodGrupoProduto = New ComboBox With {.Name = "cboCodGrupoProduto", .Location = New Point(110, 72), .Size = New Size(200, 21), .DropDownStyle = ComboBoxStyle.DropDownList, .TabIndex = 2}
-        Me.lblCodGrupoProduto = New Label With {.Name = "lblCodGrupoProduto", .Location = New Point(320, 75), .Size = New Size(0, 13), .Visible = False}
+        Me.lblCodGrupoProduto = New Label With {.Name = "lblCodGrupoProduto", .Location = New Point(320, 75), .Size = New Size(0, 16), .Visible = False}
         Me.Label4 = New Label With {.Name = "Label4", .Text = "Subgrupo:", .Location = New Point(12, 105), .AutoSize = True}
         Me.cboCodSubGrupo = New ComboBox With {.Name = "cboCodSubGrupo", .Location = New Point(110, 102), .Size = New Size(200, 21), .DropDownStyle = ComboBoxStyle.DropDownList, .TabIndex = 3}
-        Me.lblCodSubGrupo = New Label With {.Name = "lblCodSubGrupo", .Location = New Point(320, 105), .Size = New Size(0, 13), .Visible = False}
+        Me.lblCodSubGrupo = New Label With {.Name = "lblCodSubGrupo", .Location = New Point(320, 105), .Size = New Size(0, 16), .Visible = False}
         Me.Label5 = New Label With {.Name = "Label5", .Text = "Código de barras:", .Location = New Point(12, 135), .AutoSize = True}
         Me.txtCodigoDeBarras = New TextBox With {.Name = "txtCodigoDeBarras", .Location = New Point(110, 132), .Size = New Size(160, 20), .MaxLength = 14, .TabIndex = 4}
         Me.Label6 = New Label With {.Name = "Label6", .Text = "Preço de custo:", .Location = New Point(12, 165), .AutoSize = True}

@@ -25,6 +25,7 @@ Public Class frmProdutoskit
         dgvitens.Columns("codproduto").Visible = False
         dgvitens.Columns("codprodutoitem").HeaderText = "Código"
         dgvitens.Columns("descricao").HeaderText = "Descrição"
+        dgvitens.Columns("descricao").DisplayIndex = dgvitens.Columns("codprodutoitem").DisplayIndex + 1
         dgvitens.Columns("qtd").HeaderText = "Qtd."
         dgvitens.Columns("valorunitario").HeaderText = "Unitário"
         lblTotal.Text = FormatNumber(vTotal, 2)

@@ -12,11 +12,11 @@ Partial Class frmProdutosvariacoes
     Private Sub InitializeComponent()
         Me.Label1 = New Label With {.Name = "Label1", .Text = "Produto:", .Location = New Point(12, 15), .AutoSize = True}
         Me.txtCodigo = New TextBox With {.Name = "txtCodigo", .Location = New Point(80, 12), .Size = New Size(60, 20), .ReadOnly = True, .TabStop = False}
-        Me.lblidproduto = New Label With {.Name = "lblidproduto", .Location = New Point(12, 40), .Size = New Size(0, 13), .Visible = False}
-        Me.lblDescricaoProduto = New Label With {.Name = "lblDescricaoProduto", .Location = New Point(150, 15), .Size = New Size(500, 13), .Font = New Font("Microsoft Sans Serif", 8.25!, FontStyle.Bold)}
-        Me.Label16 = New Label With {.Name = "Label16", .Text = "Linha:", .Location = New Point(12, 48), .Size = New Size(65, 13)}
+        Me.lblidproduto = New Label With {.Name = "lblidproduto", .Location = New Point(12, 40), .Size = New Size(0, 16), .Visible = False}
+        Me.lblDescricaoProduto = New Label With {.Name = "lblDescricaoProduto", .Location = New Point(150, 15), .Size = New Size(500, 16), .Font = New Font("Microsoft Sans Serif", 8.25!, FontStyle.Bold)}
+        Me.Label16 = New Label With {.Name = "Label16", .Text = "Linha:", .Location = New Point(12, 48), .Size = New Size(65, 16)}
         Me.cboidvariacaoitemlinha = New ComboBox With {.Name = "cboidvariacaoitemlinha", .Location = New Point(80, 45), .Size = New Size(150, 21), .DropDownStyle = ComboBoxStyle.DropDownList, .TabIndex = 1}
-        Me.Label41 = New Label With {.Name = "Label41", .Text = "Coluna:", .Location = New Point(240, 48), .Size = New Size(65, 13)}
+        Me.Label41 = New Label With {.Name = "Label41", .Text = "Coluna:", .Location = New Point(240, 48), .Size = New Size(65, 16)}
         Me.cboidvariacaoitemcoluna = New ComboBox With {.Name = "cboidvariacaoitemcoluna", .Location = New Point(310, 45), .Size = New Size(150, 21), .DropDownStyle = ComboBoxStyle.DropDownList, .TabIndex = 2}
         Me.Label2 = New Label With {.Name = "Label2", .Text = "Cód. barras:", .Location = New Point(12, 78), .AutoSize = True}
         Me.txtcodigodebarras = New TextBox With {.Name = "txtcodigodebarras", .Location = New Point(80, 75), .Size = New Size(150, 20), .TabIndex = 3}
@@ -30,7 +30,7 @@ Partial Class frmProdutosvariacoes
         Me.mskvalorunitarioitem = New MaskedTextBox With {.Name = "mskvalorunitarioitem", .Location = New Point(360, 105), .Size = New Size(80, 20), .TextAlign = HorizontalAlignment.Right, .TabIndex = 7}
         Me.btnadd = New Button With {.Name = "btnadd", .Text = "Gravar", .Location = New Point(480, 103), .Size = New Size(75, 23), .TabIndex = 8}
         Me.btnremove = New Button With {.Name = "btnremove", .Text = "Remover", .Location = New Point(560, 103), .Size = New Size(75, 23), .TabIndex = 9}
-        Me.lblidprodutovariacao = New Label With {.Name = "lblidprodutovariacao", .Location = New Point(640, 108), .Size = New Size(0, 13), .Visible = False}
+        Me.lblidprodutovariacao = New Label With {.Name = "lblidprodutovariacao", .Location = New Point(640, 108), .Size = New Size(0, 16), .Visible = False}
         Me.dgvitens = New DataGridView With {.Name = "dgvitens", .Location = New Point(12, 135), .Size = New Size(656, 240), .ReadOnly = True, .AllowUserToAddRows = False,
                                               .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .TabIndex = 10}
         Me.btnSair = New Button With {.Name = "btnSair", .Text = "Sair", .Location = New Point(593, 382), .Size = New Size(75, 23), .TabIndex = 11}
