@@ -184,7 +184,7 @@ Partial Public Class frmProdutos
         vObjeto.usuarioinclusao = varCodUsuario
         Try
             vObjeto.gravar()
-            txtCodProduto.Text = CStr(vObjeto.buscarcod() - 1)
+            txtCodProduto.Text = vObjeto.codproduto.ToString
             gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, MsgBoxStyle.Critical, Me.Text)

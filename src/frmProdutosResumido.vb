@@ -81,7 +81,7 @@ Public Class frmProdutosResumido
             MsgBox("Ocorreu o erro: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End Try
-        Dim vCodigo As Integer = vProduto.buscarcod() - 1
+        Dim vCodigo As Integer = vProduto.codproduto
         Devolve("lblCodigoProduto", vCodigo.ToString)
         Devolve("lblDescricaoProduto", vProduto.descricao)
         Devolve("lblCodUnd", vProduto.undvenda.ToString)
