@@ -248,7 +248,7 @@ Partial Public Class frmProdutos
         Me.Close()
     End Sub
 
-    ''' <summary>Os encargos e o botão do código de barras só valem para um produto já gravado.</summary>
+    ''' <summary>Os encargos só se gravam para um produto já gravado.</summary>
     Private Sub txtCodProduto_TextChanged(sender As Object, e As EventArgs) Handles txtCodProduto.TextChanged
         Dim vGravado As Boolean = IsNumeric(txtCodProduto.Text)
         btnadd.Enabled = vGravado
