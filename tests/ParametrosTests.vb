@@ -51,6 +51,7 @@ Public Class ParametrosTests
 
     Private ReadOnly Sufixo As String = Guid.NewGuid.ToString("N").Substring(0, 6).ToUpper
     Private ReadOnly Abertas As New List(Of Form)
+    Private ReadOnly ImpressoraCupom As String = MileRo.My.MySettings.Default.impcupom
 
     Public Sub New()
         Conectar()
@@ -67,6 +68,8 @@ Public Class ParametrosTests
             f.Dispose()
         Next
         vperfil = 0
+        MileRo.My.MySettings.Default.impcupom = ImpressoraCupom
+        MileRo.My.MySettings.Default.Save()
         Executar("insert into cat.tbparametros (idparametro) select 1 from dual where not exists (select 1 from cat.tbparametros where idparametro = 1)")
     End Sub
 
