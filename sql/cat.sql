@@ -731,7 +731,7 @@ CREATE TABLE tbparametros (
   diaspgtocomissao INT NULL DEFAULT 0,
   copiasms TINYINT(1) NULL DEFAULT 0,
   codtecnicopadrao INT NULL DEFAULT 0,
-  perfil INT NULL DEFAULT 0,
+  perfil INT NULL DEFAULT 6,
   smtpserver VARCHAR(255) NULL DEFAULT '',
   validade DATE NULL DEFAULT NULL,
   portasmtp VARCHAR(100) NULL DEFAULT '',

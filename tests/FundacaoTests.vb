@@ -89,7 +89,7 @@ Public Class FundacaoTests
         Assert.Equal(2, CInt(Valor("select count(*) from cat.tbworkstations")))
         Executar("delete from cat.tbworkstations where descricao = 'OUTRA'")
         Assert.True(chechaestacao(False))
-        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0, qtdws = 0 where idparametro = 1")
+        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 6, qtdws = 0 where idparametro = 1")
         configPerf()
     End Sub
 
