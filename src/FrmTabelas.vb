@@ -111,7 +111,7 @@ Public Class FrmTabelas
         If CodigoInformado Then CallByName(Dados, CampoChave, CallType.Let, txtCodigo.Text.Trim)
         Dados.Gravar()
         If CodigoInformado Then Return CInt(txtCodigo.Text)
-        Return New clsDados().RetornarIdNumerico("select max(" & CampoChave & ") from " & vNomeEsquema & LCase(Tag))
+        Return New clsDados().RetornarNumero("select max(" & CampoChave & ") from " & vNomeEsquema & LCase(Tag))
     End Function
 
     ''' <summary>Grava os dados da tela no registro do código; o que a tela não mostra fica como estava.</summary>

@@ -32,7 +32,7 @@ Public Class clnAgenda
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(idagenda) from " & vNomeEsquema & "tbagenda") + 1
+        Return dd.RetornarNumero("select max(idagenda) from " & vNomeEsquema & "tbagenda") + 1
     End Function
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)

@@ -259,7 +259,7 @@ Public Class clnCaixamovimento
     ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
-        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixamovimento'")
+        Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixamovimento'")
         If Cod = 0 Then Cod = 1
         Return Cod
     End Function
@@ -318,7 +318,7 @@ Public Class clnCaixamovimento
     ''' </summary>
     Public Function ExcluirMvAutomatico(ByVal Campo As String, ByVal Valor As Object) As Boolean
         Dim Dados As New clsDados
-        Dim Fechados As Integer = Dados.RetornarIdNumerico("Select count(*) From cat.tbcaixamovimento m Inner Join cat.tbcaixa c On c.dataabertura = m.datamovimento " & _
+        Dim Fechados As Integer = Dados.RetornarNumero("Select count(*) From cat.tbcaixamovimento m Inner Join cat.tbcaixa c On c.dataabertura = m.datamovimento " & _
             "Where m." & Campo & " = @p0 And m." & Campo & " <> 0 And c.datafechamento Is Not Null", Valor)
         If Fechados > 0 Then Return False
         Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where " & Campo & " = @p0 And " & Campo & " <> 0", Valor)

@@ -111,7 +111,7 @@ Public Class clnChamados
         Dim Dados As New clsDados
         Dados.ExecutarComando("Insert Into cat.tbchamados (" & Campos & ") Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, " &
                               "@p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24)", Valores())
-        Return Dados.RetornarIdNumerico("Select max(idchamado) From cat.tbchamados")
+        Return Dados.RetornarNumero("Select max(idchamado) From cat.tbchamados")
     End Function
 
     Public Sub Editar()

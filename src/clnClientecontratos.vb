@@ -29,7 +29,7 @@ Public Class clnClientecontratos
         Dim Dados As New clsDados
         Dados.ExecutarComando("Insert Into cat.tbclientecontratos (numerocontrato, codcliente, datainicio, datafinal, codcondicoespgto) Values (@p0, @p1, @p2, @p3, @p4)",
                               numerocontrato, codcliente, datainicio, datafinal, codcondicoespgto)
-        Return Dados.RetornarIdNumerico("Select max(idclientecontrato) From cat.tbclientecontratos")
+        Return Dados.RetornarNumero("Select max(idclientecontrato) From cat.tbclientecontratos")
     End Function
 
     Public Sub Editar()

@@ -13,7 +13,7 @@ Public Class clnEncargos
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(idencargo) from " & vNomeEsquema & "tbencargos") + 1
+        Return dd.RetornarNumero("select max(idencargo) from " & vNomeEsquema & "tbencargos") + 1
     End Function
 
     Public Sub Gravar()

@@ -10,7 +10,7 @@ Public Class clnEncargosservicos
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(idencargosservicos) from " & vNomeEsquema & "tbencargosservicos") + 1
+        Return dd.RetornarNumero("select max(idencargosservicos) from " & vNomeEsquema & "tbencargosservicos") + 1
     End Function
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
@@ -28,7 +28,7 @@ Public Class clnEncargosservicos
     ''' <summary>Grava e devolve o código do novo encargo.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbencargosservicos (descricao, percentual, percentualbasecalc" & If(vGerarCodigo, ", idencargosservicos", "") &
+        Return dd.RetornarNumero("insert into " & vNomeEsquema & "tbencargosservicos (descricao, percentual, percentualbasecalc" & If(vGerarCodigo, ", idencargosservicos", "") &
                                      ") values (@p0, @p1, @p2" & If(vGerarCodigo, ", @p3", "") & "); select " & If(vGerarCodigo, "@p3", If(vSGBD = 0, "lastval()", "last_insert_id()")),
                                      descricao, percentual, percentualbasecalc, idencargosservicos)
     End Function

@@ -63,7 +63,7 @@ Public Class clnEntradaestoque
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(identradaestoque) from " & vNomeEsquema & "tbentradaestoque") + 1
+        Return dd.RetornarNumero("select max(identradaestoque) from " & vNomeEsquema & "tbentradaestoque") + 1
     End Function
 
     ' Colunas de Gravar e Editar, nesta ordem em Valores() (@p0 a @p15); @p16 é identradaestoque.

@@ -93,7 +93,7 @@ Public Class clnEtiquetas
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(idetiqueta) from " & vNomeEsquema & "tbetiquetas") + 1
+        Return dd.RetornarNumero("select max(idetiqueta) from " & vNomeEsquema & "tbetiquetas") + 1
     End Function
 
     ' Colunas de Gravar e Editar, nesta ordem em Valores() (@p0 a @p37); @p38 é idetiqueta.
@@ -113,7 +113,7 @@ Public Class clnEtiquetas
     ''' <summary>Grava e devolve o código do novo modelo.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbetiquetas (" & Colunas & If(vGerarCodigo, ", idetiqueta", "") & ") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, @p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37" &
+        Return dd.RetornarNumero("insert into " & vNomeEsquema & "tbetiquetas (" & Colunas & If(vGerarCodigo, ", idetiqueta", "") & ") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, @p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37" &
                                      If(vGerarCodigo, ", @p38", "") & "); select " & If(vGerarCodigo, "@p38", If(vSGBD = 0, "lastval()", "last_insert_id()")), Valores())
     End Function
 

@@ -9,7 +9,7 @@ Public Class clnGeneros
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(idgenero) from " & vNomeEsquema & "tbgeneros") + 1
+        Return dd.RetornarNumero("select max(idgenero) from " & vNomeEsquema & "tbgeneros") + 1
     End Function
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)

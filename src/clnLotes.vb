@@ -48,7 +48,7 @@ Public Class clnLotes
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(idlote) from " & vNomeEsquema & "tblotes") + 1
+        Return dd.RetornarNumero("select max(idlote) from " & vNomeEsquema & "tblotes") + 1
     End Function
 
     Private Function Valores() As Object()
@@ -58,7 +58,7 @@ Public Class clnLotes
     ''' <summary>Grava e devolve o código do novo lote.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tblotes (numerolote, codproduto, codfornecedor, dataaquisicao, datafabricacao, datavalidade, numeronfe, " &
+        Return dd.RetornarNumero("insert into " & vNomeEsquema & "tblotes (numerolote, codproduto, codfornecedor, dataaquisicao, datafabricacao, datavalidade, numeronfe, " &
                                      "localizacao, qtdadquirida, prazoaviso, ativo" & If(vGerarCodigo, ", idlote", "") & ") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10" &
                                      If(vGerarCodigo, ", @p11", "") & "); select " & If(vGerarCodigo, "@p11", If(vSGBD = 0, "lastval()", "last_insert_id()")), Valores())
     End Function

@@ -213,13 +213,13 @@ Public Class clnOrcamentos
     ''' <summary>O código do orçamento gravado com a autenticação pAutenticacao; 0 quando não há.</summary>
     Public Function BuscarCod(ByVal pAutenticacao As String) As Integer
         Dim Dados As New clsDados
-        Return Dados.RetornarIdNumerico("Select idorcamento From cat.tborcamentos Where autenticacao = @p0 Order By idorcamento Desc Limit 1", pAutenticacao)
+        Return Dados.RetornarNumero("Select idorcamento From cat.tborcamentos Where autenticacao = @p0 Order By idorcamento Desc Limit 1", pAutenticacao)
     End Function
 
     ''' <summary>Quantos orçamentos e vendas há (a versão FREE limita esse número).</summary>
     Public Function qtdRegistros() As Integer
         Dim Dados As New clsDados
-        Return Dados.RetornarIdNumerico("Select count(*) From cat.tborcamentos")
+        Return Dados.RetornarNumero("Select count(*) From cat.tborcamentos")
     End Function
 
     Public Sub EditarValores()

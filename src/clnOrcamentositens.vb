@@ -155,13 +155,13 @@ Public Class clnOrcamentositens
     ''' <summary>O número do próximo item do orçamento idorcamento.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
-        Return Dados.RetornarIdNumerico("Select coalesce(max(item), 0) + 1 From cat.tborcamentositens Where idorcamento = @p0", midorcamento)
+        Return Dados.RetornarNumero("Select coalesce(max(item), 0) + 1 From cat.tborcamentositens Where idorcamento = @p0", midorcamento)
     End Function
 
     ''' <summary>O próximo código da tabela (AUTO_INCREMENT); depois de Gravar, o código do item gravado é BuscarUltimoId - 1.</summary>
     Public Function BuscarUltimoId() As Integer
         Dim Dados As New clsDados
-        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tborcamentositens'")
+        Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tborcamentositens'")
         If Cod = 0 Then Cod = 1
         Return Cod
     End Function

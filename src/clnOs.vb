@@ -1548,14 +1548,14 @@ Partial Public Class clnOs
         If res = 0 Then
             res = 1
         End If
-        ' This value and the one from BuscarProximoCodigoEfetivo can differ by more than one. For
-        ' example, with ids 1 to 10 inserted and id 10 then deleted, the counter read here can
-        ' still give 11 while the other method gives 9.
+        ' RetornarIdNumerico gives one past the value read, so this is one past the counter. It and
+        ' BuscarProximoCodigoEfetivo can differ by more than one: with ids 1 to 10 inserted and id 10
+        ' then deleted, this can give 12 while the other method gives 10.
         Return res
     End Function
     ''' <summary>
-    ''' Returns the largest idos currently stored in cat.tbos, not one past it. For example, with
-    ''' rows 1 to 57 present, it returns 57.
+    ''' Returns one past the largest idos currently stored in cat.tbos (RetornarIdNumerico gives the
+    ''' new id). For example, with rows 1 to 57 present, it returns 58.
     ''' </summary>
     Public Function BuscarProximoCodigoEfetivo() As Integer
 
@@ -1568,8 +1568,7 @@ Partial Public Class clnOs
         mSQL = "Select idos From cat.tbos order by idos desc limit 1"
 
         res = bd.RetornarIdNumerico(mSQL)
-        ' A result of 0 becomes 1. An empty table and a table whose highest idos is 1 therefore
-        ' both return 1, and the caller cannot tell the two cases apart.
+        ' An empty table gives 1.
         If res = 0 Then
             res = 1
         End If

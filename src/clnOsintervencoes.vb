@@ -123,7 +123,7 @@ Public Class clnOsintervencoes
         Dim Dados As New clsDados
         Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, valor) " &
                               "Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)", midos, mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor)
-        Return Dados.RetornarIdNumerico("Select max(idosintervencoes) From cat.tbosintervencoes Where idos = @p0", midos)
+        Return Dados.RetornarNumero("Select max(idosintervencoes) From cat.tbosintervencoes Where idos = @p0", midos)
     End Function
 
     Public Sub Editar(ByVal pIdOsIntervencoes As Integer)

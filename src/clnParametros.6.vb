@@ -5,7 +5,7 @@ Partial Public Class clnParametros
     ''' </summary>
     Public Sub Editar()
         Dim Dados As New clsDados
-        If Dados.RetornarIdNumerico("Select count(*) From cat.tbparametros Where idparametro = @p0", idparametro) = 0 Then
+        If Dados.RetornarNumero("Select count(*) From cat.tbparametros Where idparametro = @p0", idparametro) = 0 Then
             Dados.ExecutarComando("Insert Into cat.tbparametros (idparametro) Values (@p0)", idparametro)
         End If
         Dim Campos As New List(Of String)

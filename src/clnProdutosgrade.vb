@@ -18,7 +18,7 @@ Public Class clnProdutosgrade
     ''' <summary>Conta em NumRegistros os itens disponíveis em que Campo vale ValorAProcurar.</summary>
     Public Sub BuscarDisponivel(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
-        NumRegistros = dd.RetornarIdNumerico("select count(*) from " & vNomeEsquema & "tbprodutosgrade where " & Campo & "=@p0 and " & Disponivel, ValorAProcurar)
+        NumRegistros = dd.RetornarNumero("select count(*) from " & vNomeEsquema & "tbprodutosgrade where " & Campo & "=@p0 and " & Disponivel, ValorAProcurar)
     End Sub
 
     Public Sub EditarCampo(ByVal pIdProdutosGrade As Integer, ByVal pCampo As String, ByVal pValor As String)

@@ -78,7 +78,7 @@ Public Class clnTabelas
     ''' <summary>O maior código da tabela.</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(" & campocodigo & ") from " & vNomeEsquema & mtabela)
+        Return dd.RetornarNumero("select max(" & campocodigo & ") from " & vNomeEsquema & mtabela)
     End Function
 
     ''' <summary>Insere os campos dados; a chave vem do banco, ou da tabela quando vGerarCodigo.</summary>

@@ -12,7 +12,7 @@ Public Class clnTipoEquipamento
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(codtipoequipamento) from " & vNomeEsquema & "tbtipoequipamento") + 1
+        Return dd.RetornarNumero("select max(codtipoequipamento) from " & vNomeEsquema & "tbtipoequipamento") + 1
     End Function
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)

@@ -8,7 +8,7 @@ Public Class clnVariacoes
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(idvariacao) from " & vNomeEsquema & "tbvariacoes") + 1
+        Return dd.RetornarNumero("select max(idvariacao) from " & vNomeEsquema & "tbvariacoes") + 1
     End Function
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
@@ -23,7 +23,7 @@ Public Class clnVariacoes
     ''' <summary>Grava e devolve o código da nova variação.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbvariacoes (descricao" & If(vGerarCodigo, ", idvariacao", "") & ") values (@p0" & If(vGerarCodigo, ", @p1", "") & "); " &
+        Return dd.RetornarNumero("insert into " & vNomeEsquema & "tbvariacoes (descricao" & If(vGerarCodigo, ", idvariacao", "") & ") values (@p0" & If(vGerarCodigo, ", @p1", "") & "); " &
                                      "select " & If(vGerarCodigo, "@p1", If(vSGBD = 0, "lastval()", "last_insert_id()")), descricao, idvariacao)
     End Function
 

@@ -39,7 +39,7 @@ Public Class clnclientereferencias
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(codclientereferencia) from " & vNomeEsquema & "tbclientereferencias") + 1
+        Return dd.RetornarNumero("select max(codclientereferencia) from " & vNomeEsquema & "tbclientereferencias") + 1
     End Function
 
     ' Valores de gravar e editar, na ordem das colunas; o último (@p12) é codclientereferencia.

@@ -151,7 +151,7 @@ Public Class clnclientes
     ''' <summary>O próximo código de cliente (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(codcliente) from " & vNomeEsquema & "tbclientes") + 1
+        Return dd.RetornarNumero("select max(codcliente) from " & vNomeEsquema & "tbclientes") + 1
     End Function
 
     ' Valores de gravar e editar, na ordem das colunas; o último (@p62) é codcliente.
@@ -265,7 +265,7 @@ Public Class clnclientes
 
     Public Function pesquisarGridPagNumRegistros(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal pInverterOrdem As Boolean, ByVal pRegistrosPorPagina As Integer, ByVal pPagina As Integer) As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select count(codcliente) from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor), clsDados.ValorDoLiteral(valor))
+        Return dd.RetornarNumero("select count(codcliente) from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor), clsDados.ValorDoLiteral(valor))
     End Function
 
     ''' <summary>A lista da tela de consulta (FrmConsulta), até plimite linhas.</summary>

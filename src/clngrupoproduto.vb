@@ -105,7 +105,7 @@ Public Class clngrupoproduto
         End If
         Dim cd As Int32
         With New clsDados : cd = .RetornarIdNumerico(strSQL) : End With
-        cd += 1
+        If cd = 0 Then cd = 1
         Return cd
     End Function
 

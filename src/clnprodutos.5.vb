@@ -18,7 +18,7 @@ Partial Public Class clnprodutos
     ''' <summary>O próximo código de produto (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(codproduto) from " & vNomeEsquema & "tbprodutos") + 1
+        Return dd.RetornarNumero("select max(codproduto) from " & vNomeEsquema & "tbprodutos") + 1
     End Function
 
     ' Colunas de gravar e editar, nesta ordem em Valores() (@p0 a @p74); @p75 é codproduto. As fotos vão depois, por GravarFotos.
@@ -49,7 +49,7 @@ Partial Public Class clnprodutos
 
     Public Sub gravar()
         Dim dd As New clsDados
-        codproduto = dd.RetornarIdNumerico("insert into " & vNomeEsquema & "tbprodutos (" & Colunas & If(vGerarCodigo, ", codproduto", "") & ") values (" &
+        codproduto = dd.RetornarNumero("insert into " & vNomeEsquema & "tbprodutos (" & Colunas & If(vGerarCodigo, ", codproduto", "") & ") values (" &
                                            "@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, @p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37, @p38, @p39, @p40, @p41, @p42, @p43, @p44, @p45, @p46, @p47, @p48, @p49, @p50, @p51, @p52, @p53, @p54, @p55, @p56, @p57, @p58, @p59, @p60, @p61, @p62, @p63, @p64, @p65, @p66, @p67, @p68, @p69, @p70, @p71, @p72, @p73, @p74" & If(vGerarCodigo, ", @p75", "") & "); select " &
                                            If(vGerarCodigo, "@p75", If(vSGBD = 0, "lastval()", "last_insert_id()")), Valores())
         GravarFotos()

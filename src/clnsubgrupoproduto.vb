@@ -31,7 +31,7 @@ Public Class clnsubgrupoproduto
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(codsubgrupoproduto) from " & vNomeEsquema & "tbsubgrupoproduto") + 1
+        Return dd.RetornarNumero("select max(codsubgrupoproduto) from " & vNomeEsquema & "tbsubgrupoproduto") + 1
     End Function
 
     Public Sub gravar()

@@ -55,8 +55,16 @@ Public Class clsDados
         End Using
     End Function
 
-    ''' <summary>O primeiro campo da primeira linha que a consulta devolve, como número; 0 quando não há linha.</summary>
+    ''' <summary>
+    ''' O código novo: um a mais que o número que a consulta devolve (o último código, "order by ... desc
+    ''' limit 1"); 1 quando não há linha. Depois de gravar, o código gravado é o código novo menos um.
+    ''' </summary>
     Public Function RetornarIdNumerico(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
+        Return RetornarNumero(SQL, Valores) + 1
+    End Function
+
+    ''' <summary>O primeiro campo da primeira linha que a consulta devolve, como número; 0 quando não há linha.</summary>
+    Public Function RetornarNumero(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
             Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)

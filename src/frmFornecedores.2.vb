@@ -173,7 +173,7 @@ Partial Public Class frmFornecedores
 
         Dim objFornecedores As New clnFornecedores
         If txtCodFornecedor.Text = "<AUT>" And vGerarCodigo Then
-            objFornecedores.codfornecedor = New clnFornecedores().buscarcod + 1
+            objFornecedores.codfornecedor = New clnFornecedores().buscarcod
         End If
         dadosFornecedor(objFornecedores)
         objFornecedores.usuarioinclusao = varCodUsuario
@@ -181,7 +181,7 @@ Partial Public Class frmFornecedores
         Dim Codigo As Integer
         Try
             objFornecedores.gravar()
-            Codigo = objFornecedores.buscarcod
+            Codigo = objFornecedores.buscarcod - 1
             gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, "tbfornecedores")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
@@ -301,7 +301,7 @@ Partial Public Class frmFornecedores
         If lblCodFornecedorContato.Text.Trim <> "" Then
             contato.codfornecedorcontato = lblCodFornecedorContato.Text
         ElseIf vGerarCodigo Then
-            contato.codfornecedorcontato = New clnFornecedorContatos().buscarcod + 1
+            contato.codfornecedorcontato = New clnFornecedorContatos().buscarcod
         End If
         contato.codfornecedor = txtCodFornecedor.Text
         contato.nomecontato = txtNomeContatoTbCont.Text.Trim

@@ -140,8 +140,8 @@ Partial Public Class frmParametros
         chkMostrarBarraFerramentas_CheckedChanged(chkMostrarBarraFerramentas, EventArgs.Empty)
         chkenviarsms_CheckedChanged(chkenviarsms, EventArgs.Empty)
         Dim Dados As New clsDados
-        mskUltimoOrc.Text = Dados.RetornarIdNumerico("select coalesce(max(idorcamento), 0) + 1 from cat.tborcamentos").ToString
-        mskUltimaOS.Text = Dados.RetornarIdNumerico("select coalesce(max(idos), 0) + 1 from cat.tbos").ToString
+        mskUltimoOrc.Text = Dados.RetornarNumero("select coalesce(max(idorcamento), 0) + 1 from cat.tborcamentos").ToString
+        mskUltimaOS.Text = Dados.RetornarNumero("select coalesce(max(idos), 0) + 1 from cat.tbos").ToString
         carregaCondicionantes()
         vdadosoriginais = dadosatuais(GroupBox1)
     End Sub

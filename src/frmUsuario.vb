@@ -186,7 +186,7 @@ Partial Public Class frmUsuario
         Dim Codigo As Integer
         Try
             objUsuario.Gravar()
-            Codigo = objUsuario.BuscarCod
+            Codigo = objUsuario.BuscarCod - 1
             gravaFoto(Codigo)
             gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception

@@ -305,7 +305,7 @@ Public Module modMileRo
     ''' </summary>
     Public Function qtdTesteAtingido() As Boolean
         If versaoComercial() <> "FREE" Then Return False
-        If New clsDados().RetornarIdNumerico("select count(*) from cat.tborcamentos") < 10 Then Return False
+        If New clsDados().RetornarNumero("select count(*) from cat.tborcamentos") < 10 Then Return False
         MsgBox("A versão FREE permite registrar até 10 vendas/orçamentos." & vbCr &
                "Registre o sistema para continuar lançando vendas e orçamentos.", MsgBoxStyle.Exclamation, "Versão FREE")
         Return True
