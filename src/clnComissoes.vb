@@ -1,6 +1,6 @@
 ''' <summary>
-''' Comissões dos profissionais (tbcomissoes) sobre vendas (idorcamento), O.S. (idos) e chamados (idchamado),
-''' com a data do documento, a do lançamento e o pagamento (acerto).
+''' Comissões dos profissionais (tbcomissoes, de sql/modulos.sql, que o módulo global grava) sobre vendas (idorcamento),
+''' O.S. (idos) e chamados (idchamado), com as datas do documento e do lançamento e o pagamento (acerto).
 ''' </summary>
 Public Class clnComissoes
 
