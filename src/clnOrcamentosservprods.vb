@@ -13,6 +13,26 @@ Public Class clnOrcamentosservprods
     Private mcodund As Integer
     Private msucata As Boolean
     Private mestoquereservado As Boolean
+    Private midorcamentosservprod As Integer
+    Private mprecocusto As Decimal
+
+    Public Property idorcamentosservprod() As Integer
+        Get
+            Return midorcamentosservprod
+        End Get
+        Set(ByVal Value As Integer)
+            midorcamentosservprod = Value
+        End Set
+    End Property
+
+    Public Property precocusto() As Decimal
+        Get
+            Return mprecocusto
+        End Get
+        Set(ByVal Value As Decimal)
+            mprecocusto = Value
+        End Set
+    End Property
 
     Public Property idosintervencoes() As Integer
         Get
@@ -107,17 +127,29 @@ Public Class clnOrcamentosservprods
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Insert Into cat.tborcamentosservprod (")
         Sql.Append("idosintervencoes, item, codproduto, qtd, unitario, desconto, ")
-        Sql.Append("codund, sucata, estoquereservado")
+        Sql.Append("codund, sucata, estoquereservado, precocusto")
         Sql.Append(") Values (")
-        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8")
+        Sql.Append("@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9")
         Sql.Append(")")
         Dim Dados As New clsDados
         Dados.ExecutarComando(Sql.ToString, _
             midosintervencoes, mitem, mcodproduto, mqtd, munitario, mdesconto, _
-            mcodund, msucata, mestoquereservado)
+            mcodund, msucata, mestoquereservado, mprecocusto)
     End Sub
 
     ''' <summary>As peças com a O.S. da intervenção (idos) e o status da O.S. (statusdaos).</summary>
+    Public Sub Editar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tborcamentosservprod Set idosintervencoes = @p0, codproduto = @p1, qtd = @p2, unitario = @p3, desconto = @p4, " &
+            "codund = @p5, sucata = @p6, estoquereservado = @p7, precocusto = @p8 Where idorcamentosservprod = @p9",
+            midosintervencoes, mcodproduto, mqtd, munitario, mdesconto, mcodund, msucata, mestoquereservado, mprecocusto, midorcamentosservprod)
+    End Sub
+
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tborcamentosservprod Where idorcamentosservprod = @p0", midorcamentosservprod)
+    End Sub
+
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tborcamentosservprod.*, tbosintervencoes.idos, tbos.statusdaos From cat.tborcamentosservprod tborcamentosservprod " & _

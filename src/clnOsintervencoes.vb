@@ -13,6 +13,12 @@ Public Class clnOsintervencoes
     Private mdescsolucao As String = ""
     Private mvalor As Decimal
     Private mNumRegistros As Double
+    Private midosintervencoes As Integer
+    Private mhorariofim As String = ""
+    Private mtempogasto As String = ""
+    Private mqtd As Decimal = 1
+    Private munitario As Decimal
+    Private mpendente As Boolean
 
     Public Property idos() As Integer
         Get
@@ -95,6 +101,81 @@ Public Class clnOsintervencoes
         End Set
     End Property
 
+    Public Property idosintervencoes() As Integer
+        Get
+            Return midosintervencoes
+        End Get
+        Set(ByVal Value As Integer)
+            midosintervencoes = Value
+        End Set
+    End Property
+
+    Public Property horariofim() As String
+        Get
+            Return mhorariofim
+        End Get
+        Set(ByVal Value As String)
+            mhorariofim = Value
+        End Set
+    End Property
+
+    Public Property tempogasto() As String
+        Get
+            Return mtempogasto
+        End Get
+        Set(ByVal Value As String)
+            mtempogasto = Value
+        End Set
+    End Property
+
+    Public Property qtd() As Decimal
+        Get
+            Return mqtd
+        End Get
+        Set(ByVal Value As Decimal)
+            mqtd = Value
+        End Set
+    End Property
+
+    Public Property unitario() As Decimal
+        Get
+            Return munitario
+        End Get
+        Set(ByVal Value As Decimal)
+            munitario = Value
+        End Set
+    End Property
+
+    Public Property pendente() As Boolean
+        Get
+            Return mpendente
+        End Get
+        Set(ByVal Value As Boolean)
+            mpendente = Value
+        End Set
+    End Property
+
+    Public Sub Gravar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, " &
+            "valor, horariofim, tempogasto, qtd, unitario, pendente) Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)",
+            midos, mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, mhorariofim, mtempogasto, mqtd, munitario, mpendente)
+    End Sub
+
+    Public Sub Editar()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbosintervencoes Set codtecnico = @p0, data = @p1, horarioinicio = @p2, iddefeitoconstatado = @p3, descdefeitoconstatado = @p4, " &
+            "descsolucao = @p5, valor = @p6, horariofim = @p7, tempogasto = @p8, qtd = @p9, unitario = @p10, pendente = @p11 Where idosintervencoes = @p12",
+            mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, mhorariofim, mtempogasto, mqtd, munitario, mpendente, midosintervencoes)
+    End Sub
+
+    ''' <summary>Apaga a intervenção idosintervencoes e as peças dela.</summary>
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tborcamentosservprod Where idosintervencoes = @p0", midosintervencoes)
+        Dados.ExecutarComando("Delete From cat.tbosintervencoes Where idosintervencoes = @p0", midosintervencoes)
+    End Sub
+
     Private Sub CarregarLinha(ByVal Linha As DataRow)
         If Not IsDBNull(Linha("idos")) Then midos = Linha("idos")
         If Not IsDBNull(Linha("codtecnico")) Then mcodtecnico = Linha("codtecnico")
@@ -104,6 +185,12 @@ Public Class clnOsintervencoes
         If Not IsDBNull(Linha("descdefeitoconstatado")) Then mdescdefeitoconstatado = Linha("descdefeitoconstatado")
         If Not IsDBNull(Linha("descsolucao")) Then mdescsolucao = Linha("descsolucao")
         If Not IsDBNull(Linha("valor")) Then mvalor = Linha("valor")
+        midosintervencoes = Linha("idosintervencoes")
+        mhorariofim = Linha("horariofim") & ""
+        mtempogasto = Linha("tempogasto") & ""
+        If Not IsDBNull(Linha("qtd")) Then mqtd = Linha("qtd")
+        If Not IsDBNull(Linha("unitario")) Then munitario = Linha("unitario")
+        If Not IsDBNull(Linha("pendente")) Then mpendente = Linha("pendente")
     End Sub
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
