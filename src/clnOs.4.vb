@@ -34,6 +34,7 @@ Partial Public Class clnOs
     Public Sub AtualizaAprovacao()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbos Set aprovado = @p0, dataaprovacao = @p1 Where idos = @p2", maprovado, mdataaprovacao, midos)
+        AtualizaStatusDaOS()
     End Sub
 
     ''' <summary>Grava a entrega da O.S. idos: data, quem entregou, para quem, no campo e se foi paga na entrega.</summary>
@@ -41,6 +42,7 @@ Partial Public Class clnOs
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbos Set dataentrega = @p0, entreguepor = @p1, entreguepara = @p2, entreguenocampo = @p3, pagonaentrega = @p4 Where idos = @p5",
                               mdataentrega, mentreguepor, mentreguepara, mentreguenocampo, mpagonaentrega, midos)
+        AtualizaStatusDaOS()
     End Sub
 
     ''' <summary>A lista de O.S. da consulta (OS, Nome, Fantasia, Equipamento, Marca, Serie, Patrimonio, Entrada, Horario, placa, imei).</summary>

@@ -24,6 +24,19 @@ Partial Public Class clnOs
             mcampo04, mcampo05, mcampo06, mrotulo01, mrotulo02, mrotulo03, mrotulo04, mrotulo05,
             mrotulo06, moperadora, mpindesbloqueio, mnumero, mnumeronfcompra, mdatanfcompra, mplaca,
             mcor, mavarias, mdataconclusao, musuarioultimaalteracao, mdataultimaalteracao, midos)
+        AtualizaStatusDaOS()
+    End Sub
+
+    ''' <summary>
+    ''' Põe em tbos.statusdaos o texto da situação que StatusOS calcula para a O.S. idos (o texto que a
+    ''' pesquisa de O.S. e os relatórios filtram): "Orçamento não Realizado" ... "Entregue".
+    ''' </summary>
+    Public Sub AtualizaStatusDaOS()
+        Dim vTextos() As String = {"Orçamento não Realizado", "Orçamento Iniciado", "Dependendo de Peças/Componentes", "Aguardando Aprovação", "Orçamento não Aprovado",
+                                   "Conclusão Dependendo Peças", "Serviço em Andamento", "Serviço Concluído", "Serviço Concluído", "Serviço Concluído", "Entregue"}
+        Dim vCodigo As String = StatusOS(midos)
+        If vCodigo = "" Then Exit Sub
+        Call New clsDados().ExecutarComando("Update cat.tbos Set statusdaos = @p0 Where idos = @p1", vTextos(CInt(vCodigo)), midos)
     End Sub
 
     ''' <summary>Apaga a O.S. idos.</summary>

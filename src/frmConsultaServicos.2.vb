@@ -13,7 +13,7 @@ Partial Public Class frmConsultaServicos
         EncheCombo(cboStatusManual, "tbstatus", "idstatus", 0, 1)
 
         cboStatus.SelectedIndex = 0
-        cboStatusManual.Items.Add("Todos")
+        cboStatusManual.Items.Insert(0, "Todos")
         cboStatusManual.SelectedIndex = 0
 
         ' Legend colours are read from settings before the first grid load.

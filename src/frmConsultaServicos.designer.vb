@@ -70,6 +70,7 @@ Partial Class frmConsultaServicos
         Me.qtd_dias = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.AtualizarDadosDeContatoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AlterarStatusManualToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.pbConsulta = New System.Windows.Forms.ProgressBar()
         Me.labelEmAndamento = New System.Windows.Forms.Label()
@@ -294,7 +295,7 @@ Partial Class frmConsultaServicos
         Me.cboStatus.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.cboStatus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboStatus.FormattingEnabled = True
-        Me.cboStatus.Items.AddRange(New Object() {"Todos", "Orçamento não Iniciado", "Orçamento Iniciado", "Aguardando Aprovação", "Orçamento não Aprovado", "Aguardando Peças/Componentes p/ Conclusão", "Serviço em Andamento", "Serviço Concluído", "Serviço/Bem Entregue", "Serviço em Atraso"})
+        Me.cboStatus.Items.AddRange(New Object() {"Todos", "Orçamento não Iniciado", "Orçamento Iniciado", "Aguardando Aprovação", "Orçamento não Aprovado", "Aguardando Peças/Componentes para Conclusão", "Serviço em Andamento", "Serviço Concluído", "Serviço/Bem Entregue", "Serviço em Atraso"})
         Me.cboStatus.Location = New System.Drawing.Point(415, 25)
         Me.cboStatus.Name = "cboStatus"
         Me.cboStatus.Size = New System.Drawing.Size(250, 21)
@@ -646,7 +647,7 @@ Partial Class frmConsultaServicos
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AtualizarDadosDeContatoToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AtualizarDadosDeContatoToolStripMenuItem, Me.AlterarStatusManualToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(216, 26)
         '
@@ -655,6 +656,8 @@ Partial Class frmConsultaServicos
         Me.AtualizarDadosDeContatoToolStripMenuItem.Name = "AtualizarDadosDeContatoToolStripMenuItem"
         Me.AtualizarDadosDeContatoToolStripMenuItem.Size = New System.Drawing.Size(215, 22)
         Me.AtualizarDadosDeContatoToolStripMenuItem.Text = "Atualizar dados de contato"
+        Me.AlterarStatusManualToolStripMenuItem.Name = "AlterarStatusManualToolStripMenuItem"
+        Me.AlterarStatusManualToolStripMenuItem.Text = "Alterar status manual"
         '
         'ImageList1
         '

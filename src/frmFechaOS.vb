@@ -35,7 +35,7 @@ Public Class frmFechaOS
             lblPercDescontoPg.Text = FormatNumber(Rst.descontopercprod, 2)
             lblPercDescontoServ.Text = FormatNumber(Rst.descontopercserv, 2)
             mskDescontoPg.Text = FormatNumber(Rst.descontorealprod, 2)
-            mskDescontoServ.Text = FormatNumber(Rst.descontopercserv, 2)
+            mskDescontoServ.Text = FormatNumber(Rst.descontorealserv, 2)
             lblTotalGeral.Text = FormatNumber(Rst.valortotal, 2)
             lblPrazoMaximoPg.Text = System.DateTime.Today.ToString
             ' A due date on or before 01/01/1900 is treated as absent, so today's date stays.
@@ -463,7 +463,7 @@ Public Class frmFechaOS
         Rst.descontopercprod = CDec(lblPercDescontoPg.Text)
         Rst.descontopercserv = CDec(lblPercDescontoServ.Text)
         Rst.descontorealprod = CDec(mskDescontoPg.Text)
-        Rst.descontopercserv = CDec(mskDescontoServ.Text)
+        Rst.descontorealserv = CDec(mskDescontoServ.Text)
         Rst.codcondicaopg = CInt(lblCodCondicaoPg.Text)
         Rst.valorprodutos = CDec(lblValorPecas.Text)
         Rst.valorservicos = CDec(lblValorServicos.Text)
@@ -586,7 +586,7 @@ Public Class frmFechaOS
                     ' example, March gives "03/" followed by the year.
                     objContaCorrente.referencia = Format(Month(System.DateTime.Today), "00") & "/" & Year(System.DateTime.Today)
                     objContaCorrente.multaperc = modMileRo.vMultaPadrao / 100
-                    objContaCorrente.multaperc = modMileRo.vJurosPadrao / 100
+                    objContaCorrente.jurosperc = modMileRo.vJurosPadrao / 100
                     objContaCorrente.desconto = 0
                     objContaCorrente.atualizacao = 0
                     objContaCorrente.juros = 0

@@ -302,30 +302,12 @@ Partial Public Class frmOrdemServico
         If vRetorno <> "" Then MsgBox(vRetorno, MsgBoxStyle.Exclamation, Me.Text)
     End Sub
 
-    ''' <summary>
-    ''' Envia pMensagem (HTML) ao e-mail do contato, ou do cliente, pelo servidor SMTP dos parâmetros,
-    ''' com cópia à empresa. Devolve "" quando enviou, senão o motivo.
-    ''' </summary>
+    ''' <summary>Envia pMensagem ao e-mail do contato, ou do cliente; "" quando enviou, senão o motivo.</summary>
     Private Function enviaEmailOS(pMensagem As String) As String
         Dim vEmail As String = If(validEmail(txtEmailTbCont.Text.Trim), txtEmailTbCont.Text.Trim, vEmailCliente & "")
-        If Not validEmail(vEmail) Then Return "O cliente não possui e-mail válido"
-        Dim vPar As New clnParametros
-        vPar.Buscar("idparametro", 1)
-        If vPar.smtpserver & "" = "" Or vPar.email & "" = "" Then Return "Servidor SMTP ou e-mail da empresa não informados nos Parâmetros do Sistema"
-        Dim vCrypto As New ClsCrypto
-        Try
-            Dim vMsg As New System.Net.Mail.MailMessage(vPar.email.Trim, vEmail, vNomeFantasia & " - O.S.: " & txtCodigo.Text, pMensagem)
-            vMsg.IsBodyHtml = True
-            vMsg.CC.Add(vPar.email.Trim)
-            Dim vSmtp As New System.Net.Mail.SmtpClient(vPar.smtpserver, Val(vPar.portasmtp))
-            vSmtp.EnableSsl = vPar.usarssl
-            vSmtp.Credentials = New System.Net.NetworkCredential(vPar.email.Trim, vCrypto.clsCrypto(vPar.senhaemail, False, "CAT", True))
-            vSmtp.Send(vMsg)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio de e-mail com status da O.S. " & txtCodigo.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
-        Catch ex As Exception
-            Return "Não foi possível enviar o e-mail: " & ex.Message
-        End Try
-        Return ""
+        Dim vRetorno As String = modOrdemServico.enviaEmailOS(vEmail, vNomeFantasia & " - O.S.: " & txtCodigo.Text, pMensagem)
+        If vRetorno = "" Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio de e-mail com status da O.S. " & txtCodigo.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+        Return vRetorno
     End Function
 
     ''' <summary>Uma página da O.S. na bobina (dsPrint de PesquisarRPT): cliente, equipamento, defeito, acessórios e datas.</summary>

@@ -1,0 +1,28 @@
+''' <summary>Rotinas das telas de ordem de serviço e do seu orçamento.</summary>
+Public Module modOrdemServico
+
+    ''' <summary>
+    ''' Envia pMensagem (HTML, com pAnexo quando informado) a pPara pelo servidor SMTP dos parâmetros,
+    ''' com cópia à empresa. Devolve "" quando enviou, senão o motivo.
+    ''' </summary>
+    Public Function enviaEmailOS(ByVal pPara As String, ByVal pAssunto As String, ByVal pMensagem As String, Optional ByVal pAnexo As String = "") As String
+        If Not validEmail(pPara) Then Return "O cliente não possui e-mail válido"
+        Dim vPar As New clnParametros
+        vPar.Buscar("idparametro", 1)
+        If vPar.smtpserver & "" = "" Or vPar.email & "" = "" Then Return "Servidor SMTP ou e-mail da empresa não informados nos Parâmetros do Sistema"
+        Try
+            Dim vMsg As New System.Net.Mail.MailMessage(vPar.email.Trim, pPara, pAssunto, pMensagem)
+            vMsg.IsBodyHtml = True
+            vMsg.CC.Add(vPar.email.Trim)
+            If pAnexo <> "" Then vMsg.Attachments.Add(New System.Net.Mail.Attachment(pAnexo))
+            Dim vSmtp As New System.Net.Mail.SmtpClient(vPar.smtpserver, Val(vPar.portasmtp))
+            vSmtp.EnableSsl = vPar.usarssl
+            vSmtp.Credentials = New System.Net.NetworkCredential(vPar.email.Trim, New ClsCrypto().clsCrypto(vPar.senhaemail, False, "CAT", True))
+            vSmtp.Send(vMsg)
+        Catch ex As Exception
+            Return "Não foi possível enviar o e-mail: " & ex.Message
+        End Try
+        Return ""
+    End Function
+
+End Module
