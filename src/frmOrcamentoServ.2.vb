@@ -46,6 +46,8 @@ Partial Public Class frmOrcamentoServ
             txtCodigo.Text = ""
             Exit Sub
         End If
+        ' Carregada a O.S., o número só muda pelo Cancelar.
+        txtCodigo.Enabled = False
         lblCodCliente.Text = vOs.codcliente
         lblnomecontato.Text = vOs.nomecontato
         mStatus = vOs.statusdaos

@@ -1,0 +1,305 @@
+Imports System.Globalization
+Imports System.Threading
+
+''' <summary>Service orders (issue 10): the order, its quote, its closing and the order search, driven as a user would.</summary>
+Public Class OsTests
+    Implements IDisposable
+
+    ''' <summary>Answers the message boxes shown while it lives (the button starting with pResposta, else the first) and keeps their texts.</summary>
+    Private Class Caixas
+        Implements IDisposable
+        Public ReadOnly Textos As New List(Of String)
+        Private ReadOnly Resposta As String
+        Private WithEvents Relogio As New System.Windows.Forms.Timer With {.Interval = 50}
+
+        Public Sub New(Optional ByVal pResposta As String = "")
+            Resposta = pResposta
+            Relogio.Start()
+        End Sub
+
+        Private Sub Relogio_Tick(sender As Object, e As EventArgs) Handles Relogio.Tick
+            For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToList
+                If Caixa.GetType.Name = "MessageBoxForm" AndAlso Caixa.Visible Then
+                    Textos.Add(CStr(Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Caixa)))
+                    Dim Botoes = Caixa.Controls.OfType(Of Button).ToList
+                    Dim Botao As Button = Botoes.FirstOrDefault(Function(b) Resposta <> "" AndAlso b.Text.Replace("&", "").StartsWith(Resposta))
+                    If Botao Is Nothing Then Botao = Botoes.First
+                    Botao.PerformClick()
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Relogio.Stop()
+            Relogio.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>Runs pAcao once on the window named pNome when it shows (a dialog opened by the step under test).</summary>
+    Private Class QuandoAbrir
+        Implements IDisposable
+        Private ReadOnly Nome As String
+        Private ReadOnly Acao As Action(Of Form)
+        Private WithEvents Relogio As New System.Windows.Forms.Timer With {.Interval = 100}
+
+        Public Sub New(ByVal pNome As String, ByVal pAcao As Action(Of Form))
+            Nome = pNome
+            Acao = pAcao
+            Relogio.Start()
+        End Sub
+
+        Private Sub Relogio_Tick(sender As Object, e As EventArgs) Handles Relogio.Tick
+            Dim Janela As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Name = Nome AndAlso f.Visible)
+            If Janela Is Nothing Then Exit Sub
+            Relogio.Stop()
+            Acao(Janela)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Relogio.Stop()
+            Relogio.Dispose()
+        End Sub
+    End Class
+
+    Private ReadOnly Prefixo As String = "T" & DateTime.Now.ToString("HHmmssfff")
+    ''' <summary>Every message box of the test is answered and kept, so none can hold the run.</summary>
+    Private ReadOnly Msg As New Caixas
+
+    Public Sub New()
+        Conectar()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        vAdmin = "3"
+        varCodUsuario = 1
+        vUsuario = "TESTE"
+        vOperador = "Teste"
+        Executar("insert into cat.tbstatus (descricao) select 'Em bancada' from dual where not exists (select 1 from cat.tbstatus where descricao = 'Em bancada')")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fecha("frmFechaOS", "frmStatusManual", "frmOrcamentoServ", "frmOrdemServico", "frmConsultaServicos", "MDIMenuPrinMileRo")
+        Msg.Dispose()
+    End Sub
+
+#Region "Ajudas"
+
+    ''' <summary>The form's default instance, the one the program's forms talk to.</summary>
+    Private Shared Function Padrao(ByVal pNome As String) As Form
+        Dim Formularios As Object = GetType(clsDados).Assembly.GetType("MileRo.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Return CType(Formularios.GetType.GetProperty(pNome).GetValue(Formularios), Form)
+    End Function
+
+    Private Shared Function Abre(ByVal pForm As Form) As Form
+        pForm.Show()
+        Application.DoEvents()
+        Return pForm
+    End Function
+
+    Private Shared Function Campo(ByVal pForm As Form, ByVal pNome As String) As Object
+        Return pForm.Controls.Find(pNome, True)(0)
+    End Function
+
+    ''' <summary>Clicks as the user does: the button's tab shown, the button focused, then clicked.</summary>
+    Private Shared Sub Clica(ByVal pForm As Form, ByVal pNome As String)
+        Dim Botao As Button = Campo(pForm, pNome)
+        Dim Pai As Control = Botao.Parent
+        Do While Pai IsNot Nothing
+            If TypeOf Pai Is TabPage Then CType(Pai.Parent, TabControl).SelectedTab = CType(Pai, TabPage)
+            Pai = Pai.Parent
+        Loop
+        Application.DoEvents()
+        Botao.Focus()
+        Application.DoEvents()
+        Botao.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types pTexto in a box and leaves it, as the user does.</summary>
+    Private Shared Sub Digita(ByVal pForm As Form, ByVal pNome As String, ByVal pTexto As String)
+        Dim Caixa As Control = Campo(pForm, pNome)
+        Dim Pai As Control = Caixa.Parent
+        Do While Pai IsNot Nothing
+            If TypeOf Pai Is TabPage Then CType(Pai.Parent, TabControl).SelectedTab = CType(Pai, TabPage)
+            Pai = Pai.Parent
+        Loop
+        Application.DoEvents()
+        Caixa.Focus()
+        Application.DoEvents()
+        Caixa.Text = pTexto
+        pForm.SelectNextControl(Caixa, True, True, True, True)
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Escolhe(ByVal pForm As Form, ByVal pNome As String, ByVal pItem As String)
+        Dim Combo As ComboBox = Campo(pForm, pNome)
+        Combo.SelectedIndex = Combo.Items.IndexOf(pItem)
+        Application.DoEvents()
+    End Sub
+
+    Private Function Id(ByVal pSql As String) As Integer
+        Return CInt(Valor(pSql))
+    End Function
+
+    Private Function NovoCliente(ByVal pNome As String) As Integer
+        Executar("insert into cat.tbclientes (nomerazao, telefonecelular, emailgeral) values ('" & pNome & "', '(11) 98765-4321', 'cliente@exemplo.com')")
+        Return Id("select max(codcliente) from cat.tbclientes")
+    End Function
+
+    Private Function NovoTipo(ByVal pDescricao As String) As Integer
+        Executar("insert into cat.tbtipoequipamento (descricao, valor_hora) values ('" & pDescricao & "', 80)")
+        Return Id("select max(codtipoequipamento) from cat.tbtipoequipamento")
+    End Function
+
+    ''' <summary>An order of pCliente for a pTipo equipment, saved by the order's data class.</summary>
+    Private Function NovaOS(ByVal pCliente As Integer, ByVal pTipo As Integer) As Integer
+        Dim vOs As New clnOs
+        vOs.codcliente = pCliente
+        vOs.codtipoequipamento = pTipo
+        vOs.nrserie = "SERIE-" & Prefixo
+        vOs.descdefeito = "NÃO LIGA"
+        vOs.dataentrada = Date.Today
+        vOs.prometidopara = Date.Today.AddDays(3)
+        Return vOs.Gravar()
+    End Function
+
+    ''' <summary>A service of pValor (and, with pPendente, depending on parts) in the order's quote.</summary>
+    Private Sub NovaIntervencao(ByVal pOs As Integer, ByVal pValor As Decimal, Optional ByVal pPendente As Boolean = False)
+        Dim vInt As New clnOsintervencoes
+        vInt.idos = pOs
+        vInt.codtecnico = 1
+        vInt.data = Date.Today
+        vInt.descsolucao = "SERVIÇO " & Prefixo
+        vInt.qtd = 1
+        vInt.unitario = pValor
+        vInt.valor = pValor
+        vInt.pendente = pPendente
+        vInt.Gravar()
+    End Sub
+
+    ''' <summary>The order's quote: services of pServicos, with pCondicao, concluded when pConcluso.</summary>
+    Private Sub NovoOrcamento(ByVal pOs As Integer, ByVal pServicos As Decimal, ByVal pCondicao As Integer, ByVal pConcluso As Boolean)
+        Dim vOrc As New clnOrcamentosserv
+        vOrc.idos = pOs
+        vOrc.codcondicaopg = pCondicao
+        vOrc.valorservicos = pServicos
+        vOrc.valortotal = pServicos
+        vOrc.concluso = pConcluso
+        vOrc.datainclusao = Date.Today
+        vOrc.Gravar()
+    End Sub
+
+    Private Function AbreOS(ByVal pOs As Integer) As Form
+        Dim os As Form = Abre(Padrao("frmOrdemServico"))
+        Dim Codigo As TextBox = Campo(os, "txtCodigo")
+        Codigo.Enabled = True
+        Digita(os, "txtCodigo", pOs.ToString)
+        Return os
+    End Function
+
+    Private Shared Sub Fecha(ByVal ParamArray pNomes() As String)
+        For Each Janela As Form In Application.OpenForms.Cast(Of Form).ToList
+            If pNomes.Contains(Janela.Name) Then Janela.Close()
+        Next
+        Application.DoEvents()
+    End Sub
+
+#End Region
+
+#Region "Jobs"
+
+    <Fact>
+    Public Sub Ordem_de_servico_aberta_para_o_cliente_gravada_alterada_e_achada_pelo_numero()
+        Dim vCliente As Integer = NovoCliente("CLIENTE " & Prefixo)
+        NovoTipo("NOTEBOOK " & Prefixo)
+        Dim os As Form = Abre(Padrao("frmOrdemServico"))
+        Clica(os, "cmdAdd")
+        Assert.Equal("<AUT>", Campo(os, "txtCodigo").Text)
+        Campo(os, "lblCodCliente").Text = vCliente.ToString
+        Escolhe(os, "cboTipoEquipamento", "NOTEBOOK " & Prefixo)
+        Digita(os, "txtnrserie", "SN-" & Prefixo)
+        Digita(os, "txtimei", "359881234567890")
+        Digita(os, "txtdescdefeito", "TELA QUEBRADA")
+        Clica(os, "cmdIncluir")
+        Assert.Contains("cadastrada com sucesso", Msg.Textos.Single)
+        Dim vOs As Integer = CInt(Campo(os, "txtCodigo").Text)
+        Assert.Equal("SN-" & Prefixo, Valor("select nrserie from cat.tbos where idos = " & vOs))
+        Assert.Equal(vCliente, CInt(Valor("select codcliente from cat.tbos where idos = " & vOs)))
+        Assert.Equal("TELA QUEBRADA", Valor("select descdefeito from cat.tbos where idos = " & vOs))
+        Assert.Equal("Orçamento não Realizado", Valor("select statusdaos from cat.tbos where idos = " & vOs))
+
+        Digita(os, "txtobservacoes", "CLIENTE AGUARDA LIGAÇÃO")
+        Msg.Textos.Clear()
+        Clica(os, "cmdAlterar")
+        Assert.Equal("Cadastro Alterado com Sucesso", Msg.Textos.Single)
+        Assert.Equal("CLIENTE AGUARDA LIGAÇÃO", Valor("select observacoes from cat.tbos where idos = " & vOs))
+        os.Close()
+
+        os = AbreOS(vOs)
+        Assert.Equal("CLIENTE " & Prefixo, Campo(os, "lblNomeRazao").Text)
+        Assert.Equal("359881234567890", Campo(os, "txtimei").Text)
+        Assert.Equal("Orçamento não Iniciado", Campo(os, "lblStatus").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Desenho_do_padrao_de_desbloqueio_e_pin_gravados_na_os()
+        Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("CELULAR " & Prefixo))
+        Dim os As Form = AbreOS(vOs)
+        Using Desenho As New QuandoAbrir("frmDesenhoPadraoSenha",
+                Sub(f)
+                    Dim Figura As PictureBox = Campo(f, "PictureBox1")
+                    Figura.GetType.GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Figura, {New MouseEventArgs(MouseButtons.Left, 1, 20, 20, 0)})
+                    Figura.GetType.GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Figura, {New MouseEventArgs(MouseButtons.Left, 1, 80, 80, 0)})
+                    Campo(f, "txtpindesbloqueio").Text = "1234"
+                    CType(Campo(f, "Button1"), Button).PerformClick()
+                End Sub)
+            Clica(os, "btnDesenhar")
+        End Using
+        Assert.Equal("1234", Valor("select pindesbloqueio from cat.tbos where idos = " & vOs))
+        Assert.Equal(1, CInt(Valor("select count(*) from cat.tbimagens where entidade = 'tbos' and ordem = 99 and identidade = " & vOs)))
+    End Sub
+
+    <Fact>
+    Public Sub Orcamento_aberto_da_ordem_com_servico_peca_desconto_e_concluido()
+        Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("TV " & Prefixo))
+        Executar("insert into cat.tbusuario (usuario, nome) values ('TEC" & Prefixo & "', 'Técnico')")
+        Executar("insert into cat.tbprodutos (descricao, precodevenda, precocusto, qtdestoqueatual, statusproduto) values ('TELA " & Prefixo & "', 120, 70, 5, '1')")
+        Dim vProduto As Integer = Id("select max(codproduto) from cat.tbprodutos")
+        Dim Menu As Form = Abre(Padrao("MDIMenuPrinMileRo"))
+        Dim os As Form = Padrao("frmOrdemServico")
+        os.MdiParent = Menu
+        os = AbreOS(vOs)
+        Clica(os, "Button7")
+        Dim orc As Form = Padrao("frmOrcamentoServ")
+        Assert.Equal(vOs.ToString, Campo(orc, "txtCodigo").Text)
+        Assert.Equal("CLIENTE " & Prefixo, Campo(orc, "lblNomeRazao").Text)
+
+        Escolhe(orc, "cbocodtecnico", "TEC" & Prefixo)
+        Assert.Equal(Valor("select codusuario from cat.tbusuario where usuario = 'TEC" & Prefixo & "'").ToString, Campo(orc, "lblcodtecnico").Text)
+        Digita(orc, "txtdescsolucao", "TROCA DA PLACA")
+        Digita(orc, "mskunitario", "150,00")
+        Assert.Equal("150,00", Campo(orc, "mskValor").Text)
+        Clica(orc, "btnAdicionaInt")
+        Assert.Empty(Msg.Textos)
+        Assert.Equal(150D, CDec(Valor("select valor from cat.tbosintervencoes where idos = " & vOs)))
+        Assert.Equal(150D, CDec(Valor("select valorservicos from cat.tborcamentosserv where idos = " & vOs)))
+
+        Escolhe(orc, "cboidintervencao", CStr(Valor("select idosintervencoes from cat.tbosintervencoes where idos = " & vOs)))
+        Digita(orc, "txtPesquisaProduto", vProduto.ToString)
+        Assert.Equal("TELA " & Prefixo, Campo(orc, "lblDescricaoProduto").Text)
+        Digita(orc, "mskQtdProduto", "2,00")
+        Clica(orc, "btnAdicionaProduto")
+        Assert.Equal(240D, CDec(Valor("select p.qtd * p.unitario from cat.tborcamentosservprod p join cat.tbosintervencoes i on i.idosintervencoes = p.idosintervencoes where i.idos = " & vOs)))
+
+        Digita(orc, "mskDescontoServ", "15,00")
+        CType(Campo(orc, "chkConcluso"), CheckBox).Checked = True
+        Clica(orc, "cmdAlterar")
+        Assert.Equal("Orçamento gravado com sucesso", Msg.Textos.Single)
+        Assert.Equal("375,00", Campo(orc, "lblTotalGeral").Text)
+        Assert.Equal(390D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(15D, CDec(Valor("select descontorealserv from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(10D, CDec(Valor("select descontopercserv from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal("Aguardando Aprovação", Valor("select statusdaos from cat.tbos where idos = " & vOs))
+    End Sub
+
+#End Region
+
+End Class
