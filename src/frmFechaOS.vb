@@ -1,9 +1,9 @@
 Public Class frmFechaOS
     ''' <summary>
-    ''' This runs on every close of the form, including the Cancel button, the error paths that call
-    ''' Me.Close and the close at the end of a confirmed operation. Each time, it deletes the saved
-    ''' payment rows when the grid has any, resets the delivery fields of the OS and closes
-    ''' frmOrdemServico, so anything added here also runs after success.
+    ''' This runs on every close of the form that does not follow a confirmed operation: the Cancel
+    ''' button, the error paths that call Me.Close and the window's own close. Each time, it deletes the
+    ''' saved payment rows when the grid has any, resets the delivery fields of the OS and closes
+    ''' frmOrdemServico.
     ''' </summary>
     Private Sub frmFechaOS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         apagaregistrosformaspg()
@@ -611,6 +611,7 @@ Public Class frmFechaOS
             Return
         End Try
         MsgBox("Operação realizada com sucesso", MsgBoxStyle.Information, Me.Text)
+        RemoveHandler Me.FormClosing, AddressOf frmFechaOS_FormClosing
         Me.Close()
     End Sub
     Private Sub cboFormaefetivapg_SelectedValueChanged(sender As Object, e As EventArgs) Handles cboFormaefetivapg.SelectedValueChanged
@@ -645,7 +646,7 @@ Public Class frmFechaOS
         Rst.codcondicoespgto = CInt(lblCodCondicaoPg.Text)
         Rst.Buscar("codcondicoespgto", CInt(lblCodCondicaoPg.Text))
 
-        If Not Rst.NumRegistros - 1 = 0 Then
+        If Rst.NumRegistros - 1 = 0 Then
             Me.lblPercDescontoPg.Text = Rst.descontopecas
             Me.lblPercAcrescimoPg.Text = Rst.acrescimopecas
             Me.lblPercDescontoServ.Text = Rst.descontomaodeobra

@@ -158,6 +158,7 @@ Public Class OsTests
         vOs.descdefeito = "NÃO LIGA"
         vOs.dataentrada = Date.Today
         vOs.prometidopara = Date.Today.AddDays(3)
+        vOs.laboratorio = True
         Return vOs.Gravar()
     End Function
 
@@ -298,6 +299,110 @@ Public Class OsTests
         Assert.Equal(15D, CDec(Valor("select descontorealserv from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(10D, CDec(Valor("select descontopercserv from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal("Aguardando Aprovação", Valor("select statusdaos from cat.tbos where idos = " & vOs))
+    End Sub
+
+    ''' <summary>A cash condition with one payment method; both become the program's cash settings.</summary>
+    Private Function NovaCondicaoAVista() As Integer
+        Executar("insert into cat.tbcondicoespgto (descricao, prazomaximo, aplicavela) values ('A VISTA " & Prefixo & "', 0, 0)")
+        Dim vCondicao As Integer = Id("select max(codcondicoespgto) from cat.tbcondicoespgto")
+        Executar("insert into cat.tbformaefetivapg (descricao) values ('DINHEIRO " & Prefixo & "')")
+        Dim vForma As Integer = Id("select max(idformaefetivapg) from cat.tbformaefetivapg")
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & vCondicao & ", " & vForma & ")")
+        vCodCondicaoPgtoAVista = vCondicao
+        vCodCodFormaPgDinheiro = vForma
+        Return vCondicao
+    End Function
+
+    ''' <summary>An order whose quote of pValor (condition pCondicao) the customer approved today.</summary>
+    Private Function NovaOSAprovada(ByVal pValor As Decimal, ByVal pCondicao As Integer) As Integer
+        Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("IMPRESSORA " & Prefixo))
+        NovaIntervencao(vOs, pValor)
+        NovoOrcamento(vOs, pValor, pCondicao, True)
+        Dim vAprovacao As New clnOs
+        vAprovacao.idos = vOs
+        vAprovacao.aprovado = True
+        vAprovacao.dataaprovacao = Date.Today
+        vAprovacao.AtualizaAprovacao()
+        Executar("update cat.tborcamentosserv set aprovado = 1, dataaprovacao = curdate() where idos = " & vOs)
+        Return vOs
+    End Function
+
+    <Fact>
+    Public Sub Fechamento_da_os_concluida_recebe_no_caixa_e_registra_a_entrega()
+        Dim vCondicao As Integer = NovaCondicaoAVista()
+        Dim vOs As Integer = NovaOSAprovada(200D, vCondicao)
+        Dim os As Form = AbreOS(vOs)
+        Assert.Equal("Serviço em Andamento", Campo(os, "lblStatus").Text)
+        Clica(os, "btnConclusao")
+        Assert.Equal("Serviço Concluído", Valor("select statusdaos from cat.tbos where idos = " & vOs))
+        Assert.Equal("Aguardando Retirada", Campo(os, "lblStatus").Text)
+
+        Digita(os, "mskdataentrega", Date.Today.ToString("dd/MM/yyyy"))
+        Digita(os, "txtentreguepara", "O PRÓPRIO CLIENTE")
+        CType(Campo(os, "chkPagoNaRetirada"), CheckBox).Checked = True
+        Msg.Textos.Clear()
+        Using Fechamento As New QuandoAbrir("frmFechaOS",
+                Sub(f)
+                    Escolhe(f, "cboFormaefetivapg", "DINHEIRO " & Prefixo)
+                    Campo(f, "mskValorRecebido").Text = "200,00"
+                    CType(Campo(f, "btnGravar"), Button).PerformClick()
+                    CType(Campo(f, "btnConfirmarOperacao"), Button).PerformClick()
+                End Sub)
+            Clica(os, "btnEntrega")
+        End Using
+        Assert.Equal("Operação realizada com sucesso", Msg.Textos.Single)
+        Assert.Equal(200D, CDec(Valor("select sum(valor) from cat.tbcaixamovimento where operacao = 'C' and idos = " & vOs)))
+        Assert.Equal(Date.Today, CDate(Valor("select dataentrega from cat.tbos where idos = " & vOs)))
+        Assert.Equal("Entregue", Valor("select statusdaos from cat.tbos where idos = " & vOs))
+        Assert.Equal(1, CInt(Valor("select count(*) from cat.tborcamentosservfpg f join cat.tborcamentosserv o on o.idorcamentoserv = f.idorcamentoserv where o.idos = " & vOs)))
+        Assert.StartsWith("Entregue em", Campo(os, "lblStEntrega").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Pesquisa_de_os_filtra_pagina_colore_e_muda_o_status_manual()
+        Dim vCliente As Integer = NovoCliente("BUSCA " & Prefixo)
+        Dim vTipo As Integer = NovoTipo("MONITOR " & Prefixo)
+        Dim vNova As Integer = NovaOS(vCliente, vTipo)
+        Dim vIniciada As Integer = NovaOS(vCliente, vTipo)
+        NovaIntervencao(vIniciada, 50D)
+        NovoOrcamento(vIniciada, 50D, 0, True)
+        Dim vAtualiza As New clnOs
+        vAtualiza.idos = vIniciada
+        vAtualiza.AtualizaStatusDaOS()
+        Dim vTerceira As Integer = NovaOS(vCliente, vTipo)
+        Dim busca As Form = Padrao("frmConsultaServicos")
+        busca.Tag = ""
+        Abre(busca)
+        Digita(busca, "txtPesquisa", "BUSCA " & Prefixo)
+        Clica(busca, "cmdPesquisaSimilar")
+        Dim Grade As DataGridView = Campo(busca, "dgvOs")
+        Assert.Equal(3, Grade.Rows.Count)
+        Dim Linha As DataGridViewRow = Grade.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("idos").Value) = vIniciada)
+        Assert.Equal("Aguardando Aprovação", Linha.Cells("status").Value)
+        Dim CorAguardaAprovacao As Object = busca.GetType.GetField("vCorOrcAguardaAprovacao", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(busca)
+        Assert.Equal(CorAguardaAprovacao, Linha.DefaultCellStyle.BackColor)
+
+        Digita(busca, "mskRegistrosPorPagina", "2")
+        Assert.Equal(2, Grade.Rows.Count)
+        Assert.Equal("Pág.: 1/2", Campo(busca, "lblQtd").Text)
+        Clica(busca, "btnProximo")
+        Assert.Equal(1, Grade.Rows.Count)
+        Assert.Equal(vNova, CInt(Grade.Rows(0).Cells("idos").Value))
+
+        Escolhe(busca, "cboStatus", "Aguardando Aprovação")
+        Assert.Equal(vIniciada, CInt(Grade.Rows.Cast(Of DataGridViewRow).Single.Cells("idos").Value))
+
+        Grade.CurrentCell = Grade.Rows(0).Cells(1)
+        Application.DoEvents()
+        Using Status As New QuandoAbrir("frmStatusManual",
+                Sub(f)
+                    Escolhe(f, "cbostatus", "Em bancada")
+                    CType(Campo(f, "cmdAlterar"), Button).PerformClick()
+                End Sub)
+            Grade.ContextMenuStrip.Items("AlterarStatusManualToolStripMenuItem").PerformClick()
+        End Using
+        Assert.Equal("Em bancada", Valor("select s.descricao from cat.tbos o join cat.tbstatus s on s.idstatus = o.idstatus where o.idos = " & vIniciada))
+        Assert.Equal("Em bancada", Grade.Rows(0).Cells("statusmanual").Value)
     End Sub
 
 #End Region
