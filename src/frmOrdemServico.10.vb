@@ -82,8 +82,8 @@ Partial Public Class frmOrdemServico
     ''' <summary>Os dados mínimos de uma O.S.: cliente, tipo de equipamento e defeito informado.</summary>
     Private Function validaOS() As Boolean
         Dim bErro As New Text.StringBuilder
-        If Not IsNumeric(lblCodCliente.Text) Then bErro.Append(" O cliente é obrigatório").Append(Chr(13))
-        If Not IsNumeric(lblCodTipoEquipamento.Text) Then bErro.Append(" O tipo de equipamento é obrigatório").Append(Chr(13))
+        If Val(lblCodCliente.Text) <= 0 Then bErro.Append(" O cliente é obrigatório").Append(Chr(13))
+        If Val(lblCodTipoEquipamento.Text) <= 0 Then bErro.Append(" O tipo de equipamento é obrigatório").Append(Chr(13))
         If txtdescdefeito.Text.Trim = "" Then bErro.Append(" O defeito informado é obrigatório").Append(Chr(13))
         If bErro.ToString <> "" Then
             MsgBox(bErro.ToString, MsgBoxStyle.Information, Me.Text)

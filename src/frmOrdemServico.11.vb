@@ -378,11 +378,11 @@ Partial Public Class frmOrdemServico
     End Sub
 
     Private Sub dtvFotos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtvFotos.CellClick, dtvFotos.CellContentClick
-        If e.RowIndex >= 0 Then lblidimagem.Text = dtvFotos.Rows(e.RowIndex).Cells(0).Value.ToString
+        If e.RowIndex >= 0 Then lblidimagem.Text = dtvFotos.Rows(e.RowIndex).Cells(0).Value & ""
     End Sub
 
     Private Sub dtvFotos_CurrentCellChanged(sender As Object, e As EventArgs) Handles dtvFotos.CurrentCellChanged
-        If dtvFotos.CurrentRow IsNot Nothing Then lblidimagem.Text = dtvFotos.CurrentRow.Cells(0).Value.ToString
+        If dtvFotos.CurrentRow IsNot Nothing Then lblidimagem.Text = dtvFotos.CurrentRow.Cells(0).Value & ""
     End Sub
 
     ''' <summary>A foto selecionada em picfoto1, com a sua ordem, momento e legenda.</summary>

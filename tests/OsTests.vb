@@ -407,4 +407,213 @@ Public Class OsTests
 
 #End Region
 
+#Region "Regras"
+
+    <Fact>
+    Public Sub Nova_os_exige_cliente_tipo_de_equipamento_e_defeito()
+        Dim Antes As Integer = Id("select count(*) from cat.tbos")
+        Dim os As Form = Abre(Padrao("frmOrdemServico"))
+        Clica(os, "cmdAdd")
+        Clica(os, "cmdIncluir")
+        Assert.Equal(" O cliente é obrigatório" & vbCr & " O tipo de equipamento é obrigatório" & vbCr & " O defeito informado é obrigatório" & vbCr, Msg.Textos.Single)
+        Assert.Equal(Antes, Id("select count(*) from cat.tbos"))
+    End Sub
+
+    <Fact>
+    Public Sub Fotos_da_os_gravadas_listadas_e_removidas()
+        Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("CAMERA " & Prefixo))
+        Dim Arquivo As String = IO.Path.Combine(IO.Path.GetTempPath, Prefixo & ".png")
+        Using Foto As New Drawing.Bitmap(8, 8)
+            Foto.Save(Arquivo, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim os As Form = AbreOS(vOs)
+        Campo(os, "txtFoto1").Text = Arquivo
+        Escolhe(os, "cboMomento", "Entrada")
+        Digita(os, "txtlegenda", "RISCO NA TAMPA")
+        Clica(os, "btnGravar")
+        Dim Fotos As DataGridView = Campo(os, "dtvFotos")
+        Assert.Equal("RISCO NA TAMPA", Fotos.Rows.Cast(Of DataGridViewRow).Single.Cells("legenda").Value)
+        Assert.Equal(1, Id("select count(*) from cat.tbimagens where entidade = 'tbos' and identidade = " & vOs))
+        Campo(os, "lblidimagem").Text = Fotos.Rows(0).Cells(0).Value.ToString
+        Clica(os, "cmdRemoveF1")
+        Assert.Equal(0, Fotos.Rows.Count)
+        Assert.Equal(0, Id("select count(*) from cat.tbimagens where entidade = 'tbos' and identidade = " & vOs))
+    End Sub
+
+    ''' <summary>Services 100 and parts 200; a condition of 10% off parts and 5% on services, an advance of 35.</summary>
+    <Fact>
+    Public Sub Orcamento_soma_servicos_e_pecas_com_descontos_acrescimos_da_condicao_e_adiantamento()
+        Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("SOM " & Prefixo))
+        NovaIntervencao(vOs, 100D)
+        Executar("insert into cat.tbprodutos (descricao, precodevenda) values ('PECA " & Prefixo & "', 100)")
+        Executar("insert into cat.tborcamentosservprod (idosintervencoes, item, codproduto, qtd, unitario) select max(idosintervencoes), 1, " &
+                 Id("select max(codproduto) from cat.tbprodutos") & ", 2, 100 from cat.tbosintervencoes where idos = " & vOs)
+        NovoOrcamento(vOs, 100D, 0, False)
+        Executar("update cat.tbos set adiantamento = 35 where idos = " & vOs)
+        Executar("insert into cat.tbcondicoespgto (descricao, prazomaximo, valorminimo, descontopecas, acrescimomaodeobra, aplicavela) values ('30 DIAS " & Prefixo & "', 30, 1000, 10, 5, 0)")
+        Dim orc As Form = Padrao("frmOrcamentoServ")
+        Campo(orc, "txtCodigo").Text = vOs.ToString
+        Abre(orc)
+        Assert.Equal("100,00", Campo(orc, "lblValorServicos").Text)
+        Assert.Equal("200,00", Campo(orc, "lblValorPecas").Text)
+        Escolhe(orc, "cboCodCondicaoPagamento", "30 DIAS " & Prefixo)
+        Assert.Equal("O valor mínimo para esta condição de pagamento é de R$ 1.000,00", Msg.Textos.Single)
+        Assert.Equal("20,00", Campo(orc, "mskDescontoPg").Text)
+        Assert.Equal("5,00", Campo(orc, "mskAcrescimoServ").Text)
+        Assert.Equal("285,00", Campo(orc, "lblTotalGeral").Text)
+        Assert.Equal("250,00", Campo(orc, "lblValorTotalPg").Text)
+        Assert.Equal(Date.Today.AddDays(30).ToShortDateString, Campo(orc, "lblPrazoMaximoPg").Text)
+        Digita(orc, "mskDescontoServ", "10,00")
+        Assert.Equal("275,00", Campo(orc, "lblTotalGeral").Text)
+        Clica(orc, "cmdAlterar")
+        Assert.Equal(10D, CDec(Valor("select descontopercprod from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(5D, CDec(Valor("select acrescimopercserv from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(10D, CDec(Valor("select descontopercserv from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(300D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+    End Sub
+
+    <Fact>
+    Public Sub Orcamento_de_os_aprovada_nao_aceita_mais_servicos()
+        Dim vOs As Integer = NovaOSAprovada(80D, 0)
+        Dim orc As Form = Padrao("frmOrcamentoServ")
+        Campo(orc, "txtCodigo").Text = vOs.ToString
+        Abre(orc)
+        Clica(orc, "btnNovaIntervencao")
+        Assert.StartsWith("Não é possível alterar Orçamento de Serviços após ele ter sido aprovado.", Msg.Textos.Single)
+        Assert.Equal(1, Id("select count(*) from cat.tbosintervencoes where idos = " & vOs))
+    End Sub
+
+    ''' <summary>
+    ''' The approval needs a concluded quote, the approver and, when refused, the reason; approved with
+    ''' parts pending, the order waits for them; refused, it may be delivered without conclusion.
+    ''' </summary>
+    <Fact>
+    Public Sub Aprovacao_exige_orcamento_concluido_responsavel_e_motivo_e_muda_a_situacao()
+        Dim vTipo As Integer = NovoTipo("NOTE " & Prefixo)
+        Dim vCliente As Integer = NovoCliente("CLIENTE " & Prefixo)
+        Dim vRecusada As Integer = NovaOS(vCliente, vTipo)
+        NovaIntervencao(vRecusada, 90D)
+        NovoOrcamento(vRecusada, 90D, 0, False)
+        Executar("insert into cat.tbmotivosnaprov (descricao) values ('PRECO " & Prefixo & "')")
+        Dim os As Form = AbreOS(vRecusada)
+        Assert.Equal("Iniciado", Campo(os, "lblStOrcamento").Text)
+        Clica(os, "btnAtualizaAprovacao")
+        Assert.StartsWith("Orçamento ainda não concluído", Msg.Textos.Single)
+
+        Executar("update cat.tborcamentosserv set concluso = 1 where idos = " & vRecusada)
+        os.Close()
+        os = AbreOS(vRecusada)
+        CType(Campo(os, "rbtNaoAprovado"), RadioButton).Checked = True
+        Digita(os, "mskdataaprovacao", Date.Today.ToString("dd/MM/yyyy"))
+        Msg.Textos.Clear()
+        Clica(os, "btnAtualizaAprovacao")
+        Assert.Equal("Informe o nome de quem aprovou o orçamento", Msg.Textos.Single)
+        Digita(os, "txtresponsavelaprovacao", "ANA")
+        Msg.Textos.Clear()
+        Clica(os, "btnAtualizaAprovacao")
+        Assert.Equal("Informe o motivo da não aprovação do orçamento", Msg.Textos.Single)
+        Escolhe(os, "cbomotivonaoaprovacao", "PRECO " & Prefixo)
+        Msg.Textos.Clear()
+        Clica(os, "btnAtualizaAprovacao")
+        Assert.Equal({"Confirma ?", "Atualização do status da OS realizada com sucesso"}, Msg.Textos)
+        Assert.Equal("PRECO " & Prefixo, Valor("select motivaonaoaprovacao from cat.tborcamentosserv where idos = " & vRecusada))
+        Assert.Equal("Orçamento não Aprovado", Valor("select statusdaos from cat.tbos where idos = " & vRecusada))
+        Assert.Equal("Orçamento não Aprovado", Campo(os, "lblStatus").Text)
+        Assert.True(CType(Campo(os, "btnEntrega"), Button).Enabled)
+        os.Close()
+
+        NovaIntervencao(vRecusada, 60D, True)
+        Executar("insert into cat.tbprodutos (descricao) values ('BATERIA " & Prefixo & "')")
+        Executar("insert into cat.tborcamentosservprod (idosintervencoes, item, codproduto, qtd) select max(idosintervencoes), 1, " &
+                 Id("select max(codproduto) from cat.tbprodutos") & ", 1 from cat.tbosintervencoes where idos = " & vRecusada)
+        os = AbreOS(vRecusada)
+        CType(Campo(os, "rbtAprovado"), RadioButton).Checked = True
+        Msg.Textos.Clear()
+        Clica(os, "btnAtualizaAprovacao")
+        Assert.Equal("A conclusão do serviço depende de 1 peça(s)/componente(s) pendente(s)", Msg.Textos.Last)
+        Assert.Equal("Conclusão Dependendo Peças", Valor("select statusdaos from cat.tbos where idos = " & vRecusada))
+        Assert.Equal("BATERIA " & Prefixo, CType(Campo(os, "dtvProdutos"), DataGridView).Rows(0).Cells("descricao").Value)
+        Assert.False(CType(Campo(os, "btnConclusao"), Button).Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Fechamento_a_prazo_lanca_contas_a_receber_e_cancelado_desfaz_a_entrega()
+        NovaCondicaoAVista()
+        Executar("insert into cat.tbcondicoespgto (descricao, prazomaximo, aplicavela) values ('30 DIAS " & Prefixo & "', 30, 0)")
+        Dim vPrazo As Integer = Id("select max(codcondicoespgto) from cat.tbcondicoespgto")
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & vPrazo & ", " & vCodCodFormaPgDinheiro & ")")
+        Dim vOs As Integer = NovaOSAprovada(300D, vPrazo)
+        Executar("update cat.tbos set dataconclusao = curdate() where idos = " & vOs)
+        Executar("update cat.tborcamentosserv set vencimento = curdate() + interval 30 day where idos = " & vOs)
+        Dim os As Form = AbreOS(vOs)
+        Digita(os, "mskdataentrega", Date.Today.ToString("dd/MM/yyyy"))
+        Digita(os, "txtentreguepara", "VIZINHO")
+        CType(Campo(os, "chkPagoNaRetirada"), CheckBox).Checked = True
+        Using Fechamento As New QuandoAbrir("frmFechaOS", Sub(f) CType(Campo(f, "Button1"), Button).PerformClick())
+            Clica(os, "btnEntrega")
+        End Using
+        Assert.True(IsDBNull(Valor("select dataentrega from cat.tbos where idos = " & vOs)))
+
+        os = AbreOS(vOs)
+        Digita(os, "mskdataentrega", Date.Today.ToString("dd/MM/yyyy"))
+        Digita(os, "txtentreguepara", "VIZINHO")
+        CType(Campo(os, "chkPagoNaRetirada"), CheckBox).Checked = True
+        Using Fechamento As New QuandoAbrir("frmFechaOS",
+                Sub(f)
+                    Escolhe(f, "cboFormaefetivapg", "DINHEIRO " & Prefixo)
+                    Campo(f, "mskValorRecebido").Text = "300,00"
+                    CType(Campo(f, "btnGravar"), Button).PerformClick()
+                    CType(Campo(f, "btnConfirmarOperacao"), Button).PerformClick()
+                End Sub)
+            Clica(os, "btnEntrega")
+        End Using
+        Assert.Equal(300D, CDec(Valor("select valor from cat.tbcontacorrente where tipo = 'R' and idorcamento = (select idorcamentoserv from cat.tborcamentosserv where idos = " & vOs & ")")))
+        Assert.Equal(Date.Today.AddDays(30), CDate(Valor("select vencimento from cat.tbcontacorrente where tipo = 'R' and idorcamento = (select idorcamentoserv from cat.tborcamentosserv where idos = " & vOs & ")")))
+        Assert.Equal(0, Id("select count(*) from cat.tbcaixamovimento where idos = " & vOs))
+        Assert.Equal("Entregue", Valor("select statusdaos from cat.tbos where idos = " & vOs))
+    End Sub
+
+    <Fact>
+    Public Sub Pesquisa_separa_os_em_atraso_e_as_nao_entregues()
+        Dim vCliente As Integer = NovoCliente("ATRASO " & Prefixo)
+        Dim vTipo As Integer = NovoTipo("RADIO " & Prefixo)
+        Dim vAtrasada As Integer = NovaOS(vCliente, vTipo)
+        Executar("update cat.tbos set prometidopara = curdate() - interval 2 day where idos = " & vAtrasada)
+        NovaOS(vCliente, vTipo)
+        Dim vEntregue As Integer = NovaOS(vCliente, vTipo)
+        Executar("update cat.tbos set dataentrega = curdate(), dataconclusao = curdate() where idos = " & vEntregue)
+        NovoOrcamento(vEntregue, 70D, 0, True)
+        Dim busca As Form = Padrao("frmConsultaServicos")
+        busca.Tag = ""
+        Abre(busca)
+        Digita(busca, "txtPesquisa", "ATRASO " & Prefixo)
+        Clica(busca, "cmdPesquisaSimilar")
+        Dim Grade As DataGridView = Campo(busca, "dgvOs")
+        Assert.Equal(3, Grade.Rows.Count)
+        Assert.Equal("APENAS VERSÕES SINGLE/PRO", Grade.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("idos").Value) = vEntregue).Cells("situacaopagamento").Value)
+        CType(Campo(busca, "chkNaoEntregues"), CheckBox).Checked = True
+        Application.DoEvents()
+        Assert.Equal(2, Grade.Rows.Count)
+        Escolhe(busca, "cboStatus", "Serviço em Atraso")
+        Assert.Equal(vAtrasada, CInt(Grade.Rows.Cast(Of DataGridViewRow).Single.Cells("idos").Value))
+        Assert.Equal(2, CInt(Grade.Rows(0).Cells("qtd_dias").Value))
+    End Sub
+
+    <Fact>
+    Public Sub Versao_FREE_nao_envia_sms_nem_email_e_nao_tem_preventivas_nem_contatos()
+        Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("FORNO " & Prefixo))
+        Dim os As Form = AbreOS(vOs)
+        Dim Abas As TabControl = Campo(os, "TabControl1")
+        Assert.DoesNotContain("TabPage4", Abas.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
+        Assert.DoesNotContain("TabPage5", Abas.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
+        CType(Campo(os, "btnSMS"), Button).Visible = True
+        Clica(os, "btnSMS")
+        Clica(os, "btnMail")
+        Assert.Equal(2, Msg.Textos.Count)
+        Assert.StartsWith("Adquira a versão Single ou a Pro", Msg.Textos(0))
+        Assert.StartsWith("Desculpe, opção não disponível para versões FREE.", Msg.Textos(1))
+    End Sub
+
+#End Region
+
 End Class
