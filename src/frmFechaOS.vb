@@ -476,6 +476,10 @@ Public Class frmFechaOS
         Else
             Rst.validade = System.DateTime.Today
         End If
+        Rst.prazopgdias = Val(mskPrazoPgDias.Text)
+        If IsDate(lblPrazoMaximoPg.Text) Then Rst.vencimento = CDate(lblPrazoMaximoPg.Text)
+        Rst.concluso = chkConcluso.Checked
+        Rst.aprovado = chkaprovado.Checked
         ' Failures inside the loops below only show a message and continue, so rows already posted
         ' stay. Any other exception closes the form through FormClosing.
         Try

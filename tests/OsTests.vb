@@ -356,6 +356,7 @@ Public Class OsTests
         Assert.Equal("Entregue", Valor("select statusdaos from cat.tbos where idos = " & vOs))
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tborcamentosservfpg f join cat.tborcamentosserv o on o.idorcamentoserv = f.idorcamentoserv where o.idos = " & vOs)))
         Assert.StartsWith("Entregue em", Campo(os, "lblStEntrega").Text)
+        Assert.Equal(1, Id("select aprovado and concluso from cat.tborcamentosserv where idos = " & vOs))
     End Sub
 
     <Fact>
