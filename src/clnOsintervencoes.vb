@@ -155,13 +155,7 @@ Public Class clnOsintervencoes
         End Set
     End Property
 
-    Public Sub Gravar()
-        Dim Dados As New clsDados
-        Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, " &
-            "valor, horariofim, tempogasto, qtd, unitario, pendente) Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)",
-            midos, mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, mhorariofim, mtempogasto, mqtd, munitario, mpendente)
-    End Sub
-
+    ''' <summary>Grava todos os campos da intervenção idosintervencoes (a tela de orçamento de serviços).</summary>
     Public Sub Editar()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbosintervencoes Set codtecnico = @p0, data = @p1, horarioinicio = @p2, iddefeitoconstatado = @p3, descdefeitoconstatado = @p4, " &
@@ -204,5 +198,20 @@ Public Class clnOsintervencoes
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select * From cat.tbosintervencoes Where " & Campo & " " & Parametro & " @p0 Order By data, idosintervencoes", clsDados.ValorDoLiteral(Valor))
     End Function
+
+    ''' <summary>Grava a intervenção (o serviço feito) e devolve o seu código (idosintervencoes).</summary>
+    Public Function Gravar() As Integer
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, valor, " &
+                              "horariofim, tempogasto, qtd, unitario, pendente) Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)",
+                              midos, mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, mhorariofim, mtempogasto, mqtd, munitario, mpendente)
+        Return Dados.RetornarIdNumerico("Select max(idosintervencoes) From cat.tbosintervencoes Where idos = @p0", midos)
+    End Function
+
+    Public Sub Editar(ByVal pIdOsIntervencoes As Integer)
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Update cat.tbosintervencoes Set codtecnico = @p0, data = @p1, iddefeitoconstatado = @p2, descdefeitoconstatado = @p3, descsolucao = @p4, valor = @p5 " &
+                              "Where idosintervencoes = @p6", mcodtecnico, mdata, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, pIdOsIntervencoes)
+    End Sub
 
 End Class
