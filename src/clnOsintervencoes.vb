@@ -205,7 +205,7 @@ Public Class clnOsintervencoes
         Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, valor, " &
                               "horariofim, tempogasto, qtd, unitario, pendente) Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)",
                               midos, mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, mhorariofim, mtempogasto, mqtd, munitario, mpendente)
-        Return Dados.RetornarIdNumerico("Select max(idosintervencoes) From cat.tbosintervencoes Where idos = @p0", midos)
+        Return Dados.RetornarNumero("Select max(idosintervencoes) From cat.tbosintervencoes Where idos = @p0", midos)
     End Function
 
     Public Sub Editar(ByVal pIdOsIntervencoes As Integer)
