@@ -756,6 +756,7 @@ Partial Class frmEtiquetas
         'cboc6
         '
         Me.cboc6.FormattingEnabled = True
+        Me.cboc6.Items.AddRange(New Object() {"0 - Nenhum", "1 - Código do produto", "2 - Descrição", "3 - Descrição reduzida", "4 - Código do fabricante", "5 - Código de barras", "6 - Unidade", "7 - Preço de venda", "8 - Barras do código do produto", "9 - Barras do código de barras", "10 - Barras"})
         Me.cboc6.Location = New System.Drawing.Point(406, 323)
         Me.cboc6.Name = "cboc6"
         Me.cboc6.Size = New System.Drawing.Size(195, 21)
@@ -773,6 +774,7 @@ Partial Class frmEtiquetas
         'cboc5
         '
         Me.cboc5.FormattingEnabled = True
+        Me.cboc5.Items.AddRange(New Object() {"0 - Nenhum", "1 - Código do produto", "2 - Descrição", "3 - Descrição reduzida", "4 - Código do fabricante", "5 - Código de barras", "6 - Unidade", "7 - Preço de venda", "8 - Barras do código do produto", "9 - Barras do código de barras", "10 - Barras"})
         Me.cboc5.Location = New System.Drawing.Point(406, 295)
         Me.cboc5.Name = "cboc5"
         Me.cboc5.Size = New System.Drawing.Size(195, 21)
@@ -978,6 +980,7 @@ Partial Class frmEtiquetas
         'cboc4
         '
         Me.cboc4.FormattingEnabled = True
+        Me.cboc4.Items.AddRange(New Object() {"0 - Nenhum", "1 - Código do produto", "2 - Descrição", "3 - Descrição reduzida", "4 - Código do fabricante", "5 - Código de barras", "6 - Unidade", "7 - Preço de venda", "8 - Barras do código do produto", "9 - Barras do código de barras", "10 - Barras"})
         Me.cboc4.Location = New System.Drawing.Point(406, 268)
         Me.cboc4.Name = "cboc4"
         Me.cboc4.Size = New System.Drawing.Size(195, 21)
@@ -995,6 +998,7 @@ Partial Class frmEtiquetas
         'cboc3
         '
         Me.cboc3.FormattingEnabled = True
+        Me.cboc3.Items.AddRange(New Object() {"0 - Nenhum", "1 - Código do produto", "2 - Descrição", "3 - Descrição reduzida", "4 - Código do fabricante", "5 - Código de barras", "6 - Unidade", "7 - Preço de venda", "8 - Barras do código do produto", "9 - Barras do código de barras", "10 - Barras"})
         Me.cboc3.Location = New System.Drawing.Point(33, 323)
         Me.cboc3.Name = "cboc3"
         Me.cboc3.Size = New System.Drawing.Size(195, 21)
@@ -1012,6 +1016,7 @@ Partial Class frmEtiquetas
         'cboc2
         '
         Me.cboc2.FormattingEnabled = True
+        Me.cboc2.Items.AddRange(New Object() {"0 - Nenhum", "1 - Código do produto", "2 - Descrição", "3 - Descrição reduzida", "4 - Código do fabricante", "5 - Código de barras", "6 - Unidade", "7 - Preço de venda", "8 - Barras do código do produto", "9 - Barras do código de barras", "10 - Barras"})
         Me.cboc2.Location = New System.Drawing.Point(33, 295)
         Me.cboc2.Name = "cboc2"
         Me.cboc2.Size = New System.Drawing.Size(195, 21)
@@ -1147,6 +1152,7 @@ Partial Class frmEtiquetas
         'cboc1
         '
         Me.cboc1.FormattingEnabled = True
+        Me.cboc1.Items.AddRange(New Object() {"0 - Nenhum", "1 - Código do produto", "2 - Descrição", "3 - Descrição reduzida", "4 - Código do fabricante", "5 - Código de barras", "6 - Unidade", "7 - Preço de venda", "8 - Barras do código do produto", "9 - Barras do código de barras", "10 - Barras"})
         Me.cboc1.Location = New System.Drawing.Point(33, 268)
         Me.cboc1.Name = "cboc1"
         Me.cboc1.Size = New System.Drawing.Size(195, 21)

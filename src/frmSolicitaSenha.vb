@@ -1,0 +1,36 @@
+''' <summary>
+''' Asks for the password of the seller chosen on the calling form (its name comes in Tag) before a
+''' sale goes on; vVendedorLogado answers whether it was right.
+''' </summary>
+Public Class frmSolicitaSenha
+    Private vUsuario As New clnUsuario
+
+    ''' <summary>Runs each time the dialog is shown (the default instance is kept between showings).</summary>
+    Private Sub frmSolicitaSenha_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Not Me.Visible Then Exit Sub
+        vVendedorLogado = False
+        vUsuario = New clnUsuario
+        txtSenha.Text = ""
+        If Me.Tag = "frmSaidaEstoque" Then
+            vUsuario.Buscar("codusuario", frmSaidaEstoque.lblIdVendedor.Text)
+        End If
+        lblVendedor.Text = vUsuario.nome
+    End Sub
+
+    Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
+        Dim CRY As New ClsCrypto
+        If vUsuario.NumRegistros = 1 AndAlso txtSenha.Text <> "" AndAlso
+           txtSenha.Text.ToLower = CRY.clsCrypto(vUsuario.senhausuario, False, vUsuario.usuario, True).ToLower Then
+            vVendedorLogado = True
+            Me.Close()
+        Else
+            MsgBox("Senha incorreta!", MsgBoxStyle.Critical, Me.Text)
+            txtSenha.Text = ""
+            txtSenha.Focus()
+        End If
+    End Sub
+
+    Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
+        Me.Close()
+    End Sub
+End Class
