@@ -73,19 +73,18 @@ Public Class FundacaoTests
 
     <Fact>
     Public Sub Sem_licenca_registrada_e_em_vigor_a_versao_e_FREE()
-        Executar("delete from cat.tbparametros")
-        Executar("insert into cat.tbparametros (idparametro, nomerazao, chaveproduto, validade, qtdws, perfil) values (1, 'EMPRESA TESTE', 'VERSÃO DEMONSTRAÇÃO', '2099-12-31', 5, 0)")
+        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE', chaveproduto = 'VERSÃO DEMONSTRAÇÃO', validade = '2099-12-31', perfil = 0 where idparametro = 1")
         carregaparametros()
         Assert.True(vParametrosAtivos)
         Assert.Equal("EMPRESA TESTE", vNomeRazao)
         Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set chaveproduto = 'REGISTRADA', validade = '2000-01-01'")
+        Executar("update cat.tbparametros set chaveproduto = 'REGISTRADA', validade = '2000-01-01' where idparametro = 1")
         configPerf()
         Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set validade = '2099-12-31', perfil = 4")
+        Executar("update cat.tbparametros set validade = '2099-12-31', perfil = 4 where idparametro = 1")
         configPerf()
         Assert.Equal("SINGLE", versaoComercial())
-        Executar("delete from cat.tbparametros")
+        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0 where idparametro = 1")
         configPerf()
     End Sub
 
@@ -101,5 +100,20 @@ Public Class FundacaoTests
         Dim idlog As Object = Valor("select idlog from cat.tblog where formulario = 'frmTesteLog' and acao = 3 and idregistro = 12")
         Assert.NotNull(idlog)
         Assert.Equal("depois", Valor("select depois from cat.tblogregistro where idlog = " & idlog & " and campo = 'descricao' and antes = 'antes'"))
+    End Sub
+    <Fact>
+    Public Sub Comissao_do_vendedor_no_momento_dele_e_estorno()
+        Executar("delete from cat.tbusuario where usuario = 'VENDTESTE'")
+        Executar("insert into cat.tbusuario (usuario, nome, comissaovendas, momentocomissaoprod) values ('VENDTESTE', 'Vendedor', 5, '1')")
+        Dim vendedor As Object = Valor("select codusuario from cat.tbusuario where usuario = 'VENDTESTE'")
+        Executar("insert into cat.tborcamentos (tipooperacao, codvendedor, valortotal) values (2, " & vendedor & ", 200)")
+        Dim venda As Object = Valor("select max(idorcamento) from cat.tborcamentos")
+        atualizacomissaovendedor(venda, 2, False, 0)
+        Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
+        atualizacomissaovendedor(venda, "1", False, 0)
+        atualizacomissaovendedor(venda, "1", False, 0)
+        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and codusuario = " & vendedor)))
+        atualizacomissaovendedor(venda, "1", True, 0)
+        Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
     End Sub
 End Class
