@@ -1,6 +1,6 @@
 ''' <summary>The products of each purchase quote (tabela tbpedidosprodutos).</summary>
 Public Class clnPedidosprodutos
-    Public Property idpedidoprodutos As Integer
+    Public Property idpedidoproduto As Integer
     Public Property idpedido As Integer
     Public Property codproduto As Integer
     Public Property codprodfornecedor As String = ""
@@ -13,12 +13,12 @@ Public Class clnPedidosprodutos
     End Sub
 
     Public Sub Excluir()
-        Call New clsDados().ExecutarComando("delete from " & vNomeEsquema & "tbpedidosprodutos where idpedidoprodutos=@p0", idpedidoprodutos)
+        Call New clsDados().ExecutarComando("delete from " & vNomeEsquema & "tbpedidosprodutos where idpedidoproduto=@p0", idpedidoproduto)
     End Sub
 
     ''' <summary>The products of quote pIdPedido with their descriptions, for the screen's grid.</summary>
     Public Function PesquisarGrid(ByVal pIdPedido As Integer) As DataSet
         Return New clsDados().RetornarDataSet("select i.*, p.descricao from " & vNomeEsquema & "tbpedidosprodutos i left join " & vNomeEsquema & "tbprodutos p " &
-                                              "on i.codproduto = p.codproduto where i.idpedido=@p0 order by i.idpedidoprodutos", pIdPedido)
+                                              "on i.codproduto = p.codproduto where i.idpedido=@p0 order by i.idpedidoproduto", pIdPedido)
     End Function
 End Class

@@ -577,8 +577,7 @@ Public Class frmAvisodebaixa
     End Sub
 
     ''' <summary>
-    ''' Attaches the account in txtidCC to the current notice (idaviso = notice code, somar = 0). A
-    ''' row must first be picked in the grid, which fills lblidcc.
+    ''' Attaches the account in txtidCC to the current notice (idaviso = notice code, somar = 0).
     ''' </summary>
     Private Sub btnSavetbcalculos_Click(sender As Object, e As EventArgs) Handles btnSavetbcalculos.Click
         Dim msg As New System.Text.StringBuilder
@@ -591,7 +590,7 @@ Public Class frmAvisodebaixa
             End If
             Exit Sub
         End If
-        If Not IsNumeric(lblidcc.Text) Then
+        If Not IsNumeric(txtidCC.Text) Then
             MsgBox("Necessário selecionar uma conta", MsgBoxStyle.Critical, "Erro")
             txtCodigo.Text = ""
             If txtCodigo.Enabled Then

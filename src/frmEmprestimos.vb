@@ -133,7 +133,6 @@ Public Class frmEmprestimos
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         LimparForm(GroupBox1)
         lblcodcliente.Text = ""
-        limpaitem()
         Liberar(GroupBox2)
         cmdCancelar.Enabled = True
         GroupBox3.Enabled = False
@@ -173,11 +172,13 @@ Public Class frmEmprestimos
 
     Private Sub atualizagrid()
         Dgv1.Rows.Clear()
+        limpaitem()
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
         For Each r As DataRow In New clnEmprestimositens().PesquisarGrid(CInt(txtCodigo.Text)).Tables(0).Rows
             Dgv1.Rows.Add(r("idemprestimoitem"), r("descricao").ToString, FormatNumber(r("qtd"), 3), FormatNumber(r("qtddevolvida"), 3),
                           If(IsDBNull(r("datadevolucao")), "", CDate(r("datadevolucao")).ToString("dd/MM/yyyy")))
         Next
+        limpaitem()
     End Sub
 
     Private Sub limpaitem()
@@ -203,7 +204,6 @@ Public Class frmEmprestimos
         vItem.codproduto = CInt(lblcodproduto.Text)
         vItem.qtd = CDec(mskqtd.Text)
         vItem.Gravar()
-        limpaitem()
         atualizagrid()
         cbocodproduto.Focus()
     End Sub
@@ -217,7 +217,6 @@ Public Class frmEmprestimos
             Dim vItem As New clnEmprestimositens
             vItem.idemprestimoitem = CInt(lblidemprestimoitem.Text)
             vItem.Excluir()
-            limpaitem()
             atualizagrid()
         End If
     End Sub
@@ -242,14 +241,13 @@ Public Class frmEmprestimos
         vItem.datadevolucao = CDate(mskdatadevolucao.Text)
         vItem.Devolver()
         gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "Devolução do item " & lblidemprestimoitem.Text, CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
-        limpaitem()
         atualizagrid()
     End Sub
 
     ''' <summary>A chosen line fills the product fields; a return starts with what is still out, dated today.</summary>
-    Private Sub Dgv1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
-        If e.RowIndex < 0 Then Exit Sub
-        With Dgv1.Rows(e.RowIndex)
+    Private Sub Dgv1_CurrentCellChanged(sender As Object, e As EventArgs) Handles Dgv1.CurrentCellChanged
+        If Dgv1.CurrentRow Is Nothing Then Exit Sub
+        With Dgv1.CurrentRow
             lblidemprestimoitem.Text = .Cells("idemprestimoitem").Value
             cbocodproduto.Text = .Cells("descricao").Value
             mskqtd.Text = .Cells("qtd").Value

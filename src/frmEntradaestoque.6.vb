@@ -20,6 +20,7 @@ Partial Public Class frmEntradaestoque
             Next
         End If
         lbltotalpedido.Text = FormatNumber(vTotal, 2)
+        limpaitem()
     End Sub
 
     Private Sub limpagridprodutos()
@@ -85,7 +86,6 @@ Partial Public Class frmEntradaestoque
             Exit Sub
         End Try
         atualizagridprodutos()
-        limpaitem()
         cbocodproduto.Focus()
     End Sub
 
@@ -108,7 +108,6 @@ Partial Public Class frmEntradaestoque
             Exit Sub
         End Try
         atualizagridprodutos()
-        limpaitem()
     End Sub
 
     Private Sub btnremove_Click(sender As Object, e As EventArgs) Handles btnremove.Click
@@ -121,7 +120,6 @@ Partial Public Class frmEntradaestoque
             vItem.identradaestoqueprodutos = CInt(lblidentradaestoqueprodutos.Text)
             vItem.Excluir()
             atualizagridprodutos()
-            limpaitem()
         End If
     End Sub
 
@@ -213,6 +211,7 @@ Partial Public Class frmEntradaestoque
             Next
         End If
         lblTotalFaturas.Text = FormatNumber(vTotal, 2)
+        limpafatura()
     End Sub
 
     Private Sub limpafaturas()
@@ -258,7 +257,6 @@ Partial Public Class frmEntradaestoque
         End If
         dadosfatura().Gravar()
         atualizagridfaturas()
-        limpafatura()
         txtnumero.Focus()
     End Sub
 
@@ -276,7 +274,6 @@ Partial Public Class frmEntradaestoque
         vFatura.identradaestoquefaturas = CInt(lblidentradaestoquefaturas.Text)
         vFatura.Editar()
         atualizagridfaturas()
-        limpafatura()
     End Sub
 
     Private Sub btnRemoveFatura_Click(sender As Object, e As EventArgs) Handles btnRemoveFatura.Click
@@ -289,7 +286,6 @@ Partial Public Class frmEntradaestoque
             vFatura.identradaestoquefaturas = CInt(lblidentradaestoquefaturas.Text)
             vFatura.Excluir()
             atualizagridfaturas()
-            limpafatura()
         End If
     End Sub
 

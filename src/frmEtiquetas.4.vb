@@ -21,14 +21,12 @@ Partial Public Class frmEtiquetas
             Case 1
                 btnfonte1.Text = "Fonte 1"
                 ' A font is built only when the label has a family name and the size text is
-                ' numeric. Otherwise the fallback stays.
-                If Not lblnf1.Text = "" And IsNumeric(msktf1.Text) Then
+                ' a number above zero (a line without a chosen font is stored with size 0).
+                ' Otherwise the fallback stays.
+                If Not lblnf1.Text = "" And IsNumeric(msktf1.Text) AndAlso CDec(msktf1.Text) > 0 Then
                     If chkbf1.Checked Then
                         lNewEstilo = FontStyle.Bold
                     End If
-                    ' IsNumeric lets the size convert to Single, for example "9.75" becomes 9.75.
-                    ' A size of zero or less still reaches the Font constructor, which throws
-                    ' ArgumentException.
                     fonteBotao = New Font(lblnf1.Text, CType(msktf1.Text, Single), lNewEstilo)
                     lblnf1.Text = lblnf1.Text
                     ' The caption is the family the Font actually resolved, which can differ from
@@ -38,7 +36,7 @@ Partial Public Class frmEtiquetas
                 btnfonte1.Font = fonteBotao
             Case 2
                 btnfonte2.Text = "Fonte 2"
-                If Not lblnf2.Text = "" And IsNumeric(msktf2.Text) Then
+                If Not lblnf2.Text = "" And IsNumeric(msktf2.Text) AndAlso CDec(msktf2.Text) > 0 Then
                     If chkbf2.Checked Then
                         lNewEstilo = FontStyle.Bold
                     End If
@@ -49,7 +47,7 @@ Partial Public Class frmEtiquetas
                 btnfonte2.Font = fonteBotao
             Case 3
                 btnfonte3.Text = "Fonte 3"
-                If Not lblnf3.Text = "" And IsNumeric(msktf3.Text) Then
+                If Not lblnf3.Text = "" And IsNumeric(msktf3.Text) AndAlso CDec(msktf3.Text) > 0 Then
                     If chkbf3.Checked Then
                         lNewEstilo = FontStyle.Bold
                     End If
@@ -60,7 +58,7 @@ Partial Public Class frmEtiquetas
                 btnfonte3.Font = fonteBotao
             Case 4
                 btnfonte4.Text = "Fonte 4"
-                If Not lblnf4.Text = "" And IsNumeric(msktf4.Text) Then
+                If Not lblnf4.Text = "" And IsNumeric(msktf4.Text) AndAlso CDec(msktf4.Text) > 0 Then
                     If chkbf4.Checked Then
                         lNewEstilo = FontStyle.Bold
                     End If
@@ -71,7 +69,7 @@ Partial Public Class frmEtiquetas
                 btnfonte4.Font = fonteBotao
             Case 5
                 btnfonte5.Text = "Fonte 5"
-                If Not lblnf5.Text = "" And IsNumeric(msktf5.Text) Then
+                If Not lblnf5.Text = "" And IsNumeric(msktf5.Text) AndAlso CDec(msktf5.Text) > 0 Then
                     If chkbf5.Checked Then
                         lNewEstilo = FontStyle.Bold
                     End If
@@ -82,7 +80,7 @@ Partial Public Class frmEtiquetas
                 btnfonte5.Font = fonteBotao
             Case 6
                 btnfonte6.Text = "Fonte 6"
-                If Not lblnf6.Text = "" And IsNumeric(msktf6.Text) Then
+                If Not lblnf6.Text = "" And IsNumeric(msktf6.Text) AndAlso CDec(msktf6.Text) > 0 Then
                     If chkbf6.Checked Then
                         lNewEstilo = FontStyle.Bold
                     End If

@@ -136,7 +136,7 @@ Public Class frmImpEtiquetasBarras
             PictureBox1.Refresh()
             Dim vArquivoImagem As String = gravaImagemEmDisco(PictureBox1, pCodigo & ".png")
             If vArquivoImagem <> "" Then
-                Dim vBarra As String = Replace(Replace(vArquivoImagem, "file:///", ""), "/", "\")
+                Dim vBarra As String = New Uri(vArquivoImagem).LocalPath
                 Dim objetoNegocios As New clnImagens
                 Dim vImagemId As Integer = 0
                 ' When exactly one image row exists for the product, its id is kept and its old

@@ -53,20 +53,20 @@ Partial Class frmPedidos
         Me.mskunitario = New MaskedTextBox With {.Name = "mskunitario", .Location = New Point(335, 47), .Size = New Size(80, 20), .TabIndex = 16, .TextAlign = HorizontalAlignment.Right}
         Me.btnadd = New Button With {.Name = "btnadd", .Text = "I&ncluir", .Location = New Point(430, 45), .Size = New Size(75, 24), .TabIndex = 17}
         Me.btnremove = New Button With {.Name = "btnremove", .Text = "&Remover", .Location = New Point(510, 45), .Size = New Size(75, 24), .TabIndex = 18}
-        Me.lblidpedidoprodutos = New Label With {.Name = "lblidpedidoprodutos", .Visible = False}
+        Me.lblidpedidoproduto = New Label With {.Name = "lblidpedidoproduto", .Visible = False}
         Me.Dgv1 = New DataGridView With {.Name = "Dgv1", .Location = New Point(8, 75), .Size = New Size(624, 125), .AllowUserToAddRows = False,
             .ReadOnly = True, .RowHeadersVisible = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
-        Me.Dgv1.Columns.Add("idpedidoprodutos", "id")
+        Me.Dgv1.Columns.Add("idpedidoproduto", "id")
         Me.Dgv1.Columns.Add("descricao", "Produto")
         Me.Dgv1.Columns.Add("codprodfornecedor", "Cód.Forn.")
         Me.Dgv1.Columns.Add("qtd", "Qtd.")
         Me.Dgv1.Columns.Add("unitario", "Unitário")
         Me.Dgv1.Columns.Add("total", "Total")
-        Me.Dgv1.Columns("idpedidoprodutos").Visible = False
+        Me.Dgv1.Columns("idpedidoproduto").Visible = False
         Me.Dgv1.Columns("descricao").Width = 260
         Me.lbltotalpedido = New Label With {.Name = "lbltotalpedido", .Text = "0,00", .Location = New Point(500, 205), .Size = New Size(130, 18), .TextAlign = ContentAlignment.MiddleRight}
         Me.GroupBox3.Controls.AddRange(New Control() {Me.Label9, Me.cbocodproduto, Me.lblcodproduto, Me.Label10, Me.txtcodprodfornecedor, Me.Label11, Me.mskqtd,
-            Me.Label12, Me.mskunitario, Me.btnadd, Me.btnremove, Me.lblidpedidoprodutos, Me.Dgv1, Me.lbltotalpedido})
+            Me.Label12, Me.mskunitario, Me.btnadd, Me.btnremove, Me.lblidpedidoproduto, Me.Dgv1, Me.lbltotalpedido})
 
         Me.GroupBox2 = New GroupBox With {.Name = "GroupBox2", .Location = New Point(8, 400), .Size = New Size(343, 50)}
         Me.cmdIncluir = New Button With {.Name = "cmdIncluir", .Text = "&Incluir", .Location = New Point(6, 14), .Size = New Size(62, 28)}
@@ -124,7 +124,7 @@ Partial Class frmPedidos
     Friend WithEvents mskunitario As MaskedTextBox
     Friend WithEvents btnadd As Button
     Friend WithEvents btnremove As Button
-    Friend WithEvents lblidpedidoprodutos As Label
+    Friend WithEvents lblidpedidoproduto As Label
     Friend WithEvents Dgv1 As DataGridView
     Friend WithEvents lbltotalpedido As Label
     Friend WithEvents GroupBox2 As GroupBox

@@ -151,7 +151,6 @@ Public Class frmPedidos
         LimparForm(GroupBox1)
         lblcodfornecedor.Text = ""
         lblcodtransportadora.Text = ""
-        limpaitem()
         Liberar(GroupBox2)
         cmdCancelar.Enabled = True
         GroupBox3.Enabled = False
@@ -195,12 +194,13 @@ Public Class frmPedidos
         Dim vTotal As Decimal = 0
         If IsNumeric(txtCodigo.Text) Then
             For Each r As DataRow In New clnPedidosprodutos().PesquisarGrid(CInt(txtCodigo.Text)).Tables(0).Rows
-                Dgv1.Rows.Add(r("idpedidoprodutos"), r("descricao").ToString, r("codprodfornecedor"), FormatNumber(r("qtd"), 3),
+                Dgv1.Rows.Add(r("idpedidoproduto"), r("descricao").ToString, r("codprodfornecedor"), FormatNumber(r("qtd"), 3),
                               FormatNumber(r("unitario"), 2), FormatNumber(r("qtd") * r("unitario"), 2))
                 vTotal += r("qtd") * r("unitario")
             Next
         End If
         lbltotalpedido.Text = FormatNumber(vTotal, 2)
+        limpaitem()
     End Sub
 
     Private Sub limpaitem()
@@ -209,7 +209,7 @@ Public Class frmPedidos
         txtcodprodfornecedor.Text = ""
         mskqtd.Text = ""
         mskunitario.Text = ""
-        lblidpedidoprodutos.Text = ""
+        lblidpedidoproduto.Text = ""
     End Sub
 
     Private Sub btnadd_Click(sender As Object, e As EventArgs) Handles btnadd.Click
@@ -228,29 +228,27 @@ Public Class frmPedidos
         vItem.qtd = CDec(mskqtd.Text)
         vItem.unitario = CDec("0" & mskunitario.Text)
         vItem.Gravar()
-        limpaitem()
         atualizagrid()
         cbocodproduto.Focus()
     End Sub
 
     Private Sub btnremove_Click(sender As Object, e As EventArgs) Handles btnremove.Click
-        If Not IsNumeric(lblidpedidoprodutos.Text) Then
+        If Not IsNumeric(lblidpedidoproduto.Text) Then
             MsgBox("Selecione na lista o produto que deseja remover", MsgBoxStyle.Information, Me.Text)
             Exit Sub
         End If
         If MsgBox("Deseja remover: " & cbocodproduto.Text & " ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Atenção") = MsgBoxResult.Yes Then
             Dim vItem As New clnPedidosprodutos
-            vItem.idpedidoprodutos = CInt(lblidpedidoprodutos.Text)
+            vItem.idpedidoproduto = CInt(lblidpedidoproduto.Text)
             vItem.Excluir()
-            limpaitem()
             atualizagrid()
         End If
     End Sub
 
-    Private Sub Dgv1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
-        If e.RowIndex < 0 Then Exit Sub
-        lblidpedidoprodutos.Text = Dgv1.Rows(e.RowIndex).Cells("idpedidoprodutos").Value
-        cbocodproduto.Text = Dgv1.Rows(e.RowIndex).Cells("descricao").Value
+    Private Sub Dgv1_CurrentCellChanged(sender As Object, e As EventArgs) Handles Dgv1.CurrentCellChanged
+        If Dgv1.CurrentRow Is Nothing Then Exit Sub
+        lblidpedidoproduto.Text = Dgv1.CurrentRow.Cells("idpedidoproduto").Value
+        cbocodproduto.Text = Dgv1.CurrentRow.Cells("descricao").Value
     End Sub
 
     Private Sub cbocodfornecedor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbocodfornecedor.SelectedIndexChanged

@@ -157,6 +157,8 @@ Partial Public Class frmSaidaEstoque
             lblValorTotalOperacao.Text = "0,00"
         End If
         CalculaValorTotal()
+        LimpaCamposProduto()
+        lblItem.Text = ""
         ConfigButtons(False)
         btnPesquisaOperacao.Enabled = True
     End Sub
