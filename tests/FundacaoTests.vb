@@ -56,6 +56,10 @@ Public Class FundacaoTests
         Assert.Equal("0", FormatoDecimalSql(""))
         Assert.Equal("'2024-12-31'", FormatoDataSql("31/12/2024"))
         Assert.Equal("null", FormatoDataSql("  /  /"))
+        Dim valor As New TextBox With {.Text = "12,345"}
+        Assert.Equal("123,45", FormataNum(valor, 12, New KeyEventArgs(Keys.D5), 2))
+        valor.Text = "1.234.567,891"
+        Assert.Equal("1.234,56", FormataNum(valor, 6, New KeyEventArgs(Keys.D1), 2))
     End Sub
 
     <Fact>
@@ -72,19 +76,20 @@ Public Class FundacaoTests
     End Sub
 
     <Fact>
-    Public Sub Sem_licenca_registrada_e_em_vigor_a_versao_e_FREE()
-        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE', chaveproduto = 'VERSÃO DEMONSTRAÇÃO', validade = '2099-12-31', perfil = 0 where idparametro = 1")
+    Public Sub Sem_licenca_confirmada_pelo_servidor_a_versao_e_FREE()
+        Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE', chaveproduto = 'QUALQUER CHAVE', validade = '2099-12-31', perfil = 0, qtdws = 5 where idparametro = 1")
         carregaparametros()
         Assert.True(vParametrosAtivos)
         Assert.Equal("EMPRESA TESTE", vNomeRazao)
         Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set chaveproduto = 'REGISTRADA', validade = '2000-01-01' where idparametro = 1")
-        configPerf()
-        Assert.Equal("FREE", versaoComercial())
-        Executar("update cat.tbparametros set validade = '2099-12-31', perfil = 4 where idparametro = 1")
-        configPerf()
-        Assert.Equal("SINGLE", versaoComercial())
-        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0 where idparametro = 1")
+        ' Sem licença, uma só estação: outra ativa agora já esgota o limite, qualquer que seja qtdws.
+        Executar("delete from cat.tbworkstations")
+        Executar("insert into cat.tbworkstations (descricao, dataultimoacesso, horarioultimomovimento) values ('OUTRA', current_date, date_format(now(), '%H:%i:%s'))")
+        Assert.False(chechaestacao(True))
+        Assert.Equal(2, CInt(Valor("select count(*) from cat.tbworkstations")))
+        Executar("delete from cat.tbworkstations where descricao = 'OUTRA'")
+        Assert.True(chechaestacao(False))
+        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0, qtdws = 0 where idparametro = 1")
         configPerf()
     End Sub
 
@@ -112,7 +117,7 @@ Public Class FundacaoTests
         Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
         atualizacomissaovendedor(venda, "1", False, 0)
         atualizacomissaovendedor(venda, "1", False, 0)
-        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and codusuario = " & vendedor)))
+        Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and idprofissional = " & vendedor)))
         atualizacomissaovendedor(venda, "1", True, 0)
         Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
     End Sub
