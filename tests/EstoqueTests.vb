@@ -33,6 +33,8 @@ Public Class EstoqueTests
         Implements IDisposable
         Public ReadOnly Textos As New List(Of String)
         Public Resposta As DialogResult = DialogResult.Yes
+        ''' <summary>What the user does in a window of this type when it opens (instead of closing it).</summary>
+        Public ReadOnly AoAbrir As New Dictionary(Of String, Action(Of Form))
         Private ReadOnly Vistas As New Dictionary(Of Form, Integer)
         Private WithEvents Relogio As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
 
@@ -44,7 +46,9 @@ Public Class EstoqueTests
                     f.DialogResult = Resposta
                 Else
                     Vistas(f) = If(Vistas.ContainsKey(f), Vistas(f), 0) + 1
-                    If Vistas(f) > 20 Then f.Close()
+                    ' Posted, so that the timer is free to answer the message boxes the action opens.
+                    If AoAbrir.ContainsKey(f.Name) And Vistas(f) = 2 Then f.BeginInvoke(AoAbrir(f.Name), f)
+                    If Vistas(f) > 40 And Not AoAbrir.ContainsKey(f.Name) Then f.Close()
                 End If
             Next
         End Sub
@@ -212,6 +216,43 @@ Public Class EstoqueTests
         Assert.Equal(54D, vOrcamento.valortotal)
         Assert.Equal(6D, vOrcamento.desconto)
         Assert.Equal(3D, CDec(Valor("select qtd from cat.tborcamentositens where idorcamento = " & idorcamento & " and codproduto = " & codproduto)))
+    End Sub
+
+    <Fact>
+    Public Sub Saida_venda_a_vista_fechada_pelo_fechamento_de_venda()
+        Executar("delete from cat.tborcamentositens; delete from cat.tborcamentos")
+        If CInt(Valor("select count(*) from cat.tbcaixa where dataabertura = curdate() and datafechamento is null")) = 0 Then
+            Executar("insert into cat.tbcaixa (dataabertura, horarioabertura) values (curdate(), '08:00')")
+        End If
+        Dim vProduto As String = Unico("CADERNO")
+        Dim codproduto As Integer = NovoProduto(vProduto, 10, 15)
+        Dim vCondicao As String = Unico("DINHEIRO A VISTA")
+        Dim codcondicao As Integer = Inserir("insert into cat.tbcondicoespgto (descricao, qtdparcelas) values ('" & vCondicao & "', 1)", "tbcondicoespgto", "codcondicoespgto")
+        Dim idforma As Integer = Inserir("insert into cat.tbformaefetivapg (descricao) values ('" & Unico("DINHEIRO") & "')", "tbformaefetivapg", "idformaefetivapg")
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & codcondicao & ", " & idforma & ")")
+
+        Dim f As frmSaidaEstoque = Abre(Of frmSaidaEstoque)()
+        Clica(f, "btnNovo")
+        Digita(f, "txtPesquisaProduto", codproduto, "mskQtdProduto")
+        C(Of MaskedTextBox)(f, "mskQtdProduto").Text = "2,00"
+        Clica(f, "btnAdicionaProduto")
+        Dim idorcamento As Integer = CInt(C(Of TextBox)(f, "txtCodigo").Text)
+        C(Of Label)(f, "lblCodCliente").Text = NovoCliente(Unico("COMPRADOR"))
+        Escolhe(f, "cboCodCondicaoPagamento", vCondicao)
+        C(Of ComboBox)(f, "cboOperacao").SelectedIndex = 1
+        ' In the sale closing the cashier takes the amount in the condition's payment form and confirms.
+        Dlg.AoAbrir("frmFechaVenda") = Sub(fv)
+                                           C(Of Button)(fv, "btnGravar").PerformClick()
+                                           C(Of Button)(fv, "cmdConfirmarOperacao").PerformClick()
+                                       End Sub
+        Clica(f, "btnConfirmarOperacao")
+
+        Dim vOrcamento As New clnOrcamentos
+        vOrcamento.Buscar("idorcamento", idorcamento)
+        Assert.Equal(2, vOrcamento.tipooperacao)
+        Assert.Equal(30D, vOrcamento.valortotal)
+        Assert.Equal(8D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & codproduto)))
+        Assert.Equal(30D, CDec(Valor("select sum(valor) from cat.tbcaixamovimento where idorcamento = " & idorcamento)))
     End Sub
 
     <Fact>
