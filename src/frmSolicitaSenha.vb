@@ -1,5 +1,5 @@
 ''' <summary>
-''' Asks for the password of the seller chosen on the calling form (its name comes in Tag) before a
+''' Asks for the password of the seller chosen on the calling form (its owner; its name comes in Tag) before a
 ''' sale goes on; vVendedorLogado answers whether it was right.
 ''' </summary>
 Public Class frmSolicitaSenha
@@ -12,7 +12,7 @@ Public Class frmSolicitaSenha
         vUsuario = New clnUsuario
         txtSenha.Text = ""
         If Me.Tag = "frmSaidaEstoque" Then
-            vUsuario.Buscar("codusuario", frmSaidaEstoque.lblIdVendedor.Text)
+            vUsuario.Buscar("codusuario", CType(Me.Owner, frmSaidaEstoque).lblIdVendedor.Text)
         End If
         lblVendedor.Text = vUsuario.nome
     End Sub

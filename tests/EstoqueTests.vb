@@ -477,6 +477,42 @@ Public Class EstoqueTests
     End Sub
 
     <Fact>
+    Public Sub Venda_com_senha_do_vendedor_errada_nao_segue_para_o_fechamento()
+        Executar("delete from cat.tborcamentositens; delete from cat.tborcamentos")
+        Dim vLogin As String = Unico("VEND").Replace(" ", "")
+        Dim vSenha As String = New ClsCrypto().clsCrypto("segredo", True, vLogin, True)
+        Dim vNome As String = Unico("VENDEDORA")
+        Executar("insert into cat.tbusuario (usuario, nome, perfilempresa, senhausuario) values ('" & vLogin & "', '" & vNome & "', '1', '" & vSenha & "')")
+        Dim codproduto As Integer = NovoProduto(Unico("LAPIS"), 10, 2)
+        Dim vCondicao As String = Unico("A VISTA")
+        Executar("insert into cat.tbcondicoespgto (descricao, qtdparcelas) values ('" & vCondicao & "', 1)")
+        vSolicitarSenhaVendedor = True
+        Try
+            Dim f As frmSaidaEstoque = Abre(Of frmSaidaEstoque)()
+            Clica(f, "btnNovo")
+            Escolhe(f, "cboVendedor", vNome)
+            Digita(f, "txtPesquisaProduto", codproduto, "mskQtdProduto")
+            Clica(f, "btnAdicionaProduto")
+            Dim idorcamento As Integer = CInt(C(Of TextBox)(f, "txtCodigo").Text)
+            C(Of Label)(f, "lblCodCliente").Text = NovoCliente(Unico("CLIENTE"))
+            Escolhe(f, "cboCodCondicaoPagamento", vCondicao)
+            C(Of ComboBox)(f, "cboOperacao").SelectedIndex = 1
+            Dlg.AoAbrir("frmSolicitaSenha") = Sub(fs)
+                                                  C(Of TextBox)(fs, "txtSenha").Text = "errada"
+                                                  C(Of Button)(fs, "cmdOk").PerformClick()
+                                                  C(Of Button)(fs, "btnSair").PerformClick()
+                                              End Sub
+            Clica(f, "btnConfirmarOperacao")
+
+            Assert.True(Dlg.Contem("Senha incorreta!"))
+            Assert.Equal(1, CInt(Valor("select tipooperacao from cat.tborcamentos where idorcamento = " & idorcamento)))
+            Assert.Equal(10D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & codproduto)))
+        Finally
+            vSolicitarSenhaVendedor = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Entrada_nova_pela_tela_e_recusada_na_versao_FREE()
         Dim vEntradas As Integer = CInt(Valor("select count(*) from cat.tbentradaestoque"))
         Dim f As frmEntradaestoque = Abre(Of frmEntradaestoque)()
