@@ -204,7 +204,7 @@ Public Class clnCaixaAbertura
     ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
-        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixa'")
+        Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixa'")
         If Cod = 0 Then Cod = 1
         Return Cod
     End Function
@@ -259,6 +259,13 @@ Public Class clnCaixaAbertura
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbcaixa Set datafechamento = @p0, horariofechamento = @p1, operadorfechamento = @p2, supervisorfechamento = @p3, " & _
             "saldofinaldinheiro = @p4, saldofinalcheque = @p5, saldofinaloutros = @p6, saldofinaltotal = @p7 Where idcaixa = @p8", DataFechamento, mhorarioabertura, moperadorabertura, msupervisorabertura, msaldofinaldinheiro, msaldofinalcheque, msaldofinaloutros, msaldofinaltotal, midcaixa)
+    End Sub
+
+    ''' <summary>Apaga a abertura do caixa idcaixa com os seus saldos por forma de pagamento.</summary>
+    Public Sub Excluir()
+        Dim Dados As New clsDados
+        Dados.ExecutarComando("Delete From cat.tbcaixadetalhes Where idcaixa = @p0", midcaixa)
+        Dados.ExecutarComando("Delete From cat.tbcaixa Where idcaixa = @p0", midcaixa)
     End Sub
 
 End Class

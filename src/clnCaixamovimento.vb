@@ -259,7 +259,7 @@ Public Class clnCaixamovimento
     ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
-        Dim Cod As Integer = Dados.RetornarIdNumerico("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixamovimento'")
+        Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixamovimento'")
         If Cod = 0 Then Cod = 1
         Return Cod
     End Function
@@ -318,7 +318,7 @@ Public Class clnCaixamovimento
     ''' </summary>
     Public Function ExcluirMvAutomatico(ByVal Campo As String, ByVal Valor As Object) As Boolean
         Dim Dados As New clsDados
-        Dim Fechados As Integer = Dados.RetornarIdNumerico("Select count(*) From cat.tbcaixamovimento m Inner Join cat.tbcaixa c On c.dataabertura = m.datamovimento " & _
+        Dim Fechados As Integer = Dados.RetornarNumero("Select count(*) From cat.tbcaixamovimento m Inner Join cat.tbcaixa c On c.dataabertura = m.datamovimento " & _
             "Where m." & Campo & " = @p0 And m." & Campo & " <> 0 And c.datafechamento Is Not Null", Valor)
         If Fechados > 0 Then Return False
         Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where " & Campo & " = @p0 And " & Campo & " <> 0", Valor)
@@ -359,6 +359,17 @@ Public Class clnCaixamovimento
     ''' <summary>Os movimentos para o caixa diário e o cupom da venda, com a descrição da espécie e as colunas vlentrada e vlsaida.</summary>
     Public Function impressaoCaixaDiario(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Return Consulta(Campo, Parametro, Valor, "", 0)
+    End Function
+
+    ''' <summary>
+    ''' As entradas (operação C) e as saídas (D) do dia pData por espécie e forma de pagamento, sem os
+    ''' movimentos estornados.
+    ''' </summary>
+    Public Function ResumoDoDia(ByVal pData As Date) As DataSet
+        Dim Dados As New clsDados
+        Return Dados.RetornarDataSet("Select especie, idformaefetivapg, sum(case when operacao = 'C' then valor else 0 end) as entradas, " & _
+            "sum(case when operacao = 'D' then valor else 0 end) as saidas From cat.tbcaixamovimento Where datamovimento = @p0 And estornado = 0 " & _
+            "Group By especie, idformaefetivapg", pData.Date)
     End Function
 
 End Class

@@ -12,7 +12,7 @@ Public Class clnTipoEquipamento
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(codtipoequipamento) from " & vNomeEsquema & "tbtipoequipamento") + 1
+        Return dd.RetornarNumero("select max(codtipoequipamento) from " & vNomeEsquema & "tbtipoequipamento") + 1
     End Function
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
@@ -33,6 +33,17 @@ Public Class clnTipoEquipamento
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbtipoequipamento (descricao, valor_hora, tempo_medio, tempo, arquivoimagem) values (@p0, @p1, @p2, @p3, @p4)",
                            descricao, valor_hora, tempo_medio, tempo, arquivoimagem)
+    End Sub
+
+    Public Sub Editar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("update " & vNomeEsquema & "tbtipoequipamento set descricao = @p0, valor_hora = @p1, tempo_medio = @p2, tempo = @p3, arquivoimagem = @p4 where codtipoequipamento = @p5",
+                           descricao, valor_hora, tempo_medio, tempo, arquivoimagem, codtipoequipamento)
+    End Sub
+
+    Public Sub Excluir()
+        Dim dd As New clsDados
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbtipoequipamento where codtipoequipamento = @p0", codtipoequipamento)
     End Sub
 
     Public Function PesquisarLinhas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pLinhas As Integer) As DataSet

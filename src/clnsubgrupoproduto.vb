@@ -31,12 +31,22 @@ Public Class clnsubgrupoproduto
     ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
-        Return dd.RetornarIdNumerico("select max(codsubgrupoproduto) from " & vNomeEsquema & "tbsubgrupoproduto") + 1
+        Return dd.RetornarNumero("select max(codsubgrupoproduto) from " & vNomeEsquema & "tbsubgrupoproduto") + 1
     End Function
 
     Public Sub gravar()
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbsubgrupoproduto (codgrupoproduto, descricao, idgenero) values (@p0, @p1, @p2)", codgrupoproduto, descricao, idgenero)
+    End Sub
+
+    Public Sub editar()
+        Dim dd As New clsDados
+        dd.ExecutarComando("update " & vNomeEsquema & "tbsubgrupoproduto set codgrupoproduto = @p0, descricao = @p1, idgenero = @p2 where codsubgrupoproduto = @p3", codgrupoproduto, descricao, idgenero, codsubgrupoproduto)
+    End Sub
+
+    Public Sub excluir()
+        Dim dd As New clsDados
+        dd.ExecutarComando("delete from " & vNomeEsquema & "tbsubgrupoproduto where codsubgrupoproduto = @p0", codsubgrupoproduto)
     End Sub
 
     ''' <summary>A lista da tela de consulta: código, descrição e grupo (campos de a = subgrupo, b = grupo).</summary>

@@ -31,14 +31,12 @@ Public Class clsDados
         Dim ds As New DataSet
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
-            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)
-                Using Leitor As Common.DbDataReader = Comando.ExecuteReader()
-                    Do
-                        Dim Tabela As New DataTable
-                        Tabela.Load(Leitor)
-                        ds.Tables.Add(Tabela)
-                    Loop While Not Leitor.IsClosed AndAlso Leitor.NextResult()
-                End Using
+            ' Filled without keys: DataTable.Load keyed the rows on the table's primary key and merged
+            ' the lines of a join that repeat it (an order with several interventions came back as one).
+            Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores),
+                  Adaptador As Common.DbDataAdapter = Common.DbProviderFactories.GetFactory(Conexao).CreateDataAdapter()
+                Adaptador.SelectCommand = Comando
+                Adaptador.Fill(ds)
             End Using
         End Using
         If ds.Tables.Count = 0 Then ds.Tables.Add(New DataTable)
@@ -57,8 +55,16 @@ Public Class clsDados
         End Using
     End Function
 
-    ''' <summary>O primeiro campo da primeira linha que a consulta devolve, como número; 0 quando não há linha.</summary>
+    ''' <summary>
+    ''' O código novo: um a mais que o número que a consulta devolve (o último código, "order by ... desc
+    ''' limit 1"); 1 quando não há linha. Depois de gravar, o código gravado é o código novo menos um.
+    ''' </summary>
     Public Function RetornarIdNumerico(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
+        Return RetornarNumero(SQL, Valores) + 1
+    End Function
+
+    ''' <summary>O primeiro campo da primeira linha que a consulta devolve, como número; 0 quando não há linha.</summary>
+    Public Function RetornarNumero(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
             Using Comando As Common.DbCommand = NovoComando(SQL, Conexao, Valores)

@@ -89,7 +89,7 @@ Public Class FundacaoTests
         Assert.Equal(2, CInt(Valor("select count(*) from cat.tbworkstations")))
         Executar("delete from cat.tbworkstations where descricao = 'OUTRA'")
         Assert.True(chechaestacao(False))
-        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 0, qtdws = 0 where idparametro = 1")
+        Executar("update cat.tbparametros set nomerazao = '', chaveproduto = '', validade = null, perfil = 6, qtdws = 0 where idparametro = 1")
         configPerf()
     End Sub
 
@@ -120,5 +120,18 @@ Public Class FundacaoTests
         Assert.Equal(10D, CDec(Valor("select sum(valor) from cat.tbcomissoes where idorcamento = " & venda & " and idprofissional = " & vendedor)))
         atualizacomissaovendedor(venda, "1", True, 0)
         Assert.Null(Valor("select valor from cat.tbcomissoes where idorcamento = " & venda))
+    End Sub
+    <Fact>
+    Public Sub Gravar_uma_configuracao_mantem_as_outras()
+        Dim Configuracoes = MileRo.My.MySettings.Default
+        Dim Anterior As String = Configuracoes.usuariologin
+        Configuracoes.usuariologin = "FULANO"
+        Configuracoes.Save()
+        Configuracoes.Reload()
+        Assert.Equal("FULANO", Configuracoes.usuariologin)
+        Assert.Equal("localhost", Configuracoes.servidor)
+        Assert.Equal(Drawing.SystemColors.Control.ToArgb, Configuracoes.vcorfundoform.ToArgb)
+        Configuracoes.usuariologin = Anterior
+        Configuracoes.Save()
     End Sub
 End Class
