@@ -49,7 +49,7 @@ Public Function BuscarCod() As Integer
         Dim NovoId As Integer
         sSql = "Select idaviso From cat.tbavisodebaixa order by idaviso desc limit 1"
         Dim clsdd As New clsDados
-        NovoId = clsdd.RetornarIdNumerico(sSql) + 1
+        NovoId = clsdd.RetornarIdNumerico(sSql)
         If NovoId = 0 Then NovoId = 1
         Return NovoId
 

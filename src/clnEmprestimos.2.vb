@@ -1,14 +1,14 @@
 ''' <summary>The members the loans screen (frmEmprestimos) uses to write a loan.</summary>
 Partial Public Class clnEmprestimos
     Public Function BuscarCod() As Integer
-        Return New clsDados().RetornarIdNumerico("select max(idemprestimo) from " & vNomeEsquema & "tbemprestimos") + 1
+        Return New clsDados().RetornarNumero("select max(idemprestimo) from " & vNomeEsquema & "tbemprestimos") + 1
     End Function
 
     ''' <summary>Writes the loan and returns its code.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbemprestimos (idemprestimo, codcliente, data) values (@p0, @p1, @p2)", idemprestimo, codcliente, data)
-        Return dd.RetornarIdNumerico("select max(idemprestimo) from " & vNomeEsquema & "tbemprestimos")
+        Return dd.RetornarNumero("select max(idemprestimo) from " & vNomeEsquema & "tbemprestimos")
     End Function
 
     Public Sub Editar()

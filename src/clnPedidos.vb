@@ -47,7 +47,7 @@ Public Class clnPedidos
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbpedidos (" & Colunas & ", idpedido) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)", Valores())
-        Return dd.RetornarIdNumerico("select max(idpedido) from " & vNomeEsquema & "tbpedidos")
+        Return dd.RetornarNumero("select max(idpedido) from " & vNomeEsquema & "tbpedidos")
     End Function
 
     Public Sub Editar()

@@ -156,12 +156,12 @@ Partial Public Class frmEntradaestoque
                                         objfornecedores.cpf = ""
                                         objfornecedores.observacoes = "IMPORTADO ARQUIVO XML ENTRADA PRODUTOS"
                                         Try
-                                            ' A new supplier's code is read back with buscarcod,
-                                            ' which gives the highest code (so do clnunidades and
-                                            ' the carrier below).
+                                            ' A new supplier's code is read back as buscarcod - 1,
+                                            ' the same pattern used after every insert in this
+                                            ' method.
                                             If codfornecedor = 0 Then
                                                 objfornecedores.gravar()
-                                                codfornecedor = objfornecedores.buscarcod
+                                                codfornecedor = objfornecedores.buscarcod - 1
                                             Else
                                                 ' The existing supplier is edited under the code the
                                                 ' object took from the name lookup at 108.
@@ -253,7 +253,7 @@ Partial Public Class frmEntradaestoque
                                                         If codtransportadora = 0 Then
                                                             objtransportadora.observacoes = "IMPORTADO DE ARQUIVO XML ENTRADA PRODUTOS"
                                                             objtransportadora.gravar()
-                                                            codtransportadora = objtransportadora.buscarcod
+                                                            codtransportadora = objtransportadora.buscarcod - 1
                                                         Else
                                                             ' The code is set on the object so editar targets
                                                             ' the matched carrier.
@@ -607,7 +607,7 @@ Partial Public Class frmEntradaestoque
                                                     objunidades.sigla = undcomercial
                                                     objunidades.fracionado = True
                                                     objunidades.gravar()
-                                                    undcompra = objunidades.buscarcod
+                                                    undcompra = objunidades.buscarcod - 1
                                                 End If
                                                 objunidades = Nothing
                                                 objprodutos.undcompra = undcompra
