@@ -221,8 +221,13 @@ Partial Public Class EstoqueTests
         Clica(f, "cmdConfirma")
 
         Assert.Equal(2, CInt(Valor("select count(*) from cat.tbetiquetastmp where codproduto = " & codproduto)))
-        ' The preview drew the labels, and with them the product's barcode, kept as an image.
-        Assert.NotNull(Valor("select logo from cat.tbimagens where entidade = 'tbprodutos' and ordem = 88 and identidade = " & codproduto))
+        If Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then
+            ' With no printer installed the preview cannot lay out the sheet, and says so.
+            Assert.True(Dlg.Contem("No printers are installed"))
+        Else
+            ' The preview drew the labels, and with them the product's barcode, kept as an image.
+            Assert.NotNull(Valor("select logo from cat.tbimagens where entidade = 'tbprodutos' and ordem = 88 and identidade = " & codproduto))
+        End If
     End Sub
 
     <Fact>
