@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' Loans of products to customers (Tag "1", from the menu's loans entry) and their returns (Tag
 ''' "2", from the returns entry): a loan is written with its products; a return records, on a
@@ -59,7 +57,7 @@ Public Class frmEmprestimos
     End Sub
 
     Private Function critica() As String
-        Dim vMsg As New StringBuilder
+        Dim vMsg As New System.Text.StringBuilder
         If Not IsNumeric(lblcodcliente.Text) Then vMsg.Append("Informe o cliente").Append(Chr(13))
         If Not IsDate(mskdata.Text) Then vMsg.Append("Informe a data do empréstimo").Append(Chr(13))
         Return vMsg.ToString
@@ -191,7 +189,7 @@ Public Class frmEmprestimos
     End Sub
 
     Private Sub btnadd_Click(sender As Object, e As EventArgs) Handles btnadd.Click
-        Dim vMsg As New StringBuilder
+        Dim vMsg As New System.Text.StringBuilder
         If Not IsNumeric(txtCodigo.Text) Then vMsg.Append("Grave o empréstimo antes de incluir os produtos").Append(Chr(13))
         If Not IsNumeric(lblcodproduto.Text) Then vMsg.Append("Informe o produto").Append(Chr(13))
         If Not IsNumeric(mskqtd.Text) OrElse CDec(mskqtd.Text) <= 0 Then vMsg.Append("Informe a quantidade").Append(Chr(13))
@@ -223,7 +221,7 @@ Public Class frmEmprestimos
 
     ''' <summary>Records the quantity returned of the chosen product; no more than was lent can come back.</summary>
     Private Sub btnDevolver_Click(sender As Object, e As EventArgs) Handles btnDevolver.Click
-        Dim vMsg As New StringBuilder
+        Dim vMsg As New System.Text.StringBuilder
         If Not IsNumeric(lblidemprestimoitem.Text) Then vMsg.Append("Selecione na lista o produto devolvido").Append(Chr(13))
         If Not IsNumeric(mskqtddevolvida.Text) OrElse CDec(mskqtddevolvida.Text) <= 0 Then
             vMsg.Append("Informe a quantidade devolvida").Append(Chr(13))

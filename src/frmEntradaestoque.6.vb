@@ -1,5 +1,3 @@
-Imports System.Text
-
 Partial Public Class frmEntradaestoque
     Inherits System.Windows.Forms.Form
 
@@ -42,7 +40,7 @@ Partial Public Class frmEntradaestoque
 
     ''' <summary>Checks the product fields; returns the messages, "" when all is right.</summary>
     Private Function criticaitem() As String
-        Dim vMsg As New StringBuilder
+        Dim vMsg As New System.Text.StringBuilder
         If Not IsNumeric(txtCodigo.Text) Then vMsg.Append("Grave a entrada antes de incluir os produtos").Append(Chr(13))
         If Not IsNumeric(lblcodproduto.Text) Then vMsg.Append("Informe o produto").Append(Chr(13))
         If Not IsNumeric(mskqtd.Text) OrElse CDec(mskqtd.Text) <= 0 Then vMsg.Append("Informe a quantidade").Append(Chr(13))
@@ -230,7 +228,7 @@ Partial Public Class frmEntradaestoque
     End Sub
 
     Private Function criticafatura() As String
-        Dim vMsg As New StringBuilder
+        Dim vMsg As New System.Text.StringBuilder
         If Not IsNumeric(txtCodigo.Text) Then vMsg.Append("Grave a entrada antes de incluir as faturas").Append(Chr(13))
         If Not IsNumeric(mskvalor.Text) OrElse CDec(mskvalor.Text) <= 0 Then vMsg.Append("Informe o valor da fatura").Append(Chr(13))
         If Not IsDate(mskvencimento.Text) Then vMsg.Append("Informe o vencimento da fatura").Append(Chr(13))

@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' Purchase quotes and orders to a supplier (tbpedidos) with the products asked for
 ''' (tbpedidosprodutos); printed through frmImp as "COTAÇÃO/PEDIDO".
@@ -64,7 +62,7 @@ Public Class frmPedidos
     End Sub
 
     Private Function critica() As String
-        Dim vMsg As New StringBuilder
+        Dim vMsg As New System.Text.StringBuilder
         If Not IsNumeric(lblcodfornecedor.Text) Then vMsg.Append("Fornecedor é obrigatório").Append(Chr(13))
         If cbotipo.SelectedIndex < 0 Then vMsg.Append("Informe se é cotação ou pedido").Append(Chr(13))
         If Not IsDate(mskdatapedido.Text) Then vMsg.Append("Informe a data").Append(Chr(13))
@@ -213,7 +211,7 @@ Public Class frmPedidos
     End Sub
 
     Private Sub btnadd_Click(sender As Object, e As EventArgs) Handles btnadd.Click
-        Dim vMsg As New StringBuilder
+        Dim vMsg As New System.Text.StringBuilder
         If Not IsNumeric(txtCodigo.Text) Then vMsg.Append("Grave o pedido antes de incluir os produtos").Append(Chr(13))
         If Not IsNumeric(lblcodproduto.Text) Then vMsg.Append("Informe o produto").Append(Chr(13))
         If Not IsNumeric(mskqtd.Text) OrElse CDec(mskqtd.Text) <= 0 Then vMsg.Append("Informe a quantidade").Append(Chr(13))

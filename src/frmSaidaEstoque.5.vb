@@ -1,5 +1,3 @@
-Imports System.Text
-
 Partial Public Class frmSaidaEstoque
     Inherits System.Windows.Forms.Form
 
@@ -47,7 +45,7 @@ Partial Public Class frmSaidaEstoque
     ''' itself (seller, consumer customer, today) and puts its code in txtCodigo.
     ''' </summary>
     Private Sub btnAdicionaProduto_Click(sender As Object, e As EventArgs) Handles btnAdicionaProduto.Click
-        Dim vMsg As New StringBuilder
+        Dim vMsg As New System.Text.StringBuilder
         If Not IsNumeric(lblCodigoProduto.Text) Then
             vMsg.Append("Informe pelo menos um produto antes de adicionar").Append(Chr(13))
         End If
