@@ -15,7 +15,7 @@ Public Class clsDados
     End Function
 
     ''' <summary>Os valores vão como parâmetros @p0, @p1, ... na ordem dada; Nothing e data vazia (Date.MinValue) vão como null.</summary>
-    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal ParamArray Valores() As Object) As Common.DbCommand
+    Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal Valores() As Object) As Common.DbCommand
         Dim Comando As Common.DbCommand = Conexao.CreateCommand()
         Comando.CommandText = SQL
         For i As Integer = 0 To If(Valores Is Nothing, 0, Valores.Length) - 1
