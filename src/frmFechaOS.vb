@@ -1,9 +1,9 @@
 Public Class frmFechaOS
     ''' <summary>
-    ''' This runs on every close of the form, including the Cancel button, the error paths that call
-    ''' Me.Close and the close at the end of a confirmed operation. Each time, it deletes the saved
-    ''' payment rows when the grid has any, resets the delivery fields of the OS and closes
-    ''' frmOrdemServico, so anything added here also runs after success.
+    ''' This runs on every close of the form that does not follow a confirmed operation: the Cancel
+    ''' button, the error paths that call Me.Close and the window's own close. Each time, it deletes the
+    ''' saved payment rows when the grid has any, resets the delivery fields of the OS and closes
+    ''' frmOrdemServico.
     ''' </summary>
     Private Sub frmFechaOS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         apagaregistrosformaspg()
@@ -35,7 +35,7 @@ Public Class frmFechaOS
             lblPercDescontoPg.Text = FormatNumber(Rst.descontopercprod, 2)
             lblPercDescontoServ.Text = FormatNumber(Rst.descontopercserv, 2)
             mskDescontoPg.Text = FormatNumber(Rst.descontorealprod, 2)
-            mskDescontoServ.Text = FormatNumber(Rst.descontopercserv, 2)
+            mskDescontoServ.Text = FormatNumber(Rst.descontorealserv, 2)
             lblTotalGeral.Text = FormatNumber(Rst.valortotal, 2)
             lblPrazoMaximoPg.Text = System.DateTime.Today.ToString
             ' A due date on or before 01/01/1900 is treated as absent, so today's date stays.
@@ -463,7 +463,7 @@ Public Class frmFechaOS
         Rst.descontopercprod = CDec(lblPercDescontoPg.Text)
         Rst.descontopercserv = CDec(lblPercDescontoServ.Text)
         Rst.descontorealprod = CDec(mskDescontoPg.Text)
-        Rst.descontopercserv = CDec(mskDescontoServ.Text)
+        Rst.descontorealserv = CDec(mskDescontoServ.Text)
         Rst.codcondicaopg = CInt(lblCodCondicaoPg.Text)
         Rst.valorprodutos = CDec(lblValorPecas.Text)
         Rst.valorservicos = CDec(lblValorServicos.Text)
@@ -476,6 +476,10 @@ Public Class frmFechaOS
         Else
             Rst.validade = System.DateTime.Today
         End If
+        Rst.prazopgdias = Val(mskPrazoPgDias.Text)
+        If IsDate(lblPrazoMaximoPg.Text) Then Rst.vencimento = CDate(lblPrazoMaximoPg.Text)
+        Rst.concluso = chkConcluso.Checked
+        Rst.aprovado = chkaprovado.Checked
         ' Failures inside the loops below only show a message and continue, so rows already posted
         ' stay. Any other exception closes the form through FormClosing.
         Try
@@ -586,7 +590,7 @@ Public Class frmFechaOS
                     ' example, March gives "03/" followed by the year.
                     objContaCorrente.referencia = Format(Month(System.DateTime.Today), "00") & "/" & Year(System.DateTime.Today)
                     objContaCorrente.multaperc = modMileRo.vMultaPadrao / 100
-                    objContaCorrente.multaperc = modMileRo.vJurosPadrao / 100
+                    objContaCorrente.jurosperc = modMileRo.vJurosPadrao / 100
                     objContaCorrente.desconto = 0
                     objContaCorrente.atualizacao = 0
                     objContaCorrente.juros = 0
@@ -611,6 +615,7 @@ Public Class frmFechaOS
             Return
         End Try
         MsgBox("Operação realizada com sucesso", MsgBoxStyle.Information, Me.Text)
+        RemoveHandler Me.FormClosing, AddressOf frmFechaOS_FormClosing
         Me.Close()
     End Sub
     Private Sub cboFormaefetivapg_SelectedValueChanged(sender As Object, e As EventArgs) Handles cboFormaefetivapg.SelectedValueChanged
@@ -645,7 +650,7 @@ Public Class frmFechaOS
         Rst.codcondicoespgto = CInt(lblCodCondicaoPg.Text)
         Rst.Buscar("codcondicoespgto", CInt(lblCodCondicaoPg.Text))
 
-        If Not Rst.NumRegistros - 1 = 0 Then
+        If Rst.NumRegistros - 1 = 0 Then
             Me.lblPercDescontoPg.Text = Rst.descontopecas
             Me.lblPercAcrescimoPg.Text = Rst.acrescimopecas
             Me.lblPercDescontoServ.Text = Rst.descontomaodeobra
