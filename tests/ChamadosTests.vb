@@ -244,10 +244,6 @@ Public Class ChamadosTests
         End Try
     End Sub
 
-#If CHAMADOS_CONSULTAS Then
-    ' Fora do build até frmOrdemServico (ordens de serviço) e FrmClientes (pessoas) entrarem nele: o mapa
-    ' e a consulta dos itens do chamado leem essas telas.
-
     <Fact>
     Public Sub Mapa_do_chamado_montado_com_o_endereco_do_cliente()
         Dim chamados = Global.MileRo.My.MyProject.Forms.frmChamados
@@ -265,6 +261,9 @@ Public Class ChamadosTests
         C(mapa, "txtCep").Text = ""
         Assert.Equal("https://maps.google.com/maps?q=RECIFE,+PE,+", mapa.urlEndereco())
     End Sub
+
+#If CHAMADOS_CONSULTAS Then
+    ' Fora do build até frmOrdemServico (ordens de serviço) entrar nele: a consulta dos itens do chamado lê essa tela.
 
     <Fact>
     Public Sub Itens_do_chamado_trazidos_ao_laboratorio_vao_para_a_ordem_de_servico()
