@@ -1,4 +1,4 @@
-''' <summary>The finance tests of the forms that wait, in src's Compile Remove, for the forms of other parts they call.</summary>
+''' <summary>The finance tests of the forms that call the forms of other parts.</summary>
 Partial Public Class FinancasTests
 
     ''' <summary>A client, a receivables accounting code and the money form of payment, each with its own name.</summary>

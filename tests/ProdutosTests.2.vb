@@ -1,5 +1,5 @@
 ' Os testes das telas de produtos que abrem telas de outras partes (FrmConsulta, frmConsultaLog, frmPDV,
-' frmSaidaEstoque, frmOrcamentoServ): esperam fora do build com elas.
+' frmSaidaEstoque, frmOrcamentoServ).
 Partial Public Class ProdutosTests
 
     ' O grupo é gravado e volta para alteração; o encargo do grupo entra na grade e passa aos produtos dele.

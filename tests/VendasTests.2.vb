@@ -1,4 +1,4 @@
-''' <summary>The sales tests that drive frmPDV (they wait with it in Compile Remove).</summary>
+''' <summary>The sales tests that drive frmPDV.</summary>
 Partial Public Class VendasTests
 
     Private Function AbrePDV() As frmPDV
