@@ -61,16 +61,17 @@ Public Class ParametrosTests
         vOperador = "Teste"
         Executar("insert into cat.tbparametros (idparametro) select 1 from dual where not exists (select 1 from cat.tbparametros where idparametro = 1)")
         Executar("update cat.tbparametros set nomerazao = 'EMPRESA TESTE' where idparametro = 1 and coalesce(nomerazao, '') = ''")
+        configPerf()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Abertas
             f.Dispose()
         Next
-        vperfil = 0
         MileRo.My.MySettings.Default.impcupom = ImpressoraCupom
         MileRo.My.MySettings.Default.Save()
         Executar("insert into cat.tbparametros (idparametro) select 1 from dual where not exists (select 1 from cat.tbparametros where idparametro = 1)")
+        configPerf()
     End Sub
 
     Private Function Abre(Of T As {Form, New})() As T
