@@ -327,9 +327,11 @@ Partial Public Class frmImp
         ' The viewer's page settings are reset before the printer defaults are overwritten, so the
         ' values assigned below are the ones in effect.
         pRpt.ResetPageSettings()
-        pRpt.PrinterSettings.DefaultPageSettings.Margins = PageSetup.Margins
-        pRpt.PrinterSettings.DefaultPageSettings.PaperSize = PageSetup.PaperSize
-        pRpt.PrinterSettings.DefaultPageSettings.Landscape = PageSetup.Landscape
+        ' The values go to the viewer as given: Mono, unlike .NET, asks for an installed printer when
+        ' PageSetup's values are read back.
+        pRpt.PrinterSettings.DefaultPageSettings.Margins = New System.Drawing.Printing.Margins(pMargemEsquerda, pMargemDireita, pMargemSuperior, pMargemInferior)
+        pRpt.PrinterSettings.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("A4", 824, 1169)
+        pRpt.PrinterSettings.DefaultPageSettings.Landscape = pPaisagem
     End Sub
 
     Private Function retornaCaminhoArquivoPDF(pRpt As ReportViewer, pTipoImpressao As String) As String
