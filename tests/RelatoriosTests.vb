@@ -220,7 +220,12 @@ Public Class RelatoriosTests
         f.cmdConfirma.Focus()
         Application.DoEvents()
         f.cmdConfirma.PerformClick()
-        Assert.Empty(Dlg.Textos)
+        If Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then
+            ' With no printer installed the preview cannot lay out the sheet, and says so.
+            Assert.Equal({"No printers are installed."}, Dlg.Textos)
+        Else
+            Assert.Empty(Dlg.Textos)
+        End If
         Assert.Equal(3, CInt(Valor("select count(*) from cat.tbetiquetastmp where idos = " & IdOS)))
     End Sub
 
