@@ -27,6 +27,8 @@ Public Class frmBackup
     Private vDrivePadrao As String = ""
     Private venviarFTP As Boolean
     Private vmanterarquivolocal As Boolean
+    ''' <summary>Extension of the database tools: ".exe" on Windows, none elsewhere.</summary>
+    Private vExe As String = If(Path.DirectorySeparatorChar = "\"c, ".exe", "")
 
     ''' <summary>
     ''' Runs when Salvar is clicked, and also straight from Load when vFazerbkpDireto is set. Every
@@ -36,7 +38,7 @@ Public Class frmBackup
 
         ' txtPg_dump must end with "\" because file names are appended to it directly; localizar
         ' and Button2 always store it that way.
-        If Not File.Exists(txtPg_dump.Text & "mysql.exe") Then
+        If Not File.Exists(txtPg_dump.Text & "mysql" & vExe) Then
             ' Unlocks the path controls so the user can point to the tools folder and then press
             ' Salvar again.
             txtPg_dump.Enabled = True
@@ -145,14 +147,14 @@ Public Class frmBackup
         ' Both the executable path and the output path are quoted so folders with spaces work. -x
         ' locks all tables for a consistent dump, --hex-blob writes binary columns as hex text,
         ' and ">" makes cmd write the dump file.
-        writer.WriteLine("""" & vPgdump & "mysqldump"" --databases cat --quote-names -hlocalhost --port=" & vPortaBase & " -uroot -p" & UnEncryptStr(vPswBanco, "milero") & " -x --net_buffer_length=100k --hex-blob > """ & vLocalbackup & """ ")
+        writer.WriteLine("""" & vPgdump & "mysqldump"" --databases cat --quote-names -hlocalhost --port=" & vPortaBase & " -u" & vUserBanco & " -p" & UnEncryptStr(vPswBanco, "milero") & " -x --net_buffer_length=100k --hex-blob > """ & vLocalbackup & """ ")
 
         writer.Close()
         arquivoBat = lblLocalDefault.Text & "bkpcat.bat"
         '------------------------------------------------------------------------
         '------------------------------------------------------------------------
         'Verifica se o mysqldump está na pasta informada
-        If Not File.Exists(vPgdump & "\mysqldump.exe") Then
+        If Not File.Exists(Path.Combine(vPgdump, "mysqldump" & vExe)) Then
             MsgBox("O programa de backup 'msqldump.exe' não se encontra na pasta " & vPgdump, MsgBoxStyle.Information, Text)
             Return
         End If
@@ -197,7 +199,7 @@ Public Class frmBackup
         lclnBackups = New clnBackups()
         ' Keeps one record per day: the first backup of a day inserts a row, and later ones edit
         ' that row's path.
-        lclnBackups.Buscar("data", FormatoDataSql((Date.Today)))
+        lclnBackups.Buscar("data", Date.Today.ToString("yyyy-MM-dd"))
 
         If lclnBackups.NumRegistros = 0 Then
             lclnBackups.data = Date.Today
@@ -325,6 +327,8 @@ Public Class frmBackup
 
             Catch erro As Exception
                 MsgBox("Não foi possível enviar os arquivos com resultados para internet. " & vbCr & erro.Message & vbCr & "Tete novamente em instantes!", MsgBoxStyle.Critical, Text)
+                ' After the last attempt the failure goes to the caller, which then keeps the local file.
+                If tentativas = 3 Then Throw
 
                 Continue For
             End Try
@@ -366,7 +370,7 @@ Public Class frmBackup
         End Try
 
         ' Uses the drive of the executable. For example, "D:\App\cat.exe" gives "D:\backup\".
-        If lblLocalDefault.Text = "" Then lblLocalDefault.Text = Mid(Application.ExecutablePath.ToString.ToUpper, 1, 2) & "\backup\"
+        If lblLocalDefault.Text = "" Then lblLocalDefault.Text = Path.Combine(Path.GetPathRoot(Application.ExecutablePath), "backup") & Path.DirectorySeparatorChar
 
         If Not Directory.Exists(lblLocalDefault.Text) Then
 
@@ -605,7 +609,7 @@ Public Class frmBackup
         If vSGBD = 0 Then
             ofdEscolhaGMM.Filter = "pg_dump (pg_dump.exe)|pg_dump.exe"
         Else
-            ofdEscolhaGMM.Filter = "mysql (mysql.exe)|mysql.exe"
+            ofdEscolhaGMM.Filter = "mysql (mysql" & vExe & ")|mysql" & vExe
         End If
 
         Dim vResultado As DialogResult = ofdEscolhaGMM.ShowDialog
@@ -618,7 +622,7 @@ Public Class frmBackup
                 ' example, "C:\MariaDB 10.3\bin\mysql.exe" gives "C:\MariaDB 10.3\bin\".
                 txtPg_dump.Text = Replace(ofdEscolhaGMM.FileName, "pg_dump.exe", "")
             Else
-                txtPg_dump.Text = Replace(ofdEscolhaGMM.FileName, "mysql.exe", "")
+                txtPg_dump.Text = Replace(ofdEscolhaGMM.FileName, "mysql" & vExe, "")
             End If
         Else
             ' On Cancel the code falls through and saves the current path unchanged.
@@ -650,8 +654,8 @@ Public Class frmBackup
             lblLocalDefault.Text = FolderBrowserDialog1.SelectedPath
             ' Adds the trailing "\" that file names rely on. For example, "D:\Copias" becomes
             ' "D:\Copias\"; a drive root already ends with "\".
-            If Mid(lblLocalDefault.Text, lblLocalDefault.Text.Length, 1) <> "\" Then
-                lblLocalDefault.Text = lblLocalDefault.Text & "\"
+            If Mid(lblLocalDefault.Text, lblLocalDefault.Text.Length, 1) <> Path.DirectorySeparatorChar Then
+                lblLocalDefault.Text = lblLocalDefault.Text & Path.DirectorySeparatorChar
             End If
 
 

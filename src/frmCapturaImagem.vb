@@ -52,8 +52,8 @@ Public Class frmCapturaImagem
         NomeAleatorio = geraNumeroAleatorio(1, 300).ToString("000") & ".jpg"
         'grava imagem no diretorio temporario do projeto
         txtFoto01.Text = gravaImagemEmDisco2(picFoto01, NomeAleatorio)
-        'limpa file:/// e troca / por \
-        txtFoto01.Text = Replace(Replace(txtFoto01.Text, "file:///", ""), "/", "\")
+        'caminho local do endereço file:///
+        If txtFoto01.Text <> "" Then txtFoto01.Text = New Uri(txtFoto01.Text).LocalPath
 
         'verifica arquivo gerado para saber seu tamanho
         'caso seja maior que o tamanho maximo tenta redimensionar e grava arquivo como jpg
@@ -86,8 +86,8 @@ Public Class frmCapturaImagem
                 ' This second path replaces the first in txtFoto01, so the owner receives the
                 ' resized file.
                 txtFoto01.Text = gravaImagemEmDiscoRPT(picFoto01, NomeAleatorio)
-                'limpa file:/// e troca / por \
-                txtFoto01.Text = Replace(Replace(txtFoto01.Text, "file:///", ""), "/", "\")
+                'caminho local do endereço file:///
+                If txtFoto01.Text <> "" Then txtFoto01.Text = New Uri(txtFoto01.Text).LocalPath
             End If
 
             'setar dados no formulario de origem

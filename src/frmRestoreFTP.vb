@@ -61,7 +61,7 @@ Public Class frmRestoreFTP
         fbd1.ShowNewFolderButton = True
 
         If fbd1.ShowDialog() = DialogResult.OK Then
-            Nome_Arq = fbd1.SelectedPath & "\" & Nome_Arq
+            Nome_Arq = System.IO.Path.Combine(fbd1.SelectedPath, Nome_Arq)
 
             Me.Cursor = Cursors.WaitCursor
             Download(vArquivoSelecionado, Nome_Arq)
@@ -186,7 +186,7 @@ Public Class frmRestoreFTP
 
         ' Each list entry is "FullName Size Date", so cutting after ".gz" drops the size and date
         ' added by the listing.
-        idx = InStr(vArquivoSelecionado, ".gz") + 3
+        idx = InStr(vArquivoSelecionado, ".gz") + 2
         vArquivoSelecionado = Mid(vArquivoSelecionado, 1, idx)
 
         If vArquivoSelecionado = "" Then Exit Sub

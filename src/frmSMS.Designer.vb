@@ -37,7 +37,7 @@ Partial Class frmSMS
         Me.Label3 = New System.Windows.Forms.Label()
         Me.lblCodCliente = New System.Windows.Forms.Label()
         Me.chkFechar = New System.Windows.Forms.CheckBox()
-        Me.PortaSerial = New System.IO.Ports.SerialPort(Me.components)
+        Me.PortaSerial = New Global.PortaSerial(Me.components)
         Me.btnEditFone = New System.Windows.Forms.Button()
         Me.btnConectar = New System.Windows.Forms.Button()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
@@ -296,7 +296,7 @@ Partial Class frmSMS
     Friend WithEvents lblCodCliente As System.Windows.Forms.Label
     Friend WithEvents chkNaoReenviar As System.Windows.Forms.CheckBox
     Friend WithEvents chkFechar As System.Windows.Forms.CheckBox
-    Friend WithEvents PortaSerial As System.IO.Ports.SerialPort
+    Friend WithEvents PortaSerial As Global.PortaSerial
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents btnOk As System.Windows.Forms.Button
     Friend WithEvents btnFechar As System.Windows.Forms.Button
