@@ -347,6 +347,33 @@ Public Class frmBackup
         End If
     End Sub
 
+    ''' <summary>
+    ''' Restores a backup made here (.gz or .bkp) over the database: the dump goes through the
+    ''' database's client (mysql) of the tools folder, by a batch file as the backup does. False when
+    ''' the client is not found.
+    ''' </summary>
+    Friend Function restaurarBackup(pArquivo As String) As Boolean
+        localizar()
+        If Not File.Exists(txtPg_dump.Text & "mysql" & vExe) Then
+            MsgBox("Utilitário de backup do Banco de Dados não encontrado!" & vbCr & "Verifique a localização correta do arquivo mysql.exe", MsgBoxStyle.Information, Text)
+            Return False
+        End If
+        Dim vArquivoSql As String = pArquivo
+        If LCase(Path.GetExtension(pArquivo)) = ".gz" Then
+            vArquivoSql = Path.Combine(Path.GetTempPath(), Path.GetFileNameWithoutExtension(pArquivo) & ".bkp")
+            descompactaArquivo(pArquivo, vArquivoSql)
+        End If
+        Dim arquivoBat As String = Path.Combine(Path.GetTempPath(), "restcat.bat")
+        Dim writer As StreamWriter = File.CreateText(arquivoBat)
+        writer.WriteLine("@echo off")
+        writer.WriteLine("""" & txtPg_dump.Text & "mysql"" -hlocalhost --port=" & vPortaBase & " -u" & vUserBanco & " -p" & UnEncryptStr(vPswBanco, "milero") & " < """ & vArquivoSql & """ ")
+        writer.Close()
+        Shell(arquivoBat, AppWinStyle.NormalFocus, True)
+        apagaarq(arquivoBat)
+        If vArquivoSql <> pArquivo Then apagaarq(vArquivoSql)
+        Return True
+    End Function
+
     Private Sub frmBackup_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ConfigForm(Me)

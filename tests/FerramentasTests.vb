@@ -182,6 +182,29 @@ Partial Public Class FerramentasTests
     End Sub
 
     <Fact>
+    Public Sub Restauracao_da_copia_devolve_os_dados_do_backup()
+        Dim m As String = Marca()
+        Executar("insert into cat.tbclientes (nomerazao, naturezajuridica, status) values ('RESTAURA " & m & "', '2', '1')")
+        Dim Local As String = PastaTemporaria()
+        Configuracoes.localSalvarBackup = Local & Path.DirectorySeparatorChar
+        Configuracoes.localProgBackup = "/usr/bin/"
+        vFazerbkpDireto = True
+        ComParametros({"backupftp"}, {0},
+            Sub()
+                Using msg As New Respostas
+                    Dim tela As frmBackup = Abre(New frmBackup)
+                    Assert.True(Espera(Function() tela.IsDisposed))
+                    Assert.Equal({"Processo concluído"}, msg.Textos.Select(Function(t) t.Split(Chr(13))(0)))
+                End Using
+            End Sub)
+        vFazerbkpDireto = False
+        Executar("delete from cat.tbclientes where nomerazao = 'RESTAURA " & m & "'")
+        Assert.True(New frmBackup().restaurarBackup(Directory.GetFiles(Local, "bkpMileRo*.gz").Single))
+        Assert.Equal(1L, Valor("select count(*) from cat.tbclientes where nomerazao = 'RESTAURA " & m & "'"))
+        Assert.Empty(Directory.GetFiles(Path.GetTempPath(), "restcat.bat"))
+    End Sub
+
+    <Fact>
     Public Sub Backup_sem_o_utilitario_do_banco_pede_a_pasta_e_nao_grava_nada()
         Dim Local As String = PastaTemporaria()
         Configuracoes.localSalvarBackup = Local & Path.DirectorySeparatorChar
