@@ -25,6 +25,8 @@ Public Class frmSMS
     ''' Owner.Name is read at 410.
     ''' </summary>
     Private Sub frmSMS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono draws the phone picture over the controls placed in front of it, so it is not shown.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then PictureBox1.Visible = False
         txtPorta.Items.Clear()
         For cont As Integer = 0 To 10
             txtPorta.Items.Add("COM" + cont.ToString)
