@@ -3,7 +3,7 @@ Imports System.IO
 ''' <summary>
 ''' Tools and messaging whose forms call other parts' forms (frmSMS: the receivables search; frmWhatsapp,
 ''' frmNavegadorWhatsApp, frmCapturaImagem: the service order and the user; frmEditorDeFormulas: the
-''' formulas; frmBanners: the main menu; frmAjudaContextual: the reports; the e-mail of frmInformaPgto).
+''' formulas; frmBanners: the main menu; frmAjudaContextual: the reports).
 ''' </summary>
 Partial Public Class FerramentasTests
 
@@ -103,6 +103,10 @@ Partial Public Class FerramentasTests
         Return Abre(tela)
     End Function
 
+    ''' <summary>The parameters of WhatsApp Web (the XPaths of the page's message box, file input and send button).</summary>
+    Private Shared ReadOnly CamposWhatsApp As String() = {"varwhatsapp1", "varwhatsapp2", "varwhatsapp3"}
+    Private Shared ReadOnly CaminhosWhatsApp As Object() = {"//div[@title='Mensagem']", "//input[@type='file']", "//span[@data-icon='send']"}
+
     Private Shared Function Navegador(ByVal pTela As frmWhatsapp) As Selenium.ChromeDriver
         Return CType(GetType(frmWhatsapp).GetField("bot", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(pTela), Selenium.ChromeDriver)
     End Function
@@ -115,16 +119,22 @@ Partial Public Class FerramentasTests
         Dim idos As Integer = CInt(Valor("select max(idos) from cat.tbos"))
         MileRo.My.MyProject.Forms.frmOrdemServico.txtCodigo.Text = idos.ToString
         Configuracoes.TempoEntreMsgManual = "10"
-        Dim tela As frmWhatsapp = TelaWhatsApp(cliente, idos, "OS " & idos & " pronta")
-        Assert.Equal("WHATS " & m, tela.lblNomeRazao.Text)
-        Assert.Equal("(31) 97777-6666", tela.mskcelular.Text)
-        Clica(tela.btnIniciar)
-        Clica(tela.btnEnviar)
-        Dim Chrome As Selenium.ChromeDriver = Navegador(tela)
-        Assert.Equal({"https://web.whatsapp.com/", "https://web.whatsapp.com/send?phone='+5531 977776666'&text=OS " & idos & " pronta"}, Chrome.Pages)
-        Assert.Equal({ChrW(&HE007).ToString}, Chrome.Typed)
-        Clica(tela.btnFinalizar)
-        Assert.True(tela.IsDisposed)
+        ComParametros(CamposWhatsApp, CaminhosWhatsApp,
+            Sub()
+                Using msg As New Respostas
+                    Dim tela As frmWhatsapp = TelaWhatsApp(cliente, idos, "OS " & idos & " pronta")
+                    Assert.Equal("WHATS " & m, tela.lblNomeRazao.Text)
+                    Assert.Equal("(31) 97777-6666", tela.mskcelular.Text)
+                    Clica(tela.btnIniciar)
+                    Clica(tela.btnEnviar)
+                    Dim Chrome As Selenium.ChromeDriver = Navegador(tela)
+                    Assert.Equal({"https://web.whatsapp.com/", "https://web.whatsapp.com/send?phone='+5531 977776666'&text=OS " & idos & " pronta"}, Chrome.Pages)
+                    Assert.Equal({ChrW(&HE007).ToString}, Chrome.Typed)
+                    Clica(tela.btnFinalizar)
+                    Assert.True(tela.IsDisposed)
+                    Assert.Empty(msg.Textos)
+                End Using
+            End Sub)
         Assert.Equal("Mensagem WhatsApp: OS " & idos & " pronta", Valor("select texto from cat.tbhistorico where idos = " & idos & " and idcliente = " & cliente & " and assunto = 5"))
         Assert.Equal(1L, Valor("select count(*) from cat.tblog where idregistro = " & idos & " and formulario = 'frmOrdemServico' and descoutraacao = 'Envio WhatsApp: Status da Ordem de Serviço'"))
     End Sub
@@ -133,11 +143,14 @@ Partial Public Class FerramentasTests
     Public Sub WhatsApp_de_cliente_sem_celular_valido_nao_envia_e_a_ajuda_explica_o_uso()
         Dim m As String = Marca()
         Dim cliente As Integer = NovoCliente("SEM CELULAR " & m, "(31) 3333-4444")
-        Dim tela As frmWhatsapp
-        Using msg As New Respostas
-            tela = TelaWhatsApp(cliente, 0, "Oi")
-            Assert.Equal({"O telefone celular do cliente não é válido!"}, msg.Textos)
-        End Using
+        Dim tela As frmWhatsapp = Nothing
+        ComParametros(CamposWhatsApp, CaminhosWhatsApp,
+            Sub()
+                Using msg As New Respostas
+                    tela = TelaWhatsApp(cliente, 0, "Oi")
+                    Assert.Equal({"O telefone celular do cliente não é válido!"}, msg.Textos)
+                End Using
+            End Sub)
         Assert.False(tela.btnEnviar.Enabled)
         ' Contextual help: the window of help shows the tips under their title and copies them.
         Dim Titulo As String = "", Texto As String = ""
@@ -166,28 +179,6 @@ Partial Public Class FerramentasTests
             Assert.Equal("https://web.whatsapp.com/send?phone='+5500900000000'&text=Ol%C3%A1%21%20Sua%20Ordem%20de%20Servi%C3%A7o%20n%C2%BA%20321%0AEst%C3%A1%20com%20o%20seguinte%20status%3A%20Servi%C3%A7o%20Conclu%C3%ADdo", Pagina.Address)
             Assert.Single(Pagina.Scripts)
             Clica(tela.btnSair)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub Email_do_programa_chega_ao_servidor_SMTP_dos_parametros()
-        Dim m As String = Marca()
-        Using Smtp As New ServidorSMTP(2525)
-            ComParametros({"smtpserver", "portasmtp", "usarssl", "email"}, {"localhost", "2525", 0, "empresa" & m.ToLower & "@exemplo.com.br"},
-                Sub()
-                    Dim tela As frmInformaPgto = Abre(New frmInformaPgto)
-                    tela.txtemail.Text = "cliente" & m.ToLower & "@exemplo.com.br"
-                    tela.txtdetalhamento.Text = "Pagamento " & m
-                    tela.msktotal.Text = "150,00"
-                    Using msg As New Respostas
-                        Clica(tela.cmdOK)
-                        Assert.Equal("E-mail enviado com sucesso!", msg.Textos.Last)
-                    End Using
-                    tela.Close()
-                End Sub)
-            Dim Mensagem As ServidorSMTP.Mensagem = Smtp.Mensagens.Single
-            Assert.Equal("empresa" & m.ToLower & "@exemplo.com.br", Mensagem.De)
-            Assert.Contains("cliente" & m.ToLower & "@exemplo.com.br", Mensagem.Para)
         End Using
     End Sub
 

@@ -587,6 +587,18 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8095/loja/")>  _
+        Public Property urlLoja() As Global.System.String
+            Get
+                Return CType(Me("urlLoja"),Global.System.String)
+            End Get
+            Set
+                Me("urlLoja") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("server=localhost;port=3306")>  _
         Public Property bancoTutoriais() As Global.System.String
             Get
