@@ -1,7 +1,6 @@
--- Bancos de fora que as telas consultam, aqui no MariaDB desta máquina (as configurações bancoTutoriais
--- e bancoPromocoes dizem o servidor e a porta): os vídeos tutoriais (frmvideotutoriais), os banners de
--- promoções e os cliques neles (frmBanners), os dados de e-mail do suporte (frmLogin), cada um com o
--- usuário e a senha que a tela usa.
+-- Bancos de fora que as telas consultam, aqui no MariaDB do próprio sistema (servidor e porta das
+-- configurações): os vídeos tutoriais (frmvideotutoriais), os banners de promoções e os cliques neles
+-- (frmBanners), os dados de e-mail do suporte (frmLogin), cada um com o usuário e a senha que a tela usa.
 set names utf8mb4;
 
 create database if not exists tutoriaisdb;

@@ -41,7 +41,7 @@ Public Class frmBanners
             ' Catch swallows every error.
             Dim AUXConex As String = strConexao
 
-            strConexao = My.Settings.bancoPromocoes & ";User Id=promouser;password=" & UnEncryptStr("ÚÁæÆÉ¼²È¼´Ì", "CAT") & ";Persist Security Info=True;database=promodb"
+            strConexao = "server=" & vIPServer & ";User Id=promouser;password=" & UnEncryptStr("ÚÁæÆÉ¼²È¼´Ì", "CAT") & ";Persist Security Info=True;database=promodb;port=" & vPortaBase
 
             Dim sQuery As New StringBuilder
 
@@ -90,7 +90,7 @@ Public Class frmBanners
         Dim vLinkBan As String = "https://banners.example/images/banners/banners_cat.html"
         Dim AUXConex As String = strConexao
 
-        strConexao = My.Settings.bancoPromocoes & ";User Id=promouser;password=" & UnEncryptStr("ÚÁæÆÉ¼²È¼´Ì", "CAT") & ";Persist Security Info=True;database=promodb"
+        strConexao = "server=" & vIPServer & ";User Id=promouser;password=" & UnEncryptStr("ÚÁæÆÉ¼²È¼´Ì", "CAT") & ";Persist Security Info=True;database=promodb;port=" & vPortaBase
 
         Dim sQuery As New StringBuilder
 
@@ -136,7 +136,7 @@ Public Class frmBanners
     Private Sub retornaRamo()
         Dim AUXConex As String = strConexao
 
-        strConexao = My.Settings.bancoPromocoes & ";User Id=promouser;password=" & UnEncryptStr("ÚÁæÆÉ¼²È¼´Ì", "CAT") & ";Persist Security Info=True;database=promodb"
+        strConexao = "server=" & vIPServer & ";User Id=promouser;password=" & UnEncryptStr("ÚÁæÆÉ¼²È¼´Ì", "CAT") & ";Persist Security Info=True;database=promodb;port=" & vPortaBase
 
         Dim sQuery As New StringBuilder
         vramo = "TODOS"

@@ -20,7 +20,7 @@ Public Class frmvideotutoriais
 
         ' This replaces the shared strConexao so clsDados queries the tutorials database. Both the
         ' error path and the normal path restore it, and any new exit must do the same.
-        strConexao = My.Settings.bancoTutoriais & ";" & "User Id=" & "tutoriaisdb" & ";" & "password=" & UnEncryptStr("ÚÁæÆÉ¼²È¼´Ì", "CAT") & ";" & "Persist Security Info=True" & ";" & "database=" & "tutoriaisdb"
+        strConexao = "server=" & vIPServer & ";" & "User Id=" & "tutoriaisdb" & ";" & "password=" & UnEncryptStr("ÚÁæÆÉ¼²È¼´Ì", "CAT") & ";" & "Persist Security Info=True" & ";" & "database=" & "tutoriaisdb" & ";" & "port=" & vPortaBase
 
         Dim ds As DataSet
         Dim strSQL As New Text.StringBuilder

@@ -266,7 +266,6 @@ Partial Public Class FerramentasTests
         vNomeRazao = "EMPRESA " & m
         vemailEmp = "empresa@exemplo.com.br"
         vMostrarSoLinksCat = False
-        Configuracoes.bancoPromocoes = "server=127.0.0.1;port=" & vPortaBase
         Executar("update promodb.tbpromocoes set datafinal = curdate() where datafinal is null")
         Executar("insert into promodb.tbregistrocat (nome, ramo) values ('EMPRESA " & m & "', 'OFICINA " & m & "')")
         Executar("insert into promodb.tbpromocoes (id_sistema, descricao, ramo, link_banner, link_compra) values (1, 'Oferta " & m & "', 'OFICINA " & m & "', 'http://localhost:8095/banner" & m & ".html', 'loja.exemplo/" & m & "'), (1, 'Encerrada', 'OFICINA " & m & "', 'http://localhost:8095/velha.html', '')")

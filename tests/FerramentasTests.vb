@@ -349,7 +349,6 @@ Partial Public Class FerramentasTests
         Dim m As String = Marca()
         Dim Original As String = strConexao
         Executar("insert into tutoriaisdb.tbvideos (idsistema, tipo, titulo, link, data, descricao) values (1, 1, 'VIDEO " & m & "', 'https://videos.exemplo/" & m & "', '2026-11-30', 'Como fazer " & m & "'), (1, 0, 'OCULTO " & m & "', 'https://videos.exemplo/oculto', '2026-11-30', '')")
-        Configuracoes.bancoTutoriais = "server=127.0.0.1;port=" & vPortaBase
         Using Internet As New ServicoSMS(Configuracoes.urlTesteInternet)
             Dim tela As frmvideotutoriais = Abre(New frmvideotutoriais)
             Dim Titulos As List(Of String) = tela.dgv1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("titulo").Value.ToString).ToList
@@ -373,9 +372,15 @@ Partial Public Class FerramentasTests
             Assert.Equal(0, tela.dgv1.RowCount)
             tela.Close()
         End Using
-        Configuracoes.bancoTutoriais = "server=127.0.0.1;port=1"
+        Dim Porta As String = vPortaBase
         Using Internet As New ServicoSMS(Configuracoes.urlTesteInternet), msg As New Respostas
-            Dim tela As frmvideotutoriais = Abre(New frmvideotutoriais)
+            Dim tela As New frmvideotutoriais
+            vPortaBase = "1"
+            Try
+                Abre(tela)
+            Finally
+                vPortaBase = Porta
+            End Try
             Assert.StartsWith("Erro na tentativa de buscar os vídeos disponíveis", msg.Textos.Single)
             Assert.Equal(0, tela.dgv1.RowCount)
             tela.Close()

@@ -596,30 +596,6 @@ Namespace My
                 Me("urlLoja") = value
             End Set
         End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("server=localhost;port=3306")>  _
-        Public Property bancoTutoriais() As Global.System.String
-            Get
-                Return CType(Me("bancoTutoriais"),Global.System.String)
-            End Get
-            Set
-                Me("bancoTutoriais") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("server=localhost;port=3306")>  _
-        Public Property bancoPromocoes() As Global.System.String
-            Get
-                Return CType(Me("bancoPromocoes"),Global.System.String)
-            End Get
-            Set
-                Me("bancoPromocoes") = value
-            End Set
-        End Property
     End Class
 End Namespace
 
