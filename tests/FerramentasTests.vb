@@ -177,7 +177,6 @@ Partial Public Class FerramentasTests
         Assert.Contains("'BACKUP " & m & "'", Dump)
         Assert.Empty(Directory.GetFiles(Local, "*.bat"))
         ' One row a day in the backups table, with the last backup's path.
-        Executar("insert into cat.tbbackups (data, localbackup) values (curdate() - interval 1 day, 'ONTEM')")
         Assert.Equal(1L, Valor("select count(*) from cat.tbbackups where data = curdate() and localbackup = '" & Path.ChangeExtension(Copia, ".bkp") & "'"))
     End Sub
 
