@@ -262,9 +262,6 @@ Public Class ChamadosTests
         Assert.Equal("https://maps.google.com/maps?q=RECIFE,+PE,+", mapa.urlEndereco())
     End Sub
 
-#If CHAMADOS_CONSULTAS Then
-    ' Fora do build até frmOrdemServico (ordens de serviço) entrar nele: a consulta dos itens do chamado lê essa tela.
-
     <Fact>
     Public Sub Itens_do_chamado_trazidos_ao_laboratorio_vao_para_a_ordem_de_servico()
         Dim id As Integer = NovoChamado()
@@ -284,6 +281,5 @@ Public Class ChamadosTests
         Assert.Equal("220", C(os, "txttensaochegada").Text)
         Assert.Equal("IMPRESSORA " & Sufixo, C(os, "cboTipoEquipamento").Text)
     End Sub
-#End If
 
 End Class
