@@ -271,9 +271,15 @@ Partial Public Class FinancasTests
                     New ClsCrypto().clsCrypto(pSenha, True, pUsuario, True) & "'", "codusuario")
     End Function
 
-    ''' <summary>A day of its own, long past (the movement screen takes days up to 2030), for a cash no other test touches.</summary>
+    Private Shared ReadOnly Sorteio As New Random
+
+    ''' <summary>A day of its own, long past (the movement screen takes days up to 2030), for a cash no other test touches: no cash within three days.</summary>
     Private Shared Function DiaDoCaixa() As Date
-        Return #1/1/1996#.AddDays(New Random().Next(0, 6900))
+        Dim Dia As Date
+        Do
+            Dia = #1/1/1996#.AddDays(Sorteio.Next(0, 6900))
+        Loop While CInt(Valor("select count(*) from cat.tbcaixa where dataabertura between '" & Format(Dia.AddDays(-3), "yyyy-MM-dd") & "' and '" & Format(Dia.AddDays(3), "yyyy-MM-dd") & "'")) > 0
+        Return Dia
     End Function
 
     Private Shared Function NovoCaixa(ByVal pDia As Date, ByVal pDinheiro As Decimal, Optional ByVal pFechado As Boolean = False) As Integer

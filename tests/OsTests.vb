@@ -72,6 +72,11 @@ Public Class OsTests
         varCodUsuario = 1
         vUsuario = "TESTE"
         vOperador = "Teste"
+        ' SMS off and 20 orders a page, as the program starts: other tests turn SMS on and the paging test saves 2 a page.
+        vSMS = False
+        Global.MileRo.My.MySettings.Default.qtdregpgos = 20
+        ' A fresh order form: other tests leave its default instance, never shown, holding the number of a bare order.
+        Global.MileRo.My.MyProject.Forms.frmOrdemServico = Nothing
         Executar("insert into cat.tbstatus (descricao) select 'Em bancada' from dual where not exists (select 1 from cat.tbstatus where descricao = 'Em bancada')")
     End Sub
 
@@ -568,8 +573,10 @@ Public Class OsTests
                 End Sub)
             Clica(os, "btnEntrega")
         End Using
-        Assert.Equal(300D, CDec(Valor("select valor from cat.tbcontacorrente where tipo = 'R' and idorcamento = (select idorcamentoserv from cat.tborcamentosserv where idos = " & vOs & ")")))
-        Assert.Equal(Date.Today.AddDays(30), CDate(Valor("select vencimento from cat.tbcontacorrente where tipo = 'R' and idorcamento = (select idorcamentoserv from cat.tborcamentosserv where idos = " & vOs & ")")))
+        ' The sales' receivables share the idorcamento numbers: the order's customer tells this one apart.
+        Dim Conta As String = " from cat.tbcontacorrente where tipo = 'R' and idorcamento = (select idorcamentoserv from cat.tborcamentosserv where idos = " & vOs & ") and idpessoa = (select codcliente from cat.tbos where idos = " & vOs & ")"
+        Assert.Equal(300D, CDec(Valor("select valor" & Conta)))
+        Assert.Equal(Date.Today.AddDays(30), CDate(Valor("select vencimento" & Conta)))
         Assert.Equal(0, Id("select count(*) from cat.tbcaixamovimento where idos = " & vOs))
         Assert.Equal("Entregue", Valor("select statusdaos from cat.tbos where idos = " & vOs))
     End Sub

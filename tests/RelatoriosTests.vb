@@ -335,13 +335,14 @@ Public Class RelatoriosTests
 
     <Fact>
     Public Sub OS_por_tecnico_escolhido()
-        Dim Tecnico As Integer = NovoTecnico("TECNICO RELATORIO UM")
+        Dim Nome As String = "TECNICO RELATORIO UM " & DateTime.Now.ToString("HHmmssfff")
+        Dim Tecnico As Integer = NovoTecnico(Nome)
         Dim Outro As Integer = NovoTecnico("TECNICO RELATORIO DOIS")
         Dim Minha As Integer = NovaOS("CLIENTE DO TECNICO", 0)
         Dim DoOutro As Integer = NovaOS("CLIENTE DO OUTRO", 0)
         Executar("insert into cat.tbosintervencoes (idos, codtecnico, data) values (" & Minha & ", " & Tecnico & ", curdate()), (" & DoOutro & ", " & Outro & ", curdate())")
         Dim f As frmImpServ = Abre(Of frmImpServ)("OS-TECNICO")
-        f.cboSelecao.Text = "TECNICO RELATORIO UM"
+        f.cboSelecao.Text = Nome
         f.cmdConfirma.PerformClick()
         Assert.Equal({Minha.ToString}, Coluna("dsOsSintetico", "idos"))
         Assert.Equal("O.S. por Técnico por data de abertura", Parametro("pTitulo"))
@@ -374,9 +375,10 @@ Public Class RelatoriosTests
         NovaOS("ENTRADA DOIS", -27, Dia(-26))
         ImprimeServ("OS-ENTRADAS-X-SAIDAS-GRAF", -28, -25)
         Dim PorDia As Dictionary(Of Date, DataRow) = Dados("dsOS").Rows.Cast(Of DataRow).ToDictionary(Function(r) CDate(r("dia")))
-        Assert.Equal(2, CInt(PorDia(Date.Today.AddDays(-27))("entradas")))
-        Assert.Equal(0, CInt(PorDia(Date.Today.AddDays(-27))("saidas")))
-        Assert.Equal(1, CInt(PorDia(Date.Today.AddDays(-26))("saidas")))
+        ' The day's counts of every order in the table (other tests' too), this test's two among them.
+        Assert.Equal(CInt(Valor("select count(*) from cat.tbos where dataentrada = " & Dia(-27))), CInt(PorDia(Date.Today.AddDays(-27))("entradas")))
+        Assert.Equal(CInt(Valor("select count(*) from cat.tbos where dataentrega = " & Dia(-27))), CInt(PorDia(Date.Today.AddDays(-27))("saidas")))
+        Assert.Equal(CInt(Valor("select count(*) from cat.tbos where dataentrega = " & Dia(-26))), CInt(PorDia(Date.Today.AddDays(-26))("saidas")))
     End Sub
 
     <Fact>
