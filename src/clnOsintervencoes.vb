@@ -155,12 +155,14 @@ Public Class clnOsintervencoes
         End Set
     End Property
 
-    Public Sub Gravar()
+    ''' <summary>Grava a intervenção (o serviço feito) e devolve o seu código (idosintervencoes).</summary>
+    Public Function Gravar() As Integer
         Dim Dados As New clsDados
         Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, " &
             "valor, horariofim, tempogasto, qtd, unitario, pendente) Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)",
             midos, mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, mhorariofim, mtempogasto, mqtd, munitario, mpendente)
-    End Sub
+        Return Dados.RetornarIdNumerico("Select max(idosintervencoes) From cat.tbosintervencoes Where idos = @p0", midos)
+    End Function
 
     Public Sub Editar()
         Dim Dados As New clsDados
@@ -203,14 +205,6 @@ Public Class clnOsintervencoes
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select * From cat.tbosintervencoes Where " & Campo & " " & Parametro & " @p0 Order By data, idosintervencoes", clsDados.ValorDoLiteral(Valor))
-    End Function
-
-    ''' <summary>Grava a intervenção (o serviço feito) e devolve o seu código (idosintervencoes).</summary>
-    Public Function Gravar() As Integer
-        Dim Dados As New clsDados
-        Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, valor) " &
-                              "Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)", midos, mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor)
-        Return Dados.RetornarIdNumerico("Select max(idosintervencoes) From cat.tbosintervencoes Where idos = @p0", midos)
     End Function
 
     Public Sub Editar(ByVal pIdOsIntervencoes As Integer)
