@@ -383,7 +383,7 @@ Partial Public Class MDIMenuPrinMileRo
         Caixa.Buscar("dataabertura", FormatoDataSql(pData))
         If Caixa.NumRegistros > 0 Then Exit Sub
         Dim Ultimo As New clnCaixaAbertura
-        Dim Id As Integer = New clsDados().RetornarIdNumerico("select max(idcaixa) from cat.tbcaixa where datafechamento is not null")
+        Dim Id As Integer = New clsDados().RetornarNumero("select max(idcaixa) from cat.tbcaixa where datafechamento is not null")
         If Id > 0 Then Ultimo.Buscar("idcaixa", Id)
         Caixa.numerocaixa = "1"
         Caixa.idcomputador = ObtemIP.ObtemHostName

@@ -36,11 +36,11 @@ Public Class frmAlertas
         Dim Dados As New clsDados
         Dim Hoje As Date = Date.Today
         dgvAlertas.Rows.Clear()
-        dgvAlertas.Rows.Add("Contas a receber vencidas", Dados.RetornarIdNumerico("select count(*) from cat.tbcontacorrente where tipo = 'R' and ifnull(valorpago, 0) < valor and vencimento < @p0", Hoje))
-        dgvAlertas.Rows.Add("Contas a pagar vencendo até hoje", Dados.RetornarIdNumerico("select count(*) from cat.tbcontacorrente where tipo = 'P' and ifnull(valorpago, 0) < valor and vencimento <= @p0", Hoje))
-        dgvAlertas.Rows.Add("Ordens de serviço com prazo vencido", Dados.RetornarIdNumerico("select count(*) from cat.tbos where prometidopara < @p0 and dataentrega is null", Hoje))
-        dgvAlertas.Rows.Add("Produtos abaixo do estoque mínimo", Dados.RetornarIdNumerico("select count(*) from cat.tbprodutos where statusproduto = '1' and qtdestoqueatual < qtdestoqueminimo"))
-        dgvAlertas.Rows.Add("Compromissos da agenda para hoje", Dados.RetornarIdNumerico("select count(*) from cat.tbagenda where data = @p0", Hoje))
+        dgvAlertas.Rows.Add("Contas a receber vencidas", Dados.RetornarNumero("select count(*) from cat.tbcontacorrente where tipo = 'R' and ifnull(valorpago, 0) < valor and vencimento < @p0", Hoje))
+        dgvAlertas.Rows.Add("Contas a pagar vencendo até hoje", Dados.RetornarNumero("select count(*) from cat.tbcontacorrente where tipo = 'P' and ifnull(valorpago, 0) < valor and vencimento <= @p0", Hoje))
+        dgvAlertas.Rows.Add("Ordens de serviço com prazo vencido", Dados.RetornarNumero("select count(*) from cat.tbos where prometidopara < @p0 and dataentrega is null", Hoje))
+        dgvAlertas.Rows.Add("Produtos abaixo do estoque mínimo", Dados.RetornarNumero("select count(*) from cat.tbprodutos where statusproduto = '1' and qtdestoqueatual < qtdestoqueminimo"))
+        dgvAlertas.Rows.Add("Compromissos da agenda para hoje", Dados.RetornarNumero("select count(*) from cat.tbagenda where data = @p0", Hoje))
     End Sub
 
     Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
