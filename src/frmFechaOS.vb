@@ -1,9 +1,9 @@
 Public Class frmFechaOS
     ''' <summary>
-    ''' This runs on every close of the form, including the Cancel button, the error paths that call
-    ''' Me.Close and the close at the end of a confirmed operation. Each time, it deletes the saved
-    ''' payment rows when the grid has any, resets the delivery fields of the OS and closes
-    ''' frmOrdemServico, so anything added here also runs after success.
+    ''' This runs on every close of the form that does not follow a confirmed operation: the Cancel
+    ''' button, the error paths that call Me.Close and the window's own close. Each time, it deletes the
+    ''' saved payment rows when the grid has any, resets the delivery fields of the OS and closes
+    ''' frmOrdemServico.
     ''' </summary>
     Private Sub frmFechaOS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         apagaregistrosformaspg()
@@ -476,6 +476,10 @@ Public Class frmFechaOS
         Else
             Rst.validade = System.DateTime.Today
         End If
+        Rst.prazopgdias = Val(mskPrazoPgDias.Text)
+        If IsDate(lblPrazoMaximoPg.Text) Then Rst.vencimento = CDate(lblPrazoMaximoPg.Text)
+        Rst.concluso = chkConcluso.Checked
+        Rst.aprovado = chkaprovado.Checked
         ' Failures inside the loops below only show a message and continue, so rows already posted
         ' stay. Any other exception closes the form through FormClosing.
         Try
@@ -611,6 +615,7 @@ Public Class frmFechaOS
             Return
         End Try
         MsgBox("Operação realizada com sucesso", MsgBoxStyle.Information, Me.Text)
+        RemoveHandler Me.FormClosing, AddressOf frmFechaOS_FormClosing
         Me.Close()
     End Sub
     Private Sub cboFormaefetivapg_SelectedValueChanged(sender As Object, e As EventArgs) Handles cboFormaefetivapg.SelectedValueChanged
@@ -645,7 +650,7 @@ Public Class frmFechaOS
         Rst.codcondicoespgto = CInt(lblCodCondicaoPg.Text)
         Rst.Buscar("codcondicoespgto", CInt(lblCodCondicaoPg.Text))
 
-        If Not Rst.NumRegistros - 1 = 0 Then
+        If Rst.NumRegistros - 1 = 0 Then
             Me.lblPercDescontoPg.Text = Rst.descontopecas
             Me.lblPercAcrescimoPg.Text = Rst.acrescimopecas
             Me.lblPercDescontoServ.Text = Rst.descontomaodeobra
