@@ -294,7 +294,7 @@ Partial Public Class MDIMenuPrinMileRo
         abreTela("frmConsultaLog", Function() frmConsultaLog, "")
     End Sub
 
-    Private Sub baixarArquivoFTP_Click(sender As Object, e As EventArgs) Handles baixarArquivoFTP.Click, RestaurarCópiaDeSegurançaCuidadoToolStripMenuItem.Click
+    Private Sub baixarArquivoFTP_Click(sender As Object, e As EventArgs) Handles baixarArquivoFTP.Click
         abreTela("frmRestoreFTP", Function() frmRestoreFTP)
     End Sub
 
