@@ -236,6 +236,8 @@ Partial Public Class MDIMenuPrinMileRo
         ToolBarToolStripMenuItem.Checked = My.Settings.mostrarBarraFerramentas
 
         StatusBarToolStripMenuItem.Checked = My.Settings.mostrarBarraStatus
+        ToolStrip.Visible = ToolBarToolStripMenuItem.Checked
+        StatusStrip.Visible = StatusBarToolStripMenuItem.Checked
 
 
         ' A top toolbar takes priority. Otherwise right is applied first and then left, so left

@@ -4,7 +4,7 @@ Partial Public Class frmLogin
     ''' False when the database was already updated by a newer version of the program than this one
     ''' (tbparametros.versaosistema): this station must be updated before it is used.
     ''' </summary>
-    Private Function checaVersao() As Boolean
+    Friend Function checaVersao() As Boolean
         Dim Parametros As New clnParametros
         Parametros.BuscarVersao("idparametro", 1)
         Dim VersaoBanco As Version = Nothing, VersaoSistema As Version = Nothing

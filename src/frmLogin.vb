@@ -448,6 +448,7 @@ Public Class frmLogin
         cCron.Buscar("idparametro", 1)
         vSmtpServer = cCron.smtpserver
         vSmtpServer2 = cCron.email
+        vEmailEmpresa = cCron.email ' the company's own mail sends it when the maker's server (carregadados) names none
         vPortaSmtp = cCron.portasmtp
         vUsarSSL = cCron.usarssl
         vEmailAdm = cCron.emailprincipal
@@ -576,8 +577,8 @@ Public Class frmLogin
     Private Sub carregadados()
         Dim dsDados As DataSet
         Dim stringADO As New System.Text.StringBuilder
-        strConexao = "server=" & "db.servidor.example;" & "User Id=usuario_bd;" & "password=" & UnEncryptStr("<SENHA_BD_CRIPTOGRAFADA>", "CAT") _
-               & ";Persist Security Info=True;" & "database=basecomunicacao;" & "port=3306"
+        strConexao = "server=" & vIPServer & ";" & "User Id=usuario_bd;" & "password=" & UnEncryptStr("<SENHA_BD_CRIPTOGRAFADA>", "CAT") _
+               & ";Persist Security Info=True;" & "database=basecomunicacao;" & "port=" & vPortaBase
         Dim BD As New clsDados
         stringADO.Append("select * from basecomunicacao.tbcomunicacao where sistema = 'CAT'; ")
 
