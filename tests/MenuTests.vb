@@ -243,7 +243,7 @@ Public Class MenuTests
     Private Shared Function Item(ByVal m As MDIMenuPrinMileRo, ByVal pNome As String) As ToolStripItem
         Dim Itens As New List(Of ToolStripItem)
         Dim Juntar As Action(Of ToolStripItemCollection) = Sub(c)
-                                                                For Each i As ToolStripItem In c
+                                                                For Each i As ToolStripItem In c.Cast(Of ToolStripItem).ToList
                                                                     Itens.Add(i)
                                                                     If TypeOf i Is ToolStripMenuItem Then Juntar(CType(i, ToolStripMenuItem).DropDownItems)
                                                                 Next
