@@ -406,9 +406,11 @@ Partial Public Class MDIMenuPrinMileRo
 
     ''' <summary>
     ''' True when the licence server no longer confirms the purchase of the registered key. Without a
-    ''' registered key (FREE) there is no purchase to ask about.
+    ''' registered key (FREE) there is no purchase to ask about. The day of the check is kept (Datachk).
     ''' </summary>
     Private Function cancelouCompra() As Boolean
+        My.Settings.Datachk = Date.Today
+        My.Settings.Save()
         configPerf()
         If vChaveProduto.Trim = "" Then Return False
         Return ServidorLicencas.Registrar(vChaveProduto, vNomeRazao, vperfil, vVersao) <> ""
