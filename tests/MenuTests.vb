@@ -26,7 +26,8 @@ Public Class MenuTests
 
         Private Sub Relogio_Tick(sender As Object, e As EventArgs) Handles Relogio.Tick
             For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToList
-                If Not Caixa.Visible OrElse Caixa.GetType.Assembly Is GetType(clsDados).Assembly Then Continue For
+                If Not Caixa.Visible OrElse Caixa.GetType.Assembly Is GetType(clsDados).Assembly OrElse Caixa.GetType.Assembly Is GetType(ServidorSmtp).Assembly OrElse
+                    Not Caixa.Controls.OfType(Of Button).Any Then Continue For
                 Dim Texto = Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Textos.Add(If(Texto Is Nothing, Caixa.Text, CStr(Texto.GetValue(Caixa))))
                 For Each Caixinha As TextBox In Caixa.Controls.OfType(Of TextBox)
