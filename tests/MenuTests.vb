@@ -319,7 +319,7 @@ Public Class MenuTests
                     Item(m, Nome).PerformClick()
                     Application.DoEvents()
                 Catch ex As Exception
-                    Falhas.Add(Nome & ": " & ex.GetType.Name & " " & ex.Message)
+                    Falhas.Add(Nome & ": " & ex.GetType.Name & " " & ex.Message & ex.StackTrace)
                 End Try
                 Abertas.AddRange(d.Nomes)
                 Abertas.AddRange(m.MdiChildren.Select(Function(f) f.Name))
@@ -331,7 +331,7 @@ Public Class MenuTests
                 Next
             End Using
         Next
-        Assert.Empty(Falhas)
+        Assert.True(Falhas.Count = 0, String.Join(vbLf, Falhas))
     End Sub
 
     <Fact>

@@ -72,6 +72,10 @@ Public Class OsTests
         varCodUsuario = 1
         vUsuario = "TESTE"
         vOperador = "Teste"
+        ' The main window, which the quote opens in, ends the program unless the login was done.
+        LoginSis = True
+        vParametrosAtivos = True
+        vcaixaobrigatorio = False
         ' SMS off and 20 orders a page, as the program starts: other tests turn SMS on and the paging test saves 2 a page.
         vSMS = False
         Global.MileRo.My.MySettings.Default.qtdregpgos = 20
