@@ -84,6 +84,10 @@ Public Class MenuTests
         vcaixaobrigatorio = False
         vMostrarTextoMenuPrin = False
         MySettings.Default.usuariologin = ""
+        ' As janelas que os testes de outras partes deixaram (a O.S. cujo fechamento foi recusado, ainda filha de outra janela principal).
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -132,6 +136,7 @@ Public Class MenuTests
         vOperador = "ADMINISTRADOR"
         vAdmin = "3"
         varCodUsuario = 1
+        Executar("insert ignore into cat.tbusuario (codusuario, usuario, nome, perfilsistema, perfilempresa) values (1, 'ADMIN', 'ADMINISTRADOR DO SISTEMA', '3', 4)")
         Dim m As MDIMenuPrinMileRo = MyProject.Forms.MDIMenuPrinMileRo
         m.WindowState = FormWindowState.Normal
         m.Show()
@@ -145,6 +150,7 @@ Public Class MenuTests
         Login("")
         Assert.Equal("ADMINISTRADOR DO SISTEMA", Valor("select nome from cat.tbusuario where usuario = 'ADMIN'"))
         Assert.Equal("3", Valor("select perfilsistema from cat.tbusuario where usuario = 'ADMIN'"))
+        Executar("update cat.tbusuario set codusuario = 1 where usuario = 'ADMIN'") ' o usuário 1 dos outros testes
     End Sub
 
     <Fact>
@@ -314,6 +320,8 @@ Public Class MenuTests
         For Each Par As String In Telas.Split({", "}, StringSplitOptions.None)
             Dim Nome As String = Par.Split(" "c)(0), Tela As String = Par.Split(" "c)(1)
             Dim Abertas As New List(Of String)
+            ' Sob Mono, no processo dos testes, a janela principal às vezes some (disposta) depois de abrir a O.S.: uma nova.
+            If m.IsDisposed Then m = Menu()
             Using r As New Respostas, d As New Dialogos
                 Try
                     Item(m, Nome).PerformClick()
