@@ -551,7 +551,8 @@ Public Class clnContacorrente
     Public Sub Editar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Update cat.tbcontacorrente Set ")
-        Sql.Append("tipo = @p0, idpessoa = @p1, datalancamento = @p2, horalancamento = @p3, tipodoc = @p4, ")
+        ' The posting date and time (@p2, @p3) stay as Gravar wrote them: the payables form edits with a fresh object.
+        Sql.Append("tipo = @p0, idpessoa = @p1, tipodoc = @p4, ")
         Sql.Append("numerodoc = @p5, datadoc = @p6, historico = @p7, referencia = @p8, parcela = @p9, ")
         Sql.Append("vencimento = @p10, valor = @p11, descontoperc = @p12, desconto = @p13, multaperc = @p14, ")
         Sql.Append("multa = @p15, jurosperc = @p16, juros = @p17, atualizacao = @p18, encargosperc = @p19, ")

@@ -251,6 +251,7 @@ Partial Public Class FinancasTests
         End Using
         tela.Close()
         Assert.Equal(1500D, CDec(Valor("select valorpago from cat.tbcontacorrente where idcc = " & idcc)))
+        Assert.Equal(Date.Today, CDate(Valor("select datalancamento from cat.tbcontacorrente where idcc = " & idcc)))
         Assert.Equal("D 1500.00", Valor("select concat(operacao, ' ', valor) from cat.tbcaixamovimento where idcc = " & idcc).ToString)
 
         Dim consulta As Form = Abre(New frmConsultaContasAPagar)
