@@ -252,7 +252,7 @@ Partial Public Class frmConsultaContasAReceber
             End If
 
 
-            po = Dgv1.RowCount - 1
+            po = Dgv1.RowCount
             lblTotRegistros.Text = "Total de Reg.: " & po.ToString
         End If
 

@@ -179,6 +179,7 @@ Partial Public Class FinancasTests
         Clica(tela, "cmdFiltrar")
         Dim grade As DataGridView = Campo(tela, "Dgv1")
         Assert.Equal(3, grade.RowCount)
+        Assert.Equal("Total de Reg.: 3", Campo(tela, "lblTotRegistros").Text)
         Assert.Equal({"100,00", "30,00", "50,00", "180,00"}, {Campo(tela, "lblVencido").Text, Campo(tela, "lblAVencer").Text, Campo(tela, "lblRecebido").Text, Campo(tela, "lblTotalAReceber").Text})
 
         ' Reminder of the overdue account through the SMS service of method 1, twice on the same day.
