@@ -77,9 +77,9 @@ Public Class frmcaixafechamento
         Caixa.horarioabertura = Now.ToString("HH:mm")
         Caixa.operadorabertura = CInt(lbloperador.Text)
         Caixa.supervisorabertura = CInt(lblsupervisor.Text)
-        Caixa.saldofinaldinheiro = CDec("0" & msksaldofinaldinheiro.Text)
-        Caixa.saldofinalcheque = CDec("0" & msksaldofinalcheque.Text)
-        Caixa.saldofinaloutros = CDec("0" & msksaldofinaloutros.Text)
+        Caixa.saldofinaldinheiro = CDec(If(IsNumeric(msksaldofinaldinheiro.Text), msksaldofinaldinheiro.Text, 0))
+        Caixa.saldofinalcheque = CDec(If(IsNumeric(msksaldofinalcheque.Text), msksaldofinalcheque.Text, 0))
+        Caixa.saldofinaloutros = CDec(If(IsNumeric(msksaldofinaloutros.Text), msksaldofinaloutros.Text, 0))
         Caixa.saldofinaltotal = CDec(lblsaldofinaltotal.Text)
         Try
             Caixa.FecharCaixa()

@@ -153,7 +153,7 @@ Namespace Microsoft.Reporting.WinForms
                     .Text = ds.Name & " (" & n & ")"})
                 y += 20
                 Dim grade As New DataGridView With {.Location = New Point(4, y), .Width = Math.Max(200, ClientSize.Width - 8),
-                    .Height = 26 + Math.Min(Math.Max(n, 1), 15) * 22, .ReadOnly = True, .AllowUserToAddRows = False,
+                    .Height = 44 + Math.Min(Math.Max(n, 1), 15) * 22, .ReadOnly = True, .AllowUserToAddRows = False,
                     .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right, .DataSource = ds.Value}
                 Controls.Add(grade)
                 y += grade.Height + 8

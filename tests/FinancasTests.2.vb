@@ -368,12 +368,14 @@ Partial Public Class FinancasTests
         NovoMovimento(dia, "C", "DI", dinheiro, 50)
         NovoMovimento(dia, "D", "DI", dinheiro, 20)
         NovoMovimento(dia, "C", "CH", cheque, 30)
+        ' More cheques out than in: a negative closing balance.
+        NovoMovimento(dia, "D", "CH", cheque, 40)
         NovoMovimento(dia, "C", "PI", 0, 5)
         ' A reversed movement does not count.
         NovoMovimento(dia, "D", "DI", dinheiro, 999, 1)
         Dim tela As Form = Abre(New frmcaixafechamento)
         Campo(tela, "dtpdataabertura").Value = dia
-        Assert.Equal({"130,00", "30,00", "5,00", "165,00"}, {Campo(tela, "msksaldofinaldinheiro").Text, Campo(tela, "msksaldofinalcheque").Text, Campo(tela, "msksaldofinaloutros").Text, Campo(tela, "lblsaldofinaltotal").Text})
+        Assert.Equal({"130,00", "-10,00", "5,00", "125,00"}, {Campo(tela, "msksaldofinaldinheiro").Text, Campo(tela, "msksaldofinalcheque").Text, Campo(tela, "msksaldofinaloutros").Text, Campo(tela, "lblsaldofinaltotal").Text})
         Escolhe(tela, "cbooperador", "OPE" & m)
         Escolhe(tela, "cbosupervisor", "SUP" & m)
         Digita(tela, "txtsenhaoperador", "abc", "txtsenhasupervisor")
@@ -387,10 +389,10 @@ Partial Public Class FinancasTests
         Dim caixa As DataRow = New clsDados().RetornarDataSet("select * from cat.tbcaixa where idcaixa = @p0", idcaixa).Tables(0).Rows(0)
         Assert.Equal(Date.Today, CDate(caixa("datafechamento")))
         Assert.Equal(operador, CInt(caixa("operadorfechamento")))
-        Assert.Equal({130D, 30D, 5D, 165D}, {CDec(caixa("saldofinaldinheiro")), CDec(caixa("saldofinalcheque")), CDec(caixa("saldofinaloutros")), CDec(caixa("saldofinaltotal"))})
+        Assert.Equal({130D, -10D, 5D, 125D}, {CDec(caixa("saldofinaldinheiro")), CDec(caixa("saldofinalcheque")), CDec(caixa("saldofinaloutros")), CDec(caixa("saldofinaltotal"))})
         ' Each form of payment's closing balance is kept for the next opening.
         Assert.Equal(130D, CDec(Valor("select saldofinal from cat.tbcaixadetalhes where idcaixa = " & idcaixa & " and idformaefetivapg = " & dinheiro)))
-        Assert.Equal(30D, CDec(Valor("select saldofinal from cat.tbcaixadetalhes where idcaixa = " & idcaixa & " and idformaefetivapg = " & cheque)))
+        Assert.Equal(-10D, CDec(Valor("select saldofinal from cat.tbcaixadetalhes where idcaixa = " & idcaixa & " and idformaefetivapg = " & cheque)))
     End Sub
 
     <Fact>
