@@ -179,6 +179,7 @@ Partial Public Class FinancasTests
         Clica(tela, "cmdFiltrar")
         Dim grade As DataGridView = Campo(tela, "Dgv1")
         Assert.Equal(3, grade.RowCount)
+        Assert.Equal("Total de Reg.: 3", Campo(tela, "lblTotRegistros").Text)
         Assert.Equal({"100,00", "30,00", "50,00", "180,00"}, {Campo(tela, "lblVencido").Text, Campo(tela, "lblAVencer").Text, Campo(tela, "lblRecebido").Text, Campo(tela, "lblTotalAReceber").Text})
 
         ' Reminder of the overdue account through the SMS service of method 1, twice on the same day.
@@ -251,6 +252,7 @@ Partial Public Class FinancasTests
         End Using
         tela.Close()
         Assert.Equal(1500D, CDec(Valor("select valorpago from cat.tbcontacorrente where idcc = " & idcc)))
+        Assert.Equal(Date.Today, CDate(Valor("select datalancamento from cat.tbcontacorrente where idcc = " & idcc)))
         Assert.Equal("D 1500.00", Valor("select concat(operacao, ' ', valor) from cat.tbcaixamovimento where idcc = " & idcc).ToString)
 
         Dim consulta As Form = Abre(New frmConsultaContasAPagar)
@@ -366,12 +368,14 @@ Partial Public Class FinancasTests
         NovoMovimento(dia, "C", "DI", dinheiro, 50)
         NovoMovimento(dia, "D", "DI", dinheiro, 20)
         NovoMovimento(dia, "C", "CH", cheque, 30)
+        ' More cheques out than in: a negative closing balance.
+        NovoMovimento(dia, "D", "CH", cheque, 40)
         NovoMovimento(dia, "C", "PI", 0, 5)
         ' A reversed movement does not count.
         NovoMovimento(dia, "D", "DI", dinheiro, 999, 1)
         Dim tela As Form = Abre(New frmcaixafechamento)
         Campo(tela, "dtpdataabertura").Value = dia
-        Assert.Equal({"130,00", "30,00", "5,00", "165,00"}, {Campo(tela, "msksaldofinaldinheiro").Text, Campo(tela, "msksaldofinalcheque").Text, Campo(tela, "msksaldofinaloutros").Text, Campo(tela, "lblsaldofinaltotal").Text})
+        Assert.Equal({"130,00", "-10,00", "5,00", "125,00"}, {Campo(tela, "msksaldofinaldinheiro").Text, Campo(tela, "msksaldofinalcheque").Text, Campo(tela, "msksaldofinaloutros").Text, Campo(tela, "lblsaldofinaltotal").Text})
         Escolhe(tela, "cbooperador", "OPE" & m)
         Escolhe(tela, "cbosupervisor", "SUP" & m)
         Digita(tela, "txtsenhaoperador", "abc", "txtsenhasupervisor")
@@ -385,10 +389,10 @@ Partial Public Class FinancasTests
         Dim caixa As DataRow = New clsDados().RetornarDataSet("select * from cat.tbcaixa where idcaixa = @p0", idcaixa).Tables(0).Rows(0)
         Assert.Equal(Date.Today, CDate(caixa("datafechamento")))
         Assert.Equal(operador, CInt(caixa("operadorfechamento")))
-        Assert.Equal({130D, 30D, 5D, 165D}, {CDec(caixa("saldofinaldinheiro")), CDec(caixa("saldofinalcheque")), CDec(caixa("saldofinaloutros")), CDec(caixa("saldofinaltotal"))})
+        Assert.Equal({130D, -10D, 5D, 125D}, {CDec(caixa("saldofinaldinheiro")), CDec(caixa("saldofinalcheque")), CDec(caixa("saldofinaloutros")), CDec(caixa("saldofinaltotal"))})
         ' Each form of payment's closing balance is kept for the next opening.
         Assert.Equal(130D, CDec(Valor("select saldofinal from cat.tbcaixadetalhes where idcaixa = " & idcaixa & " and idformaefetivapg = " & dinheiro)))
-        Assert.Equal(30D, CDec(Valor("select saldofinal from cat.tbcaixadetalhes where idcaixa = " & idcaixa & " and idformaefetivapg = " & cheque)))
+        Assert.Equal(-10D, CDec(Valor("select saldofinal from cat.tbcaixadetalhes where idcaixa = " & idcaixa & " and idformaefetivapg = " & cheque)))
     End Sub
 
     <Fact>
