@@ -92,6 +92,23 @@ Partial Public Class FerramentasTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SMS_digitado_no_menu_principal_vai_sem_cliente()
+        Dim m As String = Marca()
+        Using Servico As New ServicoSMS(Configuracoes.urlServicoSMS)
+            ComParametros({"metodoenviosms"}, {2},
+                Sub()
+                    Dim tela As frmSMS = Abre(New frmSMS With {.Owner = New Form With {.Name = "MDIMenuPrinMileRo"}})
+                    tela.txtNumero.Text = "11955554444"
+                    tela.txtMensagem.Text = "Aviso do menu " & m
+                    Clica(tela.btnOk)
+                    Assert.Equal("SUCESSO", tela.txtRetorno.Text)
+                End Sub)
+            Assert.Equal("smslegal", Servico.Recebidos.Single.Key)
+        End Using
+        Assert.Equal(1L, Valor("select count(*) from cat.tblog where idregistro = 0 and descoutraacao = 'Envio SMS via API SMS 2 - Aviso do menu " & m & " Para: 11955554444'"))
+    End Sub
+
     ''' <summary>frmWhatsapp as the service order opens it for an order of its client.</summary>
     Private Shared Function TelaWhatsApp(ByVal pCliente As Integer, ByVal pOs As Integer, ByVal pMensagem As String) As frmWhatsapp
         Dim tela As New frmWhatsapp
