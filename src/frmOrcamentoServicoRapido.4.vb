@@ -118,9 +118,9 @@ Partial Public Class frmOrcamentoServicoRapido
         lblDescricaoDetalhada.Text = vLinha("descricaoamp").ToString
         lblEan.Text = vLinha("codigodebarras").ToString
         lblCodUnd.Text = vLinha("undvenda").ToString
-        mskUnitarioProduto.Text = FormatNumber(Val(vLinha("precodevenda").ToString), 2)
-        lblEstoqueAtual.Text = "Qtd.: (" & FormatNumber(Val(vLinha("qtdestoqueatual").ToString), 2) & ")"
-        chkestoquereservado.Checked = Val(vLinha("qtdestoqueatual").ToString) > 0
+        mskUnitarioProduto.Text = FormatNumber(If(IsDBNull(vLinha("precodevenda")), 0, vLinha("precodevenda")), 2)
+        lblEstoqueAtual.Text = "Qtd.: (" & FormatNumber(If(IsDBNull(vLinha("qtdestoqueatual")), 0, vLinha("qtdestoqueatual")), 2) & ")"
+        chkestoquereservado.Checked = If(IsDBNull(vLinha("qtdestoqueatual")), 0, vLinha("qtdestoqueatual")) > 0
     End Sub
 
     Private Sub txtPesquisaProduto_GotFocus(sender As Object, e As EventArgs) Handles txtPesquisaProduto.GotFocus

@@ -395,10 +395,10 @@ Partial Public Class frmPDV
         lblDescricaoProduto.Text = vLinha("descricao").ToString.Trim
         lblDescricaoDetalhada.Text = vLinha("descricaoamp").ToString
         lblEan.Text = vLinha("codigodebarras").ToString.Trim
-        vVlUnitarioOriginal = Val(vLinha("precodevenda").ToString)
+        vVlUnitarioOriginal = If(IsDBNull(vLinha("precodevenda")), 0, vLinha("precodevenda"))
         If Not IsDBNull(vLinha("precopromocional")) AndAlso CDec(vLinha("precopromocional")) > 0 Then vVlUnitarioOriginal = vLinha("precopromocional")
         mskUnitarioProduto.Text = FormatNumber(vVlUnitarioOriginal, 2)
-        lblprecocusto.Text = FormatNumber(Val(vLinha("precocusto").ToString), 2)
+        lblprecocusto.Text = FormatNumber(If(IsDBNull(vLinha("precocusto")), 0, vLinha("precocusto")), 2)
         lblCodUnd.Text = vLinha("undvenda").ToString
         Dim vUnidade As New clnunidades
         If IsNumeric(lblCodUnd.Text) Then
@@ -412,7 +412,7 @@ Partial Public Class frmPDV
         lblidfoto.Text = IIf(IsDBNull(vLinha("foto01")), "0", vLinha("foto01").ToString)
         lblCodigoProduto.Text = vLinha("codproduto").ToString
         txtPesquisaProduto.Text = ""
-        Dim vEstoque As Decimal = Val(vLinha("qtdestoqueatual").ToString)
+        Dim vEstoque As Decimal = If(IsDBNull(vLinha("qtdestoqueatual")), 0, vLinha("qtdestoqueatual"))
         lblEstoqueAtual.Text = "Qtd.: (" & FormatNumber(vEstoque, 2) & ")"
         lblEstoqueAtual.ForeColor = IIf(vEstoque > 0, Color.Black, Color.Red)
         If vEstoque <= 0 And ((vbloqorcamentoestoquezero And cboOperacao.SelectedIndex = 0) Or (vbloqvendaestoquezero And cboOperacao.SelectedIndex = 1)) Then
