@@ -47,6 +47,7 @@ Partial Public Class frmPDV
             ' Any error ends the search silently and skips moving focus to the quantity.
             Exit Sub
         End Try
+        txtPesquisaProduto.Focus()
         mskQtdProduto.Focus()
     End Sub
 
