@@ -35,7 +35,7 @@ Partial Public Class VendasTests
     <Fact>
     Public Sub Venda_no_PDV_com_produto_por_codigo_lote_desconto_e_total()
         Dim vProduto As Integer = NovoProduto(10, 50)
-        Dim vPerecivel As Integer = NovoProduto(4, 50, True)
+        Dim vPerecivel As Integer = NovoProduto(4.5D, 50, True)
         Executar("insert into cat.tblotes (numerolote, codproduto, datavalidade, qtdadquirida, ativo) values ('L" & Sufixo & "', " & vPerecivel & ", '2030-01-01', 20, 1)")
         Dim vLote As Integer = Valor("select max(idlote) from cat.tblotes")
         Using j As New Janelas
@@ -45,13 +45,26 @@ Partial Public Class VendasTests
             Assert.Equal("18,00", f.lblValorTotalOperacao.Text)
             Insere(f, CStr(vPerecivel))
             Dim vVenda As Integer = CInt(f.txtCodigo.Text)
-            Assert.Equal("22,00", f.lblValorTotalOperacao.Text)
+            Assert.Equal("22,50", f.lblValorTotalOperacao.Text)
             Assert.Equal(2, f.dtvProdutos.Rows.Count)
             Assert.Equal(vLote, CInt(Valor("select idlote from cat.tborcamentositens where idorcamento = " & vVenda & " and codproduto = " & vPerecivel)))
             Assert.Equal(2D, CDec(Valor("select qtd from cat.tborcamentositens where idorcamento = " & vVenda & " and codproduto = " & vProduto)))
             Assert.Equal(1D, CDec(Valor("select desconto from cat.tborcamentositens where idorcamento = " & vVenda & " and codproduto = " & vProduto)))
-            Assert.Equal(22D, CDec(Valor("select valortotal from cat.tborcamentos where idorcamento = " & vVenda)))
+            Assert.Equal(22.5D, CDec(Valor("select valortotal from cat.tborcamentos where idorcamento = " & vVenda)))
             Assert.Equal("CLIENTE " & Sufixo, f.lblNomeRazao.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Produto_escolhido_na_pesquisa_F4_chega_a_tela()
+        Dim vProduto As Integer = NovoProduto(10, 50)
+        Using j As New Janelas
+            j.Quando("frmConsultaProdutos", Sub(c) CType(c, frmConsultaProdutos).cmdOk.PerformClick())
+            Dim f As frmPDV = AbrePDV()
+            f.txtPesquisaProduto.Text = "PRODUTO " & Sufixo
+            f.cmdPesquisaProduto.PerformClick()
+            Assert.Equal(vProduto.ToString, f.lblCodigoProduto.Text)
+            Assert.Equal("10,00", f.mskUnitarioProduto.Text)
         End Using
     End Sub
 
