@@ -61,10 +61,10 @@ Partial Public Class clnprodutos
                            "descricao=@p0, descricaoamp=@p1, descricaored=@p2, aliquotaicms=@p3, basecalcicms=@p4, coddepartamento=@p5, codgrupoproduto=@p6, idvariacaolinha=@p7, " &
                            "idvariacaocoluna=@p8, codigodebarras=@p9, codmarcamodelo=@p10, codmetodoformpreco=@p11, codorigem=@p12, codsittributaria=@p13, codsubgrupo=@p14, codultimofornecedor=@p15, " &
                            "comissaomaxima=@p16, controlaritensunitarios=@p17, custoembalagemcompra=@p18, custoembalagemvenda=@p19, customedioproduto=@p20, frete=@p21, markup=@p22, databloqueio=@p23, " &
-                           "datadesbloqueio=@p24, datainclusao=@p25, dataprecovenda=@p26, dataultimaalteracao=@p27, descontomaximo=@p28, fatorconversao=@p29, ipi=@p30, basecalcipi=@p31, " &
+                           "datadesbloqueio=@p24, dataprecovenda=@p26, dataultimaalteracao=@p27, descontomaximo=@p28, fatorconversao=@p29, ipi=@p30, basecalcipi=@p31, " &
                            "reducaoipi=@p32, localizacaoestoque=@p33, margemdelucro=@p34, motivobloqueio=@p35, pesoliquido=@p36, pesoporbalanca=@p37, prazoreposicao=@p38, prazoreposicaoestoque=@p39, " &
                            "precocusto=@p40, precodevenda=@p41, precopromocional=@p42, qtdestoqueatual=@p43, qtdestoquemaximo=@p44, qtdestoqueminimo=@p45, qtdestoquepa=@p46, reducaoicms=@p47, " &
-                           "sazonalidade=@p48, statusproduto=@p49, tipoestoque=@p50, tipotributacaoicms=@p51, undcompra=@p52, undvenda=@p53, usuarioinclusao=@p54, usuarioultimaalteracao=@p55, " &
+                           "sazonalidade=@p48, statusproduto=@p49, tipoestoque=@p50, tipotributacaoicms=@p51, undcompra=@p52, undvenda=@p53, usuarioultimaalteracao=@p55, " &
                            "codfabricante=@p56, usaremos=@p57, perecivel=@p58, desabilitar=@p59, naocontrolarestoque=@p60, loteeconomico=@p61, custoreposicao=@p62, produtoequivalente=@p63, " &
                            "giromedio=@p64, pontopedido=@p65, codprodfabricante=@p66, ncm=@p67, idalmoxarifado=@p68, infoadicionais=@p69, tipoproduto=@p70, basecalcii=@p71, " &
                            "despesasaduaneiras=@p72, valorifoii=@p73, infoadicionaistrib=@p74" &

@@ -85,11 +85,13 @@ Public Class clsDados
     ''' <summary>
     ''' Grava o conteúdo do arquivo no campo blob do registro pValorChave de pTabela; quando informados,
     ''' pCampoArquivo recebe o caminho do arquivo e pCampoTamanho o seu tamanho em bytes. Devolve False,
-    ''' sem gravar, quando o arquivo não existe, passa de vTamanhoMaximoImagens ou o caminho passa de 254 caracteres.
+    ''' sem gravar, quando o arquivo não existe, passa de vTamanhoMaximoImagens ou o caminho passa de 254 caracteres;
+    ''' sem arquivo (caminho vazio: nenhuma imagem escolhida) não grava nada e devolve True.
     ''' </summary>
     Public Function gravaBlobDeArquivoMy(ByVal pTabela As String, ByVal pCampoChave As String, ByVal pCampoBlob As String,
                                          ByVal pCampoArquivo As String, ByVal pCampoTamanho As String,
                                          ByVal pValorChave As Object, ByVal pArquivo As String) As Boolean
+        If pArquivo Is Nothing OrElse pArquivo.Trim = "" Then Return True
         Dim Conteudo() As Byte = LerArquivo(pArquivo)
         If Conteudo Is Nothing Then Return False
         Dim SQL As String = "update " & vNomeEsquema & pTabela & " set " & pCampoBlob & " = @p0"

@@ -2,15 +2,16 @@
 ' frmSaidaEstoque, frmOrcamentoServ).
 Partial Public Class ProdutosTests
 
-    ' O grupo é gravado e volta para alteração; o encargo do grupo entra na grade e passa aos produtos dele.
+    ' O grupo sem imagem é gravado sem aviso de imagem e volta para alteração; o encargo do grupo entra na grade e passa aos produtos dele.
     <Fact>
     Public Sub Grupo_de_produtos_com_encargos()
         Executar("insert into cat.tbencargos (descricao) values ('FRETE GRUPO " & Sufixo & "')")
         Dim f = Abre(Of frmGrupoProduto)()
+        C(f, "txtCodigo").Focus()
         C(f, "cmdAdd").PerformClick()
         C(f, "txtDescricao").Text = "GRUPO NOVO " & Sufixo
         Dim msgs = Respondendo(Sub() C(f, "cmdIncluir").PerformClick(), "OK")
-        Assert.Contains("Registro cadastrado com sucesso", msgs)
+        Assert.Equal({"Registro cadastrado com sucesso"}, msgs.ToArray)
         Dim grupo As Integer = Valor("select codgrupoproduto from cat.tbgrupoproduto where descricao = 'GRUPO NOVO " & Sufixo & "'")
         Assert.Equal(grupo.ToString, C(f, "txtCodigo").Text)
         C(f, "cboidencargo").Text = "FRETE GRUPO " & Sufixo

@@ -130,6 +130,7 @@ Partial Public Class ProdutosTests
         Assert.Equal(CodGrupo, CInt(Valor("select codgrupoproduto from cat.tbprodutos where codproduto = " & codigo)))
         Assert.Equal(12.5D, CDec(Valor("select precocusto from cat.tbprodutos where codproduto = " & codigo)))
         Assert.Equal(7D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & codigo)))
+        Assert.Equal(Today, CDate(Valor("select datainclusao from cat.tbprodutos where codproduto = " & codigo)))
     End Sub
 
 
