@@ -370,34 +370,34 @@ Public Class clnTribipi
         MySQL.Append("'" & Replace(mdescricao, "'", "") & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mclenq, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mclenq) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mcnpjprod, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mcnpjprod) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mcselo, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mcselo) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mqselo, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mqselo) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mcenq, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mcenq) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mvbc, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mvbc) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mpipi, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mpipi) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mqunid, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mqunid) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mvunid, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mvunid) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mvipi, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mvipi) & "'")
 
         MySQL.Append(", ")
         MySQL.Append(midfmlvbc)
@@ -409,10 +409,10 @@ Public Class clnTribipi
         MySQL.Append(midflmvipi)
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(mativo, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mativo) & "'")
 
         MySQL.Append(", ")
-        MySQL.Append("'" & Replace(msimplesnacional, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(msimplesnacional) & "'")
 
         MySQL.Append(", ")
         MySQL.Append(mtipo)
@@ -441,43 +441,43 @@ Public Class clnTribipi
 
         MySQL.Append(", ")
         MySQL.Append("clenq=")
-        MySQL.Append("'" & Replace(mclenq, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mclenq) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("cnpjprod=")
-        MySQL.Append("'" & Replace(mcnpjprod, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mcnpjprod) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("cselo=")
-        MySQL.Append("'" & Replace(mcselo, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mcselo) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("qselo=")
-        MySQL.Append("'" & Replace(mqselo, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mqselo) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("cenq=")
-        MySQL.Append("'" & Replace(mcenq, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mcenq) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("vbc=")
-        MySQL.Append("'" & Replace(mvbc, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mvbc) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("pipi=")
-        MySQL.Append("'" & Replace(mpipi, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mpipi) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("qunid=")
-        MySQL.Append("'" & Replace(mqunid, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mqunid) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("vunid=")
-        MySQL.Append("'" & Replace(mvunid, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mvunid) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("vipi=")
-        MySQL.Append("'" & Replace(mvipi, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mvipi) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("idfmlvbc=")
@@ -493,11 +493,11 @@ Public Class clnTribipi
 
         MySQL.Append(", ")
         MySQL.Append("ativo=")
-        MySQL.Append("'" & Replace(mativo, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(mativo) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("simplesnacional=")
-        MySQL.Append("'" & Replace(msimplesnacional, "'", "") & "'")
+        MySQL.Append("'" & formatoBoleano(msimplesnacional) & "'")
 
         MySQL.Append(", ")
         MySQL.Append("tipo=")
