@@ -12,7 +12,7 @@ Partial Class frmFormularios
         Campo(Of CheckBox)("chkIncluir", "Incluir", 10, 142, 100)
         Campo(Of CheckBox)("chkAlterar", "Alterar", 120, 142, 100)
         Campo(Of CheckBox)("chkExcluirReg", "Excluir", 230, 142, 100)
-        Campo(Of CheckBox)("chkImprimir", "Imprimir", 340, 142, 100)
+        Campo(Of CheckBox)("chkImprimir", "Imprimir", 340, 142, 85)
         Campo(Of CheckBox)("chkOutro", "Outra operação", 430, 142, 100)
         Campo(Of TextBox)("txtdescricaooutro", "Descrição da outra operação:", 10, 198, 510)
         Me.Name = "frmFormularios"

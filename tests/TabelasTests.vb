@@ -158,6 +158,22 @@ Public Class TabelasTests
     End Sub
 
     <Fact>
+    Public Sub CST_de_ICMS_IPI_e_PIS_grava_as_marcas_como_o_produto_as_procura()
+        For Each Tela As FrmTabelas In {New frmTribicms, New frmTribipi, New frmTribpis}
+            Executar("delete from cat." & LCase(Tela.Tag) & " where descricao = 'CST TESTE'")
+            Abre(Tela)
+            Tela.cmdAdd.PerformClick()
+            Tela.txtDescricao.Text = "CST TESTE"
+            CType(Tela.GroupBox1.Controls("chkativo"), CheckBox).Checked = True
+            Tela.cmdIncluir.PerformClick()
+            ' frmProdutos lista as situações tributárias com ativo = formatoBoleano(True).
+            Assert.NotNull(Valor("select descricao from cat." & LCase(Tela.Tag) & " where descricao = 'CST TESTE' and ativo = " & formatoBoleano(True) &
+                                 " and simplesnacional = " & formatoBoleano(False)))
+            Tela.Close()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Municipio_novo_fica_com_o_codigo_do_IBGE_digitado()
         Executar("delete from cat.tbmunicipio where codmunibge = '9999998'")
         Dim Tela As frmMunicipio = Abre(Global.MileRo.My.MyProject.Forms.frmMunicipio)
@@ -208,7 +224,7 @@ Public Class TabelasTests
         ' O grupo novo tem uma linha, sem nada permitido, para cada formulário.
         Assert.Equal(CInt(Valor("select count(*) from cat.tbformularios")), Tela.dgvAlcadas.Rows.Count)
         For Each Linha As DataGridViewRow In Tela.dgvAlcadas.Rows
-            If CStr(Linha.Cells("descricaoform").Value) = "Cores" Then Linha.Cells("incluir").Value = True
+            If CStr(Linha.Cells("descricaoform").Value) = CStr(Valor("select descricaoform from cat.tbformularios where nomeform = 'frmCores'")) Then Linha.Cells("incluir").Value = True
         Next
         Tela.cmdAlterar.PerformClick()
         Tela.Close()
