@@ -179,6 +179,9 @@ Public Class FrmCep
         ' The CEP stays locked while its record is shown. Only Incluir, Alterar, Excluir and
         ' Voltar enable it again, so the lookup below cannot run twice for one entry.
         txtCEP.Enabled = False
+        ' The street types are listed before the record is shown: listing them again afterwards
+        ' put the first type in place of the one stored.
+        MontaTipoLogra()
         Dim cep As New ClnCep
         cep.cep = txtCEP.Text
         cep.buscar()
@@ -261,7 +264,6 @@ Public Class FrmCep
                 editaCep()
             End If
         End If
-        MontaTipoLogra()
 
     End Sub
     Private Sub editaCep()

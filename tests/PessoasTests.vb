@@ -366,6 +366,7 @@ Public Class PessoasTests
         Sai(Campo(cep, "txtCEP"), Campo(cep, "txtDescricao"))
         Assert.Equal("FELIPE SCHMIDT", Campo(cep, "txtDescricao").Text)
         Assert.Equal("FLORIANOPOLIS", Campo(cep, "cboMunicipio").Text)
+        Assert.Equal("RUA", Campo(cep, "cboTipoLogra").Text)
         Assert.True(Campo(cep, "cmdAlterar").Enabled)
         cep.Close()
     End Sub
