@@ -26,6 +26,8 @@ Partial Public Class FrmClientes
 
         ' The grid is cleared first so repeated loads do not duplicate rows.
         dgvContatos.Rows.Clear()
+        ' No contact is picked in the reloaded grid, so the next save is a new contact.
+        lblCodClienteContato.Text = ""
 
         For x As Integer = 0 To vDataset.Tables(0).Rows.Count - 1
             ' The value order must match the grid's column order. The contact code goes first

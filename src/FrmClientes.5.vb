@@ -731,6 +731,7 @@ Partial Public Class FrmClientes
         ' The reference group is cleared, then focus returns to its first field for the next
         ' entry.
         LimparForm(GroupBox3)
+        lblCodClienteReferencia.Text = ""
 
         cboTipoReferencia.Focus()
     End Sub
@@ -738,6 +739,7 @@ Partial Public Class FrmClientes
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         ' The contact group is cleared, then focus returns to its first field for the next entry.
         LimparForm(GroupBox4)
+        lblCodClienteContato.Text = ""
 
         txtNomeContatoTbCont.Focus()
     End Sub

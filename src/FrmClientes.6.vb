@@ -486,6 +486,7 @@ Partial Public Class FrmClientes
         Dim clienteRef As New clnclientereferencias
         Dim vDataset As DataSet = clienteRef.pesquisar("codcliente", "=", Val(txtCodCliente.Text), "System.Integer")
         dgvReferencias.Rows.Clear()
+        lblCodClienteReferencia.Text = ""
         For Each vRow As DataRow In vDataset.Tables(0).Rows
             dgvReferencias.Rows.Add(vRow("codclientereferencia").ToString, vRow("nomereferencia").ToString, vRow("tiporeferencia").ToString,
                                     vRow("nomecontato").ToString, vRow("departamento").ToString, vRow("telefone").ToString,

@@ -188,6 +188,14 @@ Public Class PessoasTests
         Assert.Equal("LOJA REFERENCIA", Valor("select nomereferencia from cat.tbclientereferencias where codcliente = " & codigo & " and tiporeferenciadada = 'P'"))
         Assert.Equal("PEDRO", Campo(cli, "dgvContatos").Rows(0).Cells(1).Value)
         Assert.Equal("LOJA REFERENCIA", Campo(cli, "dgvReferencias").Rows(0).Cells(1).Value)
+
+        ' PEDRO picked in the grid, then Novo: the next contact saved is a new one, PEDRO stays.
+        cli.GetType.GetMethod("dgvContatos_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cli, {Nothing, New DataGridViewCellEventArgs(1, 0)})
+        Clica(cli, "Button6")
+        Campo(cli, "txtNomeContatoTbCont").Text = "PAULA"
+        Campo(cli, "mskTelefoneTbCont").Text = "11912345679"
+        Clica(cli, "Button4")
+        Assert.Equal(2L, Valor("select count(*) from cat.tbclientecontatos where codcliente = " & codigo & " and nomecontato in ('PEDRO', 'PAULA')"))
         cli.Close()
     End Sub
 
