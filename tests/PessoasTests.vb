@@ -283,6 +283,16 @@ Public Class PessoasTests
         Clica(forn, "Button4")
         Assert.Equal("ANA VENDAS", Valor("select nomecontato from cat.tbfornecedorcontatos where codfornecedor = " & codigo))
         Assert.Equal(1, Campo(forn, "dgvContatos").Rows.Count)
+
+        ' ANA picked and changed; the next contact typed is a new one, ANA stays.
+        forn.GetType.GetMethod("dgvContatos_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forn, {Nothing, New DataGridViewCellEventArgs(1, 0)})
+        Campo(forn, "txtCargoTbCont").Text = "GERENTE"
+        Clica(forn, "Button4")
+        Campo(forn, "txtNomeContatoTbCont").Text = "BETO LOGISTICA"
+        Campo(forn, "txtTelefoneTbCont").Text = "1177778888"
+        Clica(forn, "Button4")
+        Assert.Equal(2, Campo(forn, "dgvContatos").Rows.Count)
+        Assert.Equal("GERENTE", Valor("select cargo from cat.tbfornecedorcontatos where nomecontato = 'ANA VENDAS' and codfornecedor = " & codigo))
         forn.Close()
     End Sub
 
