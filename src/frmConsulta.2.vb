@@ -219,6 +219,12 @@ Partial Public Class FrmConsulta
                     Dgv1C.DataSource = ds.Tables(0)
 
                     TxtBusca.Focus()
+                Case "TBFORNECEDORES"
+                    Dim clnForn As New clnFornecedores
+                    ds = clnForn.pesquisar(campo, parametro, busca, tipoDado)
+                    Dgv1C.AutoGenerateColumns = True
+                    Dgv1C.DataSource = ds.Tables(0)
+
                 Case "TBCLIENTEORCA"
                     Dim clnCid As New clnclientes
                     ds = clnCid.pesquisar(campo, parametro, busca, tipoDado)

@@ -414,6 +414,32 @@ Public Class PessoasTests
     End Sub
 
     <Fact>
+    Public Sub Consulta_de_fornecedores_filtra_pelo_campo()
+        Executar("delete from cat.tbfornecedores where nomerazao = 'XAVIER FILTRO TESTE'")
+        Executar("insert into cat.tbfornecedores (naturezajuridica, nomerazao, status) values ('1', 'XAVIER FILTRO TESTE', '1')")
+        Dim codigo As Object = Valor("select codfornecedor from cat.tbfornecedores where nomerazao = 'XAVIER FILTRO TESTE'")
+        Dim forn As Form = Abre(Padrao("frmFornecedores"))
+        Dim linhas As Integer = -1
+        Using consulta As New QuandoAbrir("FrmConsulta",
+                Sub(f)
+                    Campo(f, "cmbCampo").Text = "nomerazao"
+                    Campo(f, "cmbParam").Text = "Contenha"
+                    Campo(f, "TxtBusca").Text = "XAVIER FILTRO"
+                    Clica(f, "cmdFiltrar")
+                    Dim grade As DataGridView = Campo(f, "Dgv1C")
+                    linhas = grade.Rows.Count
+                    grade.CurrentCell = grade.Rows(0).Cells(1)
+                    Clica(f, "cmdOk")
+                End Sub)
+            Clica(forn, "cmdPesquisar")
+        End Using
+        Application.DoEvents()
+        Assert.Equal(1, linhas)
+        Assert.Equal(codigo.ToString, Campo(forn, "txtCodFornecedor").Text)
+        forn.Close()
+    End Sub
+
+    <Fact>
     Public Sub Pesquisa_de_pessoas_acha_pelo_nome()
         Dim codigo As Integer = NovoCliente("WALDEMAR PESSOAS TESTE")
         Dim cli As Form = Abre(Padrao("FrmClientes"))
