@@ -124,6 +124,7 @@ Partial Public Class frmSaidaEstoque
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         frmConsultaPessoas.Owner = Me
         frmConsultaPessoas.Tag = txtPesqCliente.Text
+        frmConsultaPessoas.lblTabela.Text = "TBCLIENTES"
         frmConsultaPessoas.ShowDialog()
     End Sub
 
