@@ -277,6 +277,8 @@ Partial Public Class frmFornecedores
         Dim contatos As New clnFornecedorContatos
         Dim vDataset As DataSet = contatos.pesquisar("codfornecedor", "=", Val(txtCodFornecedor.Text), "System.Integer")
         dgvContatos.Rows.Clear()
+        ' No contact is picked in the reloaded grid, so the next save is a new contact.
+        lblCodFornecedorContato.Text = ""
         For Each vRow As DataRow In vDataset.Tables(0).Rows
             dgvContatos.Rows.Add(vRow("codfornecedorcontato").ToString, vRow("nomecontato").ToString, vRow("departamento").ToString,
                                  vRow("telefone").ToString, vRow("cargo").ToString, vRow("email").ToString, vRow("apelido").ToString)

@@ -460,13 +460,13 @@ Public Class frmSMS
                 precisaEnviarSMS = True
                 ' chkNaoReenviar only governs this first send. Contact sends below always run the
                 ' repeat check.
+                If chkNaoReenviar.Checked = True Then precisaEnviarSMS = Not jaEnviouHoje(vStringLog, lblCodCliente.Text)
                 Dim erro As Boolean = False
                 ' gravaLog and the contact lookup get a numeric client id. Non-numeric text
                 ' becomes "0".
                 If IsNumeric(lblCodCliente.Text) = False Then
                     lblCodCliente.Text = "0"
                 End If
-                If chkNaoReenviar.Checked = True Then precisaEnviarSMS = Not jaEnviouHoje(vStringLog, lblCodCliente.Text)
                 Try
                     If precisaEnviarSMS Then
                         enviarMensagem(vTelefoneCliente, txtMensagem.Text)
@@ -558,11 +558,11 @@ Public Class frmSMS
         vStringLog = "Envio SMS via API SMS " & vmetodoenviosms & " - " & Replace(txtMensagem.Text, Chr(13), " ") & " Para: " & vTelefoneCliente
         txtRetorno.Text = ""
         precisaEnviarSMS = True
+        If chkNaoReenviar.Checked = True Then precisaEnviarSMS = Not jaEnviouHoje(vStringLog, lblCodCliente.Text)
         Dim erro As Boolean = False
         If IsNumeric(lblCodCliente.Text) = False Then
             lblCodCliente.Text = "0"
         End If
-        If chkNaoReenviar.Checked = True Then precisaEnviarSMS = Not jaEnviouHoje(vStringLog, lblCodCliente.Text)
         Dim vRETORNO As String = ""
         Try
             If precisaEnviarSMS Then
