@@ -188,6 +188,14 @@ Public Class PessoasTests
         Assert.Equal("LOJA REFERENCIA", Valor("select nomereferencia from cat.tbclientereferencias where codcliente = " & codigo & " and tiporeferenciadada = 'P'"))
         Assert.Equal("PEDRO", Campo(cli, "dgvContatos").Rows(0).Cells(1).Value)
         Assert.Equal("LOJA REFERENCIA", Campo(cli, "dgvReferencias").Rows(0).Cells(1).Value)
+
+        ' PEDRO picked in the grid, then Novo: the next contact saved is a new one, PEDRO stays.
+        cli.GetType.GetMethod("dgvContatos_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cli, {Nothing, New DataGridViewCellEventArgs(1, 0)})
+        Clica(cli, "Button6")
+        Campo(cli, "txtNomeContatoTbCont").Text = "PAULA"
+        Campo(cli, "mskTelefoneTbCont").Text = "11912345679"
+        Clica(cli, "Button4")
+        Assert.Equal(2L, Valor("select count(*) from cat.tbclientecontatos where codcliente = " & codigo & " and nomecontato in ('PEDRO', 'PAULA')"))
         cli.Close()
     End Sub
 
@@ -275,6 +283,16 @@ Public Class PessoasTests
         Clica(forn, "Button4")
         Assert.Equal("ANA VENDAS", Valor("select nomecontato from cat.tbfornecedorcontatos where codfornecedor = " & codigo))
         Assert.Equal(1, Campo(forn, "dgvContatos").Rows.Count)
+
+        ' ANA picked and changed; the next contact typed is a new one, ANA stays.
+        forn.GetType.GetMethod("dgvContatos_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forn, {Nothing, New DataGridViewCellEventArgs(1, 0)})
+        Campo(forn, "txtCargoTbCont").Text = "GERENTE"
+        Clica(forn, "Button4")
+        Campo(forn, "txtNomeContatoTbCont").Text = "BETO LOGISTICA"
+        Campo(forn, "txtTelefoneTbCont").Text = "1177778888"
+        Clica(forn, "Button4")
+        Assert.Equal(2, Campo(forn, "dgvContatos").Rows.Count)
+        Assert.Equal("GERENTE", Valor("select cargo from cat.tbfornecedorcontatos where nomecontato = 'ANA VENDAS' and codfornecedor = " & codigo))
         forn.Close()
     End Sub
 
@@ -366,6 +384,7 @@ Public Class PessoasTests
         Sai(Campo(cep, "txtCEP"), Campo(cep, "txtDescricao"))
         Assert.Equal("FELIPE SCHMIDT", Campo(cep, "txtDescricao").Text)
         Assert.Equal("FLORIANOPOLIS", Campo(cep, "cboMunicipio").Text)
+        Assert.Equal("RUA", Campo(cep, "cboTipoLogra").Text)
         Assert.True(Campo(cep, "cmdAlterar").Enabled)
         cep.Close()
     End Sub
@@ -392,6 +411,32 @@ Public Class PessoasTests
         Assert.Equal(1, linhas)
         Assert.Equal(codigo.ToString, Campo(cli, "txtCodCliente").Text)
         cli.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Consulta_de_fornecedores_filtra_pelo_campo()
+        Executar("delete from cat.tbfornecedores where nomerazao = 'XAVIER FILTRO TESTE'")
+        Executar("insert into cat.tbfornecedores (naturezajuridica, nomerazao, status) values ('1', 'XAVIER FILTRO TESTE', '1')")
+        Dim codigo As Object = Valor("select codfornecedor from cat.tbfornecedores where nomerazao = 'XAVIER FILTRO TESTE'")
+        Dim forn As Form = Abre(Padrao("frmFornecedores"))
+        Dim linhas As Integer = -1
+        Using consulta As New QuandoAbrir("FrmConsulta",
+                Sub(f)
+                    Campo(f, "cmbCampo").Text = "nomerazao"
+                    Campo(f, "cmbParam").Text = "Contenha"
+                    Campo(f, "TxtBusca").Text = "XAVIER FILTRO"
+                    Clica(f, "cmdFiltrar")
+                    Dim grade As DataGridView = Campo(f, "Dgv1C")
+                    linhas = grade.Rows.Count
+                    grade.CurrentCell = grade.Rows(0).Cells(1)
+                    Clica(f, "cmdOk")
+                End Sub)
+            Clica(forn, "cmdPesquisar")
+        End Using
+        Application.DoEvents()
+        Assert.Equal(1, linhas)
+        Assert.Equal(codigo.ToString, Campo(forn, "txtCodFornecedor").Text)
+        forn.Close()
     End Sub
 
     <Fact>
