@@ -37,11 +37,11 @@ Partial Public Class clnOs
         AtualizaStatusDaOS()
     End Sub
 
-    ''' <summary>Grava a entrega da O.S. idos: data, quem entregou, para quem, no campo e se foi paga na entrega.</summary>
+    ''' <summary>Grava a entrega da O.S. idos: data, horário (quando dado), quem entregou, para quem, no campo e se foi paga na entrega.</summary>
     Public Sub AtualizaEntrega()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbos Set dataentrega = @p0, entreguepor = @p1, entreguepara = @p2, entreguenocampo = @p3, pagonaentrega = @p4 Where idos = @p5",
-                              mdataentrega, mentreguepor, mentreguepara, mentreguenocampo, mpagonaentrega, midos)
+        Dados.ExecutarComando("Update cat.tbos Set dataentrega = @p0, entreguepor = @p1, entreguepara = @p2, entreguenocampo = @p3, pagonaentrega = @p4, horarioentrega = coalesce(@p6, horarioentrega) Where idos = @p5",
+                              mdataentrega, mentreguepor, mentreguepara, mentreguenocampo, mpagonaentrega, midos, mhorarioentrega)
         AtualizaStatusDaOS()
     End Sub
 

@@ -1196,6 +1196,7 @@ Partial Class frmOrcamentoServ
         Me.btnAtualizarStatus.TabIndex = 3
         Me.btnAtualizarStatus.Text = "Atualizar status"
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsNew, Me.tsOpen, Me.tsSave, Me.tsSep, Me.tsUndo, Me.tsRedo, Me.ToolStripSplitButton1, Me.tsCut, Me.tsCopy, Me.tsPaste, Me.ToolStripSeparator1, Me.tsFont, Me.tsBackColor, Me.tsForecolor})
+        Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip1.Location = New System.Drawing.Point(8, 40)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(600, 25)

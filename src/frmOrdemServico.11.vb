@@ -322,6 +322,7 @@ Partial Public Class frmOrdemServico
         vOs.dataentrega = CDate(mskdataentrega.Text)
         vOs.entreguepor = Val(lblEntreguePor.Text)
         vOs.entreguepara = txtentreguepara.Text.Trim
+        vOs.horarioentrega = mskhorariosaida.Text
         vOs.entreguenocampo = chkentreguenocampo.Checked
         vOs.pagonaentrega = chkPagoNaRetirada.Checked
         Try

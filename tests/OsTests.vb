@@ -348,6 +348,7 @@ Public Class OsTests
 
         Digita(os, "mskdataentrega", Date.Today.ToString("dd/MM/yyyy"))
         Digita(os, "txtentreguepara", "O PRÓPRIO CLIENTE")
+        Digita(os, "mskhorariosaida", "15:30")
         CType(Campo(os, "chkPagoNaRetirada"), CheckBox).Checked = True
         Msg.Textos.Clear()
         Using Fechamento As New QuandoAbrir("frmFechaOS",
@@ -362,6 +363,7 @@ Public Class OsTests
         Assert.Equal("Operação realizada com sucesso", Msg.Textos.Single)
         Assert.Equal(200D, CDec(Valor("select sum(valor) from cat.tbcaixamovimento where operacao = 'C' and idos = " & vOs)))
         Assert.Equal(Date.Today, CDate(Valor("select dataentrega from cat.tbos where idos = " & vOs)))
+        Assert.Equal("15:30", Valor("select horarioentrega from cat.tbos where idos = " & vOs))
         Assert.Equal("Entregue", Valor("select statusdaos from cat.tbos where idos = " & vOs))
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tborcamentosservfpg f join cat.tborcamentosserv o on o.idorcamentoserv = f.idorcamentoserv where o.idos = " & vOs)))
         Assert.StartsWith("Entregue em", Campo(os, "lblStEntrega").Text)
