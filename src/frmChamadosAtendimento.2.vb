@@ -263,6 +263,7 @@ Partial Public Class frmChamadosAtendimento
     ''' <summary>The items of the call, each column of the grid from the field of its name; then the values.</summary>
     Private Sub atualizagridItens()
         dtvItens.Rows.Clear()
+        lblidchamadositens.Text = ""
         Dim ds As DataSet = New clsDados().RetornarDataSet("select a.*, c.descricao from cat.tbchamadositens a left join cat.tbtipoequipamento c " &
                                                            "on c.codtipoequipamento = a.codtipoequipamento where a.idchamado = @p0 order by a.idchamadositens", CInt(txtCodigo.Text))
         For Each linha As DataRow In ds.Tables(0).Rows

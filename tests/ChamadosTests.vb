@@ -152,6 +152,20 @@ Public Class ChamadosTests
     End Sub
 
     <Fact>
+    Public Sub Atendimento_de_chamado_sem_itens_nao_altera_o_item_do_chamado_visto_antes()
+        Dim anterior As Integer = NovoChamado()
+        Executar("update cat.tbchamadositens set descdefeitoconstatado = 'ROLO' where idchamado = " & anterior)
+        Executar("insert into cat.tbchamados (codcliente, data) values (" & CodCliente & ", curdate())")
+        Dim semItens As Integer = Valor("select max(idchamado) from cat.tbchamados")
+        Dim f = Abre(Of frmChamadosAtendimento)()
+        C(f, "txtCodigo").Text = anterior.ToString
+        C(f, "cmdCancelar").PerformClick()
+        C(f, "txtCodigo").Text = semItens.ToString
+        C(f, "btnAlteraProduto").PerformClick()
+        Assert.Equal(2, CInt(Valor("select count(*) from cat.tbchamadositens where descdefeitoconstatado = 'ROLO' and idchamado = " & anterior)))
+    End Sub
+
+    <Fact>
     Public Sub Contrato_gravado_com_cliente_datas_pagamento_e_equipamento_e_depois_alterado_e_achado()
         Dim f = Abre(Of frmClientecontratos)()
         C(f, "cmdAdd").PerformClick()
