@@ -69,7 +69,7 @@ Public Class frmImporta
                 End If
             End If
 
-            If chk2003.Checked And extensao.ToUpper = ".XLS" Then
+            If chk2003.Checked AndAlso extensao.ToUpper = ".XLS" Then
                 vConexao = "OLEDB;" & vConexao
             End If
 

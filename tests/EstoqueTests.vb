@@ -141,6 +141,15 @@ Partial Public Class EstoqueTests
         Assert.True(Dlg.Contem("Erro: "))
         Assert.True(Dlg.Contem("Fim da operação"))
         Assert.Equal(vProdutos, CInt(Valor("select count(*) from cat.tbprodutos")))
+
+        ' A file name typed in the box (no file dialog, so no extension kept) reaches the same error.
+        Dlg.Textos.Clear()
+        Dim g As frmImporta = Abre(Of frmImporta)()
+        C(Of ComboBox)(g, "cbotipo").SelectedIndex = 3
+        C(Of TextBox)(g, "txtNomeArquivo").Text = vPlanilha
+        Clica(g, "cmdOK")
+        Assert.True(Dlg.Contem("Erro: "))
+        Assert.Equal(vProdutos, CInt(Valor("select count(*) from cat.tbprodutos")))
     End Sub
 
 End Class
