@@ -19,7 +19,7 @@ Public Class frmEditorDeFormulas
     End Sub
 
     Private Sub criaMatriz()
-        ' Only code "00" fills the arrays; any other value leaves their entries unset.
+        ' Only code "00" fills the arrays; any other value leaves their entries unset (no fields listed).
         Select Case lbluso.Text
             Case "00"
                 vPropriedadeIcms(0) = "Produto: Percentual Redução da Base Cálculo ICMS"
@@ -70,6 +70,7 @@ Public Class frmEditorDeFormulas
 
         ' Carrega list com Propriedades 
         For i = 0 To vPropriedadeIcms.Length - 1
+            If vPropriedadeIcms(i) Is Nothing Then Exit For
             lstPropriedades.Items.Add(vPropriedadeIcms(i))
         Next i
     End Sub
@@ -137,6 +138,7 @@ Public Class frmEditorDeFormulas
         Dim objbusca As New clnFormulas
         er = txtExpressao.Text
         For i = 0 To vDescricaoIcms.Length - 1
+            If vDescricaoIcms(i) Is Nothing Then Exit For
             ' Each token becomes its test value. If the stored aliquot formats as 18, "<Produto:
             ' Alíquota ICMS>*2" becomes "18*2".
             er = Replace(er, "<" & vPropriedadeIcms(i) & ">", FormatoDecimalSql(objbusca.BuscarValor(vDescricaoIcms(i), vDescricaoIcms(i), ">", 0, 0, 0).ToString))

@@ -246,6 +246,19 @@ Partial Public Class FerramentasTests
     End Sub
 
     <Fact>
+    Public Sub Editor_de_formulas_de_outro_uso_abre_sem_campos_e_calcula_a_formula_gravada()
+        Dim tela As New frmEditorDeFormulas
+        tela.lbluso.Text = "01"
+        tela.lblidformula.Text = "1"
+        tela.txtExpressao.Text = "9*2"
+        Abre(tela)
+        Assert.Empty(tela.lstPropriedades.Items)
+        Clica(tela.btnAplicar)
+        Assert.Equal("18", tela.lblResultado.Text)
+        tela.Close()
+    End Sub
+
+    <Fact>
     Public Sub Foto_da_webcam_vai_para_o_cadastro_do_usuario()
         vTamanhoMaximoImagens = 300
         Dim Usuario As Form = MileRo.My.MyProject.Forms.frmUsuario
