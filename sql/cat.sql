@@ -769,7 +769,7 @@ CREATE TABLE tbparametros (
   intervalosms DECIMAL(15,4) NULL DEFAULT 0,
   ambientenfe INT NULL DEFAULT 0,
   mostrarcod INT NULL DEFAULT 0,
-  tammaximagens INT NULL DEFAULT 0,
+  tammaximagens INT NULL DEFAULT 512000,
   serienfe VARCHAR(100) NULL DEFAULT '',
   metodoenviosms INT NULL DEFAULT 0,
   chavesms1 VARCHAR(100) NULL DEFAULT '',

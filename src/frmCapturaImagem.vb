@@ -61,8 +61,8 @@ Public Class frmCapturaImagem
             Dim Tmn As UInteger = tamanhoArquivo(txtFoto01.Text)
             lbltamanho.Text = "Tamanho " & CStr(Tmn) & " kB " & "Altura " & CStr(picFoto01.Image.Height) & " Largura " & CStr(picFoto01.Image.Width)
 
-            'verifica tamanho da imagem capturada (0 nos parâmetros: sem limite)
-            If vTamanhoMaximoImagens > 0 AndAlso CInt(Tmn) > vTamanhoMaximoImagens Then
+            'verifica tamanho da imagem capturada
+            If CInt(Tmn) > vTamanhoMaximoImagens Then
                 'verifica proporcao que vai reduzir
                 Dim nProporcao As Decimal = (CInt(Tmn) / vTamanhoMaximoImagens)
                 'guarda dimensao da janela final

@@ -370,7 +370,7 @@ Partial Public Class EstoqueTests
                                               End Sub
             Clica(f, "btnConfirmarOperacao")
 
-            Assert.True(Dlg.Contem("Senha incorreta!"))
+            Assert.True(Dlg.Contem("Senha incorreta!"), String.Join(" | ", Dlg.Textos))
             Assert.Equal(1, CInt(Valor("select tipooperacao from cat.tborcamentos where idorcamento = " & idorcamento)))
             Assert.Equal(10D, CDec(Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & codproduto)))
         Finally

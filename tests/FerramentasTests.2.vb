@@ -260,8 +260,7 @@ Partial Public Class FerramentasTests
 
     <Fact>
     Public Sub Foto_da_webcam_vai_para_o_cadastro_do_usuario()
-        ' The parameters of a new database set no size limit (0).
-        vTamanhoMaximoImagens = 0
+        vTamanhoMaximoImagens = 300
         Dim Usuario As Form = MileRo.My.MyProject.Forms.frmUsuario
         Dim tela As New frmCapturaImagem With {.Owner = Usuario}
         Abre(tela)

@@ -135,8 +135,7 @@ Public Class MenuTests
         vUsuario = "ADMIN"
         vOperador = "ADMINISTRADOR"
         vAdmin = "3"
-        varCodUsuario = 1
-        Executar("insert ignore into cat.tbusuario (codusuario, usuario, nome, perfilsistema, perfilempresa) values (1, 'ADMIN', 'ADMINISTRADOR DO SISTEMA', '3', 4)")
+        varCodUsuario = CInt(Valor("select codusuario from cat.tbusuario where usuario = '" & NovoUsuario("menu") & "'"))
         Dim m As MDIMenuPrinMileRo = MyProject.Forms.MDIMenuPrinMileRo
         m.WindowState = FormWindowState.Normal
         m.Show()
