@@ -360,6 +360,8 @@ Partial Public Class EstoqueTests
             Digita(f, "txtPesquisaProduto", codproduto, "mskQtdProduto")
             Clica(f, "btnAdicionaProduto")
             Dim idorcamento As Integer = CInt(C(Of TextBox)(f, "txtCodigo").Text)
+            ' Lançamentos de outros testes com o mesmo número (as O.S. lançam os seus em idorcamento) barrariam a venda antes da senha.
+            Executar("delete from cat.tbcaixamovimento where idorcamento = " & idorcamento & "; delete from cat.tbcontacorrente where idorcamento = " & idorcamento)
             C(Of Label)(f, "lblCodCliente").Text = NovoCliente(Unico("CLIENTE"))
             Escolhe(f, "cboCodCondicaoPagamento", vCondicao)
             C(Of ComboBox)(f, "cboOperacao").SelectedIndex = 1
