@@ -111,6 +111,7 @@ Partial Public Class VendasTests
             Dim f As frmPDV = AbrePDV()
             Insere(f, "2*" & vProduto, "1,00")
             Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Executar("delete from cat.tbcaixamovimento where idorcamento = " & vVenda)
             Conclui(j, f, "PIX " & Sufixo, "18,00", Sub(fv) Sai(fv.cboFormaefetivapg, fv.mskValorRecebido))
             Assert.True(vMostrou)
             Assert.Contains("Confirme o recebimento", String.Join("|", j.Textos))
@@ -198,6 +199,7 @@ Partial Public Class VendasTests
             f.btnCondPgto.PerformClick()
             f.cboCodCondicaoPagamento.SelectedItem = "3X " & Sufixo
             Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Executar("delete from cat.tbcaixamovimento where idorcamento = " & vVenda) ' as O.S. de outros testes lançam o seu orçamento em idorcamento
             Conclui(j, f, "DINHEIRO " & Sufixo, "100,00")
             Assert.Equal("100,00", vTotal)
             Assert.Contains("A soma das parcelas (106,67) deve ser igual ao total (100,00)", j.Textos)
