@@ -84,7 +84,7 @@ Public Class MenuTests
         vcaixaobrigatorio = False
         vMostrarTextoMenuPrin = False
         MySettings.Default.usuariologin = ""
-        ' As janelas que os testes de outras partes deixaram (a O.S. cujo fechamento foi recusado, ainda filha de outra janela principal).
+        ' As janelas que os testes de outras partes deixaram abertas.
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
