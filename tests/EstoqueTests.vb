@@ -125,31 +125,51 @@ Partial Public Class EstoqueTests
         Return IO.Path.Combine(vPasta.FullName, pNome)
     End Function
 
+    ''' <summary>A workbook (.xlsx) of one sheet "Plan1": the first row holds the column names, strings inline.</summary>
+    Private Shared Sub GravaPlanilha(ByVal pArquivo As String, ByVal pLinhas As Object()())
+        Dim vCelulas = String.Concat(pLinhas.Select(Function(l) "<row>" & String.Concat(l.Select(Function(v) If(TypeOf v Is String,
+            "<c t=""inlineStr""><is><t>" & CStr(v) & "</t></is></c>", "<c><v>" & Convert.ToString(v, CultureInfo.InvariantCulture) & "</v></c>"))) & "</row>"))
+        IO.File.Delete(pArquivo)
+        Using vZip As New IO.Compression.ZipArchive(IO.File.Create(pArquivo), IO.Compression.ZipArchiveMode.Create)
+            For Each vParte As String() In {({"xl/workbook.xml", "<workbook xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships""><sheets><sheet name=""Plan1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>"}),
+                                             ({"xl/_rels/workbook.xml.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"}),
+                                             ({"xl/worksheets/sheet1.xml", "<worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main""><sheetData>" & vCelulas & "</sheetData></worksheet>"})}
+                Using vEscrita As New IO.StreamWriter(vZip.CreateEntry(vParte(0)).Open())
+                    vEscrita.Write(vParte(1))
+                End Using
+            Next
+        End Using
+    End Sub
+
     <Fact>
-    Public Sub Importacao_de_planilha_mostra_o_erro_do_provedor_e_nao_grava()
-        Dim vPlanilha As String = IO.Path.Combine(IO.Path.GetTempPath(), "produtos-teste.xls")
-        IO.File.WriteAllText(vPlanilha, "Descricao")
-        Dim vProdutos As Integer = CInt(Valor("select count(*) from cat.tbprodutos"))
+    Public Sub Importacao_de_planilha_grava_os_produtos()
+        Dim vPlanilha As String = IO.Path.Combine(IO.Path.GetTempPath(), "produtos-teste.xlsx")
+        Dim vCabo As String = Unico("CABO USB"), vMouse As String = Unico("MOUSE")
+        GravaPlanilha(vPlanilha, {({"Descricao", "unidade", "fabricante", "modelo", "estoque", "preco_venda", "grupo", "subgrupo", "departamento"}),
+                                  ({vCabo, "UND", "MULTILASER", "USB-C", 12, 19.9, "ACESSORIOS", "CABOS", "INFORMATICA"}),
+                                  ({vMouse, "UND", "LOGITECH", "M90", 5, 49.5, "ACESSORIOS", "PERIFERICOS", "INFORMATICA"})})
         Dim f As frmImporta = Abre(Of frmImporta)()
         C(Of ComboBox)(f, "cbotipo").SelectedIndex = 3
         ' What choosing the spreadsheet in the file dialog (Button1) leaves on the form.
         C(Of TextBox)(f, "txtNomeArquivo").Text = vPlanilha
-        For Each vCampo As String() In {({"extensao", ".xls"}), ({"strversao", "Excel 8.0; OLE DB Services= -1;"}), ({"vConexao", "Provider=Microsoft.Jet.OLEDB.4.0;"})}
+        For Each vCampo As String() In {({"extensao", ".xlsx"}), ({"strversao", "Excel 8.0; OLE DB Services= -1;"}), ({"vConexao", "Provider=Microsoft.Jet.OLEDB.4.0;"})}
             GetType(frmImporta).GetField(vCampo(0), BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, vCampo(1))
         Next
         Clica(f, "cmdOK")
-        Assert.True(Dlg.Contem("Erro: "))
+        Assert.False(Dlg.Contem("Erro: "), String.Join(" | ", Dlg.Textos))
         Assert.True(Dlg.Contem("Fim da operação"))
-        Assert.Equal(vProdutos, CInt(Valor("select count(*) from cat.tbprodutos")))
+        Assert.Equal("12.0000 19.9000 MULTILASER USB-C", CStr(Valor("select concat(p.qtdestoqueatual, ' ', p.precodevenda, ' ', f.nomefabricante, ' ', m.descricao) from cat.tbprodutos p " &
+            "join cat.tbfabricante f on f.codfabricante = p.codfabricante join cat.tbmarcamodelo m on m.codmarcamodelo = p.codmarcamodelo where p.descricao = '" & vCabo & "'")))
+        Assert.Equal("5.0000 49.5000", CStr(Valor("select concat(qtdestoqueatual, ' ', precodevenda) from cat.tbprodutos where descricao = '" & vMouse & "'")))
 
-        ' A file name typed in the box (no file dialog, so no extension kept) reaches the same error.
+        ' A file name typed in the box (no file dialog, so no extension kept) is read too; a product already there is updated, not added again.
         Dlg.Textos.Clear()
         Dim g As frmImporta = Abre(Of frmImporta)()
         C(Of ComboBox)(g, "cbotipo").SelectedIndex = 3
         C(Of TextBox)(g, "txtNomeArquivo").Text = vPlanilha
         Clica(g, "cmdOK")
-        Assert.True(Dlg.Contem("Erro: "))
-        Assert.Equal(vProdutos, CInt(Valor("select count(*) from cat.tbprodutos")))
+        Assert.False(Dlg.Contem("Erro: "), String.Join(" | ", Dlg.Textos))
+        Assert.Equal(1, CInt(Valor("select count(*) from cat.tbprodutos where descricao = '" & vCabo & "'")))
     End Sub
 
 End Class
