@@ -71,7 +71,7 @@ Partial Public Class frmOrcamentoServ
         If IsDate(lblPrazoMaximoPg.Text) Then vOrc.vencimento = CDate(lblPrazoMaximoPg.Text)
         vOrc.valorservicos = CDec("0" & lblValorServicos.Text)
         vOrc.valorprodutos = CDec("0" & lblValorPecas.Text)
-        vOrc.valortotal = CDec("0" & lblTotalOrcamento.Text)
+        vOrc.valortotal = CDec("0" & lblTotalGeral.Text)
         vOrc.custoprodutos = CDec("0" & lblcustoprodutos.Text)
         vOrc.acrescimorealprod = CDec("0" & mskAcrescimoPg.Text)
         vOrc.acrescimorealserv = CDec("0" & mskAcrescimoServ.Text)

@@ -304,7 +304,7 @@ Public Class OsTests
         Clica(orc, "cmdAlterar")
         Assert.Equal("Orçamento gravado com sucesso", Msg.Textos.Single)
         Assert.Equal("375,00", Campo(orc, "lblTotalGeral").Text)
-        Assert.Equal(390D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(375D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(15D, CDec(Valor("select descontorealserv from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(10D, CDec(Valor("select descontopercserv from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal("Aguardando Aprovação", Valor("select statusdaos from cat.tbos where idos = " & vOs))
@@ -481,7 +481,7 @@ Public Class OsTests
         Assert.Equal(10D, CDec(Valor("select descontopercprod from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(5D, CDec(Valor("select acrescimopercserv from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(10D, CDec(Valor("select descontopercserv from cat.tborcamentosserv where idos = " & vOs)))
-        Assert.Equal(300D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(275D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
     End Sub
 
     <Fact>
