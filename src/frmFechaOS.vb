@@ -538,6 +538,7 @@ Public Class frmFechaOS
                     Dim novolimite As Decimal
                     Dim objCliente As clnclientes = New clnclientes
                     objCliente.codcliente = codcli
+                    objCliente.buscar()
                     novolimite = 0
                     If Not IsDBNull(objCliente.limitecreditousado) Then
                         novolimite = objCliente.limitecreditousado

@@ -556,6 +556,8 @@ Public Class OsTests
         Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & vPrazo & ", " & vCodCodFormaPgDinheiro & ")")
         Dim vOs As Integer = NovaOSAprovada(300D, vPrazo)
         Executar("update cat.tbos set dataconclusao = curdate() where idos = " & vOs)
+        Dim vCliente As Integer = Id("select codcliente from cat.tbos where idos = " & vOs)
+        Executar("update cat.tbclientes set limitecreditousado = 500 where codcliente = " & vCliente)
         Executar("update cat.tborcamentosserv set vencimento = curdate() + interval 30 day where idos = " & vOs)
         Dim os As Form = AbreOS(vOs)
         Digita(os, "mskdataentrega", Date.Today.ToString("dd/MM/yyyy"))
@@ -585,6 +587,8 @@ Public Class OsTests
         Assert.Equal(Date.Today.AddDays(30), CDate(Valor("select vencimento" & Conta)))
         Assert.Equal(0, Id("select count(*) from cat.tbcaixamovimento where idos = " & vOs))
         Assert.Equal("Entregue", Valor("select statusdaos from cat.tbos where idos = " & vOs))
+        ' The credit in use grows by the order's total: 500,00 plus 300,00.
+        Assert.Equal(800D, CDec(Valor("select limitecreditousado from cat.tbclientes where codcliente = " & vCliente)))
     End Sub
 
     <Fact>
