@@ -1,8 +1,8 @@
 Imports System.Text
 
 ''' <summary>
-''' Quick entry of a client from the schedule (frmAgenda) and the point of sale (frmPDV): the
-''' caller puts its name in Tag and gets the new client back in its own fields.
+''' Quick entry of a client from the schedule (frmAgenda), the point of sale (frmPDV) and the service
+''' order (frmOrdemServico): the caller puts its name in Tag and gets the new client back in its own fields.
 ''' </summary>
 Public Class frmClienteResumido
 
@@ -67,6 +67,8 @@ Public Class frmClienteResumido
                 frmAgenda.mskcelular1.Text = objClientes.telefonecelular
             Case "FRMPDV"
                 frmPDV.lblCodCliente.Text = Codigo
+            Case "FRMORDEMSERVICO"
+                frmOrdemServico.lblCodCliente.Text = Codigo
         End Select
         LimparForm(GroupBox1)
         Me.Close()

@@ -268,6 +268,22 @@ Public Class OsTests
     End Sub
 
     <Fact>
+    Public Sub Cliente_novo_da_ordem_volta_para_ela()
+        Dim os As Form = Abre(Padrao("frmOrdemServico"))
+        Clica(os, "cmdAdd")
+        Digita(os, "txtPesqCliente", "RAPIDO " & Prefixo)
+        Using Rapido As New QuandoAbrir("frmClienteResumido",
+                Sub(f)
+                    Campo(f, "mskcelular1").Text = "21998765432"
+                    CType(Campo(f, "cmdIncluir"), Button).PerformClick()
+                End Sub)
+            Clica(os, "Button4")
+        End Using
+        Assert.Equal(Valor("select codcliente from cat.tbclientes where nomerazao = 'RAPIDO " & Prefixo & "'").ToString, Campo(os, "lblCodCliente").Text)
+        Assert.Equal("RAPIDO " & Prefixo, Campo(os, "lblNomeRazao").Text)
+    End Sub
+
+    <Fact>
     Public Sub Orcamento_aberto_da_ordem_com_servico_peca_desconto_e_concluido()
         Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("TV " & Prefixo))
         Executar("insert into cat.tbusuario (usuario, nome) values ('TEC" & Prefixo & "', 'Técnico')")
