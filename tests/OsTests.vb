@@ -252,6 +252,8 @@ Public Class OsTests
     <Fact>
     Public Sub Desenho_do_padrao_de_desbloqueio_e_pin_gravados_na_os()
         Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("CELULAR " & Prefixo))
+        ' The drawing is written to the images folder before it is stored: a temporary one here, not the working folder.
+        vPathImagens = IO.Path.GetTempPath
         Dim os As Form = AbreOS(vOs)
         Using Desenho As New QuandoAbrir("frmDesenhoPadraoSenha",
                 Sub(f)
@@ -265,6 +267,11 @@ Public Class OsTests
         End Using
         Assert.Equal("1234", Valor("select pindesbloqueio from cat.tbos where idos = " & vOs))
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tbimagens where entidade = 'tbos' and ordem = 99 and identidade = " & vOs)))
+        ' Kept at the picture box's size, with the line joining the two clicks.
+        Using Imagem As New Drawing.Bitmap(New IO.MemoryStream(CType(Valor("select logo from cat.tbimagens where entidade = 'tbos' and ordem = 99 and identidade = " & vOs), Byte())))
+            Assert.Equal(New Drawing.Size(232, 280), Imagem.Size)
+            Assert.Equal(Drawing.Color.Blue.ToArgb, Imagem.GetPixel(52, 52).ToArgb)
+        End Using
     End Sub
 
     <Fact>
