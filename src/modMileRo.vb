@@ -77,7 +77,7 @@ Public Module modMileRo
     Public vModeloOS As String = ""
     Public vModeloDocVendaDraf As String = ""
     Public vModeloDocVendaHigh As String = ""
-    Public vLinkConsultaIMEI As String = ""
+    Public vLinkConsultaIMEI As String = "https://www.consultaserialaparelho.com.br/public-web/homeSiga"
     Public vftpserver As String = ""
     Public vusuarioftp As String = ""
     Public vsenhaftp As String = ""
