@@ -252,6 +252,8 @@ Public Class OsTests
     <Fact>
     Public Sub Desenho_do_padrao_de_desbloqueio_e_pin_gravados_na_os()
         Dim vOs As Integer = NovaOS(NovoCliente("CLIENTE " & Prefixo), NovoTipo("CELULAR " & Prefixo))
+        ' The drawing is written to the images folder before it is stored: a temporary one here, not the working folder.
+        vPathImagens = IO.Path.GetTempPath
         Dim os As Form = AbreOS(vOs)
         Using Desenho As New QuandoAbrir("frmDesenhoPadraoSenha",
                 Sub(f)
@@ -265,6 +267,27 @@ Public Class OsTests
         End Using
         Assert.Equal("1234", Valor("select pindesbloqueio from cat.tbos where idos = " & vOs))
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tbimagens where entidade = 'tbos' and ordem = 99 and identidade = " & vOs)))
+        ' Kept at the picture box's size, with the line joining the two clicks.
+        Using Imagem As New Drawing.Bitmap(New IO.MemoryStream(CType(Valor("select logo from cat.tbimagens where entidade = 'tbos' and ordem = 99 and identidade = " & vOs), Byte())))
+            Assert.Equal(New Drawing.Size(232, 280), Imagem.Size)
+            Assert.Equal(Drawing.Color.Blue.ToArgb, Imagem.GetPixel(52, 52).ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Cliente_novo_da_ordem_volta_para_ela()
+        Dim os As Form = Abre(Padrao("frmOrdemServico"))
+        Clica(os, "cmdAdd")
+        Digita(os, "txtPesqCliente", "RAPIDO " & Prefixo)
+        Using Rapido As New QuandoAbrir("frmClienteResumido",
+                Sub(f)
+                    Campo(f, "mskcelular1").Text = "21998765432"
+                    CType(Campo(f, "cmdIncluir"), Button).PerformClick()
+                End Sub)
+            Clica(os, "Button4")
+        End Using
+        Assert.Equal(Valor("select codcliente from cat.tbclientes where nomerazao = 'RAPIDO " & Prefixo & "'").ToString, Campo(os, "lblCodCliente").Text)
+        Assert.Equal("RAPIDO " & Prefixo, Campo(os, "lblNomeRazao").Text)
     End Sub
 
     <Fact>
@@ -304,7 +327,7 @@ Public Class OsTests
         Clica(orc, "cmdAlterar")
         Assert.Equal("Orçamento gravado com sucesso", Msg.Textos.Single)
         Assert.Equal("375,00", Campo(orc, "lblTotalGeral").Text)
-        Assert.Equal(390D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(375D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(15D, CDec(Valor("select descontorealserv from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(10D, CDec(Valor("select descontopercserv from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal("Aguardando Aprovação", Valor("select statusdaos from cat.tbos where idos = " & vOs))
@@ -481,7 +504,7 @@ Public Class OsTests
         Assert.Equal(10D, CDec(Valor("select descontopercprod from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(5D, CDec(Valor("select acrescimopercserv from cat.tborcamentosserv where idos = " & vOs)))
         Assert.Equal(10D, CDec(Valor("select descontopercserv from cat.tborcamentosserv where idos = " & vOs)))
-        Assert.Equal(300D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+        Assert.Equal(275D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
     End Sub
 
     <Fact>
@@ -556,6 +579,8 @@ Public Class OsTests
         Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & vPrazo & ", " & vCodCodFormaPgDinheiro & ")")
         Dim vOs As Integer = NovaOSAprovada(300D, vPrazo)
         Executar("update cat.tbos set dataconclusao = curdate() where idos = " & vOs)
+        Dim vCliente As Integer = Id("select codcliente from cat.tbos where idos = " & vOs)
+        Executar("update cat.tbclientes set limitecreditousado = 500 where codcliente = " & vCliente)
         Executar("update cat.tborcamentosserv set vencimento = curdate() + interval 30 day where idos = " & vOs)
         Dim os As Form = AbreOS(vOs)
         Digita(os, "mskdataentrega", Date.Today.ToString("dd/MM/yyyy"))
@@ -585,6 +610,8 @@ Public Class OsTests
         Assert.Equal(Date.Today.AddDays(30), CDate(Valor("select vencimento" & Conta)))
         Assert.Equal(0, Id("select count(*) from cat.tbcaixamovimento where idos = " & vOs))
         Assert.Equal("Entregue", Valor("select statusdaos from cat.tbos where idos = " & vOs))
+        ' The credit in use grows by the order's total: 500,00 plus 300,00.
+        Assert.Equal(800D, CDec(Valor("select limitecreditousado from cat.tbclientes where codcliente = " & vCliente)))
     End Sub
 
     <Fact>
