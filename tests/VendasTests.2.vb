@@ -98,11 +98,20 @@ Partial Public Class VendasTests
 
     <Fact>
     Public Sub Pix_mostra_o_QR_da_forma_e_o_cupom_leva_o_QR_do_valor()
-        Dim vFigura As New IO.MemoryStream
+        Dim vFigura As String = IO.Path.Combine(IO.Path.GetTempPath, "pix" & Sufixo & ".png")
         Call New Drawing.Bitmap(40, 40).Save(vFigura, Drawing.Imaging.ImageFormat.Png)
-        Call New clsDados().ExecutarComando("update cat.tbformaefetivapg set logo = @p0 where idformaefetivapg = @p1", vFigura.ToArray, CodPix)
         Dim vProduto As Integer = NovoProduto(10, 50)
         Using j As New Janelas
+            ' The shop's QR picture saved in the payment form's register (the path as the file dialog gives it) and shown again there.
+            Dim vCadastro As New frmFormaefetivapg
+            vCadastro.Show()
+            vCadastro.txtCodigo.Text = CodPix.ToString
+            vCadastro.txtarquivoimagem.Text = vFigura
+            vCadastro.cmdAlterar.PerformClick()
+            Assert.Equal(IO.File.ReadAllBytes(vFigura), CType(Valor("select logo from cat.tbformaefetivapg where idformaefetivapg = " & CodPix), Byte()))
+            vCadastro.txtCodigo.Text = CodPix.ToString
+            Assert.NotNull(vCadastro.picFoto.Image)
+            vCadastro.Close()
             Dim vMostrou As Boolean = False
             j.Quando("frmQrcodePix", Sub(q)
                                          vMostrou = CType(q, frmQrcodePix).PicturePix.Image IsNot Nothing

@@ -70,7 +70,7 @@ Partial Public Class VendasTests
         CodUnidade = Valor("select max(codunidade) from cat.tbunidades")
         Executar("insert into cat.tbformaefetivapg (descricao) values ('DINHEIRO " & Sufixo & "')")
         CodDinheiro = Valor("select max(idformaefetivapg) from cat.tbformaefetivapg")
-        Executar("insert into cat.tbformaefetivapg (descricao, pix, arquivoimagem) values ('PIX " & Sufixo & "', 1, 'pix.png')")
+        Executar("insert into cat.tbformaefetivapg (descricao, pix) values ('PIX " & Sufixo & "', 1)")
         CodPix = Valor("select max(idformaefetivapg) from cat.tbformaefetivapg")
         Executar("insert into cat.tbcondicoespgto (descricao, prazomaximo, qtdparcelas) values ('A VISTA " & Sufixo & "', 0, 1)")
         CodAVista = Valor("select max(codcondicoespgto) from cat.tbcondicoespgto")
