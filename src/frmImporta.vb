@@ -492,6 +492,7 @@ Public Class frmImporta
                                             contatos.email_andamento = False
                                             contatos.email_cobranca = False
                                             contatos.email_orcamento = False
+                                            contatos.codcliente = AuxPessoa
                                             contatos.gravar()
                                         End If
                                     End If

@@ -172,4 +172,22 @@ Partial Public Class EstoqueTests
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tbprodutos where descricao = '" & vCabo & "'")))
     End Sub
 
+    <Fact>
+    Public Sub Importacao_de_planilha_grava_os_clientes_com_seus_contatos()
+        Dim vPlanilha As String = IO.Path.Combine(IO.Path.GetTempPath(), "clientes-teste.xlsx")
+        Dim vNome As String = Unico("PADARIA")
+        GravaPlanilha(vPlanilha, {({"Nome", "Fantasia", "CPF", "CNPJ", "IE", "IM", "Telefone", "Fax", "Celular", "Nascimento", "Sexo", "email", "CEP", "Bairro", "Logradouro",
+                                    "Numero", "Complemento", "UF", "Cidade", "Credito", "Nome_contato", "Celular_contato", "Cargo_contato", "Departamento_contato", "Email_contato"}),
+                                  ({vNome, "PAO QUENTE", "", "11222333000181", "", "", "1133334444", "", "11988887777", "15/03/1980", "F", "padaria@exemplo.com", "01310-100",
+                                    "CENTRO", "RUA DAS FLORES", "100", "", "SP", "SAO PAULO", 1500, "MARIA SOUZA", "11977776666", "GERENTE", "COMPRAS", "maria@exemplo.com"})})
+        Dim f As frmImporta = Abre(Of frmImporta)()
+        C(Of ComboBox)(f, "cbotipo").SelectedIndex = 2
+        C(Of TextBox)(f, "txtNomeArquivo").Text = vPlanilha
+        Clica(f, "cmdOK")
+        Assert.False(Dlg.Contem("Erro: "), String.Join(" | ", Dlg.Textos))
+        Assert.Equal("11222333000181 SAO PAULO", CStr(Valor("select concat(cnpj, ' ', cidadec) from cat.tbclientes where nomerazao = '" & vNome & "'")))
+        Assert.Equal("MARIA SOUZA 11977776666 GERENTE COMPRAS maria@exemplo.com", CStr(Valor("select concat(c.nomecontato, ' ', c.telefone, ' ', c.cargo, ' ', c.departamento, ' ', c.email) " &
+            "from cat.tbclientecontatos c join cat.tbclientes k on k.codcliente = c.codcliente where k.nomerazao = '" & vNome & "'")))
+    End Sub
+
 End Class
