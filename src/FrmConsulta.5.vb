@@ -731,6 +731,13 @@ Partial Public Class FrmConsulta
             Case "TBENCARGOSSERVICOS"
                 cmbCampo.Text = "descricao"
                 Exit Select
+            Case "TBDEPARTAMENTO", "TBENCARGOS", "TBUNIDADES", "TBMETODOFORMPRECO", "TBRAMOATUACAO", "TBCAUSAS", "TBSOLUCOES",
+                 "TBDEFEITOS", "TBCONDICOESPGTO", "TBGRUPOUSUARIOS"
+                cmbCampo.Text = "descricao"
+            Case "TBRELATORIOS"
+                cmbCampo.Text = "ds_relatorio"
+            Case "TBFORMAPGTOITENS"
+                cmbCampo.Text = "forma"
         End Select
         ' Focus moves to the search box so the user can type right away.
         TxtBusca.Focus()

@@ -585,6 +585,28 @@ Partial Public Class FrmConsulta
                     ds = clnuser.PesquisarGrid(campo, parametro, busca, tipoDado)
                     Dgv1C.AutoGenerateColumns = True
                     Dgv1C.DataSource = ds.Tables(0)
+
+                Case "TBDEPARTAMENTO", "TBENCARGOS", "TBUNIDADES", "TBMETODOFORMPRECO", "TBRAMOATUACAO", "TBCAUSAS", "TBSOLUCOES",
+                     "TBDEFEITOS", "TBTIPODOCUMENTO", "TBCONDICOESPGTO", "TBGRUPOUSUARIOS", "TBRELATORIOS"
+                    ' Listed whole from the table of the Tag (select *), as CarregaDados lists them.
+                    Dim dados As New clsDados
+                    ds = dados.RetornarDataSet("select * from " & vNomeEsquema & Tag & " where " & campo & " " & parametro & " @p0", clsDados.ValorDoLiteral(busca))
+                    Dgv1C.AutoGenerateColumns = True
+                    Dgv1C.DataSource = ds.Tables(0)
+
+                Case "TBFORMAPGTOITENS"
+                    Dim clnFpi As New clnFormapgtoitens
+                    Select Case campo.ToUpper
+                        Case "CODIGO"
+                            campo = "tbformapgtoitens.idformapgtoitens"
+                        Case "CONDICAO"
+                            campo = "tbcondicoespgto.descricao"
+                        Case "FORMA"
+                            campo = "tbformaefetivapg.descricao"
+                    End Select
+                    ds = clnFpi.PesquisarGrid(campo, parametro, busca, tipoDado)
+                    Dgv1C.AutoGenerateColumns = True
+                    Dgv1C.DataSource = ds.Tables(0)
             End Select
             zebraDataGrid(Dgv1C)
             qtdReg = Dgv1C.RowCount

@@ -41,6 +41,31 @@ Public Class TabelasTests
         Combo.SelectedIndex = Combo.FindStringExact(pTexto)
     End Sub
 
+    ''' <summary>
+    ''' Na pesquisa do cadastro, digita pBusca no argumento e filtra, com o campo em que a pesquisa abre, e
+    ''' devolve a primeira linha ao cadastro; dá esse campo e o que a coluna dele listou.
+    ''' </summary>
+    Private Shared Function Filtra(ByVal pCadastro As FrmTabelas, ByVal pBusca As String) As List(Of String)
+        Dim Visto As New List(Of String)
+        Using Consulta As New QuandoAbrir("FrmConsulta",
+                Sub(f)
+                    Dim Campo As String = f.Controls.Find("cmbCampo", True)(0).Text
+                    Visto.Add(Campo)
+                    f.Controls.Find("TxtBusca", True)(0).Text = pBusca
+                    CType(f.Controls.Find("cmdFiltrar", True)(0), Button).PerformClick()
+                    Dim Grade As DataGridView = f.Controls.Find("Dgv1C", True)(0)
+                    For Each Linha As DataGridViewRow In Grade.Rows
+                        Visto.Add(CStr(Linha.Cells(Campo).Value))
+                    Next
+                    Grade.CurrentCell = Grade.Rows(0).Cells(0)
+                    CType(f.Controls.Find("cmdOk", True)(0), Button).PerformClick()
+                End Sub)
+            pCadastro.cmdPesquisar.PerformClick()
+        End Using
+        Application.DoEvents()
+        Return Visto
+    End Function
+
     <Fact>
     Public Sub FrmTabelas_inclui_altera_acha_e_exclui_causas_e_bancos()
         Executar("delete from cat.tbcausas where descricao like 'CAUSA TESTE%'")
@@ -75,6 +100,29 @@ Public Class TabelasTests
             Assert.Null(Valor("select " & Chave & " from cat." & Tabela & " where " & Chave & " = " & Codigo))
             Tela.Close()
         Next
+    End Sub
+
+    <Fact>
+    Public Sub Pesquisa_de_departamentos_e_de_formas_de_cada_condicao_filtra_pelo_campo_em_que_abre()
+        Executar("delete from cat.tbdepartamento where descricao like '% FILTRO'")
+        Executar("insert into cat.tbdepartamento (descricao) values ('INFORMATICA FILTRO'), ('ELETRO FILTRO')")
+        Executar("delete from cat.tbformapgtoitens where idformaefetivapg in (select idformaefetivapg from cat.tbformaefetivapg where descricao like '% FILTRO')")
+        Executar("delete from cat.tbformaefetivapg where descricao like '% FILTRO'")
+        Executar("insert into cat.tbformaefetivapg (descricao) values ('PIX FILTRO'), ('BOLETO FILTRO')")
+        Executar("delete from cat.tbcondicoespgto where descricao = 'CONDICAO FILTRO'")
+        Executar("insert into cat.tbcondicoespgto (descricao) values ('CONDICAO FILTRO')")
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) select c.codcondicoespgto, f.idformaefetivapg from cat.tbcondicoespgto c, cat.tbformaefetivapg f where c.descricao = 'CONDICAO FILTRO' and f.descricao like '% FILTRO'")
+
+        Dim Departamentos As FrmTabelas = Abre(Global.MileRo.My.MyProject.Forms.FrmTabelas, "TBDEPARTAMENTO")
+        Assert.Equal({"descricao", "ELETRO FILTRO"}, Filtra(Departamentos, "ELETRO FILTRO"))
+        Assert.Equal(CStr(Valor("select coddepartamento from cat.tbdepartamento where descricao = 'ELETRO FILTRO'")), Departamentos.txtCodigo.Text)
+        Departamentos.Close()
+
+        ' A forma é a descrição de tbformaefetivapg na grade de PesquisarGrid.
+        Dim Formas As FrmTabelas = Abre(Global.MileRo.My.MyProject.Forms.frmFormapgtoitens)
+        Assert.Equal({"forma", "BOLETO FILTRO"}, Filtra(Formas, "BOLETO FILTRO"))
+        Assert.Equal(CStr(Valor("select i.idformapgtoitens from cat.tbformapgtoitens i join cat.tbformaefetivapg f on f.idformaefetivapg = i.idformaefetivapg where f.descricao = 'BOLETO FILTRO'")), Formas.txtCodigo.Text)
+        Formas.Close()
     End Sub
 
     <Fact>
