@@ -64,6 +64,48 @@ Partial Public Class frmImp
                 Dim cForn As New clnFornecedores
                 ds = cForn.pesquisarRPT("codfornecedor", "<>", "0", "System.Integer", 100000, "nomerazao", False)
                 sNomeDataSet = "dsFornecedores"
+            Case "TABELA DE FORMAS DE PAGAMENTO"
+                Dim cFormaPg As New clnFormaefetivapg
+                ds = cFormaPg.pesquisar("idformaefetivapg", "<>", "0", "System.Integer")
+                sNomeDataSet = "dsFormaPgto"
+            Case "TABELA DE CONFIGURAR FORMAS DE PAGAMENTO"
+                Dim cFormaPgItens As New clnFormapgtoitens
+                ds = cFormaPgItens.PesquisarGrid("tbformapgtoitens.idformapgtoitens", "<>", "0", "System.Integer")
+                sNomeDataSet = "dsFormaPgtoItens"
+            Case "TABELA DE MÉTODOS DE FORMAÇÃO DE PREÇOS"
+                Dim cMetodo As New clnmetodoformpreco
+                ds = cMetodo.pesquisar("codmetodoformpreco", "<>", "0", "System.Integer")
+                sNomeDataSet = "dsMetodo"
+            Case "TABELA DE CEP"
+                Dim cCep As New clncep
+                ds = cCep.pesquisar("cep", "<>", "''", "System.String")
+                sNomeDataSet = "dsCep"
+            Case "TABELA DE UNIDADES DE MEDIDA"
+                Dim cUnidade As New clnunidades
+                ds = cUnidade.pesquisar("codunidade", "<>", "0", "System.Integer")
+                sNomeDataSet = "dsUnidade"
+            Case "TABELA DE PREÇOS/TIPOS DE BENS/EQUIPAMENTOS"
+                Dim cTipoEquip As New clnTipoEquipamento
+                ds = cTipoEquip.PesquisarLinhas("codtipoequipamento", "<>", "0", "System.Integer", 100000)
+                sNomeDataSet = "dsTipoEquipamento"
+            ' These four tables have no data class of their own (their forms use clnTabelas, which has
+            ' no search), so each is read whole.
+            Case "TABELA DE RAMOS DE ATUAÇÃO"
+                Dim cRamo As New clsDados
+                ds = cRamo.RetornarDataSet("select * from " & vNomeEsquema & "tbramoatuacao")
+                sNomeDataSet = "dsRamo"
+            Case "TABELA DE DANOS/DEFEITOS PADRÃO"
+                Dim cDefeito As New clsDados
+                ds = cDefeito.RetornarDataSet("select * from " & vNomeEsquema & "tbdefeitos")
+                sNomeDataSet = "dsDefeito"
+            Case "TABELA DE CAUSAS DE DANOS/DEFEITOS PADRÃO"
+                Dim cCausa As New clsDados
+                ds = cCausa.RetornarDataSet("select * from " & vNomeEsquema & "tbcausas")
+                sNomeDataSet = "dsCausa"
+            Case "TABELA DE SOLUÇÕES DE DANOS/DEFEITOS PADRÃO"
+                Dim cSolucao As New clsDados
+                ds = cSolucao.RetornarDataSet("select * from " & vNomeEsquema & "tbsolucoes")
+                sNomeDataSet = "dsSolucao"
             ' Unknown titles leave without loading any data.
             Case Else
                 Exit Sub

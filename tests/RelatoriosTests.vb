@@ -146,6 +146,31 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub Demais_tabelas_de_frmImpTabelas_impressas_com_seus_registros()
+        For Each Tabela As String In {"tbformaefetivapg", "tbcondicoespgto", "tbmetodoformpreco", "tbramoatuacao", "tbunidades", "tbtipoequipamento", "tbdefeitos", "tbcausas", "tbsolucoes"}
+            Executar("insert into cat." & Tabela & " (descricao) values ('TABELA TESTE RELATORIO')")
+        Next
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values ((select max(codcondicoespgto) from cat.tbcondicoespgto), (select max(idformaefetivapg) from cat.tbformaefetivapg))")
+        Executar("replace into cat.tbcep (cep, descricao) values ('99999999', 'TABELA TESTE RELATORIO')")
+        Dim f As frmImpTabelas = Abre(Of frmImpTabelas)()
+        For Each Caso As String() In New String()() {
+                New String() {"Formas de Pagamento", "dsFormaPgto", "descricao"},
+                New String() {"Configurar Formas de Pagamento", "dsFormaPgtoItens", "forma"},
+                New String() {"Métodos de Formação de Preços", "dsMetodo", "descricao"},
+                New String() {"CEP", "dsCep", "descricao"},
+                New String() {"Ramos de Atuação", "dsRamo", "descricao"},
+                New String() {"Unidades de Medida", "dsUnidade", "descricao"},
+                New String() {"Preços/Tipos de Bens/Equipamentos", "dsTipoEquipamento", "descricao"},
+                New String() {"Danos/Defeitos Padrão", "dsDefeito", "descricao"},
+                New String() {"Causas de Danos/Defeitos Padrão", "dsCausa", "descricao"},
+                New String() {"Soluções de Danos/Defeitos Padrão", "dsSolucao", "descricao"}}
+            f.cboTabela.Text = Caso(0)
+            f.cmdFiltrar.PerformClick()
+            Assert.Contains("TABELA TESTE RELATORIO", Coluna(Caso(1), Caso(2)))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Recibo_avulso_com_o_valor_por_extenso()
         Dim f As frmImpRecibo = Abre(Of frmImpRecibo)()
         f.lblCodCliente.Text = NovoCliente("PAGADOR DO RECIBO").ToString
@@ -446,6 +471,16 @@ Public Class RelatoriosTests
         Imp.dpDataInicial.Value = New Date(1990, 1, 1)
         Imp.dpDataFinal.Value = New Date(1990, 1, 2)
         Mostra("Chamados")
+        Assert.Equal({"Não há registros para imprimir"}, Dlg.Textos)
+        Assert.False(Imp.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Tabela_vazia_escolhida_em_frmImpTabelas_avisa_e_fecha()
+        Executar("delete from cat.tbramoatuacao")
+        Dim f As frmImpTabelas = Abre(Of frmImpTabelas)()
+        f.cboTabela.Text = "Ramos de Atuação"
+        f.cmdFiltrar.PerformClick()
         Assert.Equal({"Não há registros para imprimir"}, Dlg.Textos)
         Assert.False(Imp.Visible)
     End Sub
