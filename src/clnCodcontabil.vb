@@ -5,6 +5,7 @@ Public Class clnCodcontabil
 
     Private mcodcontabil As Integer
     Private mdescricao As String = ""
+    Private mtipo As String = ""
     Private mNumRegistros As Double
 
     Public Property codcontabil() As Integer
@@ -25,6 +26,16 @@ Public Class clnCodcontabil
         End Set
     End Property
 
+    ' C: crédito (contas a receber); D: débito (contas a pagar).
+    Public Property tipo() As String
+        Get
+            Return mtipo
+        End Get
+        Set(ByVal Value As String)
+            mtipo = Value
+        End Set
+    End Property
+
     Public Property NumRegistros() As Double
         Get
             Return mNumRegistros
@@ -41,6 +52,7 @@ Public Class clnCodcontabil
         If Not IsDBNull(Linha("codcontabil")) Then mcodcontabil = Linha("codcontabil")
         If Not IsDBNull(Linha("descricao")) Then mdescricao = Linha("descricao")
         If Not IsDBNull(Linha("retirada")) Then retirada = Linha("retirada")
+        If Not IsDBNull(Linha("tipo")) Then mtipo = Linha("tipo")
     End Sub
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
@@ -52,12 +64,12 @@ Public Class clnCodcontabil
 
     Public Sub Gravar()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Insert Into cat.tbcodcontabil (descricao, retirada) Values (@p0, @p1)", mdescricao, retirada)
+        Dados.ExecutarComando("Insert Into cat.tbcodcontabil (descricao, retirada, tipo) Values (@p0, @p1, @p2)", mdescricao, retirada, mtipo)
     End Sub
 
     Public Sub Editar()
         Dim Dados As New clsDados
-        Dados.ExecutarComando("Update cat.tbcodcontabil Set descricao = @p0, retirada = @p1 Where codcontabil = @p2", mdescricao, retirada, mcodcontabil)
+        Dados.ExecutarComando("Update cat.tbcodcontabil Set descricao = @p0, retirada = @p1, tipo = @p2 Where codcontabil = @p3", mdescricao, retirada, mtipo, mcodcontabil)
     End Sub
 
     Public Sub Excluir()

@@ -131,6 +131,27 @@ Partial Public Class FinancasTests
         Assert.Null(Valor("select idcc from cat.tbcontacorrente where historico = 'SEM CLIENTE " & m & "'"))
     End Sub
 
+    <Fact>
+    Public Sub Codigos_contabeis_de_credito_e_de_debito_entram_nas_listas_de_contas_a_receber_e_a_pagar()
+        Dim m As String = Marca()
+        Dim cadastro As Form = Abre(New frmcodcontabil)
+        For Each Conta As String() In {New String() {"RECEITA " & m, "C"}, New String() {"DESPESA " & m, "D"}}
+            Clica(cadastro, "cmdAdd")
+            Campo(cadastro, "txtDescricao").Text = Conta(0)
+            Campo(cadastro, "txttipo").Text = Conta(1)
+            Clica(cadastro, "cmdIncluir")
+        Next
+        cadastro.Close()
+        Assert.Equal("C D", Valor("select group_concat(tipo order by codcontabil separator ' ') from cat.tbcodcontabil where descricao like '% " & m & "'").ToString)
+        Dim receber As Form = Abre(New frmContasAReceber)
+        Dim pagar As Form = Abre(New frmContasAPagar With {.Tag = "TBCONTASAPAGAR"})
+        Dim Contas = Function(f As Form) CType(Campo(f, "cboCodContabil"), ComboBox).Items.Cast(Of Object).Select(Function(i) i.ToString).Where(Function(i) i.EndsWith(m)).ToArray
+        Assert.Equal({"RECEITA " & m}, Contas(receber))
+        Assert.Equal({"DESPESA " & m}, Contas(pagar))
+        receber.Close()
+        pagar.Close()
+    End Sub
+
     ''' <summary>The SMS service at the address of the settings (urlServicoSMS): keeps each message posted and answers OK.</summary>
     Private Class ServicoSMS
         Implements IDisposable
