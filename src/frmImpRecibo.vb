@@ -14,6 +14,7 @@ Public Class frmImpRecibo
         frmConsultaPessoas.Owner = Me
         frmConsultaPessoas.Text = "Pesquisa Clientes"
         frmConsultaPessoas.Tag = ""
+        frmConsultaPessoas.lblTabela.Text = "TBCLIENTES"
         frmConsultaPessoas.ShowDialog()
     End Sub
 

@@ -152,6 +152,37 @@ Partial Public Class FinancasTests
         pagar.Close()
     End Sub
 
+    <Fact>
+    Public Sub Pesquisas_de_cliente_da_conta_a_receber_e_do_recibo_listam_clientes()
+        Dim cliente As Integer, contabil As String = "", especie As String = ""
+        Dim m As String = Cadastros(cliente, contabil, especie)
+        Novo("tbfornecedores", "naturezajuridica, nomerazao", "'1', 'FORNECEDOR " & m & "'", "codfornecedor")
+        Dim listados As New List(Of String)
+        Dim Pesquisa As Action(Of Form) = Sub(f)
+                                              Campo(f, "txtPesquisaPessoa").Text = m
+                                              Clica(f, "btnPesquisaPessoa")
+                                              Dim grade As DataGridView = Campo(f, "dtvPessoas")
+                                              listados.Add(String.Join(", ", grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString)))
+                                              grade.CurrentCell = grade.Rows(0).Cells(0)
+                                              Clica(f, "cmdOk")
+                                          End Sub
+        ' The search writes the chosen code into the default instances.
+        Dim receber As Form = Abre(Padrao("frmContasAReceber"))
+        Clica(receber, "cmdAdd")
+        Using pessoas As New QuandoAbrir("frmConsultaPessoas", Pesquisa), msg As New Respostas
+            Clica(receber, "Button5")
+        End Using
+        Assert.Equal("CLIENTE " & m, Campo(receber, "lblNomeRazao").Text)
+        receber.Close()
+        Dim recibo As Form = Abre(Padrao("frmImpRecibo"))
+        Using pessoas As New QuandoAbrir("frmConsultaPessoas", Pesquisa)
+            Clica(recibo, "btnPesquisar")
+        End Using
+        Assert.Equal("CLIENTE " & m, Campo(recibo, "txtNome").Text)
+        recibo.Close()
+        Assert.Equal({"CLIENTE " & m, "CLIENTE " & m}, listados)
+    End Sub
+
     ''' <summary>The SMS service at the address of the settings (urlServicoSMS): keeps each message posted and answers OK.</summary>
     Private Class ServicoSMS
         Implements IDisposable
