@@ -614,6 +614,7 @@ CREATE TABLE tbos (
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 -- One row of settings (idparametro = 1), a column per property of clnParametros.
+SET NAMES utf8mb4;
 CREATE TABLE tbparametros (
   idparametro INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   nomerazao VARCHAR(150) NULL DEFAULT '',
@@ -695,10 +696,12 @@ CREATE TABLE tbparametros (
   msgrptcompvendas TEXT NULL DEFAULT '',
   msgrptcompentrega TEXT NULL DEFAULT '',
   msggarantia TEXT NULL DEFAULT '',
-  emailorcamento VARCHAR(255) NULL DEFAULT '',
-  emailcobranca VARCHAR(255) NULL DEFAULT '',
-  smsorcamento VARCHAR(100) NULL DEFAULT '',
-  smscobranca VARCHAR(100) NULL DEFAULT '',
+  -- Message models that geraMensagem fills in: a new database ships plain ones, as the senders
+  -- expect a message (an empty model gives none).
+  emailorcamento VARCHAR(255) NULL DEFAULT 'Prezado(a) #Cliente#,#CR##CR#Segue o orçamento nº #Número#, no valor total de R$ #Total#.#CR#Consulte-o em #LinkOS# com a chave #ChaveWeb#.',
+  emailcobranca VARCHAR(255) NULL DEFAULT 'Prezado(a) #Cliente#,#CR##CR#Lembramos a conta #Histórico#, de R$ #Total#, com vencimento em #Vencimento#.#CR#Se já foi paga, desconsidere esta mensagem.',
+  smsorcamento VARCHAR(100) NULL DEFAULT '#Cliente#, seu orçamento nº #Número# de R$ #Total# está pronto. Chave: #ChaveWeb#',
+  smscobranca VARCHAR(100) NULL DEFAULT '#Cliente#, lembramos a conta de R$ #Total#, vencimento #Vencimento#. Se já pagou, desconsidere.',
   msgcumpomfiscal TEXT NULL DEFAULT '',
   emailandamento VARCHAR(255) NULL DEFAULT '',
   perfilfacebook VARCHAR(100) NULL DEFAULT '',

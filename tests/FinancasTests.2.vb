@@ -234,9 +234,10 @@ Partial Public Class FinancasTests
         Assert.Equal("Total de Reg.: 3", Campo(tela, "lblTotRegistros").Text)
         Assert.Equal({"100,00", "30,00", "50,00", "180,00"}, {Campo(tela, "lblVencido").Text, Campo(tela, "lblAVencer").Text, Campo(tela, "lblRecebido").Text, Campo(tela, "lblTotalAReceber").Text})
 
-        ' Reminder of the overdue account through the SMS service of method 1, twice on the same day.
+        ' Reminder of the overdue account through the SMS service of method 1, twice on the same day,
+        ' in the words of the model a new database ships (the column's default).
         Dim antes As DataRow = New clsDados().RetornarDataSet("select metodoenviosms, chavesms1, smscobranca from cat.tbparametros where idparametro = 1").Tables(0).Rows(0)
-        Executar("update cat.tbparametros set metodoenviosms = 1, chavesms1 = 'CHAVE', smscobranca = '#Cliente#, seu debito de #Total# venceu em #Vencimento#' where idparametro = 1")
+        Executar("update cat.tbparametros set metodoenviosms = 1, chavesms1 = 'CHAVE', smscobranca = default where idparametro = 1")
         For Each Linha As DataGridViewRow In grade.Rows
             Linha.Cells("selecao").Value = Linha.Cells("historico").Value.ToString.StartsWith("VENCIDA")
         Next
@@ -250,7 +251,7 @@ Partial Public Class FinancasTests
                 Next
                 Assert.Equal(1, servico.Recebidos.Count)
                 Assert.Equal("11987654321", servico.Recebidos(0)("numero"))
-                Assert.StartsWith("CLIENTE " & m & ", seu debito de 100,00 venceu em", servico.Recebidos(0)("mensagem"))
+                Assert.StartsWith("CLIENTE " & m & ", lembramos a conta de R$ 100,00, vencimento ", servico.Recebidos(0)("mensagem"))
             End Using
         Finally
             Call New clsDados().ExecutarComando("update cat.tbparametros set metodoenviosms = @p0, chavesms1 = @p1, smscobranca = @p2 where idparametro = 1", antes(0), antes(1), antes(2))
