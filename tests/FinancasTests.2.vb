@@ -131,6 +131,58 @@ Partial Public Class FinancasTests
         Assert.Null(Valor("select idcc from cat.tbcontacorrente where historico = 'SEM CLIENTE " & m & "'"))
     End Sub
 
+    <Fact>
+    Public Sub Codigos_contabeis_de_credito_e_de_debito_entram_nas_listas_de_contas_a_receber_e_a_pagar()
+        Dim m As String = Marca()
+        Dim cadastro As Form = Abre(New frmcodcontabil)
+        For Each Conta As String() In {New String() {"RECEITA " & m, "C"}, New String() {"DESPESA " & m, "D"}}
+            Clica(cadastro, "cmdAdd")
+            Campo(cadastro, "txtDescricao").Text = Conta(0)
+            Campo(cadastro, "txttipo").Text = Conta(1)
+            Clica(cadastro, "cmdIncluir")
+        Next
+        cadastro.Close()
+        Assert.Equal("C D", Valor("select group_concat(tipo order by codcontabil separator ' ') from cat.tbcodcontabil where descricao like '% " & m & "'").ToString)
+        Dim receber As Form = Abre(New frmContasAReceber)
+        Dim pagar As Form = Abre(New frmContasAPagar With {.Tag = "TBCONTASAPAGAR"})
+        Dim Contas = Function(f As Form) CType(Campo(f, "cboCodContabil"), ComboBox).Items.Cast(Of Object).Select(Function(i) i.ToString).Where(Function(i) i.EndsWith(m)).ToArray
+        Assert.Equal({"RECEITA " & m}, Contas(receber))
+        Assert.Equal({"DESPESA " & m}, Contas(pagar))
+        receber.Close()
+        pagar.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Pesquisas_de_cliente_da_conta_a_receber_e_do_recibo_listam_clientes()
+        Dim cliente As Integer, contabil As String = "", especie As String = ""
+        Dim m As String = Cadastros(cliente, contabil, especie)
+        Novo("tbfornecedores", "naturezajuridica, nomerazao", "'1', 'FORNECEDOR " & m & "'", "codfornecedor")
+        Dim listados As New List(Of String)
+        Dim Pesquisa As Action(Of Form) = Sub(f)
+                                              Campo(f, "txtPesquisaPessoa").Text = m
+                                              Clica(f, "btnPesquisaPessoa")
+                                              Dim grade As DataGridView = Campo(f, "dtvPessoas")
+                                              listados.Add(String.Join(", ", grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString)))
+                                              grade.CurrentCell = grade.Rows(0).Cells(0)
+                                              Clica(f, "cmdOk")
+                                          End Sub
+        ' The search writes the chosen code into the default instances.
+        Dim receber As Form = Abre(Padrao("frmContasAReceber"))
+        Clica(receber, "cmdAdd")
+        Using pessoas As New QuandoAbrir("frmConsultaPessoas", Pesquisa), msg As New Respostas
+            Clica(receber, "Button5")
+        End Using
+        Assert.Equal("CLIENTE " & m, Campo(receber, "lblNomeRazao").Text)
+        receber.Close()
+        Dim recibo As Form = Abre(Padrao("frmImpRecibo"))
+        Using pessoas As New QuandoAbrir("frmConsultaPessoas", Pesquisa)
+            Clica(recibo, "btnPesquisar")
+        End Using
+        Assert.Equal("CLIENTE " & m, Campo(recibo, "txtNome").Text)
+        recibo.Close()
+        Assert.Equal({"CLIENTE " & m, "CLIENTE " & m}, listados)
+    End Sub
+
     ''' <summary>The SMS service at the address of the settings (urlServicoSMS): keeps each message posted and answers OK.</summary>
     Private Class ServicoSMS
         Implements IDisposable
@@ -182,9 +234,10 @@ Partial Public Class FinancasTests
         Assert.Equal("Total de Reg.: 3", Campo(tela, "lblTotRegistros").Text)
         Assert.Equal({"100,00", "30,00", "50,00", "180,00"}, {Campo(tela, "lblVencido").Text, Campo(tela, "lblAVencer").Text, Campo(tela, "lblRecebido").Text, Campo(tela, "lblTotalAReceber").Text})
 
-        ' Reminder of the overdue account through the SMS service of method 1, twice on the same day.
+        ' Reminder of the overdue account through the SMS service of method 1, twice on the same day,
+        ' in the words of the model a new database ships (the column's default).
         Dim antes As DataRow = New clsDados().RetornarDataSet("select metodoenviosms, chavesms1, smscobranca from cat.tbparametros where idparametro = 1").Tables(0).Rows(0)
-        Executar("update cat.tbparametros set metodoenviosms = 1, chavesms1 = 'CHAVE', smscobranca = '#Cliente#, seu debito de #Total# venceu em #Vencimento#' where idparametro = 1")
+        Executar("update cat.tbparametros set metodoenviosms = 1, chavesms1 = 'CHAVE', smscobranca = default where idparametro = 1")
         For Each Linha As DataGridViewRow In grade.Rows
             Linha.Cells("selecao").Value = Linha.Cells("historico").Value.ToString.StartsWith("VENCIDA")
         Next
@@ -198,7 +251,7 @@ Partial Public Class FinancasTests
                 Next
                 Assert.Equal(1, servico.Recebidos.Count)
                 Assert.Equal("11987654321", servico.Recebidos(0)("numero"))
-                Assert.StartsWith("CLIENTE " & m & ", seu debito de 100,00 venceu em", servico.Recebidos(0)("mensagem"))
+                Assert.StartsWith("CLIENTE " & m & ", lembramos a conta de R$ 100,00, vencimento ", servico.Recebidos(0)("mensagem"))
             End Using
         Finally
             Call New clsDados().ExecutarComando("update cat.tbparametros set metodoenviosms = @p0, chavesms1 = @p1, smscobranca = @p2 where idparametro = 1", antes(0), antes(1), antes(2))
