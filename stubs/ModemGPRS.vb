@@ -3,7 +3,7 @@
 ' parameters name for the modem (vPortaModemSMS) with DispositivoSerial.Conectar, it answers the
 ' text-mode commands as a modem does: OK to AT, AT&F and AT+CMGF=1, the prompt "> " to
 ' AT+CMGS="number", then, for the text that ends with Ctrl+Z, "+CMGS: n" and OK, keeping each
-' message sent as (number, text) in Enviadas.
+' message sent as (number, text) in Enviadas and printing it on the program's output.
 Public Class ModemGPRS
     Inherits DispositivoSerial
 
@@ -17,6 +17,7 @@ Public Class ModemGPRS
     Private Function Responde(ByVal pTexto As String) As String
         If Numero IsNot Nothing Then
             Enviadas.Add(New KeyValuePair(Of String, String)(Numero, pTexto.TrimEnd(Chr(26))))
+            Console.WriteLine("SMS pelo modem para " & Numero & ": " & pTexto.TrimEnd(Chr(26)))
             Numero = Nothing
             Return vbCrLf & "+CMGS: " & Enviadas.Count & vbCrLf & vbCrLf & "OK" & vbCrLf
         End If

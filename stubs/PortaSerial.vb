@@ -3,7 +3,7 @@
 ' pseudo-terminal that could stand for one (it sets DTR, which a pty refuses). PortaSerial is the
 ' program's SerialPort: a port whose name was given to a stand-in device (DispositivoSerial.Conectar,
 ' or the environment variable MILERO_PORTA_SERIAL holding that name, several split by ";") is served
-' by that device. What the program writes is kept in the device's Recebido; what it answers
+' by that device; a name there given as "COM3=modem" gets a ModemGPRS. What the program writes is kept in the device's Recebido; what it answers
 ' (Responder, given what it got) is read back with ReadExisting, announced through DataReceived. Any
 ' other name opens the real port.
 Imports System.ComponentModel
@@ -78,8 +78,8 @@ Public Class DispositivoSerial
     Friend Shared Function Na(pPorta As String) As DispositivoSerial
         SyncLock Portas
             Dim Nomes As String = Environment.GetEnvironmentVariable("MILERO_PORTA_SERIAL") & ""
-            If Not Portas.ContainsKey(pPorta) AndAlso Nomes.Split(";"c).Contains(pPorta, StringComparer.OrdinalIgnoreCase) Then
-                Portas(pPorta) = New DispositivoSerial
+            If Not Portas.ContainsKey(pPorta) AndAlso Nomes.Split(";"c).Select(Function(n) n.Split("="c)(0)).Contains(pPorta, StringComparer.OrdinalIgnoreCase) Then
+                Portas(pPorta) = If(Nomes.Split(";"c).Contains(pPorta & "=modem", StringComparer.OrdinalIgnoreCase), New ModemGPRS, New DispositivoSerial)
             End If
             Return If(Portas.ContainsKey(pPorta), Portas(pPorta), Nothing)
         End SyncLock

@@ -1,8 +1,8 @@
 ' Stand-in for the SMS web services (SMSBarato, SMS Legal, LocaSMS), which can't be had here, and for the
 ' page the program asks to know whether there is internet. It listens on an address of this machine
 ' (the settings urlServicoSMS and urlTesteInternet point at it), keeps each form posted to it in
-' Recebidos with the last part of the address (the service: "smsbarato", "smslegal", "locasms") and
-' answers Resposta ("SUCESSO" unless told otherwise) to every request.
+' Recebidos with the last part of the address (the service: "smsbarato", "smslegal", "locasms"),
+' announcing it through Recebeu, and answers Resposta ("SUCESSO" unless told otherwise) to every request.
 Imports System.Collections.Specialized
 Imports System.IO
 Imports System.Net
@@ -13,6 +13,7 @@ Public Class ServicoSMS
     Public ReadOnly Property Recebidos As New List(Of KeyValuePair(Of String, NameValueCollection))
     Public Property Resposta As String = "SUCESSO"
     Private ReadOnly Escuta As New HttpListener
+    Public Event Recebeu(pServico As String, pCampos As NameValueCollection)
 
     ''' <summary>pEndereco: the address served, e.g. "http://localhost:8095/".</summary>
     Public Sub New(pEndereco As String)
@@ -39,6 +40,7 @@ Public Class ServicoSMS
             SyncLock Recebidos
                 Recebidos.Add(New KeyValuePair(Of String, NameValueCollection)(Contexto.Request.Url.Segments.Last.Trim("/"c), Campos))
             End SyncLock
+            RaiseEvent Recebeu(Contexto.Request.Url.Segments.Last.Trim("/"c), Campos)
         End If
         Dim Bytes As Byte() = Text.Encoding.UTF8.GetBytes(Resposta)
         Contexto.Response.OutputStream.Write(Bytes, 0, Bytes.Length)

@@ -2,7 +2,8 @@
 ' downloads them), which can't be had here. It serves the files of a local folder (Pasta) to one user
 ' and password on a port of this machine, 21 unless told otherwise (the FTP clients of the program use
 ' the FTP port; the parameters' ftpserver names this machine). Passive data connections only (PASV,
-' EPSV); commands: USER, PASS, PWD, CWD, TYPE, LIST, NLST, STOR, RETR, SIZE, MDTM, QUIT.
+' EPSV); commands: USER, PASS, PWD, CWD, TYPE, LIST, NLST, STOR, RETR, SIZE, MDTM, QUIT. Each file
+' stored is announced through Recebeu (its local path).
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -14,6 +15,7 @@ Public Class ServidorFTP
     Public ReadOnly Property Pasta As String
     Private ReadOnly Usuario, Senha As String
     Private ReadOnly Escuta As TcpListener
+    Public Event Recebeu(pArquivo As String)
 
     Public Sub New(pPasta As String, pUsuario As String, pSenha As String, Optional pPorta As Integer = 21)
         Pasta = pPasta
@@ -90,6 +92,7 @@ Public Class ServidorFTP
                             Transfere(Comando, Local, Fluxo)
                         End Using
                         Escritor.WriteLine("226 Transferência concluída")
+                        If Comando = "STOR" Then RaiseEvent Recebeu(Local)
                     End If
                     Dados.Stop()
                     Dados = Nothing

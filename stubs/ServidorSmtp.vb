@@ -4,7 +4,8 @@ Imports System.Net.Sockets
 ' Stand-in for an e-mail (SMTP) server, which the program reaches through the SMTP server and port
 ' of its parameters (tbparametros.smtpserver/portasmtp) pointed at localhost. It listens on a local
 ' port, accepts any login (AUTH PLAIN/LOGIN) and keeps each message it receives (sender, recipients,
-' data as sent) in Recebidas; nothing is delivered anywhere.
+' data as sent) in Recebidas, announcing it through Recebeu; nothing is delivered anywhere. The port is
+' one the system gives unless told (pPorta).
 Public Class ServidorSmtp
     Implements IDisposable
 
@@ -17,9 +18,10 @@ Public Class ServidorSmtp
     Public ReadOnly Property Recebidas As New List(Of Mensagem)
     Public ReadOnly Property Porta As Integer
     Private ReadOnly Ouvinte As TcpListener
+    Public Event Recebeu(pMensagem As Mensagem)
 
-    Public Sub New()
-        Ouvinte = New TcpListener(IPAddress.Loopback, 0)
+    Public Sub New(Optional pPorta As Integer = 0)
+        Ouvinte = New TcpListener(IPAddress.Loopback, pPorta)
         Ouvinte.Start()
         Porta = CType(Ouvinte.LocalEndpoint, IPEndPoint).Port
         Dim Linha As New Threading.Thread(AddressOf Atender) With {.IsBackground = True}
@@ -73,6 +75,7 @@ Public Class ServidorSmtp
                     SyncLock Recebidas
                         Recebidas.Add(Atual)
                     End SyncLock
+                    RaiseEvent Recebeu(Atual)
                     Atual = New Mensagem
                     Escritor.WriteLine("250 OK")
                 Case "QUIT" : Escritor.WriteLine("221 Tchau") : Exit Do
