@@ -3,9 +3,9 @@
 ' pseudo-terminal that could stand for one (it sets DTR, which a pty refuses). PortaSerial is the
 ' program's SerialPort: a port whose name was given to a stand-in device (DispositivoSerial.Conectar,
 ' or the environment variable MILERO_PORTA_SERIAL holding that name, several split by ";") is served
-' by that device; a name there given as "COM3=modem" gets a ModemGPRS. What the program writes is kept in the device's Recebido; what it answers
-' (Responder, given what it got) is read back with ReadExisting, announced through DataReceived. Any
-' other name opens the real port.
+' by that device (a name there given as "COM3=modem" gets a ModemGPRS). What the program writes is
+' kept in the device's Recebido; what it answers (Responder, given what it got) is read back with
+' ReadExisting, announced through DataReceived. Any other name opens the real port.
 Imports System.ComponentModel
 Imports System.IO.Ports
 Imports System.Text
