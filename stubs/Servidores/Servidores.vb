@@ -5,6 +5,8 @@
 ' it receives, and runs until it is ended.
 Module Servidores
     Sub Main(ByVal pArgumentos As String())
+        ' UTF-8 whatever LANG says: Mono writes ASCII ("?" for each accent) under a locale the C library lacks (pt_BR here).
+        Console.OutputEncoding = New Text.UTF8Encoding(False)
         IO.Directory.CreateDirectory(pArgumentos(0))
         Dim Sms As New ServicoSMS("http://localhost:8095/sms/"), Internet As New ServicoSMS("http://localhost:8095/")
         Dim Smtp As New ServidorSmtp(2525), Ftp As New ServidorFTP(pArgumentos(0), pArgumentos(1), pArgumentos(2))
