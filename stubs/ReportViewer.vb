@@ -3,7 +3,8 @@
 ' can't be had here. No .rdlc layout is read. The viewer keeps what the code sets (report path, data
 ' sources, parameters, page settings) and RefreshReport shows, inside the viewer, the parameters
 ' and a grid of rows for each data source, so a user sees the data the report was given. Render
-' ("PDF") and printing give the same data as plain text lines.
+' ("PDF") and printing (the viewer's Imprimir button, as the toolbar's print) give the same data as
+' plain text lines.
 Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Text
@@ -132,16 +133,18 @@ Namespace Microsoft.Reporting.WinForms
         Public Property DocumentMapCollapsed As Boolean
         Public Property LocalReport As New LocalReport
         Public Property PrinterSettings As New PrinterSettings
+        Private WithEvents btnImprimir As New Button With {.Text = "Imprimir", .Location = New Point(4, 4), .AutoSize = True}
 
         Public Sub New()
             AutoScroll = True
             BackColor = Color.White
+            Controls.Add(btnImprimir)
         End Sub
 
         ''' <summary>Shows the report's name, its parameters and one grid per data source.</summary>
         Public Sub RefreshReport()
             Clear()
-            Dim y = 4
+            Dim y = btnImprimir.Bottom + 4
             Dim texto As New Label With {.AutoSize = True, .Location = New Point(4, y),
                 .Text = String.Join(vbCrLf, LocalReport.Linhas().Take(LocalReport.Parameters.Count + 1))}
             Controls.Add(texto)
@@ -162,8 +165,15 @@ Namespace Microsoft.Reporting.WinForms
 
         Public Sub Clear()
             For Each c As Control In Controls.Cast(Of Control).ToList
-                c.Dispose()
+                If c IsNot btnImprimir Then c.Dispose()
             Next
+        End Sub
+
+        ''' <summary>The toolbar's print: the print dialog, then the report on the printer chosen there.</summary>
+        Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
+            Using documento As New PrintReportSample.ReportPrintDocument(LocalReport, ""), dialogo As New PrintDialog With {.Document = documento}
+                If dialogo.ShowDialog(Me) = DialogResult.OK Then documento.Print()
+            End Using
         End Sub
 
         Public Sub Reset()
@@ -184,7 +194,7 @@ Namespace PrintReportSample
     ''' <summary>
     ''' Prints the report's text lines (as LocalReport.Render gives them) on the named printer, or
     ''' the default one for "". Each print is also kept in Printed (printer name, text); with no
-    ''' printer installed, as here, that is all it does.
+    ''' printer installed that is all it does.
     ''' </summary>
     Public Class ReportPrintDocument
         Inherits PrintDocument
@@ -216,7 +226,12 @@ Namespace PrintReportSample
             Using fonte As New Font("Courier New", 8)
                 Dim y As Single = e.MarginBounds.Top
                 While proxima < linhas.Count AndAlso y + fonte.GetHeight(e.Graphics) <= e.MarginBounds.Bottom
-                    e.Graphics.DrawString(linhas(proxima).Replace(vbTab, "  "), fonte, Brushes.Black, e.MarginBounds.Left, y)
+                    ' Mono takes a string's own x and y in the printer's units (points), not the
+                    ' page's hundredths of an inch (the lines ran past the paper's foot), but moves
+                    ' it by the transform in page units.
+                    e.Graphics.TranslateTransform(e.MarginBounds.Left, y)
+                    e.Graphics.DrawString(linhas(proxima).Replace(vbTab, "  "), fonte, Brushes.Black, 0, 0)
+                    e.Graphics.TranslateTransform(-e.MarginBounds.Left, -y)
                     y += fonte.GetHeight(e.Graphics)
                     proxima += 1
                 End While
