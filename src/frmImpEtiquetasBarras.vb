@@ -495,7 +495,7 @@ Public Class frmImpEtiquetasBarras
                                     ' example, 50 and 5 become 500 − 50, so 450 characters are
                                     ' kept.
                                     If chkCortar.Checked Then vC1 = Mid(vC1, 1, vDistanciaHorizontal - vMargemEsquerda)
-                                    Relatorio.Graphics.DrawString(vC1, f, Brushes.Blue, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento1, New StringFormat())
+                                    escreveLinha(Relatorio.Graphics, vC1, f, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento1)
                                 ElseIf vC1 = "BARRAS" Then
                                     ' The barcode text is the product code padded to 6 digits,
                                     ' e.g. 42 becomes "000042". Code 9 uses the stored
@@ -524,7 +524,7 @@ Public Class frmImpEtiquetasBarras
                                 vC2 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c2, registroAtual)
                                 If vC2 <> "BARRAS" Then
                                     If chkCortar.Checked Then vC2 = Mid(vC2, 1, vDistanciaHorizontal - vMargemEsquerda)
-                                    Relatorio.Graphics.DrawString(vC2, fEt2, Brushes.Blue, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento2, New StringFormat())
+                                    escreveLinha(Relatorio.Graphics, vC2, fEt2, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento2)
                                 ElseIf vC2 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
                                     If objetoNegocios.c2 = 9 Then
@@ -545,7 +545,7 @@ Public Class frmImpEtiquetasBarras
                                 vC3 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c3, registroAtual)
                                 If vC3 <> "BARRAS" Then
                                     If chkCortar.Checked Then vC3 = Mid(vC3, 1, vDistanciaHorizontal - vMargemEsquerda)
-                                    Relatorio.Graphics.DrawString(vC3, fEt3, Brushes.Blue, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento3, New StringFormat())
+                                    escreveLinha(Relatorio.Graphics, vC3, fEt3, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento3)
                                 ElseIf vC3 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
                                     If objetoNegocios.c3 = 9 Then
@@ -566,7 +566,7 @@ Public Class frmImpEtiquetasBarras
                                 vC4 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c4, registroAtual)
                                 If vC4 <> "BARRAS" Then
                                     If chkCortar.Checked Then vC4 = Mid(vC4, 1, vDistanciaHorizontal - vMargemEsquerda)
-                                    Relatorio.Graphics.DrawString(vC4, fEt4, Brushes.Blue, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento4, New StringFormat())
+                                    escreveLinha(Relatorio.Graphics, vC4, fEt4, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento4)
                                 ElseIf vC4 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
                                     If objetoNegocios.c4 = 9 Then
@@ -587,7 +587,7 @@ Public Class frmImpEtiquetasBarras
                                 vC5 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c5, registroAtual)
                                 If vC5 <> "BARRAS" Then
                                     If chkCortar.Checked Then vC5 = Mid(vC5, 1, vDistanciaHorizontal - vMargemEsquerda)
-                                    Relatorio.Graphics.DrawString(vC5, fEt5, Brushes.Blue, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento5, New StringFormat())
+                                    escreveLinha(Relatorio.Graphics, vC5, fEt5, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento5)
                                 ElseIf vC5 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
                                     If objetoNegocios.c5 = 9 Then
@@ -608,7 +608,7 @@ Public Class frmImpEtiquetasBarras
                                 vC6 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c6, registroAtual)
                                 If vC6 <> "BARRAS" Then
                                     If chkCortar.Checked Then vC6 = Mid(vC6, 1, vDistanciaHorizontal - vMargemEsquerda)
-                                    Relatorio.Graphics.DrawString(vC6, fEt6, Brushes.Blue, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento6, New StringFormat())
+                                    escreveLinha(Relatorio.Graphics, vC6, fEt6, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento6)
                                 ElseIf vC6 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
                                     If objetoNegocios.c6 = 9 Then
@@ -646,6 +646,17 @@ Public Class frmImpEtiquetasBarras
                 Relatorio.HasMorePages = False
             End If
         Loop
+    End Sub
+
+    ''' <summary>
+    ''' Draws a label line at pX, pY millimetres. Mono takes a string's own x and y in device units
+    ''' whatever the PageUnit (the lines piled up at the sheet's corner), but moves it by the
+    ''' transform in page units.
+    ''' </summary>
+    Private Sub escreveLinha(pGrafico As Graphics, pTexto As String, pFonte As Font, pX As Single, pY As Single)
+        pGrafico.TranslateTransform(pX, pY)
+        pGrafico.DrawString(pTexto, pFonte, Brushes.Blue, 0, 0, New StringFormat())
+        pGrafico.TranslateTransform(-pX, -pY)
     End Sub
 
     ''' <summary>

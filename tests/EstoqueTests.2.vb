@@ -297,6 +297,52 @@ Partial Public Class EstoqueTests
     '------------------------------------------------------------ rules
 
     <Fact>
+    Public Sub Linhas_da_etiqueta_impressas_dentro_da_etiqueta()
+        ' Mono placed the lines at their millimetres taken as device points: all of them in the
+        ' sheet's corner, above the first label.
+        Dim codproduto As Integer = NovoProduto(Unico("ETIQUETADO"), 1, 3.5D)
+        Dim vModelo As String = Unico("LINHAS")
+        Executar("insert into cat.tbetiquetas (descricao, uso, margemsuperior, margemlateral, distanciavertical, distanciahorizontal, alturadaetiqueta, larguradaetiqueta, " &
+                 "etiquetaporlinha, linhasporpagina, alturapapel, largurapapel, c1, c2) values ('" & vModelo & "', 0, 0.5, 0.5, 2.5, 6.5, 2.5, 6.3, 3, 10, 29.7, 21, 2, 7)")
+        Dim vPagina As Drawing.Bitmap = Nothing
+        Dlg.AoAbrir("") = Sub(p)
+                              ' The preview's document drawn once more, onto a picture of the page.
+                              Dim vPrevia As New Drawing.Printing.PreviewPrintController
+                              Dim vDocumento As Drawing.Printing.PrintDocument = CType(p, PrintPreviewDialog).Document
+                              vDocumento.PrintController = vPrevia
+                              vDocumento.Print()
+                              vPagina = CType(vPrevia.GetPreviewPageInfo()(0).Image, Drawing.Bitmap)
+                              p.Close()
+                          End Sub
+
+        Dim f As frmImpEtiquetasBarras = Abre(Of frmImpEtiquetasBarras)()
+        Digita(f, "cboetiquetas", vModelo, "txtqtd")
+        Clica(f, "btnAtualizaAprovacao")
+        Dim vProdutos As DataGridView = C(Of DataGridView)(f, "dgvProdutos")
+        For Each vLinha As DataGridViewRow In vProdutos.Rows
+            vLinha.Selected = (CInt(vLinha.Cells("codproduto").Value) = codproduto)
+        Next
+        Clica(f, "Button1")
+        Clica(f, "cmdConfirma")
+        Dim vEspera As Date = Now.AddSeconds(10)
+        While vPagina Is Nothing And Now < vEspera
+            Application.DoEvents()
+        End While
+
+        ' The first row of the frame (light grey) and of the text (blue) in the page's top left corner.
+        Dim vTopoQuadro As Integer = -1, vTopoTexto As Integer = -1
+        For y As Integer = 0 To 299
+            For x As Integer = 0 To 299
+                Dim vCor As Drawing.Color = vPagina.GetPixel(x, y)
+                If vTopoQuadro < 0 And vCor.R = vCor.G And vCor.G = vCor.B And vCor.R < 240 Then vTopoQuadro = y
+                If vTopoTexto < 0 And vCor.B - vCor.R > 60 Then vTopoTexto = y
+            Next
+        Next
+        Assert.InRange(vTopoQuadro, 1, 299)
+        Assert.InRange(vTopoTexto, vTopoQuadro, 299)
+    End Sub
+
+    <Fact>
     Public Sub NFe_importada_grava_fornecedor_entrada_produto_impostos_e_faturas_uma_vez_so()
         Executar("delete from cat.tbentradaestoque where numdocumento = '000012345'")
         Executar("delete from cat.tbprodutos where codigodebarras = '7891234567895'")
