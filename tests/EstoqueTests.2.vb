@@ -205,6 +205,7 @@ Partial Public Class EstoqueTests
                  "alturacb, larguracb, etiquetaporlinha, linhasporpagina, alturapapel, largurapapel, c1, c2, c3) values ('" & vModelo &
                  "', 0, 0.5, 0.5, 2.5, 6.5, 2.5, 6.3, 10, 40, 3, 10, 29.7, 21, 2, 8, 7)")
         Executar("delete from cat.tbimagens where entidade = 'tbprodutos' and ordem = 88 and identidade = " & codproduto)
+        vTamanhoMaximoImagens = 0 ' the barcode picture is stored whatever image limit another test left
 
         Dim f As frmImpEtiquetasBarras = Abre(Of frmImpEtiquetasBarras)()
         Digita(f, "cboetiquetas", vModelo, "txtqtd")
