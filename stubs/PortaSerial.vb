@@ -3,9 +3,10 @@
 ' pseudo-terminal that could stand for one (it sets DTR, which a pty refuses). PortaSerial is the
 ' program's SerialPort: a port whose name was given to a stand-in device (DispositivoSerial.Conectar,
 ' or the environment variable MILERO_PORTA_SERIAL holding that name, several split by ";") is served
-' by that device (a name there given as "COM3=modem" gets a ModemGPRS). What the program writes is
-' kept in the device's Recebido; what it answers (Responder, given what it got) is read back with
-' ReadExisting, announced through DataReceived. Any other name opens the real port.
+' by that device (a name there given as "COM3=modem" gets a ModemGPRS, any other a plain device, a
+' printer, that prints what it gets on the program's output). What the program writes is kept in the
+' device's Recebido; what it answers (Responder, given what it got) is read back with ReadExisting,
+' announced through DataReceived. Any other name opens the real port.
 Imports System.ComponentModel
 Imports System.IO.Ports
 Imports System.Text
@@ -79,10 +80,18 @@ Public Class DispositivoSerial
         SyncLock Portas
             Dim Nomes As String = Environment.GetEnvironmentVariable("MILERO_PORTA_SERIAL") & ""
             If Not Portas.ContainsKey(pPorta) AndAlso Nomes.Split(";"c).Select(Function(n) n.Split("="c)(0)).Contains(pPorta, StringComparer.OrdinalIgnoreCase) Then
-                Portas(pPorta) = If(Nomes.Split(";"c).Contains(pPorta & "=modem", StringComparer.OrdinalIgnoreCase), New ModemGPRS, New DispositivoSerial)
+                Portas(pPorta) = If(Nomes.Split(";"c).Contains(pPorta & "=modem", StringComparer.OrdinalIgnoreCase), New ModemGPRS, New DispositivoSerial With {.Responder = Function(t) Imprimir(pPorta, t)})
             End If
             Return If(Portas.ContainsKey(pPorta), Portas(pPorta), Nothing)
         End SyncLock
+    End Function
+
+    ' A plain device named in MILERO_PORTA_SERIAL (a printer) prints on the program's output what it
+    ' gets, as the modem prints its SMS, and answers nothing.
+    Private Shared Function Imprimir(pPorta As String, pTexto As String) As String
+        Console.WriteLine("Impressora na porta " & pPorta & ":")
+        Console.WriteLine(pTexto)
+        Return ""
     End Function
 
     Friend Function Receber(pTexto As String) As String
