@@ -274,6 +274,7 @@ Partial Public Class FerramentasTests
         Assert.True(File.Exists(Arquivo), Arquivo)
         Assert.EndsWith(".jpg", Arquivo)
         Assert.Equal(640, MileRo.My.MyProject.Forms.frmUsuario.picFoto01.Image.Width)
+        vTamanhoMaximoImagens = 0
     End Sub
 
     <Fact>
@@ -287,7 +288,7 @@ Partial Public Class FerramentasTests
         Dim Foto As Drawing.Image = MileRo.My.MyProject.Forms.frmUsuario.picFoto01.Image
         Assert.True(Foto.Width < 640 AndAlso Foto.Height < 480)
         Assert.True(File.Exists(MileRo.My.MyProject.Forms.frmUsuario.txtFoto01.Text))
-        vTamanhoMaximoImagens = 300
+        vTamanhoMaximoImagens = 0
     End Sub
 
     <Fact>

@@ -119,7 +119,8 @@ Partial Public Class FinancasTests
     End Function
 
     Private Shared Function Marca() As String
-        Return Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
+        ' A letter first: the searches take a text that reads as a number (1234E567) for a code.
+        Return "M" & Guid.NewGuid.ToString("N").Substring(0, 7).ToUpper
     End Function
 
     <Fact>
