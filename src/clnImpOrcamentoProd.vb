@@ -7,7 +7,7 @@ Public Class clnImpOrcamentoProd
 
     ''' <summary>
     ''' Os itens das vendas (tipooperacao 2) do período com o custo e o lucro de cada item. pSelecao filtra pelo nome do
-    ''' cliente (pTipo C), vendedor (V), produto (P), departamento (D) ou grupo (G); vazio, todas as vendas.
+    ''' cliente (pTipo C), vendedor (V), produto (P), departamento (D) ou grupo (G); vazio ou TODOS, todas as vendas.
     ''' </summary>
     Public Function PesquisarRPTLucro(ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pSelecao As String, ByVal pTipo As String) As DataSet
         Dim Sql As New System.Text.StringBuilder
@@ -19,7 +19,7 @@ Public Class clnImpOrcamentoProd
         Sql.Append("Left Join cat.tbusuario u On u.codusuario = o.codvendedor Left Join cat.tbdepartamento d On d.coddepartamento = p.coddepartamento ")
         Sql.Append("Left Join cat.tbgrupoproduto g On g.codgrupoproduto = p.codgrupoproduto ")
         Sql.Append("Where o.tipooperacao = 2 And o.dataorcamento Between @p0 And @p1")
-        If pSelecao.Trim <> "" Then
+        If pSelecao.Trim <> "" And pSelecao.Trim <> "TODOS" Then
             Select Case pTipo
                 Case "C" : Sql.Append(" And c.nomerazao = @p2")
                 Case "V" : Sql.Append(" And u.nome = @p2")

@@ -830,7 +830,7 @@ Public Class frmImporta
                 lblDetalhe.Text = "Tipo, Marca, Valor"
             Case 2  'clientes
                 lblDetalhe.Text = "Nome, Fantasia, CPF, CNPJ, IE, IM, Telefone, Fax, Celular, Nascimento, Sexo, email, CEP, Bairro, Logradouro, Numero, Complemento, UF, Cidade, Credito, " &
-                                  "Nome_contato, Cargo Contato, Departamento_Contato, Celular_Contato, Email_Contato"
+                                  "Nome_contato, Cargo_Contato, Departamento_Contato, Celular_Contato, Email_Contato"
             Case 3
                 lblDetalhe.Text = "Descricao, unidade, fabricante, modelo, estoque, preco_venda, grupo, subgrupo, departamento"
         End Select

@@ -80,6 +80,8 @@ Public Class frmProdutoskit
             vItem.Gravar()
         End If
         atualizaGrid()
+        ' The kit's price, as clnProdutoskit stored it, goes back to the product form, so that Alterar keeps it.
+        If TypeOf Owner Is frmProdutos Then CType(Owner, frmProdutos).mskPrecoDeVenda.Text = lblTotal.Text
     End Sub
 
     Private Sub btnremove_Click(sender As Object, e As EventArgs) Handles btnremove.Click
@@ -89,6 +91,7 @@ Public Class frmProdutoskit
         vItem.codproduto = CInt(txtCodigo.Text)
         vItem.Excluir()
         atualizaGrid()
+        If TypeOf Owner Is frmProdutos Then CType(Owner, frmProdutos).mskPrecoDeVenda.Text = lblTotal.Text
     End Sub
 
     Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click

@@ -513,10 +513,8 @@ Public Module modMileRo
 
     ''' <summary>Shows pTexto under pTitulo in the contextual help window (frmAjudaContextual), owned by pForm.</summary>
     Public Sub ajudaContextual(ByVal pForm As Form, ByVal pTitulo As String, ByVal pTexto As String)
-        ' The help window is reached by name, so this module does not wait on that form's part.
-        Dim Tipo As Type = GetType(modMileRo).Assembly.GetType("MileRo.frmAjudaContextual")
-        If Tipo Is Nothing Then Exit Sub
-        Using Ajuda As Form = CType(Activator.CreateInstance(Tipo), Form)
+        ' The default instance is shown, as frmImp prints the help from it.
+        Using Ajuda As Form = frmAjudaContextual
             Ajuda.Controls.Find("lblTitulo", True)(0).Text = pTitulo
             Ajuda.Controls.Find("txtAjuda", True)(0).Text = pTexto
             Ajuda.ShowDialog(pForm)

@@ -176,12 +176,12 @@ Partial Public Class EstoqueTests
     Public Sub Importacao_de_planilha_grava_os_clientes_com_seus_contatos()
         Dim vPlanilha As String = IO.Path.Combine(IO.Path.GetTempPath(), "clientes-teste.xlsx")
         Dim vNome As String = Unico("PADARIA")
-        GravaPlanilha(vPlanilha, {({"Nome", "Fantasia", "CPF", "CNPJ", "IE", "IM", "Telefone", "Fax", "Celular", "Nascimento", "Sexo", "email", "CEP", "Bairro", "Logradouro",
-                                    "Numero", "Complemento", "UF", "Cidade", "Credito", "Nome_contato", "Celular_contato", "Cargo_contato", "Departamento_contato", "Email_contato"}),
-                                  ({vNome, "PAO QUENTE", "", "11222333000181", "", "", "1133334444", "", "11988887777", "15/03/1980", "F", "padaria@exemplo.com", "01310-100",
-                                    "CENTRO", "RUA DAS FLORES", "100", "", "SP", "SAO PAULO", 1500, "MARIA SOUZA", "11977776666", "GERENTE", "COMPRAS", "maria@exemplo.com"})})
         Dim f As frmImporta = Abre(Of frmImporta)()
         C(Of ComboBox)(f, "cbotipo").SelectedIndex = 2
+        ' The sheet's columns are named as the form's help text names them.
+        GravaPlanilha(vPlanilha, {C(Of Label)(f, "lblDetalhe").Text.Split(vbCr).Last.Split({", "}, StringSplitOptions.None),
+                                  ({vNome, "PAO QUENTE", "", "11222333000181", "", "", "1133334444", "", "11988887777", "15/03/1980", "F", "padaria@exemplo.com", "01310-100",
+                                    "CENTRO", "RUA DAS FLORES", "100", "", "SP", "SAO PAULO", 1500, "MARIA SOUZA", "GERENTE", "COMPRAS", "11977776666", "maria@exemplo.com"})})
         C(Of TextBox)(f, "txtNomeArquivo").Text = vPlanilha
         Clica(f, "cmdOK")
         Assert.False(Dlg.Contem("Erro: "), String.Join(" | ", Dlg.Textos))

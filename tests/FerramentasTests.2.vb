@@ -170,12 +170,18 @@ Partial Public Class FerramentasTests
             End Sub)
         Assert.False(tela.btnEnviar.Enabled)
         ' Contextual help: the window of help shows the tips under their title and copies them.
-        Dim Titulo As String = "", Texto As String = ""
+        Dim Titulo As String = "", Texto As String = "", Impresso As String = ""
         Using ajuda As New QuandoAbrir("frmAjudaContextual", Sub(a)
                                                                  Dim Janela As frmAjudaContextual = CType(a, frmAjudaContextual)
                                                                  Titulo = Janela.lblTitulo.Text
                                                                  Texto = Janela.txtAjuda.Text
                                                                  Janela.btnCopy.PerformClick()
+                                                                 Using impressao As New QuandoAbrir("frmImp", Sub(i)
+                                                                                                                  Impresso = CType(i, frmImp).ReportViewer1.LocalReport.Parameters("pTitulo") & "|" & CType(i, frmImp).ReportViewer1.LocalReport.Parameters("pAjuda")
+                                                                                                                  i.Close()
+                                                                                                              End Sub)
+                                                                     Janela.btnPrint.PerformClick()
+                                                                 End Using
                                                                  Janela.btnFechar.PerformClick()
                                                              End Sub)
             Clica(tela.btnDica)
@@ -183,6 +189,7 @@ Partial Public Class FerramentasTests
         Assert.Equal("Informação sobre o envio de WhatsApp", Titulo)
         Assert.StartsWith("O Cat permite o uso do WhatsApp Web", Texto)
         Assert.StartsWith(Titulo & Environment.NewLine & Environment.NewLine & "O Cat permite", Clipboard.GetText)
+        Assert.Equal(Titulo & "|" & Texto, Impresso)
         tela.Close()
     End Sub
 

@@ -331,6 +331,34 @@ Partial Public Class ProdutosTests
     End Sub
 
 
+    ' Montar Kit from the product form: the kit's price comes back to the sale price field and Alterar keeps it.
+    <Fact>
+    Public Sub Kit_montado_no_cadastro_traz_o_preco_e_Alterar_o_mantem()
+        Dim kit = NovoProduto("KIT PRECO " & Sufixo)
+        NovoProduto("ITEM C " & Sufixo, 0, 20)
+        NovoProduto("ITEM D " & Sufixo, 0, 25)
+        Executar("update cat.tbprodutos set tipoproduto = 2 where codproduto = " & kit)
+        Dim f = AbreProduto(kit)
+        Dim relogio As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+        AddHandler relogio.Tick, Sub()
+                                     Dim k = Application.OpenForms.OfType(Of frmProdutoskit).FirstOrDefault(Function(x) x.Visible)
+                                     If k Is Nothing Then Exit Sub
+                                     relogio.Stop()
+                                     For Each item In {({"ITEM C ", "2"}), ({"ITEM D ", "1"})}
+                                         k.cbocodprodutoitem.Text = item(0) & Sufixo
+                                         k.mskqtd.Text = item(1)
+                                         k.btnadd.PerformClick()
+                                     Next
+                                     k.btnSair.PerformClick()
+                                 End Sub
+        CType(C(f, "TabControl1"), TabControl).SelectedTab = C(f, "TabPage6")
+        C(f, "btnMontarKit_Grade").PerformClick()
+        relogio.Dispose()
+        Assert.Equal("65,00", C(f, "mskPrecoDeVenda").Text)
+        Respondendo(Sub() C(f, "cmdAlterar").PerformClick(), "OK")
+        Assert.Equal(65D, CDec(Valor("select precodevenda from cat.tbprodutos where codproduto = " & kit)))
+    End Sub
+
     ' Filtros de grupo e status; o produto escolhido mostra seus dados e seus preços nas condições de pagamento.
     <Fact>
     Public Sub Consulta_de_produtos_por_filtros()

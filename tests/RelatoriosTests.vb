@@ -359,6 +359,18 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub Lucro_por_cliente_com_TODOS_lista_as_vendas_do_periodo()
+        Dim Vendas As New List(Of String)
+        For Each Nome As String In {"CLIENTE LUCRO UM", "CLIENTE LUCRO DOIS"}
+            Vendas.Add(Id("insert into cat.tborcamentos (dataorcamento, tipooperacao, codcliente) values (curdate(), 2, " & NovoCliente(Nome) & ")").ToString)
+            Executar("insert into cat.tborcamentositens (idorcamento, item, qtd, unitario, precocusto) values (" & Vendas.Last & ", 1, 1, 30, 20)")
+        Next
+        Dim f As frmImpServ = ImprimeServ("VENDAS - LUCRO OBTIDO POR CLIENTE", -1, 0)
+        Assert.Equal("TODOS", f.cboSelecao.Text)
+        Assert.Equal(Vendas, Coluna("dsOrcamentoProd", "idorcamento").Intersect(Vendas).ToList)
+    End Sub
+
+    <Fact>
     Public Sub OS_por_tecnico_escolhido()
         Dim Nome As String = "TECNICO RELATORIO UM " & DateTime.Now.ToString("HHmmssfff")
         Dim Tecnico As Integer = NovoTecnico(Nome)
