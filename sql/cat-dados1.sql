@@ -1,14 +1,14 @@
--- Tabelas das classes de dados de dados1 (issue 3): clientes, agenda, tabelas pequenas, grade de produtos e estoque.
--- Lidas e gravadas pelas classes cln* de mesmo nome e pelo SQL das telas. Sem chaves estrangeiras; os ids que o
--- programa lê de volta são AUTO_INCREMENT e as demais colunas têm valor padrão.
--- Tabelas: tbclientes, tbclientereferencias, tbagenda, tbhorarios, tblogregistro, tbcores, tbtamanho, tbestados,
+-- Tables of the data classes of dados1 (issue 3): clients, schedule, small tables, product grid and stock.
+-- Read and written by the cln* classes of the same name and by the forms' SQL. No foreign keys; the ids the
+-- program reads back are AUTO_INCREMENT and every other column has a default.
+-- Tables: tbclientes, tbclientereferencias, tbagenda, tbhorarios, tblogregistro, tbcores, tbtamanho, tbestados,
 --   tbpaises, tbcfop, tbtipi, tbtribcofins, tbtipodocumento, tbstatus, tbitenschk, tbitensencontrados,
 --   tbtipoequipamento, tbequipamentofabricante, tbgeneros, tbvariacoes, tbvariacoesitens, tbprodutosvariacoes,
 --   tbprodutosgrade, tbsubgrupoproduto, tbencargos, tbgrupoprodutosencargos, tbencargosservicos, tbitemnfeicms,
 --   tbentradaestoque, tbentradaestoqueprodutos, tbentradaestoquefaturas, tblotes, tbetiquetas, tbemprestimos,
 --   tbemprestimositens.
 
--- Colunas na ordem que FrmConsulta (TBCLIENTEORCA/TBOSPESQCLIENTE, select *) usa: 6 nomerazao, 39 enderecoweb, 40 emailgeral.
+-- Columns in the order FrmConsulta (TBCLIENTEORCA/TBOSPESQCLIENTE, select *) uses: 6 nomerazao, 39 enderecoweb, 40 emailgeral.
 create table if not exists tbclientes (
   codcliente int not null auto_increment primary key,
   naturezajuridica char(1) default '',
@@ -111,7 +111,7 @@ create table if not exists tbhorarios (
   vigenciafinal date
 );
 
--- Os três primeiros campos ficam escondidos na consulta do log (frmConsultaLog).
+-- The first three fields stay hidden in the log search (frmConsultaLog).
 create table if not exists tblogregistro (
   idlogregistro int not null auto_increment primary key,
   idlog int default 0,
@@ -121,7 +121,7 @@ create table if not exists tblogregistro (
   depois text
 );
 
--- Tabelas pequenas que só a tela de consulta (FrmConsulta) lê por estas classes.
+-- Small tables that only the search form (FrmConsulta) reads through these classes.
 create table if not exists tbcores (
   idcor int not null auto_increment primary key,
   descricao varchar(40) default '',
@@ -157,7 +157,7 @@ create table if not exists tbtipi (
   aliquota decimal(7,2) default 0
 );
 
--- Como tbtribpis.
+-- As tbtribpis.
 create table if not exists tbtribcofins (
   idtribcofins int not null auto_increment primary key,
   cst varchar(3) default '',
@@ -217,13 +217,13 @@ create table if not exists tbgeneros (
   descricao varchar(100) default ''
 );
 
--- Grade de produtos: variações (linha e coluna), seus itens, a grade de cada produto e os itens unitários.
+-- Product grid: variations (row and column), their items, each product's grid and the unit items.
 create table if not exists tbvariacoes (
   idvariacao int not null auto_increment primary key,
   descricao varchar(60) default ''
 );
 
--- Colunas nesta ordem: frmVariacoes lê a descrição pela posição 2.
+-- Columns in this order: frmVariacoes reads the description by position 2.
 create table if not exists tbvariacoesitens (
   idvariacaoitem int not null auto_increment primary key,
   idvariacao int default 0,
@@ -260,7 +260,7 @@ create table if not exists tbprodutosgrade (
   idorcamentoservprod int default 0
 );
 
--- A descrição na coluna 2: frmImpEtiquetasBarras enche a lista por essa posição.
+-- The description in column 2: frmImpEtiquetasBarras fills the list by that position.
 create table if not exists tbsubgrupoproduto (
   codsubgrupoproduto int not null auto_increment primary key,
   codgrupoproduto int default 0,
@@ -300,7 +300,7 @@ create table if not exists tbitemnfeicms (
   idtribicms int default 0
 );
 
--- Entradas de estoque (notas de compra), seus produtos e suas faturas.
+-- Stock entries (purchase invoices), their products and their bills.
 create table if not exists tbentradaestoque (
   identradaestoque int not null auto_increment primary key,
   tipodocumento int default 0,
@@ -355,7 +355,7 @@ create table if not exists tbentradaestoquefaturas (
   referentea int default 0
 );
 
--- A descrição na coluna 1: as telas de impressão enchem a lista de modelos por essa posição.
+-- The description in column 1: the print forms fill the list of models by that position.
 create table if not exists tbetiquetas (
   idetiqueta int not null auto_increment primary key,
   descricao varchar(60) default '',

@@ -1,4 +1,4 @@
--- Tabelas das telas de produtos (issue 7) que nenhuma outra parte cria.
+-- Tables of the product forms (issue 7) that no other part creates.
 
 create table if not exists tbprodutospis (
   idprodutospis int not null auto_increment primary key,

@@ -1,5 +1,5 @@
--- Check-list das ordens de serviço (frmOrdemServicochk, clnOschk): cada item a verificar (tipo C, de
--- tbitenschk) ou encontrado com o equipamento (tipo E, de tbitensencontrados), marcado ou não.
+-- Check-list of the service orders (frmOrdemServicochk, clnOschk): each item to check (type C, from
+-- tbitenschk) or found with the equipment (type E, from tbitensencontrados), ticked or not.
 create table if not exists tboschk (
   idoschk int not null auto_increment primary key,
   idos int default 0,

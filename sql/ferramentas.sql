@@ -1,6 +1,6 @@
--- Bancos de fora que as telas consultam, aqui no MariaDB do próprio sistema (servidor e porta das
--- configurações): os vídeos tutoriais (frmvideotutoriais), os banners de promoções e os cliques neles
--- (frmBanners), os dados de e-mail do suporte (frmLogin), cada um com o usuário e a senha que a tela usa.
+-- Outside databases that the forms query, here in the system's own MariaDB (server and port of the
+-- settings): the video tutorials (frmvideotutoriais), the promotion banners and the clicks on them
+-- (frmBanners), the support's e-mail data (frmLogin), each with the user and password the form uses.
 set names utf8mb4;
 
 create database if not exists tutoriaisdb;

@@ -2,7 +2,7 @@ Imports System.Runtime.CompilerServices
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Liga os testes ao MariaDB desta máquina (porta em MILERO_PORTA, senão a das configurações).</summary>
+''' <summary>Connects the tests to this machine's MariaDB (port in MILERO_PORTA, else the one of the settings).</summary>
 Public Module Banco
     Public Sub Conectar()
         Dim porta As String = Environment.GetEnvironmentVariable("MILERO_PORTA")

@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-''' <summary>Chamados, atendimento dos chamados, contratos de manutenção, itens do chamado e mapa do endereço.</summary>
+''' <summary>Calls, the handling of calls, maintenance contracts, the call's items and the address map.</summary>
 Public Class ChamadosTests
     Implements IDisposable
 
@@ -32,7 +32,7 @@ Public Class ChamadosTests
         Next
     End Sub
 
-    ''' <summary>O controle pNome da tela, como o usuário o alcança.</summary>
+    ''' <summary>The control pNome of the form, as the user reaches it.</summary>
     Private Shared Function C(f As Form, pNome As String) As Object
         Return f.Controls.Find(pNome, True)(0)
     End Function
@@ -45,7 +45,7 @@ Public Class ChamadosTests
         Return f
     End Function
 
-    ''' <summary>Digita pValor no campo e sai dele, como o usuário faz.</summary>
+    ''' <summary>Types pValor in the field and leaves it, as the user does.</summary>
     Private Shared Sub Digita(f As Form, pCampo As String, pValor As String, pProximo As String)
         C(f, pCampo).Focus()
         C(f, pCampo).Text = pValor

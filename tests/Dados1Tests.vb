@@ -1,4 +1,4 @@
-''' <summary>Classes de dados de clientes, produtos e estoque (issue 3) contra o MariaDB.</summary>
+''' <summary>Data classes of clients, products and stock (issue 3) against MariaDB.</summary>
 Public Class Dados1Tests
     Public Sub New()
         Conectar()
@@ -19,7 +19,7 @@ Public Class Dados1Tests
         Return Valor("select qtdestoqueatual from cat.tbprodutos where codproduto = " & pCodProduto)
     End Function
 
-    ''' <summary>Uma entrada com um produto, gravada como o XML de NFe da tela de entrada a grava.</summary>
+    ''' <summary>An entry with one product, saved the way the entry form's NFe XML saves it.</summary>
     Private Function NovaEntrada(ByVal pCodProduto As Integer, ByVal pQtd As Decimal, ByVal pUnitario As Decimal, Optional ByVal pUndCompra As Integer = 0) As Integer
         Dim entrada As New clnEntradaestoque
         entrada.numdocumento = "000000123"
@@ -80,7 +80,7 @@ Public Class Dados1Tests
         Assert.Equal(4.5D, CDec(Valor("select precocusto from cat.tbprodutos where codproduto = " & codproduto)))
         Assert.Equal(Date.Today, lancada.dataatualizacaoestoque)
 
-        ' A exclusão da entrada (cmdExcluir) tira do estoque o que ela lançou.
+        ' Deleting the entry (cmdExcluir) takes out of stock what it put in.
         Call New clnprodutos().atualizarEstoqueCompra(identrada, "-", False)
         lancada.Excluir()
         Assert.Equal(5D, Estoque(codproduto))

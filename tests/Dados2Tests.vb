@@ -1,4 +1,4 @@
-''' <summary>Classes de dados de vendas, financeiro e caixa (issue 4) contra o MariaDB.</summary>
+''' <summary>Data classes of sales, finance and cash (issue 4) against MariaDB.</summary>
 Public Class Dados2Tests
     Public Sub New()
         Conectar()
@@ -46,7 +46,7 @@ Public Class Dados2Tests
         Assert.Equal(2, lida.tipooperacao)
         Assert.Equal("10:30", lida.horarioorcamento)
         Assert.Equal({1, 2}, itens.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("item"))).ToArray)
-        Assert.Equal(180D, total) ' desconto por unidade: 2 x (50 - 5) em cada item
+        Assert.Equal(180D, total) ' discount per unit: 2 x (50 - 5) on each item
         Assert.Equal(180D, pago)
     End Sub
 
@@ -82,7 +82,7 @@ Public Class Dados2Tests
         Assert.Equal(1, CInt(lida.NumRegistros))
         Assert.Equal(103D, lida.valorpago)
         Assert.Equal(Date.Today, lida.datapgamento)
-        Assert.Equal(103D, lida.montante) ' valor + multa + juros - desconto
+        Assert.Equal(103D, lida.montante) ' value + fine + interest - discount
         Assert.Equal(0, CInt(comoPagar.NumRegistros))
     End Sub
 
@@ -193,8 +193,8 @@ Public Class Dados2Tests
         Dim ds As DataSet = New clsDados().RetornarDataSet("select multa, juros from cat.tbcontacorrente where historico = 'TESTE JUROS' order by idcc")
         Executar("delete from cat.tbcontacorrente where historico = 'TESTE JUROS'")
 
-        Assert.Equal(6D, CDec(ds.Tables(0).Rows(0)("multa"))) ' 2% de 300
-        Assert.Equal(3D, CDec(ds.Tables(0).Rows(0)("juros"))) ' 3% ao mês de 300 por 10 dias
+        Assert.Equal(6D, CDec(ds.Tables(0).Rows(0)("multa"))) ' 2% of 300
+        Assert.Equal(3D, CDec(ds.Tables(0).Rows(0)("juros"))) ' 3% a month of 300 for 10 days
         Assert.Equal(0D, CDec(ds.Tables(0).Rows(1)("multa")))
         Assert.Equal(0D, CDec(ds.Tables(0).Rows(2)("juros")))
     End Sub

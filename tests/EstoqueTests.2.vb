@@ -407,7 +407,7 @@ Partial Public Class EstoqueTests
             Digita(f, "txtPesquisaProduto", codproduto, "mskQtdProduto")
             Clica(f, "btnAdicionaProduto")
             Dim idorcamento As Integer = CInt(C(Of TextBox)(f, "txtCodigo").Text)
-            ' Lançamentos de outros testes com o mesmo número (as O.S. lançam os seus em idorcamento) barrariam a venda antes da senha.
+            ' Postings of other tests with the same number (the service orders post theirs under idorcamento) would stop the sale before the password.
             Executar("delete from cat.tbcaixamovimento where idorcamento = " & idorcamento & "; delete from cat.tbcontacorrente where idorcamento = " & idorcamento)
             C(Of Label)(f, "lblCodCliente").Text = NovoCliente(Unico("CLIENTE"))
             Escolhe(f, "cboCodCondicaoPagamento", vCondicao)

@@ -82,7 +82,7 @@ Public Class FundacaoTests
         Assert.True(vParametrosAtivos)
         Assert.Equal("EMPRESA TESTE", vNomeRazao)
         Assert.Equal("FREE", versaoComercial())
-        ' Sem licença, uma só estação: outra ativa agora já esgota o limite, qualquer que seja qtdws.
+        ' No licence, a single workstation: another one active now already uses up the limit, whatever qtdws is.
         Executar("delete from cat.tbworkstations")
         Executar("insert into cat.tbworkstations (descricao, dataultimoacesso, horarioultimomovimento) values ('OUTRA', current_date, date_format(now(), '%H:%i:%s'))")
         Assert.False(chechaestacao(True))

@@ -2,15 +2,15 @@ Imports System.Globalization
 Imports System.Threading
 Imports MileRo.My
 
-''' <summary>O início (login) e a janela principal: menus, barras, janelas, sobre, alertas, suporte e notas de versão.</summary>
+''' <summary>The start (login) and the main window: menus, bars, windows, about, alerts, support and release notes.</summary>
 Public Class MenuTests
     Implements IDisposable
 
     Private ReadOnly Sufixo As String = Guid.NewGuid.ToString("N").Substring(0, 6).ToUpper
 
     ''' <summary>
-    ''' Responde as caixas de mensagem, na ordem, com os botões que começam com pRespostas (depois delas, o
-    ''' primeiro botão) e as de digitação com Digitar, guardando os textos.
+    ''' Answers the message boxes, in order, with the buttons that start with pRespostas (after those, the
+    ''' first button) and the input boxes with Digitar, keeping their texts.
     ''' </summary>
     Private Class Respostas
         Implements IDisposable
@@ -47,7 +47,7 @@ Public Class MenuTests
         End Sub
     End Class
 
-    ''' <summary>Fecha cada janela modal do programa que abrir (guardando o nome), depois de pAcao.</summary>
+    ''' <summary>Closes each modal window of the program that opens (keeping its name), after pAcao.</summary>
     Private Class Dialogos
         Implements IDisposable
         Public ReadOnly Nomes As New List(Of String)
@@ -84,7 +84,7 @@ Public Class MenuTests
         vcaixaobrigatorio = False
         vMostrarTextoMenuPrin = False
         MySettings.Default.usuariologin = ""
-        ' As janelas que os testes de outras partes deixaram abertas.
+        ' The windows that the tests of other parts left open.
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
@@ -101,7 +101,7 @@ Public Class MenuTests
         MyProject.Forms.frmLogin = Nothing
     End Sub
 
-    ''' <summary>Um usuário com a senha pSenha, gravada como o login a grava.</summary>
+    ''' <summary>A user with the password pSenha, stored as the login stores it.</summary>
     Private Function NovoUsuario(ByVal pSenha As String, Optional ByVal pEmail As String = "") As String
         Dim Usuario As String = "U" & Sufixo
         Executar("insert into cat.tbusuario (usuario, nome, perfilsistema, perfilempresa, email, senhausuario) values ('" & Usuario & "', 'USUARIO " & Sufixo & "', '3', 4, '" &
@@ -109,7 +109,7 @@ Public Class MenuTests
         Return Usuario
     End Function
 
-    ''' <summary>O login aberto, com o usuário digitado e a saída do campo, como o usuário faz.</summary>
+    ''' <summary>The login open, with the user name typed and the field left, as the user does.</summary>
     Private Function Login(ByVal pUsuario As String) As frmLogin
         Dim f As frmLogin = MyProject.Forms.frmLogin
         f.Show()
@@ -129,7 +129,7 @@ Public Class MenuTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>A janela principal aberta depois do login de um administrador.</summary>
+    ''' <summary>The main window open after an administrator's login.</summary>
     Private Function Menu() As MDIMenuPrinMileRo
         LoginSis = True
         vUsuario = "ADMIN"
@@ -149,7 +149,7 @@ Public Class MenuTests
         Login("")
         Assert.Equal("ADMINISTRADOR DO SISTEMA", Valor("select nome from cat.tbusuario where usuario = 'ADMIN'"))
         Assert.Equal("3", Valor("select perfilsistema from cat.tbusuario where usuario = 'ADMIN'"))
-        Executar("update cat.tbusuario set codusuario = 1 where usuario = 'ADMIN'") ' o usuário 1 dos outros testes
+        Executar("update cat.tbusuario set codusuario = 1 where usuario = 'ADMIN'") ' user 1 of the other tests
     End Sub
 
     <Fact>
@@ -185,7 +185,7 @@ Public Class MenuTests
         Assert.True(m.IsMdiContainer)
     End Sub
 
-    ''' <summary>O servidor SMTP dos parâmetros aponta para pSmtp.</summary>
+    ''' <summary>The SMTP server of the parameters points at pSmtp.</summary>
     Private Shared Sub ParametrosDeEmail(ByVal pSmtp As ServidorSmtp)
         Executar("update cat.tbparametros set smtpserver = 'localhost', portasmtp = '" & pSmtp.Porta & "', email = 'empresa@exemplo.com', usarssl = 0 where idparametro = 1")
     End Sub
@@ -245,7 +245,7 @@ Public Class MenuTests
         End Using
     End Sub
 
-    ''' <summary>O item (de menu ou da barra de ferramentas) chamado pNome, como o usuário o acha.</summary>
+    ''' <summary>The item (of the menu or of the toolbar) named pNome, as the user finds it.</summary>
     Private Shared Function Item(ByVal m As MDIMenuPrinMileRo, ByVal pNome As String) As ToolStripItem
         Dim Itens As New List(Of ToolStripItem)
         Dim Juntar As Action(Of ToolStripItemCollection) = Sub(c)
@@ -319,7 +319,7 @@ Public Class MenuTests
         For Each Par As String In Telas.Split({", "}, StringSplitOptions.None)
             Dim Nome As String = Par.Split(" "c)(0), Tela As String = Par.Split(" "c)(1)
             Dim Abertas As New List(Of String)
-            ' Sob Mono, no processo dos testes, a janela principal às vezes some (disposta) depois de abrir a O.S.: uma nova.
+            ' Under Mono, in the tests' process, the main window sometimes goes away (disposed) after the service order opens: a new one.
             If m.IsDisposed Then m = Menu()
             Using r As New Respostas, d As New Dialogos
                 Try

@@ -1,8 +1,8 @@
-' Os testes das telas de produtos que abrem telas de outras partes (FrmConsulta, frmConsultaLog, frmPDV,
+' The tests of the product forms that open forms of other parts (FrmConsulta, frmConsultaLog, frmPDV,
 ' frmSaidaEstoque, frmOrcamentoServ).
 Partial Public Class ProdutosTests
 
-    ' O grupo sem imagem é gravado sem aviso de imagem e volta para alteração; o encargo do grupo entra na grade e passa aos produtos dele.
+    ' The group with no image is saved with no image warning and comes back for editing; the group's charge goes into the grid and on to its products.
     <Fact>
     Public Sub Grupo_de_produtos_com_encargos()
         Executar("insert into cat.tbencargos (descricao) values ('FRETE GRUPO " & Sufixo & "')")
@@ -73,7 +73,7 @@ Partial Public Class ProdutosTests
         Assert.True(IsNumeric(C(f, "txtCodigo").Text))
     End Sub
 
-    ' Os itens unitários do produto: todos, e só os que o filtro de número de série deixa.
+    ' The product's unit items: all of them, and only those the serial number filter lets through.
     <Fact>
     Public Sub Pesquisa_dos_itens_unitarios_do_produto()
         Dim produto = NovoProduto("PRODUTO SERIADO " & Sufixo)
@@ -96,7 +96,7 @@ Partial Public Class ProdutosTests
         Assert.Equal("Total de Registros: 2", C(f, "lblTotRegistros").Text)
     End Sub
 
-    ' A validade antes da fabricação é recusada; corrigida, o lote do produto perecível é gravado.
+    ' An expiry date before the manufacture date is refused; once corrected, the perishable product's lot is saved.
     <Fact>
     Public Sub Lote_com_validade_do_produto_perecivel()
         Dim produto = NovoProduto("PERECIVEL " & Sufixo)

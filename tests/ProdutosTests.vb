@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-''' <summary>Os produtos: cadastro, grupos, gêneros, variações, lotes, itens unitários, consultas, encargos de serviços e estoque.</summary>
+''' <summary>The products: register, groups, kinds, variations, lots, unit items, searches, service charges and stock.</summary>
 Partial Public Class ProdutosTests
     Implements IDisposable
 
@@ -30,7 +30,7 @@ Partial Public Class ProdutosTests
         Next
     End Sub
 
-    ''' <summary>O controle pNome da tela, como o usuário o alcança.</summary>
+    ''' <summary>The control pNome of the form, as the user reaches it.</summary>
     Private Shared Function C(f As Form, pNome As String) As Object
         Return f.Controls.Find(pNome, True)(0)
     End Function
@@ -53,8 +53,8 @@ Partial Public Class ProdutosTests
     End Function
 
     ''' <summary>
-    ''' Roda a ação respondendo, na ordem, às caixas que ela abrir: "Yes", "No" ou "OK" clica o botão; outro
-    ''' texto é digitado na caixa de entrada antes do OK, ou é o arquivo escolhido na caixa de abrir arquivo. Devolve o texto de cada caixa de mensagem mostrada.
+    ''' Runs the action answering, in order, the boxes it opens: "Yes", "No" or "OK" clicks that button; any other
+    ''' text is typed in the input box before OK, or is the file chosen in the open file dialog. Returns the text of each message box shown.
     ''' </summary>
     Private Function Respondendo(acao As Action, ParamArray respostas() As String) As List(Of String)
         Dim mensagens As New List(Of String)
@@ -96,7 +96,7 @@ Partial Public Class ProdutosTests
         Return mensagens
     End Function
 
-    ''' <summary>Um produto gravado com o mínimo, para os testes que partem de um produto existente.</summary>
+    ''' <summary>A product saved with the least, for the tests that start from an existing product.</summary>
     Private Function NovoProduto(descricao As String, Optional custo As Decimal = 0, Optional venda As Decimal = 0) As Integer
         Executar("insert into cat.tbprodutos (descricao, undvenda, undcompra, codgrupoproduto, statusproduto, tipoestoque, precocusto, precodevenda, qtdestoqueatual) values ('" &
                  descricao & "', " & CodUnidade & ", " & CodUnidade & ", " & CodGrupo & ", '1', '1', " & FormatoDecimalSql(custo) & ", " & FormatoDecimalSql(venda) & ", 0)")
@@ -163,7 +163,7 @@ Partial Public Class ProdutosTests
         Assert.Contains("Informe a unidade de venda", msgs(0))
     End Sub
 
-    ' Custo 100 + embalagem 5 + frete 3 + outros 2 + encargo de 10% sobre 50% do custo (5) = 115.
+    ' Cost 100 + packing 5 + freight 3 + others 2 + a charge of 10% on 50% of the cost (5) = 115.
     <Fact>
     Public Sub Preco_de_venda_pelo_custo_margem_e_metodo()
         Dim codigo = NovoProduto("PRODUTO PRECO " & Sufixo, 100)
@@ -187,7 +187,7 @@ Partial Public Class ProdutosTests
         Assert.Equal("161,00", C(f, "mskPrecoDeVenda").Text)
     End Sub
 
-    ' Prazo 10 dias e giro 2 por dia: mínimo 20, ponto de pedido 20 + 20 = 40, máximo 20 + 40 = 60.
+    ' Lead time 10 days and turnover 2 a day: minimum 20, reorder point 20 + 20 = 40, maximum 20 + 40 = 60.
     <Fact>
     Public Sub Estoque_minimo_ponto_de_pedido_e_maximo()
         Dim f = AbreProduto(NovoProduto("PRODUTO ESTOQUE " & Sufixo))
@@ -283,7 +283,7 @@ Partial Public Class ProdutosTests
         Assert.Equal("", C(f, "txtCodigoDeBarras").Text)
     End Sub
 
-    ' O kit custa a soma dos itens; a grade soma o estoque das linhas no produto.
+    ' The kit costs the sum of its items; the grid adds up the stock of its rows in the product.
     <Fact>
     Public Sub Kit_e_grade_do_produto()
         Dim kit = NovoProduto("KIT " & Sufixo)
@@ -359,7 +359,7 @@ Partial Public Class ProdutosTests
         Assert.Equal(65D, CDec(Valor("select precodevenda from cat.tbprodutos where codproduto = " & kit)))
     End Sub
 
-    ' Filtros de grupo e status; o produto escolhido mostra seus dados e seus preços nas condições de pagamento.
+    ' Group and status filters; the product chosen shows its data and its prices in the payment conditions.
     <Fact>
     Public Sub Consulta_de_produtos_por_filtros()
         Dim ativo = NovoProduto("CONSULTA ATIVO " & Sufixo, 0, 30)
@@ -383,7 +383,7 @@ Partial Public Class ProdutosTests
         Assert.Equal(33D, CDec(aPrazo.Cells("DataGridViewTextBoxColumn5").Value))
     End Sub
 
-    ' O reajuste de 10% vale para os produtos marcados (aqui todos os listados), e só para eles.
+    ' The 10% price adjustment applies to the products ticked (here all those listed), and only to them.
     <Fact>
     Public Sub Reajuste_de_precos_pelos_produtos_listados()
         Dim p1 = NovoProduto("UM REAJUSTE " & Sufixo, 0, 10)
@@ -402,7 +402,7 @@ Partial Public Class ProdutosTests
         Assert.Equal(10D, CDec(Valor("select precodevenda from cat.tbprodutos where codproduto = " & fora)))
     End Sub
 
-    ' O estoque contado passa ao produto e fica no log do cadastro como alteração do estoque atual.
+    ' The counted stock goes to the product and stays in the register's log as a change of the current stock.
     <Fact>
     Public Sub Atualizacao_do_estoque_pelo_inventario()
         Dim produto = NovoProduto("INVENTARIO " & Sufixo)
@@ -418,7 +418,7 @@ Partial Public Class ProdutosTests
         Assert.Equal("12,00", Valor("select r.depois from cat.tblogregistro r join cat.tblog l on l.idlog = r.idlog where l.idregistro = " & produto & " and r.campo = 'QtdEstoqueAtual'"))
     End Sub
 
-    ' Produto não encontrado na venda: cadastrado ali mesmo e devolvido à tela da venda.
+    ' Product not found in the sale: registered right there and handed back to the sale's form.
     <Fact>
     Public Sub Cadastro_rapido_devolve_o_produto_a_tela_dona()
         Dim dona As New Form With {.Name = "frmSaidaEstoque"}
@@ -441,7 +441,7 @@ Partial Public Class ProdutosTests
     End Sub
 
 
-    ' O preço do produto pesquisado, com o acréscimo da condição de pagamento escolhida.
+    ' The price of the product searched, with the surcharge of the payment condition chosen.
     <Fact>
     Public Sub Consulta_de_preco_na_condicao_de_pagamento()
         NovoProduto("PRECO CONSULTADO " & Sufixo, 0, 50)

@@ -2,8 +2,8 @@ Imports System.Globalization
 Imports System.Threading
 
 ''' <summary>
-''' Tabelas pequenas (issue 6): FrmTabelas, frmTabelasFilhas e os cadastros que herdam FrmTabelas, usados
-''' como o usuário os usa (as mensagens respondidas por Mensagens, a pesquisa por QuandoAbrir), contra o MariaDB.
+''' Small tables (issue 6): FrmTabelas, frmTabelasFilhas and the registers that inherit FrmTabelas, used
+''' as the user uses them (the messages answered by Mensagens, the search by QuandoAbrir), against MariaDB.
 ''' </summary>
 Public Class TabelasTests
     Public Sub New()
@@ -12,7 +12,7 @@ Public Class TabelasTests
         vAdmin = "3"
     End Sub
 
-    ''' <summary>Abre o cadastro como o menu: a instância padrão, com a tabela no Tag.</summary>
+    ''' <summary>Opens the register as the menu does: the default instance, with the table in Tag.</summary>
     Private Shared Function Abre(Of T As FrmTabelas)(ByVal pTela As T, Optional ByVal pTabela As String = Nothing) As T
         If pTabela IsNot Nothing Then pTela.Tag = pTabela
         pTela.Show()
@@ -20,7 +20,7 @@ Public Class TabelasTests
         Return pTela
     End Function
 
-    ''' <summary>Acha pela pesquisa (FrmConsulta) a linha cuja coluna pColuna vale pValor e a devolve ao cadastro.</summary>
+    ''' <summary>Finds through the search (FrmConsulta) the row whose column pColuna holds pValor and hands it back to the register.</summary>
     Private Shared Sub Pesquisa(ByVal pCadastro As FrmTabelas, ByVal pColuna As String, ByVal pValor As String)
         Using Consulta As New QuandoAbrir("FrmConsulta",
                 Sub(f)
@@ -35,15 +35,15 @@ Public Class TabelasTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Escolhe no combo de uma tabela-mãe o item de texto pTexto.</summary>
+    ''' <summary>Chooses in the combo of a parent table the item whose text is pTexto.</summary>
     Private Shared Sub Escolhe(ByVal pCadastro As FrmTabelas, ByVal pCombo As String, ByVal pTexto As String)
         Dim Combo As ComboBox = pCadastro.GroupBox1.Controls(pCombo)
         Combo.SelectedIndex = Combo.FindStringExact(pTexto)
     End Sub
 
     ''' <summary>
-    ''' Na pesquisa do cadastro, digita pBusca no argumento e filtra, com o campo em que a pesquisa abre, e
-    ''' devolve a primeira linha ao cadastro; dá esse campo e o que a coluna dele listou.
+    ''' In the register's search, types pBusca in the argument and filters, on the field the search opens with, and
+    ''' hands the first row back to the register; gives that field and what its column listed.
     ''' </summary>
     Private Shared Function Filtra(ByVal pCadastro As FrmTabelas, ByVal pBusca As String) As List(Of String)
         Dim Visto As New List(Of String)
@@ -80,7 +80,7 @@ Public Class TabelasTests
             Tela.cmdIncluir.PerformClick()
             Dim Codigo As Object = Valor("select " & Chave & " from cat." & Tabela & " where descricao = '" & Nome & "'")
             Assert.NotNull(Codigo)
-            ' O registro gravado volta à tela com o código que recebeu.
+            ' The saved record comes back to the form with the code it got.
             Assert.Equal(CStr(Codigo), Tela.txtCodigo.Text)
             If Tabela = "TBBANCOS" Then Assert.Equal("999", Valor("select numbanco from cat.tbbancos where codbanco = " & Codigo))
 
@@ -118,7 +118,7 @@ Public Class TabelasTests
         Assert.Equal(CStr(Valor("select coddepartamento from cat.tbdepartamento where descricao = 'ELETRO FILTRO'")), Departamentos.txtCodigo.Text)
         Departamentos.Close()
 
-        ' A forma é a descrição de tbformaefetivapg na grade de PesquisarGrid.
+        ' The forma column is the description of tbformaefetivapg in PesquisarGrid's grid.
         Dim Formas As FrmTabelas = Abre(Global.MileRo.My.MyProject.Forms.frmFormapgtoitens)
         Assert.Equal({"forma", "BOLETO FILTRO"}, Filtra(Formas, "BOLETO FILTRO"))
         Assert.Equal(CStr(Valor("select i.idformapgtoitens from cat.tbformapgtoitens i join cat.tbformaefetivapg f on f.idformaefetivapg = i.idformaefetivapg where f.descricao = 'BOLETO FILTRO'")), Formas.txtCodigo.Text)
@@ -214,7 +214,7 @@ Public Class TabelasTests
             Tela.txtDescricao.Text = "CST TESTE"
             CType(Tela.GroupBox1.Controls("chkativo"), CheckBox).Checked = True
             Tela.cmdIncluir.PerformClick()
-            ' frmProdutos lista as situações tributárias com ativo = formatoBoleano(True).
+            ' frmProdutos lists the tax situations with ativo = formatoBoleano(True).
             Assert.NotNull(Valor("select descricao from cat." & LCase(Tela.Tag) & " where descricao = 'CST TESTE' and ativo = " & formatoBoleano(True) &
                                  " and simplesnacional = " & formatoBoleano(False)))
             Tela.Close()
@@ -234,7 +234,7 @@ Public Class TabelasTests
         Assert.Equal("MUNICIPIO TESTE", Valor("select descricao from cat.tbmunicipio where codmunibge = '9999998' and coduf = '99'"))
         Assert.True(Tela.cmdAlterar.Enabled)
 
-        ' A pesquisa devolve o código do IBGE e o da UF.
+        ' The search hands back the IBGE code and the UF's.
         Tela.cmdCancelar.PerformClick()
         Pesquisa(Tela, "codmunibge", "9999998")
         Assert.Equal("9999998", Tela.txtCodigo.Text)
@@ -269,7 +269,7 @@ Public Class TabelasTests
         Tela.txtDescricao.Text = "GRUPO TESTE"
         Tela.cmdIncluir.PerformClick()
         Dim Grupo As Integer = CInt(Tela.txtCodigo.Text)
-        ' O grupo novo tem uma linha, sem nada permitido, para cada formulário.
+        ' The new group has a row, with nothing allowed, for each form.
         Assert.Equal(CInt(Valor("select count(*) from cat.tbformularios")), Tela.dgvAlcadas.Rows.Count)
         For Each Linha As DataGridViewRow In Tela.dgvAlcadas.Rows
             If CStr(Linha.Cells("descricaoform").Value) = CStr(Valor("select descricaoform from cat.tbformularios where nomeform = 'frmCores'")) Then Linha.Cells("incluir").Value = True

@@ -208,7 +208,7 @@ Partial Public Class VendasTests
             f.btnCondPgto.PerformClick()
             f.cboCodCondicaoPagamento.SelectedItem = "3X " & Sufixo
             Dim vVenda As Integer = CInt(f.txtCodigo.Text)
-            Executar("delete from cat.tbcaixamovimento where idorcamento = " & vVenda & "; delete from cat.tbcontacorrente where idorcamento = " & vVenda) ' as O.S. de outros testes lançam o seu orçamento em idorcamento
+            Executar("delete from cat.tbcaixamovimento where idorcamento = " & vVenda & "; delete from cat.tbcontacorrente where idorcamento = " & vVenda) ' the service orders of other tests post their quote under idorcamento
             Conclui(j, f, "DINHEIRO " & Sufixo, "100,00")
             Assert.Equal("100,00", vTotal)
             Assert.Contains("A soma das parcelas (106,67) deve ser igual ao total (100,00)", j.Textos)
