@@ -2,15 +2,15 @@ Imports System.Security.Cryptography
 Imports System.Text
 
 ''' <summary>
-''' Cifra reversível dos dados guardados pelos usuários (senhas de acesso, usuário e senha do e-mail):
-''' AES com a chave tirada de pChave (o nome do usuário, ou "CAT"), em Base64, com um selo que confere
-''' a chave. Decifrar um texto que não foi cifrado aqui, ou com outra chave, devolve "" (frmLogin
-''' conta com isso para regravar a senha).
+''' Reversible encryption of the data the users store (login passwords, e-mail user and password):
+''' AES with the key taken from pChave (the user's name, or "CAT"), in Base64, with a seal that checks
+''' the key. Decrypting a text that was not encrypted here, or was encrypted with another key, returns ""
+''' (frmLogin relies on this to write the password again).
 ''' </summary>
 Public Class ClsCrypto
 
-    ''' <param name="pCriptografar">True cifra pTexto; False decifra.</param>
-    ''' <param name="pDado">True para os dados dos usuários; o resultado é o mesmo nos dois casos.</param>
+    ''' <param name="pCriptografar">True encrypts pTexto; False decrypts it.</param>
+    ''' <param name="pDado">True for the users' data; the result is the same either way.</param>
     Public Function clsCrypto(ByVal pTexto As String, ByVal pCriptografar As Boolean, ByVal pChave As String, ByVal pDado As Boolean) As String
         If pTexto Is Nothing Then Return ""
         Using Aes As New AesManaged, Selo As New HMACSHA256(Chave("selo", pChave))

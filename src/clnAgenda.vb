@@ -1,4 +1,4 @@
-''' <summary>Agendamentos de atendimento dos técnicos (tabela tbagenda).</summary>
+''' <summary>The technicians' service appointments (table tbagenda).</summary>
 Public Class clnAgenda
 
     Public Property idagenda As Integer
@@ -29,7 +29,7 @@ Public Class clnAgenda
         If Not IsDBNull(r("codcliente")) Then codcliente = r("codcliente")
     End Sub
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(idagenda) from " & vNomeEsquema & "tbagenda") + 1
@@ -40,7 +40,7 @@ Public Class clnAgenda
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
-    ''' <summary>O agendamento do técnico no dia (pData escrita como no SQL, por FormatoDataSql) e horário.</summary>
+    ''' <summary>The technician's appointment on the day (pData written as in SQL, by FormatoDataSql) and at the time.</summary>
     Public Sub BuscarAgenda(ByVal pCampoData As String, ByVal pData As String, ByVal pHorario As String, ByVal pIdTecnico As String)
         Dim dd As New clsDados
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbagenda where " & pCampoData & "=@p0 and horario=@p1 and idtecnico=@p2", clsDados.ValorDoLiteral(pData), pHorario, Val(pIdTecnico)))
@@ -65,7 +65,7 @@ Public Class clnAgenda
         dd.ExecutarComando("delete from " & vNomeEsquema & "tbagenda where idagenda=@p0", idagenda)
     End Sub
 
-    ''' <summary>Os agendamentos entre as duas datas, com cliente, técnico e equipamento, para o relatório.</summary>
+    ''' <summary>The appointments between the two dates, with client, technician and equipment, for the report.</summary>
     Public Function PesquisarAgendaRPT(ByVal pData As String, ByVal pData2 As String) As DataSet
         Dim SQL As New System.Text.StringBuilder
         SQL.Append("select a.idagenda, a.data, a.horario, a.status, a.observacao, a.idos, a.idchamado, a.codcliente, b.nomerazao, b.telefonecelular, ")

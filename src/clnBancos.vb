@@ -29,7 +29,7 @@ Public Class clnbancos
         End Set
     End Property
 
-    ' Quantas linhas a última busca achou.
+    ' How many rows the last search found.
     Public Property numregistros As Integer
 
     Public Sub buscar()

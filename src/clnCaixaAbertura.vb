@@ -1,6 +1,6 @@
 ''' <summary>
-''' Abertura e fechamento do caixa diário (tabela tbcaixa, uma linha por dia de caixa).
-''' O caixa de um dia está aberto quando a linha do dia existe e não tem data de fechamento.
+''' Opening and closing of the daily cash register (table tbcaixa, one row per cash day).
+''' A day's cash register is open when the day's row exists and has no closing date.
 ''' </summary>
 Public Class clnCaixaAbertura
 
@@ -201,7 +201,7 @@ Public Class clnCaixaAbertura
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    ''' <summary>The next code the table will give (AUTO_INCREMENT); after Gravar, the code written is BuscarCod - 1.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
         Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixa'")
@@ -240,7 +240,7 @@ Public Class clnCaixaAbertura
             msaldofinaloutros, msaldofinaltotal, midcaixa)
     End Sub
 
-    ''' <summary>True quando o caixa do dia pData foi aberto e ainda não foi fechado.</summary>
+    ''' <summary>True when the cash register of day pData was opened and not yet closed.</summary>
     Public Function CaixaAberto(ByVal pData As String) As Boolean
         If Not IsDate(pData) Then Return False
         Dim Dados As New clsDados
@@ -249,9 +249,9 @@ Public Class clnCaixaAbertura
     End Function
 
     ''' <summary>
-    ''' Grava o fechamento do caixa idcaixa com os saldos finais; a data, o horário, o operador e o supervisor do
-    ''' fechamento vêm de dataabertura, horarioabertura, operadorabertura e supervisorabertura. Uma data até 1900
-    ''' (a reabertura) apaga o fechamento, e o caixa do dia volta a estar aberto.
+    ''' Writes the closing of cash register idcaixa with the closing balances; the closing date, time, operator and
+    ''' supervisor come from dataabertura, horarioabertura, operadorabertura and supervisorabertura. A date up to 1900
+    ''' (reopening) clears the closing, and the day's cash register is open again.
     ''' </summary>
     Public Sub FecharCaixa()
         Dim DataFechamento As Object = DBNull.Value
@@ -261,7 +261,7 @@ Public Class clnCaixaAbertura
             "saldofinaldinheiro = @p4, saldofinalcheque = @p5, saldofinaloutros = @p6, saldofinaltotal = @p7 Where idcaixa = @p8", DataFechamento, mhorarioabertura, moperadorabertura, msupervisorabertura, msaldofinaldinheiro, msaldofinalcheque, msaldofinaloutros, msaldofinaltotal, midcaixa)
     End Sub
 
-    ''' <summary>Apaga a abertura do caixa idcaixa com os seus saldos por forma de pagamento.</summary>
+    ''' <summary>Deletes the opening of cash register idcaixa with its balances per payment method.</summary>
     Public Sub Excluir()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Delete From cat.tbcaixadetalhes Where idcaixa = @p0", midcaixa)

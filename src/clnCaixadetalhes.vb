@@ -1,10 +1,10 @@
 ''' <summary>
-''' Saldos do caixa diário por forma de pagamento (tbcaixadetalhes): o saldo inicial e o final de cada forma num caixa (idcaixa).
+''' Balances of the daily cash register per payment method (tbcaixadetalhes): the opening and closing balance of each method in a cash register (idcaixa).
 ''' </summary>
 Public Class clnCaixadetalhes
 
 
-    ''' <summary>Os saldos por forma de pagamento do caixa, com a descrição da forma e a data do caixa (campo dataabertura).</summary>
+    ''' <summary>The cash register's balances per payment method, with the method's description and the cash register's date (field dataabertura).</summary>
     Public Function PesquisarResumoRPT(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tbcaixadetalhes.*, tbformaefetivapg.descricao, tbcaixa.dataabertura, tbcaixa.datafechamento From cat.tbcaixadetalhes tbcaixadetalhes " & _
@@ -13,13 +13,13 @@ Public Class clnCaixadetalhes
             "Where " & Campo & " " & Parametro & " @p0 Order By tbformaefetivapg.descricao", clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>Grava o saldo inicial e o final da forma de pagamento pIdFormaEfetivaPg no caixa pIdCaixa.</summary>
+    ''' <summary>Writes the opening and closing balance of payment method pIdFormaEfetivaPg in cash register pIdCaixa.</summary>
     Public Sub Gravar(ByVal pIdCaixa As Integer, ByVal pIdFormaEfetivaPg As Integer, ByVal pSaldoInicial As Decimal, ByVal pSaldoFinal As Decimal)
         Dim Dados As New clsDados
         Dados.ExecutarComando("Insert Into cat.tbcaixadetalhes (idcaixa, idformaefetivapg, saldoinicial, saldofinal) Values (@p0, @p1, @p2, @p3)", pIdCaixa, pIdFormaEfetivaPg, pSaldoInicial, pSaldoFinal)
     End Sub
 
-    ''' <summary>Apaga os saldos por forma de pagamento do caixa pIdCaixa.</summary>
+    ''' <summary>Deletes the balances per payment method of cash register pIdCaixa.</summary>
     Public Sub ExcluirDoCaixa(ByVal pIdCaixa As Integer)
         Dim Dados As New clsDados
         Dados.ExecutarComando("Delete From cat.tbcaixadetalhes Where idcaixa = @p0", pIdCaixa)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Movimentos do caixa diário (tbcaixamovimento): entradas (operacao C) e saídas (operacao D) por espécie (DI dinheiro,
-''' CH cheque, OU outras), ligadas à venda (idorcamento), à O.S. (idos), ao chamado (idchamado) ou à conta (idcc) que as lançou.
+''' Movements of the daily cash register (tbcaixamovimento): inflows (operacao C) and outflows (operacao D) by kind (DI cash,
+''' CH cheque, OU other), linked to the sale (idorcamento), service order (idos), call (idchamado) or account (idcc) that posted them.
 ''' </summary>
 Public Class clnCaixamovimento
 
@@ -256,7 +256,7 @@ Public Class clnCaixamovimento
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    ''' <summary>The next code the table will give (AUTO_INCREMENT); after Gravar, the code written is BuscarCod - 1.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
         Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcaixamovimento'")
@@ -304,7 +304,7 @@ Public Class clnCaixamovimento
         Dados.ExecutarComando("Delete From cat.tbcaixamovimento Where idcaixamovimento = @p0", midcaixamovimento)
     End Sub
 
-    ''' <summary>Busca o movimento do documento (Campo = Valor) com o tipo de documento e a operação dados.</summary>
+    ''' <summary>Finds the movement of the document (Campo = Valor) with the given document type and operation.</summary>
     Public Sub BuscarTipoDoc(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pTipoDoc As String, ByVal pOperacao As String)
         Dim Dados As New clsDados
         Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcaixamovimento Where " & Campo & " = @p0 And tipodoc = @p1 And operacao = @p2", clsDados.ValorDoLiteral(ValorAProcurar), pTipoDoc, pOperacao)
@@ -313,8 +313,8 @@ Public Class clnCaixamovimento
     End Sub
 
     ''' <summary>
-    ''' Apaga os movimentos lançados automaticamente para a venda, a O.S. ou o chamado (Campo = Valor, diferente de 0).
-    ''' Devolve False, sem apagar nada, quando algum deles é de um dia cujo caixa já foi fechado.
+    ''' Deletes the movements posted automatically for the sale, service order or call (Campo = Valor, other than 0).
+    ''' Returns False, deleting nothing, when any of them is from a day whose cash register is already closed.
     ''' </summary>
     Public Function ExcluirMvAutomatico(ByVal Campo As String, ByVal Valor As Object) As Boolean
         Dim Dados As New clsDados
@@ -351,19 +351,19 @@ Public Class clnCaixamovimento
         Return Consulta(Campo, Parametro, Valor, "", pLimite)
     End Function
 
-    ''' <summary>Os movimentos de pDataInicial a pDataFinal (datas como o usuário as escreve).</summary>
+    ''' <summary>The movements from pDataInicial to pDataFinal (dates as the user writes them).</summary>
     Public Function PesquisarRpt(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Return Consulta(Campo, Parametro, Valor, " And tbcaixamovimento.datamovimento Between @p1 And @p2", 0, CDate(pDataInicial).Date, CDate(pDataFinal).Date)
     End Function
 
-    ''' <summary>Os movimentos para o caixa diário e o cupom da venda, com a descrição da espécie e as colunas vlentrada e vlsaida.</summary>
+    ''' <summary>The movements for the daily cash register and the sale receipt, with the kind's description and the columns vlentrada and vlsaida.</summary>
     Public Function impressaoCaixaDiario(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Return Consulta(Campo, Parametro, Valor, "", 0)
     End Function
 
     ''' <summary>
-    ''' As entradas (operação C) e as saídas (D) do dia pData por espécie e forma de pagamento, sem os
-    ''' movimentos estornados.
+    ''' The inflows (operation C) and outflows (D) of day pData by kind and payment method, leaving out
+    ''' reversed movements.
     ''' </summary>
     Public Function ResumoDoDia(ByVal pData As Date) As DataSet
         Dim Dados As New clsDados

@@ -1,8 +1,8 @@
-''' <summary>Códigos fiscais de operação (CFOP) (tabela tbcfop).</summary>
+''' <summary>Fiscal operation codes (CFOP) (table tbcfop).</summary>
 Public Class clnCfop
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmCfop).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmCfop).
     Public Sub New()
         MyBase.New("tbcfop")
     End Sub

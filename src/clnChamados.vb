@@ -1,6 +1,6 @@
 ''' <summary>
-''' Chamados técnicos de atendimento no cliente (tbchamados): data e horário do chamado, previsão, técnico,
-''' atendimento, cancelamento e valores.
+''' Technical service calls at the client's site (tbchamados): date and time of the call, expected date, technician,
+''' attendance, cancellation and amounts.
 ''' </summary>
 Public Class clnChamados
 
@@ -106,7 +106,7 @@ Public Class clnChamados
         "atendimentogarantia, localparaatendimento, cidade, instrucoes, numerochamadoaux, protocolo, idclientecontratoitem, dataatendimento, " &
         "horarioatendimento, valordeslocamento, valorcobrado, pago, cancelado, datacancelamento, motivocancelamento"
 
-    ''' <summary>Grava o chamado e devolve o seu número.</summary>
+    ''' <summary>Writes the call and returns its number.</summary>
     Public Function Gravar() As Integer
         Dim Dados As New clsDados
         Dados.ExecutarComando("Insert Into cat.tbchamados (" & Campos & ") Values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, " &
@@ -123,14 +123,14 @@ Public Class clnChamados
         Call New clsDados().ExecutarComando(Sql & " Where idchamado = @p" & Nomes.Length, Valores())
     End Sub
 
-    ''' <summary>Exclui o chamado com os seus itens.</summary>
+    ''' <summary>Removes the call with its items.</summary>
     Public Sub Excluir()
         Call New clsDados().ExecutarComando("Delete From cat.tbchamadositens Where idchamado = @p0; Delete From cat.tbchamados Where idchamado = @p0", idchamado)
     End Sub
 
     ''' <summary>
-    ''' Os chamados (a) com o nome do cliente (b) e do técnico (c); as colunas Chamado, Nome, data, horario, Previsao,
-    ''' horarioprevisto, chamado_terceiros e Tecnico vêm primeiro. Com pDataInicial e pDataFinal, só os chamados do período.
+    ''' The calls (a) with the name of the client (b) and of the technician (c); the columns Chamado, Nome, data, horario, Previsao,
+    ''' horarioprevisto, chamado_terceiros and Tecnico come first. With pDataInicial and pDataFinal, only the calls of the period.
     ''' </summary>
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Dim Sql As New System.Text.StringBuilder

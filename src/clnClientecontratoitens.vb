@@ -1,5 +1,5 @@
 ''' <summary>
-''' Equipamentos cobertos pelos contratos dos clientes (tbclientecontratoitens).
+''' Equipment covered by the clients' contracts (tbclientecontratoitens).
 ''' </summary>
 Public Class clnClientecontratoitens
 
@@ -77,7 +77,7 @@ Public Class clnClientecontratoitens
     End Sub
 
 
-    ''' <summary>Os itens (a) com o contrato (b), o cliente (d) e a descrição do tipo de equipamento (c).</summary>
+    ''' <summary>The items (a) with the contract (b), the client (d) and the equipment type's description (c).</summary>
     Private Function Consulta(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pLimite As Integer) As DataSet
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Select a.idclientecontratoitem, a.idclientecontrato, a.codtipoequipamento, c.descricao as tipoequipamento, a.descfabricante, a.descmarca, a.cor, ")

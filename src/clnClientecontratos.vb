@@ -1,5 +1,5 @@
 ''' <summary>
-''' Contratos de manutenção dos clientes (tbclientecontratos): número, vigência e condição de pagamento.
+''' The clients' maintenance contracts (tbclientecontratos): number, validity period and payment terms.
 ''' </summary>
 Public Class clnClientecontratos
 
@@ -24,7 +24,7 @@ Public Class clnClientecontratos
         codcondicoespgto = r("codcondicoespgto")
     End Sub
 
-    ''' <summary>Grava o contrato e devolve o seu código.</summary>
+    ''' <summary>Writes the contract and returns its code.</summary>
     Public Function Gravar() As Integer
         Dim Dados As New clsDados
         Dados.ExecutarComando("Insert Into cat.tbclientecontratos (numerocontrato, codcliente, datainicio, datafinal, codcondicoespgto) Values (@p0, @p1, @p2, @p3, @p4)",
@@ -37,7 +37,7 @@ Public Class clnClientecontratos
                                             "Where idclientecontrato = @p5", numerocontrato, codcliente, datainicio, datafinal, codcondicoespgto, idclientecontrato)
     End Sub
 
-    ''' <summary>Exclui o contrato com os seus itens.</summary>
+    ''' <summary>Removes the contract with its items.</summary>
     Public Sub Excluir()
         Call New clsDados().ExecutarComando("Delete From cat.tbclientecontratoitens Where idclientecontrato = @p0; Delete From cat.tbclientecontratos Where idclientecontrato = @p0", idclientecontrato)
     End Sub

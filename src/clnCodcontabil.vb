@@ -1,5 +1,5 @@
 ''' <summary>
-''' Códigos (contas) contábeis (tbcodcontabil) que classificam as contas e os movimentos do caixa.
+''' Accounting codes (ledger accounts) (tbcodcontabil) that classify the receivables and payables and the cash register movements.
 ''' </summary>
 Public Class clnCodcontabil
 
@@ -26,7 +26,7 @@ Public Class clnCodcontabil
         End Set
     End Property
 
-    ' C: crédito (contas a receber); D: débito (contas a pagar).
+    ' C: credit (accounts receivable); D: debit (accounts payable).
     Public Property tipo() As String
         Get
             Return mtipo
@@ -45,7 +45,7 @@ Public Class clnCodcontabil
         End Set
     End Property
 
-    ' A conta é de retirada (saída de dinheiro do caixa).
+    ' The account is for withdrawals (money taken out of the cash register).
     Public Property retirada As Boolean
 
     Private Sub CarregarLinha(ByVal Linha As DataRow)

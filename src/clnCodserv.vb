@@ -1,6 +1,6 @@
 ''' <summary>
-''' Serviços padrão (tbcodserv): defeito, solução e causa, com o valor e o tempo médios da solução.
-''' As peças que o serviço usa estão em tbcodservpecas (clnCodservpecas).
+''' Standard services (tbcodserv): defect, solution and cause, with the average value and time of the solution.
+''' The parts the service uses are in tbcodservpecas (clnCodservpecas).
 ''' </summary>
 Public Class clnCodserv
 
@@ -64,7 +64,7 @@ Public Class clnCodserv
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>Os serviços com as descrições do defeito, da solução e da causa (os aliases defeito, solucao e causa).</summary>
+    ''' <summary>The services with the descriptions of the defect, solution and cause (the aliases defeito, solucao and causa).</summary>
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Select tbcodserv.idcodserv, defeito.descricao as defeito, solucao.descricao as solucao, causa.descricao as causa, ")
@@ -77,7 +77,7 @@ Public Class clnCodserv
         Return Dados.RetornarDataSet(Sql.ToString, clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>A tabela de preços dos serviços (as mesmas colunas de Pesquisar).</summary>
+    ''' <summary>The services' price table (the same columns as Pesquisar).</summary>
     Public Function PesquisarRPT(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Return Pesquisar(Campo, Parametro, Valor, tipo)
     End Function

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Peças (produtos e quantidades) que um serviço padrão usa (tbcodservpecas).
+''' Parts (products and quantities) that a standard service uses (tbcodservpecas).
 ''' </summary>
 Public Class clnCodservpecas
 

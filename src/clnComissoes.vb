@@ -1,13 +1,13 @@
 ''' <summary>
-''' Comissões dos profissionais (tbcomissoes, de sql/modulos.sql, que o módulo global grava) sobre vendas (idorcamento),
-''' O.S. (idos) e chamados (idchamado), com as datas do documento e do lançamento e o pagamento (acerto).
+''' The professionals' commissions (tbcomissoes, from sql/modulos.sql, written by the global module) on sales (idorcamento),
+''' service orders (idos) and calls (idchamado), with the document and posting dates and the payment (acerto).
 ''' </summary>
 Public Class clnComissoes
 
 
     ''' <summary>
-    ''' As comissões dos profissionais pCodInicial a pCodFinal (só pCodInicial quando pCodFinal não é número) no período,
-    ''' pela data do documento (pDataDoc 0) ou do lançamento (1); sem pVerTodos, só as ainda não pagas.
+    ''' The commissions of professionals pCodInicial to pCodFinal (only pCodInicial when pCodFinal is not a number) in the period,
+    ''' by document date (pDataDoc 0) or posting date (1); without pVerTodos, only those not yet paid.
     ''' </summary>
     Public Function PesquisarRDLC(ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCodInicial As String, ByVal pCodFinal As String, ByVal pVerTodos As Boolean, ByVal pDataDoc As Integer) As DataSet
         Dim CampoData As String = IIf(pDataDoc = 0, "a.datadoc", "a.datalancamento")

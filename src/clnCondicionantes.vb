@@ -1,6 +1,6 @@
 ''' <summary>
-''' Condições que cancelam a garantia dos serviços (tbcondicionantes), listadas no certificado de garantia;
-''' cada uma pertence aos parâmetros do sistema (idparametro).
+''' Conditions that void the services' warranty (tbcondicionantes), listed on the warranty certificate;
+''' each belongs to the system settings (idparametro).
 ''' </summary>
 Public Class clnCondicionantes
 

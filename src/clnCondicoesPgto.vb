@@ -1,6 +1,6 @@
 ''' <summary>
-''' Condições de pagamento (tbcondicoespgto): prazo máximo e valor mínimo, parcelas (quantidade, intervalo, vencimento da
-''' primeira, dia fixo do mês, entrada), acréscimos e descontos sobre peças e mão de obra, e a conta contábil.
+''' Payment terms (tbcondicoespgto): maximum term and minimum amount, installments (number, interval, due date of the
+''' first, fixed day of the month, down payment), surcharges and discounts on parts and labor, and the ledger account.
 ''' </summary>
 Public Class clnCondicoesPgto
 
@@ -200,7 +200,7 @@ Public Class clnCondicoesPgto
         Dados.ExecutarComando("Delete From cat.tbcondicoespgto Where codcondicoespgto = @p0", mcodcondicoespgto)
     End Sub
 
-    ''' <summary>As condições de pagamento com a descrição da conta contábil, para a tabela impressa.</summary>
+    ''' <summary>The payment terms with the ledger account's description, for the printed table.</summary>
     Public Function PesquisarRPT(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tbcondicoespgto.*, tbcodcontabil.descricao as contabil From cat.tbcondicoespgto tbcondicoespgto " & _

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Contas a receber (tipo R, idpessoa = cliente) e a pagar (tipo P, idpessoa = fornecedor) em tbcontacorrente.
-''' O montante de uma conta é valor + multa + juros + atualizacao + encargos - desconto; ela está paga quando valorpago > 0.
+''' Accounts receivable (tipo R, idpessoa = client) and payable (tipo P, idpessoa = supplier) in tbcontacorrente.
+''' An account's total is valor + multa + juros + atualizacao + encargos - desconto; it is paid when valorpago > 0.
 ''' </summary>
 Public Class clnContacorrente
 
@@ -510,7 +510,7 @@ Public Class clnContacorrente
         If Not IsDBNull(Linha("observacao")) Then mobservacao = Linha("observacao")
     End Sub
 
-    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    ''' <summary>The next code the table will give (AUTO_INCREMENT); after Gravar, the code written is BuscarCod - 1.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
         Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbcontacorrente'")
@@ -578,7 +578,7 @@ Public Class clnContacorrente
         Dados.ExecutarComando("Delete From cat.tbcontacorrente Where idcc = @p0", midcc)
     End Sub
 
-    ''' <summary>Busca a conta do tipo pTipo (R ou P) em que Campo = ValorAProcurar.</summary>
+    ''' <summary>Finds the account of type pTipo (R or P) where Campo = ValorAProcurar.</summary>
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pTipo As String)
         Dim Dados As New clsDados
         Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbcontacorrente Where " & Campo & " = @p0 And tipo = @p1", clsDados.ValorDoLiteral(ValorAProcurar), pTipo)
@@ -589,7 +589,7 @@ Public Class clnContacorrente
         End If
     End Sub
 
-    ''' <summary>Grava o pagamento (ou o recebimento) da conta idcc.</summary>
+    ''' <summary>Writes the payment (or the receipt) of account idcc.</summary>
     Public Sub GravaPagamento()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbcontacorrente Set valorpago = @p0, datapgamento = @p1, banco = @p2, tipobaixa = @p3, " & _
@@ -597,21 +597,21 @@ Public Class clnContacorrente
             "idformaefetivapg = @p10 Where idcc = @p11", mvalorpago, mdatapgamento, mbanco, mtipobaixa, mformapagamento, mespecie, mnumcheque, matualizacao, mjuros, mmulta, midformaefetivapg, midcc)
     End Sub
 
-    ''' <summary>Põe a conta idcc no aviso de baixa idaviso (0 tira) e grava somar.</summary>
+    ''' <summary>Puts account idcc in settlement notice idaviso (0 takes it out) and writes somar.</summary>
     Public Sub EditaAviso()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbcontacorrente Set idaviso = @p0, somar = @p1 Where idcc = @p2", midaviso, msomar, midcc)
     End Sub
 
-    ''' <summary>Apaga as contas do tipo pTipo lançadas automaticamente para a venda, a O.S. ou o chamado (Campo = Valor, diferente de 0).</summary>
+    ''' <summary>Deletes the accounts of type pTipo posted automatically for the sale, service order or call (Campo = Valor, other than 0).</summary>
     Public Sub ExcluirMvAutomatico(ByVal Campo As String, ByVal Valor As Object, ByVal pTipo As String)
         Dim Dados As New clsDados
         Dados.ExecutarComando("Delete From cat.tbcontacorrente Where " & Campo & " = @p0 And " & Campo & " <> 0 And tipo = @p1", Valor, pTipo)
     End Sub
 
     ''' <summary>
-    ''' Recalcula a multa e os juros das contas a receber vencidas e não pagas: multa = valor x multaperc %,
-    ''' juros = valor x jurosperc % ao mês, proporcional aos dias de atraso.
+    ''' Recalculates the fine and the interest of the overdue unpaid receivables: multa = valor x multaperc %,
+    ''' juros = valor x jurosperc % a month, prorated by the days overdue.
     ''' </summary>
     Public Sub atualizaContas()
         Dim Dados As New clsDados
@@ -626,9 +626,9 @@ Public Class clnContacorrente
     End Function
 
     ''' <summary>
-    ''' As contas do tipo pTipo com o nome, os documentos e os contatos da pessoa e a descrição da conta contábil.
-    ''' Filtros: Campo Parametro Valor, Campo1 Parametro1 Valor1 (opcional), o período de pCampoData
-    ''' (vencimento ou datapgamento) quando pDataInicial é dada; ordem por pCampoOrdem (Vencimento, Valor, Cliente ou um campo).
+    ''' The accounts of type pTipo with the person's name, documents and contacts and the ledger account's description.
+    ''' Filters: Campo Parametro Valor, Campo1 Parametro1 Valor1 (optional), the period of pCampoData
+    ''' (vencimento or datapgamento) when pDataInicial is given; ordered by pCampoOrdem (Vencimento, Valor, Cliente or a field).
     ''' </summary>
     Private Function ConsultaContas(ByVal pTipo As String, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, _
                                     ByVal Campo1 As String, ByVal Parametro1 As String, ByVal Valor1 As String, ByVal tipo1 As String, _
@@ -679,7 +679,7 @@ Public Class clnContacorrente
         Return ConsultaContas("R", Campo, Parametro, Valor, tipo, Campo1, Parametro1, Valor1, tipo1, pDataInicial, pDataFinal, "vencimento", pCampoOrdem, pOrdem, 0)
     End Function
 
-    ''' <summary>Como PesquisarGridAReceber, com o período sobre o vencimento ou, com pReferencia "Pagamento", sobre a data do pagamento.</summary>
+    ''' <summary>Like PesquisarGridAReceber, with the period on the due date or, with pReferencia "Pagamento", on the payment date.</summary>
     Public Function PesquisarAReceber2(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, _
                                        ByVal Campo1 As String, ByVal Parametro1 As String, ByVal Valor1 As String, ByVal tipo1 As String, _
                                        ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoOrdem As String, ByVal pOrdem As Boolean, ByVal pReferencia As String) As DataSet
@@ -696,8 +696,8 @@ Public Class clnContacorrente
     End Function
 
     ''' <summary>
-    ''' Fluxo de caixa por conta contábil e mês: tipo (RECEITAS para as contas a receber, DESPESAS para as a pagar),
-    ''' conta, retirada, ano, mes, valor (previsto, pelo vencimento) e valorpago (realizado, pela data do pagamento).
+    ''' Cash flow by ledger account and month: tipo (RECEITAS for the receivables, DESPESAS for the payables),
+    ''' conta, retirada, ano, mes, valor (expected, by due date) and valorpago (actual, by payment date).
     ''' </summary>
     Private Function FluxoDeCaixa(ByVal pRealizado As Boolean, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object) As DataSet
         Dim CampoData As String = IIf(pRealizado, "datapgamento", "vencimento")
@@ -721,7 +721,7 @@ Public Class clnContacorrente
         Return FluxoDeCaixa(True, Campo, Parametro, Valor)
     End Function
 
-    ''' <summary>O total do grupo pGrupo (RECEITAS em totalentradas, DESPESAS em totalsaidas).</summary>
+    ''' <summary>The total of group pGrupo (RECEITAS in totalentradas, DESPESAS in totalsaidas).</summary>
     Private Sub CalcularFluxoDeCaixa(ByVal pRealizado As Boolean, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As Object, ByVal pGrupo As String)
         Dim Total As Decimal = 0
         For Each Linha As DataRow In FluxoDeCaixa(pRealizado, Campo, Parametro, Valor).Tables(0).Rows

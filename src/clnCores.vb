@@ -1,8 +1,8 @@
-''' <summary>Cores dos equipamentos e produtos (tabela tbcores).</summary>
+''' <summary>Colors of the equipment and products (table tbcores).</summary>
 Public Class clnCores
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmCores).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmCores).
     Public Sub New()
         MyBase.New("tbcores")
     End Sub

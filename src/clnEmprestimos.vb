@@ -1,4 +1,4 @@
-''' <summary>Empréstimos de produtos a clientes (tabela tbemprestimos); os produtos de cada um estão em tbemprestimositens.</summary>
+''' <summary>Loans of products to clients (table tbemprestimos); the products of each are in tbemprestimositens.</summary>
 Public Class clnEmprestimos
 
     Public Property idemprestimo As Integer
@@ -16,7 +16,7 @@ Public Class clnEmprestimos
         If Not IsDBNull(ds.Tables(0).Rows(0)("data")) Then data = ds.Tables(0).Rows(0)("data")
     End Sub
 
-    ''' <summary>O empréstimo com o cliente e cada produto emprestado, para o relatório.</summary>
+    ''' <summary>The loan with the client and each product lent, for the report.</summary>
     Public Function PesquisarRpt(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim SQL As New System.Text.StringBuilder
         SQL.Append("select tbemprestimos.*, tbclientes.nomerazao, tbemprestimositens.codproduto, tbprodutos.descricao, tbemprestimositens.qtd, ")

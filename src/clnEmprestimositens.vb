@@ -1,4 +1,4 @@
-''' <summary>Os produtos de cada empréstimo, com a quantidade devolvida e a data da devolução (tabela tbemprestimositens).</summary>
+''' <summary>The products of each loan, with the quantity returned and the return date (table tbemprestimositens).</summary>
 Public Class clnEmprestimositens
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

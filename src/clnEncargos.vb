@@ -1,4 +1,4 @@
-''' <summary>Encargos sobre o custo dos produtos, como ICMS e IPI da nota de compra (tabela tbencargos).</summary>
+''' <summary>Charges on the products' cost, such as ICMS and IPI of the purchase invoice (table tbencargos).</summary>
 Public Class clnEncargos
 
     Public Property idencargo As Integer
@@ -10,7 +10,7 @@ Public Class clnEncargos
     Public Property reembolsavel As Boolean
     Public Property NumRegistros As Integer
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(idencargo) from " & vNomeEsquema & "tbencargos") + 1

@@ -1,4 +1,4 @@
-''' <summary>Encargos sobre os serviços, em percentual de uma base de cálculo (tabela tbencargosservicos).</summary>
+''' <summary>Charges on the services, as a percentage of a calculation base (table tbencargosservicos).</summary>
 Public Class clnEncargosservicos
 
     Public Property idencargosservicos As Integer
@@ -7,7 +7,7 @@ Public Class clnEncargosservicos
     Public Property percentualbasecalc As Decimal
     Public Property NumRegistros As Integer
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(idencargosservicos) from " & vNomeEsquema & "tbencargosservicos") + 1
@@ -25,7 +25,7 @@ Public Class clnEncargosservicos
         If Not IsDBNull(r("percentualbasecalc")) Then percentualbasecalc = r("percentualbasecalc")
     End Sub
 
-    ''' <summary>Grava e devolve o código do novo encargo.</summary>
+    ''' <summary>Writes the new charge and returns its code.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("insert into " & vNomeEsquema & "tbencargosservicos (descricao, percentual, percentualbasecalc" & If(vGerarCodigo, ", idencargosservicos", "") &

@@ -1,6 +1,6 @@
-''' <summary>Entradas de estoque: as notas de compra dos fornecedores (tabela tbentradaestoque); os produtos de cada
-''' uma estão em tbentradaestoqueprodutos e as faturas em tbentradaestoquefaturas. dataatualizacaoestoque marca a
-''' entrada já lançada no estoque (clnprodutos.atualizarEstoqueCompra).</summary>
+''' <summary>Stock entries: the suppliers' purchase invoices (table tbentradaestoque); the products of each
+''' are in tbentradaestoqueprodutos and the bills in tbentradaestoquefaturas. dataatualizacaoestoque marks an
+''' entry already posted to stock (clnprodutos.atualizarEstoqueCompra).</summary>
 Public Class clnEntradaestoque
 
     Public Property identradaestoque As Integer
@@ -54,19 +54,19 @@ Public Class clnEntradaestoque
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbentradaestoque where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
-    ''' <summary>A entrada da nota pNumDocumento do fornecedor pCodFornecedor (para não importar a mesma NFe duas vezes).</summary>
+    ''' <summary>The entry of invoice pNumDocumento from supplier pCodFornecedor (so the same NFe is not imported twice).</summary>
     Public Sub BuscarNfFornecedor(ByVal pNumDocumento As String, ByVal pCodFornecedor As Integer)
         Dim dd As New clsDados
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbentradaestoque where numdocumento=@p0 and codfornecedor=@p1", pNumDocumento, pCodFornecedor))
     End Sub
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(identradaestoque) from " & vNomeEsquema & "tbentradaestoque") + 1
     End Function
 
-    ' Colunas de Gravar e Editar, nesta ordem em Valores() (@p0 a @p15); @p16 é identradaestoque.
+    ' Columns of Gravar and Editar, in this order in Valores() (@p0 to @p15); @p16 is identradaestoque.
     Private Const Colunas As String = "tipodocumento, numdocumento, datadocumento, dataexpedicao, idpedido, numcontrolefornecedor, tipopgtofrete, valorfrete, " &
                                       "placaveiculo, ufplacaveiculo, qtditens, pesoliquido, valortotal, codfornecedor, codtransportadora, id"
 
@@ -88,7 +88,7 @@ Public Class clnEntradaestoque
                            "valortotal=@p12, codfornecedor=@p13, codtransportadora=@p14, id=@p15 where identradaestoque=@p16", Valores())
     End Sub
 
-    ''' <summary>Exclui a entrada com seus produtos e faturas.</summary>
+    ''' <summary>Removes the entry with its products and bills.</summary>
     Public Sub Excluir()
         Dim dd As New clsDados
         dd.ExecutarComando("delete from " & vNomeEsquema & "tbentradaestoqueprodutos where identradaestoque=@p0; " &
@@ -96,7 +96,7 @@ Public Class clnEntradaestoque
                            "delete from " & vNomeEsquema & "tbentradaestoque where identradaestoque=@p0", identradaestoque)
     End Sub
 
-    ''' <summary>A lista da tela de consulta, com o nome do fornecedor; filtra por qualquer coluna dela.</summary>
+    ''' <summary>The list for the search screen, with the supplier's name; filters by any of its columns.</summary>
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim SQL As String = "select * from (select e.identradaestoque, e.codfornecedor, e.codtransportadora, e.numdocumento, f.nomerazao as fornecedor, e.datadocumento, " &
                             "e.tipodocumento, e.valortotal, e.dataexpedicao, e.idpedido, e.numcontrolefornecedor, e.tipopgtofrete, e.valorfrete, e.placaveiculo, " &

@@ -1,4 +1,4 @@
-''' <summary>As faturas (duplicatas) de cada entrada de estoque (tabela tbentradaestoquefaturas).</summary>
+''' <summary>The bills (duplicatas) of each stock entry (table tbentradaestoquefaturas).</summary>
 Public Class clnEntradaestoquefaturas
 
     Public Property identradaestoque As Integer

@@ -1,4 +1,4 @@
-''' <summary>Os produtos de cada entrada de estoque, com os impostos da nota (tabela tbentradaestoqueprodutos).</summary>
+''' <summary>The products of each stock entry, with the invoice's taxes (table tbentradaestoqueprodutos).</summary>
 Public Class clnEntradaestoqueprodutos
 
     Public Property identradaestoque As Integer

@@ -1,8 +1,8 @@
-''' <summary>Estados (unidades da federação) (tabela tbestados).</summary>
+''' <summary>States (federative units) (table tbestados).</summary>
 Public Class clnEstados
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmEstados).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmEstados).
     Public Sub New()
         MyBase.New("tbestados")
     End Sub

@@ -1,5 +1,5 @@
-''' <summary>Modelos de etiqueta (tabela tbetiquetas): papel, margens, tamanho, código de barras e os seis campos impressos
-''' (c1 a c6: o conteúdo; nf, tf, bf: fonte, tamanho e negrito de cada um). uso diz para que serve (1: ordens de serviço).</summary>
+''' <summary>Label layouts (table tbetiquetas): paper, margins, size, barcode and the six printed fields
+''' (c1 to c6: the content; nf, tf, bf: font, size and bold of each). uso tells what it is for (1: service orders).</summary>
 Public Class clnEtiquetas
 
     Public Property idetiqueta As Integer
@@ -90,13 +90,13 @@ Public Class clnEtiquetas
         If Not IsDBNull(r("bf6")) Then bf6 = r("bf6")
     End Sub
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(idetiqueta) from " & vNomeEsquema & "tbetiquetas") + 1
     End Function
 
-    ' Colunas de Gravar e Editar, nesta ordem em Valores() (@p0 a @p37); @p38 é idetiqueta.
+    ' Columns of Gravar and Editar, in this order in Valores() (@p0 to @p37); @p38 is idetiqueta.
     Private Const Colunas As String = "descricao, margemsuperior, margemlateral, distanciavertical, distanciahorizontal, alturadaetiqueta, larguradaetiqueta, alturacb, larguracb, etiquetaporlinha, " &
                                       "linhasporpagina, alturapapel, largurapapel, uso, c1, c2, c3, c4, c5, c6, " &
                                       "nf1, nf2, nf3, nf4, nf5, nf6, tf1, tf2, tf3, tf4, " &
@@ -110,7 +110,7 @@ Public Class clnEtiquetas
                              idetiqueta}
     End Function
 
-    ''' <summary>Grava e devolve o código do novo modelo.</summary>
+    ''' <summary>Writes the new layout and returns its code.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("insert into " & vNomeEsquema & "tbetiquetas (" & Colunas & If(vGerarCodigo, ", idetiqueta", "") & ") values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25, @p26, @p27, @p28, @p29, @p30, @p31, @p32, @p33, @p34, @p35, @p36, @p37" &

@@ -1,4 +1,4 @@
-''' <summary>Gêneros de produto (tabela tbgeneros).</summary>
+''' <summary>Product genres (table tbgeneros).</summary>
 Public Class clnGeneros
 
     Public Property idgenero As Integer
@@ -6,7 +6,7 @@ Public Class clnGeneros
     Public Property descricao As String = ""
     Public Property NumRegistros As Integer
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(idgenero) from " & vNomeEsquema & "tbgeneros") + 1

@@ -1,4 +1,4 @@
-''' <summary>Os encargos de cada grupo de produto, copiados para os produtos do grupo (tabela tbgrupoprodutosencargos).</summary>
+''' <summary>The charges of each product group, copied to the group's products (table tbgrupoprodutosencargos).</summary>
 Public Class clnGrupoprodutosencargos
 
     Public Property codgrupoproduto As Integer
@@ -6,7 +6,7 @@ Public Class clnGrupoprodutosencargos
     Public Property percentual As Decimal
     Public Property percentualbasedecalculo As Decimal
 
-    ''' <summary>Busca o encargo idencargo do grupo codgrupoproduto.</summary>
+    ''' <summary>Finds charge idencargo of group codgrupoproduto.</summary>
     Public Sub Buscar2()
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbgrupoprodutosencargos where codgrupoproduto=@p0 and idencargo=@p1", codgrupoproduto, idencargo)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Histórico dos contatos com o cliente sobre uma O.S. (tbhistorico): data, horário, usuário, assunto e texto.
+''' History of the contacts with the client about a service order (tbhistorico): date, time, user, subject and text.
 ''' </summary>
 Public Class clnHistorico
 

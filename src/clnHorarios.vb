@@ -1,4 +1,4 @@
-''' <summary>Horários de atendimento da agenda e dos chamados (tabela tbhorarios), cada um com seu período de vigência.</summary>
+''' <summary>Service time slots of the schedule and the calls (table tbhorarios), each with its validity period.</summary>
 Public Class clnHorarios
 
     Public Property idhorario As Integer
@@ -7,7 +7,7 @@ Public Class clnHorarios
     Public Property vigenciafinal As Date
     Public Property NumRegistros As Integer
 
-    ' Vigente no dia: sem data inicial ou iniciada até o dia, e sem data final ou terminada depois dele.
+    ' In force on the day: no start date or started by that day, and no end date or ending after it.
     Private Const Vigente As String = " (vigenciainicial is null or vigenciainicial <= @p0) and (vigenciafinal is null or vigenciafinal >= @p0) "
 
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
@@ -22,7 +22,7 @@ Public Class clnHorarios
         If Not IsDBNull(r("vigenciafinal")) Then vigenciafinal = r("vigenciafinal")
     End Sub
 
-    ' Uma vigência sem data (Date.MinValue) fica nula: o horário vale desde sempre ou para sempre.
+    ' A validity date left empty (Date.MinValue) is stored as null: the time slot holds from the beginning or forever.
     Public Sub Gravar()
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tbhorarios (horario, vigenciainicial, vigenciafinal) values (@p0, @p1, @p2)",
@@ -45,13 +45,13 @@ Public Class clnHorarios
         Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbhorarios where " & Campo & " " & Parametro & " @p0", clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>Os horários vigentes no dia pData, em ordem.</summary>
+    ''' <summary>The time slots in force on day pData, in order.</summary>
     Public Function PesquisarVigente(ByVal pData As String) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbhorarios where" & Vigente & "order by horario", CDate(pData).Date)
     End Function
 
-    ''' <summary>O horário vigente hoje em que cai a hora atual (o último que já começou).</summary>
+    ''' <summary>The time slot in force today that the current time falls in (the last one already started).</summary>
     Public Sub BuscarAtual()
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select horario from " & vNomeEsquema & "tbhorarios where" & Vigente & "and horario <= @p1 order by horario desc limit 1",

@@ -1,10 +1,10 @@
 ''' <summary>
-''' Dados do relatório de chamados técnicos de um período.
+''' Data for the report of the technical service calls of a period.
 ''' </summary>
 Public Class clnImpChamado
 
 
-    ''' <summary>Os chamados do período (pela data do chamado) com o cliente e o técnico; filtro Campo Parametro Valor quando há Campo.</summary>
+    ''' <summary>The calls of the period (by call date) with the client and the technician; filter Campo Parametro Valor when Campo is given.</summary>
     Public Function PesquisarRPTChamadosPeriodo(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Select tbchamados.*, tbclientes.nomerazao, tbclientes.telefonecelular, tbusuario.nome as tecnico ")

@@ -1,12 +1,12 @@
 ''' <summary>
-''' Dados do relatório de entradas de produtos no estoque: o espelho de uma entrada e a relação das entradas de um período.
+''' Data for the report of product entries into stock: the detail sheet of one entry and the list of the entries of a period.
 ''' </summary>
 Public Class clnImpEntradaEstoque
 
 
     ''' <summary>
-    ''' Os produtos das entradas com os dados da entrada e do fornecedor; filtro Campo Parametro Valor (quando há Campo)
-    ''' e, com as datas, o período da data do documento; pOrdemProduto ordena pela descrição do produto.
+    ''' The products of the entries with the entry's and the supplier's data; filter Campo Parametro Valor (when Campo is given)
+    ''' and, with the dates, the period of the document date; pOrdemProduto orders by the product's description.
     ''' </summary>
     Private Function Consulta(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pOrdemProduto As Boolean) As DataSet
         Dim Sql As New System.Text.StringBuilder

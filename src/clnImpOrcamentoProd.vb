@@ -1,13 +1,13 @@
 ''' <summary>
-''' Dados do relatório de produtos vendidos e lucro obtido num período, geral ou de um cliente, vendedor, produto,
-''' departamento ou grupo.
+''' Data for the report of products sold and profit made in a period, overall or for one client, salesperson, product,
+''' department or group.
 ''' </summary>
 Public Class clnImpOrcamentoProd
 
 
     ''' <summary>
-    ''' Os itens das vendas (tipooperacao 2) do período com o custo e o lucro de cada item. pSelecao filtra pelo nome do
-    ''' cliente (pTipo C), vendedor (V), produto (P), departamento (D) ou grupo (G); vazio ou TODOS, todas as vendas.
+    ''' The items of the period's sales (tipooperacao 2) with the cost and profit of each item. pSelecao filters by the name of the
+    ''' client (pTipo C), salesperson (V), product (P), department (D) or group (G); empty or TODOS, all sales.
     ''' </summary>
     Public Function PesquisarRPTLucro(ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pSelecao As String, ByVal pTipo As String) As DataSet
         Dim Sql As New System.Text.StringBuilder

@@ -1,4 +1,4 @@
-''' <summary>A tributação de ICMS de cada item de nota fiscal, como tbitemnfecofins para o COFINS (tabela tbitemnfeicms).</summary>
+''' <summary>The ICMS taxation of each invoice item, as tbitemnfecofins for COFINS (table tbitemnfeicms).</summary>
 Public Class clnItemnfeicms
 
     Public Property ididtribicms As Integer

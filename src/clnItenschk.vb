@@ -1,8 +1,8 @@
-''' <summary>Itens da lista de checagem de cada tipo de equipamento (tabela tbitenschk).</summary>
+''' <summary>Checklist items of each equipment type (table tbitenschk).</summary>
 Public Class clnItenschk
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmItenschk).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmItenschk).
     Public Sub New()
         MyBase.New("tbitenschk")
     End Sub

@@ -1,8 +1,8 @@
-''' <summary>Itens encontrados no equipamento, por tipo de equipamento (tabela tbitensencontrados).</summary>
+''' <summary>Items found with the equipment, by equipment type (table tbitensencontrados).</summary>
 Public Class clnItensencontrados
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmItensencontrados).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmItensencontrados).
     Public Sub New()
         MyBase.New("tbitensencontrados")
     End Sub

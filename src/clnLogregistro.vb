@@ -1,4 +1,4 @@
-''' <summary>Os campos mudados em cada registro do log (tabela tblogregistro: valor antes e depois, por idlog de tblog).</summary>
+''' <summary>The fields changed in each log record (table tblogregistro: value before and after, by idlog of tblog).</summary>
 Public Class clnLogregistro
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

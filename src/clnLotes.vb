@@ -1,5 +1,5 @@
-''' <summary>Lotes de produtos perecíveis, com fabricação, validade e aviso antes do vencimento (tabela tblotes). O lote
-''' vendido fica no item da venda (tborcamentositens.idlote).</summary>
+''' <summary>Batches of perishable products, with manufacture date, expiry date and a warning before expiry (table tblotes). The batch
+''' sold is kept on the sale item (tborcamentositens.idlote).</summary>
 Public Class clnLotes
 
     Public Property idlote As Integer
@@ -39,13 +39,13 @@ Public Class clnLotes
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tblotes where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
-    ''' <summary>Como Buscar, só entre os lotes ativos.</summary>
+    ''' <summary>Like Buscar, only among the active batches.</summary>
     Public Sub BuscarAtivo(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tblotes where " & Campo & "=@p0 and ativo=1 order by datavalidade", ValorAProcurar))
     End Sub
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(idlote) from " & vNomeEsquema & "tblotes") + 1
@@ -55,7 +55,7 @@ Public Class clnLotes
         Return New Object() {numerolote, codproduto, codfornecedor, dataaquisicao, datafabricacao, datavalidade, numeronfe, localizacao, qtdadquirida, prazoaviso, ativo, idlote}
     End Function
 
-    ''' <summary>Grava e devolve o código do novo lote.</summary>
+    ''' <summary>Writes the new batch and returns its code.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("insert into " & vNomeEsquema & "tblotes (numerolote, codproduto, codfornecedor, dataaquisicao, datafabricacao, datavalidade, numeronfe, " &
@@ -74,7 +74,7 @@ Public Class clnLotes
         dd.ExecutarComando("delete from " & vNomeEsquema & "tblotes where idlote=@p0", idlote)
     End Sub
 
-    ''' <summary>A quantidade ainda disponível do lote: a adquirida menos a vendida nele.</summary>
+    ''' <summary>The batch's quantity still available: the quantity acquired less the quantity sold from it.</summary>
     Public Function estoqueAtual(ByVal pIdLote As Integer) As Decimal
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select l.qtdadquirida - coalesce((select sum(i.qtd) from " & vNomeEsquema & "tborcamentositens i where i.idlote = l.idlote), 0) " &
@@ -88,7 +88,7 @@ Public Class clnLotes
         Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tblotes where " & Campo & " " & Parametro & " @p0 limit " & pLinhas, clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ' Os lotes (a) com a descrição do produto (b) e o nome do fornecedor (c), para os relatórios.
+    ' The batches (a) with the product's description (b) and the supplier's name (c), for the reports.
     Private Function SelectRelatorio() As String
         Return "select a.*, b.descricao as produto, c.nomerazao as fornecedor from " & vNomeEsquema & "tblotes a " &
                "left join " & vNomeEsquema & "tbprodutos b on a.codproduto = b.codproduto " &
@@ -100,7 +100,7 @@ Public Class clnLotes
         Return dd.RetornarDataSet(SelectRelatorio() & "where " & Campo & " " & Parametro & " @p0", clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>Os lotes com pCampoData entre as duas datas; só os ativos e/ou só os já vencidos quando pedido.</summary>
+    ''' <summary>The batches with pCampoData between the two dates; only the active ones and/or only the expired ones when asked.</summary>
     Public Function PesquisarRDP2(ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pSoAtivos As Boolean, ByVal pSoVencidos As Boolean, ByVal pCampoData As String) As DataSet
         Dim SQL As String = SelectRelatorio() & "where " & pCampoData & " between @p0 and @p1"
         If pSoAtivos Then SQL &= " and a.ativo = 1"
@@ -109,7 +109,7 @@ Public Class clnLotes
         Return dd.RetornarDataSet(SQL & " order by " & pCampoData, CDate(pDataInicial), CDate(pDataFinal), Date.Today)
     End Function
 
-    ''' <summary>Os lotes vencidos ou a prazoaviso dias (ou menos) de vencer.</summary>
+    ''' <summary>The batches expired or prazoaviso days (or fewer) from expiring.</summary>
     Public Function PesquisarGridVencidosPrazo(ByVal pSoAtivos As Boolean) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet(SelectRelatorio() & "where a.datavalidade is not null and date_sub(a.datavalidade, interval a.prazoaviso day) <= @p0" &

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Orçamentos e vendas de produtos (tborcamentos). tipooperacao: 0 ainda não definido, 1 orçamento, 2 venda.
-''' autenticacao é o código de validação que o PDV gera para achar o orçamento que acabou de incluir.
+''' Quotes and sales of products (tborcamentos). tipooperacao: 0 not yet defined, 1 quote, 2 sale.
+''' autenticacao is the validation code the point of sale (PDV) generates to find the quote it has just inserted.
 ''' </summary>
 Public Class clnOrcamentos
 
@@ -210,13 +210,13 @@ Public Class clnOrcamentos
             mobservacoes, midorcamento)
     End Sub
 
-    ''' <summary>O código do orçamento gravado com a autenticação pAutenticacao; 0 quando não há.</summary>
+    ''' <summary>The code of the quote written with authentication pAutenticacao; 0 when there is none.</summary>
     Public Function BuscarCod(ByVal pAutenticacao As String) As Integer
         Dim Dados As New clsDados
         Return Dados.RetornarNumero("Select idorcamento From cat.tborcamentos Where autenticacao = @p0 Order By idorcamento Desc Limit 1", pAutenticacao)
     End Function
 
-    ''' <summary>Quantos orçamentos e vendas há (a versão FREE limita esse número).</summary>
+    ''' <summary>How many quotes and sales there are (the FREE version limits this number).</summary>
     Public Function qtdRegistros() As Integer
         Dim Dados As New clsDados
         Return Dados.RetornarNumero("Select count(*) From cat.tborcamentos")
@@ -232,13 +232,13 @@ Public Class clnOrcamentos
         Dados.ExecutarComando("Update cat.tborcamentos Set acrescimo = @p0, desconto = @p1, valortotal = @p2 Where idorcamento = @p3", macrescimo, mdesconto, mvalortotal, midorcamento)
     End Sub
 
-    ''' <summary>Muda o tipo de operação (1 orçamento, 2 venda) do orçamento pIdOrcamento.</summary>
+    ''' <summary>Changes the operation type (1 quote, 2 sale) of quote pIdOrcamento.</summary>
     Public Sub MudaOperacao(ByVal pTipoOperacao As String, ByVal pIdOrcamento As Integer)
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tborcamentos Set tipooperacao = @p0 Where idorcamento = @p1", pTipoOperacao, pIdOrcamento)
     End Sub
 
-    ''' <summary>A lista dos orçamentos com cliente, vendedor e condição de pagamento (os campos nomerazao, nome e descricao).</summary>
+    ''' <summary>The list of quotes with client, salesperson and payment terms (the fields nomerazao, nome and descricao).</summary>
     Private Function Consulta(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pFiltro As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Select tborcamentos.idorcamento, tbclientes.nomerazao as cliente, tbclientes.cpf as CPF, tbclientes.cnpj as CNPJ, tbusuario.nome as vendedor, ")
@@ -264,12 +264,12 @@ Public Class clnOrcamentos
         Return Consulta(Campo, Parametro, Valor, "", "", "")
     End Function
 
-    ''' <summary>Só as vendas (tipooperacao 2), no período de pDataInicial a pDataFinal quando as datas são dadas.</summary>
+    ''' <summary>Only the sales (tipooperacao 2), in the period from pDataInicial to pDataFinal when the dates are given.</summary>
     Public Function PesquisarVendas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Return Consulta(Campo, Parametro, Valor, " And tborcamentos.tipooperacao = 2", pDataInicial, pDataFinal)
     End Function
 
-    ''' <summary>Relação de vendas/orçamentos do período para o relatório.</summary>
+    ''' <summary>List of the period's sales/quotes for the report.</summary>
     Public Function ImprimeRelVendas(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         ' An empty Valor asks for every operation, sales and quotes together.
         If Valor = "" Then Return Consulta("1", "=", "1", "", pDataInicial, pDataFinal)

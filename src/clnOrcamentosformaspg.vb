@@ -1,6 +1,6 @@
 ''' <summary>
-''' Formas de pagamento recebidas numa venda de produtos (tborcamentosfpg): uma linha por forma (codformapgto),
-''' com o valor recebido e o troco; para cheque, número, banco, autorização e vencimento.
+''' Payment methods received in a product sale (tborcamentosfpg): one row per method (codformapgto),
+''' with the amount received and the change; for a cheque, number, bank, authorization and due date.
 ''' </summary>
 Public Class clnOrcamentosformaspg
 
@@ -138,7 +138,7 @@ Public Class clnOrcamentosformaspg
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>O cheque grava as mesmas colunas que Gravar.</summary>
+    ''' <summary>A cheque writes the same columns as Gravar.</summary>
     Public Sub GravarCheque()
         Gravar()
     End Sub
@@ -148,14 +148,14 @@ Public Class clnOrcamentosformaspg
         Dados.ExecutarComando("Update cat.tborcamentosfpg Set codformapgto = @p0, valor = @p1, troco = @p2 Where idorcamento = @p3 And codformapgto = @p4", mcodformapgto, mvalor, mtroco, pIdOrcamento, pCodFormaPgto)
     End Sub
 
-    ''' <summary>Grava os dados do cheque e o valor na forma pCodFormaPgto do orçamento idorcamento.</summary>
+    ''' <summary>Writes the cheque's data and the amount in payment method pCodFormaPgto of quote idorcamento.</summary>
     Public Sub EditaCheque(ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tborcamentosfpg Set valor = @p0, troco = @p1, numch = @p2, banco = @p3, numautorizacao = @p4, " & _
             "supervisor = @p5, vencimentoch = @p6 Where idorcamento = @p7 And codformapgto = @p8", mvalor, mtroco, mnumch, mbanco, mnumautorizacao, msupervisor, mvencimentoch, midorcamento, pCodFormaPgto)
     End Sub
 
-    ''' <summary>Apaga a forma pCodFormaPgto do orçamento; com 0, todas as formas do orçamento.</summary>
+    ''' <summary>Deletes payment method pCodFormaPgto of the quote; with 0, all the quote's methods.</summary>
     Public Sub Excluir(ByVal pIdOrcamento As Integer, ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
         Dados.ExecutarComando("Delete From cat.tborcamentosfpg Where idorcamento = @p0 And (@p1 = 0 Or codformapgto = @p1)", pIdOrcamento, pCodFormaPgto)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Itens (produtos) dos orçamentos e vendas (tborcamentositens). item numera os itens dentro do orçamento;
-''' desconto é por unidade, e o total do item é qtd x (unitario - desconto).
+''' Items (products) of the quotes and sales (tborcamentositens). item numbers the items within the quote;
+''' desconto is per unit, and the item's total is qtd x (unitario - desconto).
 ''' </summary>
 Public Class clnOrcamentositens
 
@@ -152,13 +152,13 @@ Public Class clnOrcamentositens
             midprodutovariacao)
     End Sub
 
-    ''' <summary>O número do próximo item do orçamento idorcamento.</summary>
+    ''' <summary>The number of the next item of quote idorcamento.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
         Return Dados.RetornarNumero("Select coalesce(max(item), 0) + 1 From cat.tborcamentositens Where idorcamento = @p0", midorcamento)
     End Function
 
-    ''' <summary>O próximo código da tabela (AUTO_INCREMENT); depois de Gravar, o código do item gravado é BuscarUltimoId - 1.</summary>
+    ''' <summary>The table's next code (AUTO_INCREMENT); after Gravar, the code of the item written is BuscarUltimoId - 1.</summary>
     Public Function BuscarUltimoId() As Integer
         Dim Dados As New clsDados
         Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tborcamentositens'")
@@ -166,7 +166,7 @@ Public Class clnOrcamentositens
         Return Cod
     End Function
 
-    ''' <summary>Altera o item (idorcamento, item): quantidade, valores, unidade, lote e variação.</summary>
+    ''' <summary>Changes the item (idorcamento, item): quantity, amounts, unit, batch and variation.</summary>
     Public Sub Editar()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tborcamentositens Set qtd = @p0, desconto = @p1, unitario = @p2, codund = @p3, idlote = @p4, " & _
@@ -183,7 +183,7 @@ Public Class clnOrcamentositens
         Return Dados.RetornarDataSet("Select * From cat.tborcamentositens Where " & Campo & " " & Parametro & " @p0 Order By idorcamento, item", clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>Os itens do orçamento pIdOrcamento para a grade do PDV, com a descrição, a unidade e o total de cada item.</summary>
+    ''' <summary>The items of quote pIdOrcamento for the point-of-sale (PDV) grid, with each item's description, unit and total.</summary>
     Public Function PesquisarGridProdutos(ByVal pIdOrcamento As String, ByVal pFiltro As String, ByVal pOrdem As Boolean) As DataSet
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Select a.item, b.descricao, a.qtd, c.sigla as und, c.casasdecimais, a.desconto, a.unitario, (a.qtd * (a.unitario - a.desconto)) as total, ")
@@ -196,7 +196,7 @@ Public Class clnOrcamentositens
         Return Dados.RetornarDataSet(Sql.ToString, Val(pIdOrcamento))
     End Function
 
-    ''' <summary>A soma dos itens do orçamento: qtd x (unitario - desconto).</summary>
+    ''' <summary>The sum of the quote's items: qtd x (unitario - desconto).</summary>
     Public Function totalOrcamento(ByVal pIdOrcamento As Integer) As Decimal
         Dim Dados As New clsDados
         Dim ds As DataSet = Dados.RetornarDataSet("Select coalesce(sum(qtd * (unitario - desconto)), 0) as total From cat.tborcamentositens Where idorcamento = @p0", pIdOrcamento)

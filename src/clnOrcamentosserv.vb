@@ -1,6 +1,6 @@
 ''' <summary>
-''' Orçamento de serviços de uma O.S. (idos) ou de um chamado (idchamado) em tborcamentosserv: valores de peças e serviços,
-''' acréscimos e descontos (percentuais e em reais), condição de pagamento e aprovação do cliente.
+''' Service quote of a service order (idos) or of a call (idchamado) in tborcamentosserv: amounts for parts and services,
+''' surcharges and discounts (as percentages and in reais), payment terms and the client's approval.
 ''' </summary>
 Public Class clnOrcamentosserv
 
@@ -355,7 +355,7 @@ Public Class clnOrcamentosserv
             mdataaprovacao, mmotivaonaoaprovacao, mresponsavelaprovacao)
     End Sub
 
-    ''' <summary>Apaga o orçamento idorcamentoserv e, com ele, as intervenções da O.S. e as peças delas.</summary>
+    ''' <summary>Deletes quote idorcamentoserv and, with it, the service order's interventions and their parts.</summary>
     Public Sub Excluir()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Delete p From cat.tborcamentosservprod p Inner Join cat.tbosintervencoes i On i.idosintervencoes = p.idosintervencoes " & _
@@ -364,7 +364,7 @@ Public Class clnOrcamentosserv
         Dados.ExecutarComando("Delete From cat.tborcamentosserv Where idorcamentoserv = @p0", midorcamentoserv)
     End Sub
 
-    ''' <summary>Grava o fechamento do orçamento idorcamentoserv: condição, prazo, valores, acréscimos, descontos, custo, conclusão e aprovação.</summary>
+    ''' <summary>Writes the closing of quote idorcamentoserv: terms, deadline, amounts, surcharges, discounts, cost, completion and approval.</summary>
     Public Sub AtualizaStatusInicial()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Update cat.tborcamentosserv Set codcondicaopg = @p0, prazopgdias = @p1, validade = @p2, vencimento = @p3, valorservicos = @p4, ")
@@ -378,7 +378,7 @@ Public Class clnOrcamentosserv
             mdescontorealprod, mdescontorealserv, mdescontoreal, mconcluso, maprovado, midorcamentoserv)
     End Sub
 
-    ''' <summary>Grava a aprovação (ou não) do orçamento pelo cliente.</summary>
+    ''' <summary>Writes the client's approval (or not) of the quote.</summary>
     Public Sub AtualizaAprovacao()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tborcamentosserv Set aprovado = @p0, dataaprovacao = @p1, motivaonaoaprovacao = @p2, responsavelaprovacao = @p3, " & _

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Peças (produtos) das intervenções técnicas das O.S. (tborcamentosservprod). desconto é por unidade;
-''' sucata marca a peça retirada do equipamento; estoquereservado, a peça reservada no estoque para a O.S.
+''' Parts (products) of the service orders' technical interventions (tborcamentosservprod). desconto is per unit;
+''' sucata marks a part removed from the equipment; estoquereservado, a part reserved in stock for the service order.
 ''' </summary>
 Public Class clnOrcamentosservprods
 
@@ -115,7 +115,7 @@ Public Class clnOrcamentosservprods
         End Set
     End Property
 
-    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    ''' <summary>The next code the table will give (AUTO_INCREMENT); after Gravar, the code written is BuscarCod - 1.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
         Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tborcamentosservprod'")
@@ -137,7 +137,7 @@ Public Class clnOrcamentosservprods
             mcodund, msucata, mestoquereservado, mprecocusto)
     End Sub
 
-    ''' <summary>As peças com a O.S. da intervenção (idos) e o status da O.S. (statusdaos).</summary>
+    ''' <summary>The parts with the intervention's service order (idos) and the service order's status (statusdaos).</summary>
     Public Sub Editar()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tborcamentosservprod Set idosintervencoes = @p0, codproduto = @p1, qtd = @p2, unitario = @p3, desconto = @p4, " &

@@ -1,10 +1,10 @@
 Partial Public Class clnOs
 
     ''' <summary>
-    ''' O código da situação da O.S. pIdOs, com os textos de RetornaStatusOs: 10 entregue; concluída, 9 aguardando a
-    ''' entrega no campo ou 8 a retirada; aprovada, 5 com peça pendente ou 6 em andamento; 4 não aprovada (data de
-    ''' aprovação sem aprovação); com intervenções ou orçamento, 2 com peça pendente, 3 orçamento concluído aguardando
-    ''' aprovação ou 1 iniciado; 0 sem orçamento. "" quando a O.S. não existe.
+    ''' The status code of service order pIdOs, with the texts of RetornaStatusOs: 10 delivered; completed, 9 awaiting
+    ''' on-site delivery or 8 awaiting pickup; approved, 5 with a part pending or 6 in progress; 4 not approved (approval
+    ''' date without approval); with interventions or a quote, 2 with a part pending, 3 quote completed awaiting
+    ''' approval or 1 started; 0 no quote. "" when the service order does not exist.
     ''' </summary>
     Public Function StatusOS(ByVal pIdOs As Integer) As String
         Dim Dados As New clsDados
@@ -30,14 +30,14 @@ Partial Public Class clnOs
         Return Not IsDBNull(pData) AndAlso Year(CDate(pData)) > 1900
     End Function
 
-    ''' <summary>Grava a aprovação (aprovado e dataaprovacao) da O.S. idos.</summary>
+    ''' <summary>Writes the approval (aprovado and dataaprovacao) of service order idos.</summary>
     Public Sub AtualizaAprovacao()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbos Set aprovado = @p0, dataaprovacao = @p1 Where idos = @p2", maprovado, mdataaprovacao, midos)
         AtualizaStatusDaOS()
     End Sub
 
-    ''' <summary>Grava a entrega da O.S. idos: data, horário (quando dado), quem entregou, para quem, no campo e se foi paga na entrega.</summary>
+    ''' <summary>Writes the delivery of service order idos: date, time (when given), who delivered it, to whom, whether on site and whether it was paid on delivery.</summary>
     Public Sub AtualizaEntrega()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbos Set dataentrega = @p0, entreguepor = @p1, entreguepara = @p2, entreguenocampo = @p3, pagonaentrega = @p4, horarioentrega = coalesce(@p6, horarioentrega) Where idos = @p5",
@@ -45,7 +45,7 @@ Partial Public Class clnOs
         AtualizaStatusDaOS()
     End Sub
 
-    ''' <summary>A lista de O.S. da consulta (OS, Nome, Fantasia, Equipamento, Marca, Serie, Patrimonio, Entrada, Horario, placa, imei).</summary>
+    ''' <summary>The list of service orders for the search (OS, Nome, Fantasia, Equipamento, Marca, Serie, Patrimonio, Entrada, Horario, placa, imei).</summary>
     Public Function PesquisarGrid(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select a.idos as OS, b.nomerazao as Nome, b.nomefantasia as Fantasia, c.descricao as Equipamento, a.descmarca as Marca, " &
@@ -56,8 +56,8 @@ Partial Public Class clnOs
     End Function
 
     ''' <summary>
-    ''' Filtros da consulta de O.S.: cada trio campo, parâmetro, valor com campo preenchido (o valor como o escreve a
-    ''' tela) e o período de pCampoData quando as datas são dadas. Os valores vão em Valores, a partir de @p0.
+    ''' Filters of the service order search: each campo, parametro, valor triple whose campo is filled in (the value as the
+    ''' screen writes it) and the period of pCampoData when the dates are given. The values go in Valores, from @p0.
     ''' </summary>
     Private Function FiltrosOS(ByVal Trios() As String, ByVal pCampoData As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal Valores As List(Of Object)) As String
         Dim Sql As New System.Text.StringBuilder(" Where 1 = 1")
@@ -86,9 +86,9 @@ Partial Public Class clnOs
         "Left Join cat.tborcamentosserv tborcamentosserv On tborcamentosserv.idos = tbos.idos "
 
     ''' <summary>
-    ''' A página pNumPagina (de pRegistrosPorPagina linhas) da consulta de O.S.: filtro Campo Parametro Valor, entrada
-    ''' (pPorEntrada) ou entrega no período, o status manual pIdStatus, o texto do status da O.S. e, com pLaboratorio,
-    ''' só as do laboratório.
+    ''' Page pNumPagina (of pRegistrosPorPagina rows) of the service order search: filter Campo Parametro Valor, entry
+    ''' (pPorEntrada) or delivery in the period, manual status pIdStatus, the service order's status text and, with pLaboratorio,
+    ''' only those in the lab.
     ''' </summary>
     Public Function PesquisarOSPag(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String,
                                    ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pIdStatus As String, ByVal pStatus As String,
@@ -120,14 +120,14 @@ Partial Public Class clnOs
         Return Dados.RetornarDataSet(Sql.ToString, Valores.ToArray)
     End Function
 
-    ''' <summary>Quantas O.S. a consulta de PesquisarOSPag acha, sem a paginação (pela data de entrada).</summary>
+    ''' <summary>How many service orders the PesquisarOSPag search finds, without paging (by entry date).</summary>
     Public Function PesquisarOSPagNumRegistros(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String,
                                                ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pIdStatus As String, ByVal pStatus As String,
                                                ByVal pRegistrosPorPagina As String, ByVal pNumPagina As Integer) As Integer
         Return PesquisarOSPag(Campo, Parametro, Valor, tipo, pDataInicial, pDataFinal, pIdStatus, pStatus, "0", 1, True, False).Tables(0).Rows.Count
     End Function
 
-    ''' <summary>A O.S. para a impressão: todas as colunas da O.S., o cliente e o tipo de equipamento.</summary>
+    ''' <summary>The service order for printing: all its columns, the client and the equipment type.</summary>
     Public Function PesquisarRPT(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tbos.*, tbclientes.nomerazao, tbclientes.nomefantasia, tbclientes.cpf, tbclientes.cnpj, tbclientes.logradouroc, " &
@@ -137,7 +137,7 @@ Partial Public Class clnOs
             "Where " & Campo & " " & Parametro & " @p0", clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>O laudo da O.S.: a O.S., o orçamento (valores, acréscimos, descontos, aprovação) e as intervenções (defeito constatado e solução).</summary>
+    ''' <summary>The service order's technical report: the order, the quote (amounts, surcharges, discounts, approval) and the interventions (defect found and solution).</summary>
     Public Function PesquisarRPTLaudo(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tbos.*, tbclientes.nomerazao, tbtipoequipamento.descricao as equipamento, tborcamentosserv.valorservicos, " &
@@ -151,7 +151,7 @@ Partial Public Class clnOs
             "Where " & Campo & " " & Parametro & " @p0 Order By tbosintervencoes.data, tbosintervencoes.idosintervencoes", clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>As etiquetas da O.S.: a linha da O.S. repetida pQtd vezes.</summary>
+    ''' <summary>The service order's labels: its row repeated pQtd times.</summary>
     Public Function PesquisarRPTEtique(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String, ByVal pQtd As String) As DataSet
         Dim ds As DataSet = PesquisarRPT(Campo, Parametro, Valor, tipo)
         Dim Tabela As DataTable = ds.Tables(0)
@@ -164,7 +164,7 @@ Partial Public Class clnOs
         Return ds
     End Function
 
-    ''' <summary>A listagem de O.S. com até quatro filtros e o período de entrada (pPorEntrada) ou de entrega.</summary>
+    ''' <summary>The service order listing with up to four filters and the entry (pPorEntrada) or delivery period.</summary>
     Public Function PesquisarRPTOS(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String,
                                    ByVal Campo2 As String, ByVal Parametro2 As String, ByVal Valor2 As String,
                                    ByVal Campo3 As String, ByVal Parametro3 As String, ByVal Valor3 As String,
@@ -177,7 +177,7 @@ Partial Public Class clnOs
         Return Dados.RetornarDataSet("Select " & ColunasListaOS & TabelasListaOS & Filtro & " Order By tbos.idos", Valores.ToArray)
     End Function
 
-    ''' <summary>O resumo das O.S. (com valores e custos) com até quatro filtros e o período de abertura (pCampoData 0) ou de entrega.</summary>
+    ''' <summary>The service order summary (with amounts and costs) with up to four filters and the opening (pCampoData 0) or delivery period.</summary>
     Public Function PesquisarRPTOsSintetico2(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String,
                                              ByVal Campo2 As String, ByVal Parametro2 As String, ByVal Valor2 As String,
                                              ByVal Campo3 As String, ByVal Parametro3 As String, ByVal Valor3 As String,
@@ -187,7 +187,7 @@ Partial Public Class clnOs
                               pDataInicial, pDataFinal, pCampoData = 0)
     End Function
 
-    ''' <summary>As O.S. que entraram no período, com o orçamento (concluso) e a conclusão.</summary>
+    ''' <summary>The service orders that came in during the period, with the quote (concluso) and the completion.</summary>
     Public Function PesquisarRPTEntradasOS(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Dim Valores As New List(Of Object)
         Dim Filtro As String = FiltrosOS({Campo, Parametro, Valor}, "tbos.dataentrada", pDataInicial, pDataFinal, Valores)
@@ -195,7 +195,7 @@ Partial Public Class clnOs
         Return Dados.RetornarDataSet("Select " & ColunasListaOS & TabelasListaOS & Filtro & " Order By tbos.dataentrada, tbos.idos", Valores.ToArray)
     End Function
 
-    ''' <summary>Quantas O.S. entraram em cada dia do período (dia, entradas), para o gráfico.</summary>
+    ''' <summary>How many service orders came in on each day of the period (dia, entradas), for the chart.</summary>
     Public Function PesquisarRPTEntradasOSGraf(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Dim Valores As New List(Of Object)
         Dim Filtro As String = FiltrosOS({Campo, Parametro, Valor}, "tbos.dataentrada", pDataInicial, pDataFinal, Valores)
@@ -204,7 +204,7 @@ Partial Public Class clnOs
                                      " Group By tbos.dataentrada Order By tbos.dataentrada", Valores.ToArray)
     End Function
 
-    ''' <summary>Quantas O.S. entraram e quantas foram entregues em cada dia do período (dia, entradas, saidas), para o gráfico.</summary>
+    ''' <summary>How many service orders came in and how many were delivered on each day of the period (dia, entradas, saidas), for the chart.</summary>
     Public Function PesquisarRPTEntradasXSaidaOSGraf(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Dim Valores As New List(Of Object)
         Dim Filtro As String = FiltrosOS({Campo, Parametro, Valor}, "m.dia", pDataInicial, pDataFinal, Valores)
@@ -215,7 +215,7 @@ Partial Public Class clnOs
                                      Filtro.Replace("tbos.", "m.") & " Group By m.dia Order By m.dia", Valores.ToArray)
     End Function
 
-    ''' <summary>As O.S. por técnico ou por cliente (vis_os_tecnico) no período de abertura (pCampoData 0) ou de entrega.</summary>
+    ''' <summary>The service orders by technician or by client (vis_os_tecnico) in the opening (pCampoData 0) or delivery period.</summary>
     Public Function PesquisarRPTOSTecnico(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoData As Integer) As DataSet
         Dim Valores As New List(Of Object)
         Dim Filtro As String = FiltrosOS({Campo, Parametro, Valor}, IIf(pCampoData = 0, "vis_os_tecnico.dataentrada", "vis_os_tecnico.dataentrega"), pDataInicial, pDataFinal, Valores)
@@ -225,7 +225,7 @@ Partial Public Class clnOs
                                      Filtro & " Order By vis_os_tecnico.nome, vis_os_tecnico.nomerazao, vis_os_tecnico.idos", Valores.ToArray)
     End Function
 
-    ''' <summary>O resumo das O.S. por técnico ou por cliente, com os mesmos filtros de PesquisarRPTOSTecnico.</summary>
+    ''' <summary>The summary of the service orders by technician or by client, with the same filters as PesquisarRPTOSTecnico.</summary>
     Public Function PesquisarRPTOsSinteticoTec(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal pCampoData As Integer) As DataSet
         ' The technician's name (tbusuario.nome) is the view's nome.
         Return PesquisarRPTOSTecnico(Campo.Replace("tbusuario.", "vis_os_tecnico."), Parametro, Valor, pDataInicial, pDataFinal, pCampoData)

@@ -1,6 +1,6 @@
 Partial Public Class clnOs
 
-    ''' <summary>Grava a O.S. idos com os campos que a tela de O.S. edita (os mesmos de Gravar, a conclusão e a última alteração).</summary>
+    ''' <summary>Writes service order idos with the fields the service order screen edits (those of Gravar, the completion and the last change).</summary>
     Public Sub Editar()
         Dim Sql As New System.Text.StringBuilder
         Sql.Append("Update cat.tbos Set idchamado = @p0, idrat = @p1, codcliente = @p2, nomecontato = @p3, telefonecontato = @p4, emailcontato = @p5, ")
@@ -28,8 +28,8 @@ Partial Public Class clnOs
     End Sub
 
     ''' <summary>
-    ''' Põe em tbos.statusdaos o texto da situação que StatusOS calcula para a O.S. idos (o texto que a
-    ''' pesquisa de O.S. e os relatórios filtram): "Orçamento não Realizado" ... "Entregue".
+    ''' Puts in tbos.statusdaos the status text that StatusOS works out for service order idos (the text that the
+    ''' service order search and the reports filter on): "Orçamento não Realizado" ... "Entregue".
     ''' </summary>
     Public Sub AtualizaStatusDaOS()
         Dim vTextos() As String = {"Orçamento não Realizado", "Orçamento Iniciado", "Dependendo de Peças/Componentes", "Aguardando Aprovação", "Orçamento não Aprovado",
@@ -39,7 +39,7 @@ Partial Public Class clnOs
         Call New clsDados().ExecutarComando("Update cat.tbos Set statusdaos = @p0 Where idos = @p1", vTextos(CInt(vCodigo)), midos)
     End Sub
 
-    ''' <summary>Apaga a O.S. idos.</summary>
+    ''' <summary>Deletes service order idos.</summary>
     Public Sub Excluir()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Delete From cat.tbos Where idos = @p0", midos)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Formas de pagamento dos adiantamentos recebidos numa O.S. (tbosadiantamentosfpg): uma linha por forma (codformapgto),
-''' com o valor recebido e o troco; para cheque, número, banco, autorização e vencimento.
+''' Payment methods of the advance payments received on a service order (tbosadiantamentosfpg): one row per method (codformapgto),
+''' with the amount received and the change; for a cheque, number, bank, authorization and due date.
 ''' </summary>
 Public Class clnOsadiantamentosfpg
 
@@ -138,7 +138,7 @@ Public Class clnOsadiantamentosfpg
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>Busca o cheque pNumch do banco pBanco recebido na forma pCodFormaPgto da O.S.</summary>
+    ''' <summary>Finds cheque pNumch of bank pBanco received in payment method pCodFormaPgto of the service order.</summary>
     Public Sub BuscarCheque(ByVal pIdOs As Integer, ByVal pCodFormaPgto As Integer, ByVal pBanco As String, ByVal pNumch As String)
         Dim Dados As New clsDados
         Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tbosadiantamentosfpg Where idos = @p0 And codformapgto = @p1 And numch = @p2 And banco = @p3", pIdOs, pCodFormaPgto, pNumch, pBanco)
@@ -146,7 +146,7 @@ Public Class clnOsadiantamentosfpg
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>O cheque grava as mesmas colunas que Gravar.</summary>
+    ''' <summary>A cheque writes the same columns as Gravar.</summary>
     Public Sub GravarCheque()
         Gravar()
     End Sub
@@ -156,14 +156,14 @@ Public Class clnOsadiantamentosfpg
         Dados.ExecutarComando("Update cat.tbosadiantamentosfpg Set codformapgto = @p0, valor = @p1, troco = @p2 Where idos = @p3 And codformapgto = @p4", mcodformapgto, mvalor, mtroco, pIdOs, pCodFormaPgto)
     End Sub
 
-    ''' <summary>Grava o valor, a autorização e o vencimento do cheque pNumch do banco pBanco.</summary>
+    ''' <summary>Writes the amount, authorization and due date of cheque pNumch of bank pBanco.</summary>
     Public Sub EditaCheque(ByVal pIdOs As Integer, ByVal pCodFormaPgto As Integer, ByVal pBanco As String, ByVal pNumch As String)
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbosadiantamentosfpg Set valor = @p0, troco = @p1, numautorizacao = @p2, supervisor = @p3, " & _
             "vencimentoch = @p4 Where idos = @p5 And codformapgto = @p6 And numch = @p7 And banco = @p8", mvalor, mtroco, mnumautorizacao, msupervisor, mvencimentoch, pIdOs, pCodFormaPgto, pNumch, pBanco)
     End Sub
 
-    ''' <summary>Apaga a forma pCodFormaPgto do adiantamento da O.S.; com 0, todas.</summary>
+    ''' <summary>Deletes payment method pCodFormaPgto of the service order's advance payment; with 0, all of them.</summary>
     Public Sub Excluir(ByVal pIdOs As Integer, ByVal pCodFormaPgto As Integer)
         Dim Dados As New clsDados
         Dados.ExecutarComando("Delete From cat.tbosadiantamentosfpg Where idos = @p0 And (@p1 = 0 Or codformapgto = @p1)", pIdOs, pCodFormaPgto)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Check-list de uma ordem de serviço (tabela tboschk): os itens a verificar (tbitenschk) e os que podem
-''' vir com o equipamento (tbitensencontrados) do tipo de equipamento da OS, cada um marcado ou não.
+''' Checklist of a service order (table tboschk): the items to check (tbitenschk) and those that may
+''' come with the equipment (tbitensencontrados) for the order's equipment type, each ticked or not.
 ''' </summary>
 Public Class clnOschk
 
@@ -35,7 +35,7 @@ Public Class clnOschk
         End Set
     End Property
 
-    ''' <summary>O cliente e o equipamento da OS.</summary>
+    ''' <summary>The order's client and equipment.</summary>
     Public Sub BuscarOs(ByVal pIdOs As Integer)
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select b.nomerazao, concat(coalesce(c.descricao, ''), ' ', coalesce(a.descmarca, '')) as equipamento from " & vNomeEsquema & "tbos a " &
@@ -48,7 +48,7 @@ Public Class clnOschk
         End If
     End Sub
 
-    ''' <summary>Os itens do tipo de equipamento da OS com o que já se marcou: tipo, iditem, descricao, marcado, observacao.</summary>
+    ''' <summary>The items of the order's equipment type with what has already been ticked: tipo, iditem, descricao, marcado, observacao.</summary>
     Public Function Pesquisar(ByVal pIdOs As Integer) As DataSet
         Dim dd As New clsDados
         Dim SQL As New System.Text.StringBuilder
@@ -61,7 +61,7 @@ Public Class clnOschk
         Return dd.RetornarDataSet(SQL.ToString & " order by tipo, descricao", pIdOs)
     End Function
 
-    ''' <summary>Grava um item do check-list da OS.</summary>
+    ''' <summary>Writes one item of the order's checklist.</summary>
     Public Sub Gravar(ByVal pIdOs As Integer, ByVal pTipo As String, ByVal pIdItem As Integer, ByVal pMarcado As Boolean, ByVal pObservacao As String)
         Dim dd As New clsDados
         dd.ExecutarComando("insert into " & vNomeEsquema & "tboschk (idos, tipo, iditem, marcado, observacao) values (@p0, @p1, @p2, @p3, @p4)",

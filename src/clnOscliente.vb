@@ -1,6 +1,6 @@
 ''' <summary>
-''' Situação das O.S. publicada para consulta dos clientes (tboscliente): uma linha por O.S. (idos) de cada empresa (idempresa),
-''' com os dados do equipamento, o status e a entrega, e a data e hora da última sincronização.
+''' Status of the service orders published for the clients to look up (tboscliente): one row per service order (idos) of each company (idempresa),
+''' with the equipment data, the status and the delivery, and the date and time of the last sync.
 ''' </summary>
 Public Class clnOscliente
 
@@ -438,7 +438,7 @@ Public Class clnOscliente
             mhorimetro, mdatasinc, mhorariosinc, midoscliente)
     End Sub
 
-    ''' <summary>Busca a O.S. pIdOs publicada pela empresa pIdEmpresa.</summary>
+    ''' <summary>Finds service order pIdOs published by company pIdEmpresa.</summary>
     Public Sub BuscarOS(ByVal pIdOs As Integer, ByVal pIdEmpresa As Integer)
         Dim Dados As New clsDados
         Dim ds As DataSet = Dados.RetornarDataSet("Select * From cat.tboscliente Where idos = @p0 And idempresa = @p1", pIdOs, pIdEmpresa)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Intervenções técnicas (atendimentos) de uma O.S. (tbosintervencoes): técnico, data e horários, defeito constatado,
-''' solução e valor do serviço.
+''' Technical interventions (service visits) of a service order (tbosintervencoes): technician, date and times, defect found,
+''' solution and the service's amount.
 ''' </summary>
 Public Class clnOsintervencoes
 
@@ -155,7 +155,7 @@ Public Class clnOsintervencoes
         End Set
     End Property
 
-    ''' <summary>Grava todos os campos da intervenção idosintervencoes (a tela de orçamento de serviços).</summary>
+    ''' <summary>Writes all the fields of intervention idosintervencoes (the service quote screen).</summary>
     Public Sub Editar()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbosintervencoes Set codtecnico = @p0, data = @p1, horarioinicio = @p2, iddefeitoconstatado = @p3, descdefeitoconstatado = @p4, " &
@@ -163,7 +163,7 @@ Public Class clnOsintervencoes
             mcodtecnico, mdata, mhorarioinicio, middefeitoconstatado, mdescdefeitoconstatado, mdescsolucao, mvalor, mhorariofim, mtempogasto, mqtd, munitario, mpendente, midosintervencoes)
     End Sub
 
-    ''' <summary>Apaga a intervenção idosintervencoes e as peças dela.</summary>
+    ''' <summary>Deletes intervention idosintervencoes and its parts.</summary>
     Public Sub Excluir()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Delete From cat.tborcamentosservprod Where idosintervencoes = @p0", midosintervencoes)
@@ -199,7 +199,7 @@ Public Class clnOsintervencoes
         Return Dados.RetornarDataSet("Select * From cat.tbosintervencoes Where " & Campo & " " & Parametro & " @p0 Order By data, idosintervencoes", clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>Grava a intervenção (o serviço feito) e devolve o seu código (idosintervencoes).</summary>
+    ''' <summary>Writes the intervention (the service done) and returns its code (idosintervencoes).</summary>
     Public Function Gravar() As Integer
         Dim Dados As New clsDados
         Dados.ExecutarComando("Insert Into cat.tbosintervencoes (idos, codtecnico, data, horarioinicio, iddefeitoconstatado, descdefeitoconstatado, descsolucao, valor, " &

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Manutenções preventivas previstas a partir de uma O.S. (tbospreventivas): o serviço a realizar, a próxima data ou
-''' quilometragem e a data do alerta ao cliente, com as datas do último e-mail e SMS enviados.
+''' Preventive maintenance planned from a service order (tbospreventivas): the service to do, the next date or
+''' mileage and the date of the alert to the client, with the dates of the last e-mail and SMS sent.
 ''' </summary>
 Public Class clnOspreventivas
 

@@ -1,4 +1,4 @@
-''' <summary>Países (tabela tbpaises).</summary>
+''' <summary>Countries (table tbpaises).</summary>
 Public Class clnPaises
 
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

@@ -1,4 +1,4 @@
-''' <summary>Purchase quotes and orders to suppliers (tabela tbpedidos); their products are in tbpedidosprodutos.</summary>
+''' <summary>Purchase quotes and orders to suppliers (table tbpedidos); their products are in tbpedidosprodutos.</summary>
 Public Class clnPedidos
     Public Property idpedido As Integer
     Public Property tipo As Integer

@@ -1,4 +1,4 @@
-''' <summary>The products of each purchase quote (tabela tbpedidosprodutos).</summary>
+''' <summary>The products of each purchase quote (table tbpedidosprodutos).</summary>
 Public Class clnPedidosprodutos
     Public Property idpedidoproduto As Integer
     Public Property idpedido As Integer

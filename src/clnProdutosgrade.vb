@@ -1,6 +1,6 @@
-''' <summary>Os itens unitários de um produto controlado um a um, por número de série ou lacre (tabela tbprodutosgrade).
-''' Um item fica reservado a uma venda (idorcamento) ou a uma O.S. (idorcamentoservprod) e sai do estoque na data de saída;
-''' avariado ou já saído, não está disponível.</summary>
+''' <summary>The unit items of a product tracked one by one, by serial number or seal (table tbprodutosgrade).
+''' An item is reserved for a sale (idorcamento) or a service order (idorcamentoservprod) and leaves stock on the exit date;
+''' when damaged or already out, it is not available.</summary>
 Public Class clnProdutosgrade
 
     Public Property datavalidade As Date
@@ -15,7 +15,7 @@ Public Class clnProdutosgrade
         If NumRegistros > 0 AndAlso Not IsDBNull(ds.Tables(0).Rows(0)("datavalidade")) Then datavalidade = ds.Tables(0).Rows(0)("datavalidade")
     End Sub
 
-    ''' <summary>Conta em NumRegistros os itens disponíveis em que Campo vale ValorAProcurar.</summary>
+    ''' <summary>Counts in NumRegistros the available items where Campo equals ValorAProcurar.</summary>
     Public Sub BuscarDisponivel(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim dd As New clsDados
         NumRegistros = dd.RetornarNumero("select count(*) from " & vNomeEsquema & "tbprodutosgrade where " & Campo & "=@p0 and " & Disponivel, ValorAProcurar)
@@ -26,14 +26,14 @@ Public Class clnProdutosgrade
         dd.ExecutarComando("update " & vNomeEsquema & "tbprodutosgrade set " & pCampo & "=@p0 where idprodutosgrade=@p1", pValor, pIdProdutosGrade)
     End Sub
 
-    ''' <summary>Desfaz a reserva dos itens em que pCampo (idorcamento ou idorcamentoservprod) vale pValor.</summary>
+    ''' <summary>Undoes the reservation of the items where pCampo (idorcamento or idorcamentoservprod) equals pValor.</summary>
     Public Sub removeItemDeOrcamento(ByVal pCampo As String, ByVal pValor As Object)
         Dim dd As New clsDados
         dd.ExecutarComando("update " & vNomeEsquema & "tbprodutosgrade set " & pCampo & "=0 where " & pCampo & "=@p0", pValor)
     End Sub
 
-    ''' <summary>Os itens do produto, filtrados por uma coluna da grade quando Campo vem preenchido; pSoDisponiveis
-    ''' deixa só os disponíveis e, com pCampoOrcamento, só os livres ou reservados àquela venda ou O.S.</summary>
+    ''' <summary>The product's items, filtered by a column of the grid when Campo is filled in; pSoDisponiveis
+    ''' keeps only the available ones and, with pCampoOrcamento, only those free or reserved for that sale or service order.</summary>
     Public Function PesquisarGradeReduzido(ByVal pCodProduto As String, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String,
                                            ByVal pSoDisponiveis As Boolean, ByVal pCampoOrcamento As String, ByVal pValorCampoOrcamento As Integer) As DataSet
         Dim SQL As New System.Text.StringBuilder

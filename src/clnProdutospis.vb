@@ -1,4 +1,4 @@
-''' <summary>O PIS de um produto: a situação tributária de tbtribpis e sua base e alíquota (tabela tbprodutospis), como o COFINS em clnProdutoscofins.</summary>
+''' <summary>A product's PIS: the tax situation from tbtribpis and its base and rate (table tbprodutospis), as COFINS in clnProdutoscofins.</summary>
 Public Class clnProdutospis
 
     Public Property idprodutospis As Integer

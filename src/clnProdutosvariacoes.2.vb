@@ -1,4 +1,4 @@
-''' <summary>A gravação das linhas da grade de um produto; o estoque do produto é a soma do estoque das linhas.</summary>
+''' <summary>Writing the rows of a product's grid; the product's stock is the sum of the rows' stock.</summary>
 Partial Public Class clnProdutosvariacoes
 
     Public Property idproduto As Integer
@@ -25,7 +25,7 @@ Partial Public Class clnProdutosvariacoes
         atualizaEstoqueProduto()
     End Sub
 
-    ''' <summary>Acerta só o estoque da linha idprodutovariacao (do produto idproduto).</summary>
+    ''' <summary>Corrects only the stock of row idprodutovariacao (of product idproduto).</summary>
     Public Sub EditarEstoque()
         Call New clsDados().ExecutarComando("update " & vNomeEsquema & "tbprodutosvariacoes set estoqueatualitem=@p0 where idprodutovariacao=@p1", estoqueatualitem, idprodutovariacao)
         atualizaEstoqueProduto()

@@ -1,5 +1,5 @@
-''' <summary>A grade de variações de um produto: cada linha cruza um item da variação de linha com um da de coluna,
-''' com seu próprio estoque e preço (tabela tbprodutosvariacoes).</summary>
+''' <summary>A product's variation grid: each row crosses an item of the row variation with one of the column variation,
+''' with its own stock and price (table tbprodutosvariacoes).</summary>
 Public Class clnProdutosvariacoes
 
     Public Property idprodutovariacao As Integer
@@ -20,7 +20,7 @@ Public Class clnProdutosvariacoes
         If Not IsDBNull(r("foto01")) Then foto01 = r("foto01")
     End Sub
 
-    ' As colunas da grade, com os nomes dos itens de linha e coluna e os das duas variações (tlinha, tcoluna).
+    ' The grid's columns, with the names of the row and column items and those of the two variations (tlinha, tcoluna).
     Private Function SelectGrade() As String
         Return "select p.idprodutovariacao, p.idproduto, p.idvariacaoitemlinha, p.idvariacaoitemcoluna, itemlinha.descricao as linha, itemcoluna.descricao as coluna, " &
                "p.codigodebarras, p.referencia, p.estoqueatualitem, p.valorcustoitem, p.valorunitarioitem, linha.descricao as tlinha, coluna.descricao as tcoluna " &
@@ -36,7 +36,7 @@ Public Class clnProdutosvariacoes
         Return dd.RetornarDataSet("select * from (" & SelectGrade() & ") as grade where " & Campo & " " & Parametro & " @p0 order by linha, coluna", clsDados.ValorDoLiteral(Valor))
     End Function
 
-    ''' <summary>A grade do produto pCodProduto filtrada por qualquer coluna dela (inclusive linha e coluna).</summary>
+    ''' <summary>The grid of product pCodProduto filtered by any of its columns (including linha and coluna).</summary>
     Public Function PesquisarGridProduto(ByVal pCodProduto As String, ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select * from (" & SelectGrade() & ") as grade where idproduto=@p0 and " & Campo & " " & Parametro & " @p1 order by linha, coluna", Val(pCodProduto), clsDados.ValorDoLiteral(Valor))

@@ -1,8 +1,8 @@
-''' <summary>Status manuais das ordens de serviço (tabela tbstatus).</summary>
+''' <summary>Manual statuses of the service orders (table tbstatus).</summary>
 Public Class clnStatus
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmStatus).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmStatus).
     Public Sub New()
         MyBase.New("tbstatus")
     End Sub

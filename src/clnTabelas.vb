@@ -1,7 +1,7 @@
 ''' <summary>
-''' Registro de uma tabela dada pelo nome, com os campos pelo nome das colunas (Item); a chave é a
-''' primeira coluna. Serve as tabelas simples que não têm classe própria (tbramoatuacao, tbcausas,
-''' tbsolucoes, tbdefeitos, tbgrupousuarios ...) e é a base das classes das tabelas pequenas.
+''' A record of a table given by name, with the fields by column name (Item); the key is the
+''' first column. Serves the simple tables that have no class of their own (tbramoatuacao, tbcausas,
+''' tbsolucoes, tbdefeitos, tbgrupousuarios ...) and is the base of the small tables' classes.
 ''' </summary>
 Public Class clnTabelas
 
@@ -15,7 +15,7 @@ Public Class clnTabelas
         mtabela = pTabela.ToLower
     End Sub
 
-    ''' <summary>O valor da chave do registro.</summary>
+    ''' <summary>The record's key value.</summary>
     Public Property codigo() As Integer
         Get
             Return mcodigo
@@ -34,7 +34,7 @@ Public Class clnTabelas
         End Set
     End Property
 
-    ''' <summary>O valor de uma coluna (Nothing quando nula ou não lida); só as colunas dadas vão para Gravar e Editar.</summary>
+    ''' <summary>The value of a column (Nothing when null or not read); only the columns given go to Gravar and Editar.</summary>
     Default Public Property Item(ByVal Coluna As String) As Object
         Get
             Dim Valor As Object = Nothing
@@ -46,7 +46,7 @@ Public Class clnTabelas
         End Set
     End Property
 
-    ''' <summary>As colunas da tabela; a primeira é a chave.</summary>
+    ''' <summary>The table's columns; the first is the key.</summary>
     Public ReadOnly Property Colunas() As DataColumnCollection
         Get
             If mcolunas Is Nothing Then
@@ -75,13 +75,13 @@ Public Class clnTabelas
         End If
     End Sub
 
-    ''' <summary>O maior código da tabela.</summary>
+    ''' <summary>The table's largest code.</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(" & campocodigo & ") from " & vNomeEsquema & mtabela)
     End Function
 
-    ''' <summary>Insere os campos dados; a chave vem do banco, ou da tabela quando vGerarCodigo.</summary>
+    ''' <summary>Inserts the given fields; the key comes from the database, or from the table when vGerarCodigo is set.</summary>
     Public Sub Gravar()
         mcampos.Remove(campocodigo)
         If vGerarCodigo Then
@@ -97,7 +97,7 @@ Public Class clnTabelas
         dd.ExecutarComando("insert into " & vNomeEsquema & mtabela & " (" & String.Join(", ", Nomes) & ") values (" & String.Join(", ", Parametros) & ")", New List(Of Object)(mcampos.Values).ToArray)
     End Sub
 
-    ''' <summary>Grava os campos dados no registro do código.</summary>
+    ''' <summary>Writes the given fields into the record with the code.</summary>
     Public Sub Editar()
         mcampos.Remove(campocodigo)
         Dim Atribuicoes As New List(Of String)

@@ -1,8 +1,8 @@
-''' <summary>Tamanhos (tabela tbtamanho); a consulta mostra o campo tamanho com o nome descricao.</summary>
+''' <summary>Sizes (table tbtamanho); the search shows the field tamanho under the name descricao.</summary>
 Public Class clnTamanho
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmTamanho).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmTamanho).
     Public Sub New()
         MyBase.New("tbtamanho")
     End Sub

@@ -1,8 +1,8 @@
-''' <summary>Tabela de incidência do IPI (TIPI), por NCM (tabela tbtipi).</summary>
+''' <summary>IPI incidence table (TIPI), by NCM (table tbtipi).</summary>
 Public Class clnTipi
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmTipi).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmTipi).
     Public Sub New()
         MyBase.New("tbtipi")
     End Sub

@@ -1,4 +1,4 @@
-''' <summary>Tipos de equipamento atendidos nas ordens de serviço (tabela tbtipoequipamento).</summary>
+''' <summary>Equipment types serviced in the service orders (table tbtipoequipamento).</summary>
 Public Class clnTipoEquipamento
 
     Public Property codtipoequipamento As Integer
@@ -9,7 +9,7 @@ Public Class clnTipoEquipamento
     Public Property arquivoimagem As String = ""
     Public Property NumRegistros As Integer
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(codtipoequipamento) from " & vNomeEsquema & "tbtipoequipamento") + 1

@@ -1,8 +1,8 @@
-''' <summary>Tipos de documento de identificação (tabela tbtipodocumento).</summary>
+''' <summary>Identity document types (table tbtipodocumento).</summary>
 Public Class clnTipodocumento
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmTipodocumento).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmTipodocumento).
     Public Sub New()
         MyBase.New("tbtipodocumento")
     End Sub

@@ -1,8 +1,8 @@
-''' <summary>Tributações de COFINS, como as de PIS em tbtribpis (tabela tbtribcofins).</summary>
+''' <summary>COFINS taxations, like the PIS ones in tbtribpis (table tbtribcofins).</summary>
 Public Class clnTribcofins
     Inherits clnTabelas
 
-    ' Buscar, Gravar, Editar e Excluir pelas colunas da tabela (frmTribcofins).
+    ' Buscar, Gravar, Editar and Excluir work on the table's columns (frmTribcofins).
     Public Sub New()
         MyBase.New("tbtribcofins")
     End Sub

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Vales (adiantamentos) dados aos profissionais (tbvales). status 0 em aberto, 1 quitado (compensado).
-''' Cada vale guarda o movimento do caixa (idcaixamovimento) e a conta a receber (idcc) que lançou.
+''' Vouchers (advances) given to the professionals (tbvales). status 0 open, 1 settled (offset).
+''' Each voucher keeps the cash register movement (idcaixamovimento) and the receivable (idcc) it posted.
 ''' </summary>
 Public Class clnVales
 
@@ -113,7 +113,7 @@ Public Class clnVales
         If NumRegistros > 0 Then CarregarLinha(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>O próximo código que a tabela dará (AUTO_INCREMENT); depois de Gravar, o código gravado é BuscarCod - 1.</summary>
+    ''' <summary>The next code the table will give (AUTO_INCREMENT); after Gravar, the code written is BuscarCod - 1.</summary>
     Public Function BuscarCod() As Integer
         Dim Dados As New clsDados
         Dim Cod As Integer = Dados.RetornarNumero("Select AUTO_INCREMENT From information_schema.tables Where table_schema = 'cat' And table_name = 'tbvales'")
@@ -164,13 +164,13 @@ Public Class clnVales
         Dados.ExecutarComando("Update cat.tbvales Set idcc = @p0 Where idvale = @p1", pIdcc, pIdVale)
     End Sub
 
-    ''' <summary>Grava a compensação do vale idvale: datacompensacao e status.</summary>
+    ''' <summary>Writes the offsetting of voucher idvale: datacompensacao and status.</summary>
     Public Sub CompensaVale()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tbvales Set datacompensacao = @p0, status = @p1 Where idvale = @p2", mdatacompensacao, mstatus, midvale)
     End Sub
 
-    ''' <summary>Os vales com o nome do profissional, para a impressão.</summary>
+    ''' <summary>The vouchers with the professional's name, for printing.</summary>
     Public Function PesquisarVale(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tbvales.*, tbusuario.nome From cat.tbvales tbvales Left Join cat.tbusuario tbusuario On tbusuario.codusuario = tbvales.idprofissional " & _

@@ -1,11 +1,11 @@
-''' <summary>Variações da grade de produtos, como cor ou tamanho (tabela tbvariacoes); os itens de cada uma estão em tbvariacoesitens.</summary>
+''' <summary>Variations of the product grid, such as color or size (table tbvariacoes); the items of each are in tbvariacoesitens.</summary>
 Public Class clnVariacoes
 
     Public Property idvariacao As Integer
     Public Property descricao As String = ""
     Public Property NumRegistros As Integer
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function BuscarCod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(idvariacao) from " & vNomeEsquema & "tbvariacoes") + 1
@@ -20,7 +20,7 @@ Public Class clnVariacoes
         If Not IsDBNull(ds.Tables(0).Rows(0)("descricao")) Then descricao = ds.Tables(0).Rows(0)("descricao")
     End Sub
 
-    ''' <summary>Grava e devolve o código da nova variação.</summary>
+    ''' <summary>Writes the new variation and returns its code.</summary>
     Public Function Gravar() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("insert into " & vNomeEsquema & "tbvariacoes (descricao" & If(vGerarCodigo, ", idvariacao", "") & ") values (@p0" & If(vGerarCodigo, ", @p1", "") & "); " &

@@ -1,4 +1,4 @@
-''' <summary>Os itens de cada variação da grade, como P, M e G de tamanho (tabela tbvariacoesitens).</summary>
+''' <summary>The items of each grid variation, such as P, M and G for size (table tbvariacoesitens).</summary>
 Public Class clnVariacoesitens
 
     Public Property idvariacaoitem As Integer
@@ -19,7 +19,7 @@ Public Class clnVariacoesitens
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoesitens where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
-    ''' <summary>Como Buscar, só no item pIdPk.</summary>
+    ''' <summary>Like Buscar, only on item pIdPk.</summary>
     Public Sub Buscar2(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pIdPk As String)
         Dim dd As New clsDados
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbvariacoesitens where " & Campo & "=@p0 and idvariacaoitem=@p1", ValorAProcurar, pIdPk))

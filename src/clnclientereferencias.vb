@@ -1,4 +1,4 @@
-''' <summary>Referências comerciais e pessoais de um cliente (tabela tbclientereferencias).</summary>
+''' <summary>A client's commercial and personal references (table tbclientereferencias).</summary>
 Public Class clnclientereferencias
 
     Public Property codclientereferencia As Integer
@@ -36,13 +36,13 @@ Public Class clnclientereferencias
         If Not IsDBNull(r("dataadmissao")) Then dataadmissao = r("dataadmissao")
     End Sub
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(codclientereferencia) from " & vNomeEsquema & "tbclientereferencias") + 1
     End Function
 
-    ' Valores de gravar e editar, na ordem das colunas; o último (@p12) é codclientereferencia.
+    ' Values of gravar and editar, in the columns' order; the last (@p12) is codclientereferencia.
     Private Function Valores() As Object()
         Return New Object() {codcliente, nomereferencia, tiporeferencia, nomecontato, departamento, cargo, telefone, email, tiporeferenciadada,
                              datacontato, valor, dataadmissao, codclientereferencia}

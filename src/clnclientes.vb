@@ -1,4 +1,4 @@
-''' <summary>Cadastro de clientes (tabela tbclientes).</summary>
+''' <summary>Client register (table tbclientes).</summary>
 Public Class clnclientes
 
     Public Property codcliente As Integer
@@ -132,7 +132,7 @@ Public Class clnclientes
             If Not IsDBNull(r("usuarioultimaalteracao")) Then usuarioultimaalteracao = r("usuarioultimaalteracao")
     End Sub
 
-    ''' <summary>Busca o cliente de codcliente; NumRegistros diz se achou.</summary>
+    ''' <summary>Finds the client with codcliente; NumRegistros tells whether it was found.</summary>
     Public Sub buscar()
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where codcliente=@p0", codcliente)
@@ -140,7 +140,7 @@ Public Class clnclientes
         If NumRegistros > 0 Then Carregar(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>Busca por um campo (pValor já escrito como no SQL, ex.: 'NOME'); carrega o primeiro achado e conta os achados em NumRegistros.</summary>
+    ''' <summary>Searches by one field (pValor already written as in SQL, e.g. 'NOME'); loads the first found and counts those found in NumRegistros.</summary>
     Public Sub procurar(ByVal pCampo As String, ByVal pOperador As String, ByVal pValor As String)
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select * from " & vNomeEsquema & "tbclientes where " & pCampo & " " & pOperador & " @p0", clsDados.ValorDoLiteral(pValor))
@@ -148,13 +148,13 @@ Public Class clnclientes
         If NumRegistros > 0 Then Carregar(ds.Tables(0).Rows(0))
     End Sub
 
-    ''' <summary>O próximo código de cliente (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next client code (the largest + 1; 1 when the table is empty).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(codcliente) from " & vNomeEsquema & "tbclientes") + 1
     End Function
 
-    ' Valores de gravar e editar, na ordem das colunas; o último (@p62) é codcliente.
+    ' Values of gravar and editar, in the columns' order; the last (@p62) is codcliente.
     Private Function Valores() As Object()
         Return New Object() {
                 Mid(naturezajuridica, 1, 1), cnpj, cpf, inscricaoestadual, inscricaomunicipal, nomerazao, nomefantasia, sexo,
@@ -225,7 +225,7 @@ Public Class clnclientes
         dd.ExecutarComando("update " & vNomeEsquema & "tbclientes set limitecreditousado=@p0 where codcliente=@p1", limitecreditousado, codcliente)
     End Sub
 
-    ''' <summary>Grava só o endereço de cobrança (c) e o de entrega (e).</summary>
+    ''' <summary>Writes only the billing address (c) and the delivery address (e).</summary>
     Public Sub atualizaendereco()
         Dim SQL As New System.Text.StringBuilder
         SQL.Append("update " & vNomeEsquema & "tbclientes set ")
@@ -237,7 +237,7 @@ Public Class clnclientes
                            cepe, logradouroe, bairroe, numeroe, complementoe, ufe, cidadee, codcliente)
     End Sub
 
-    ' Pesquisas: campo, parametro e valor chegam já escritos como no SQL pelas telas.
+    ' Searches: the screens pass campo, parametro and valor already written as in SQL.
 
     Public Function pesquisar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
@@ -254,7 +254,7 @@ Public Class clnclientes
         Return dd.RetornarDataSet("select codcliente, nomerazao, cpf, cnpj from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor) & " order by nomerazao", clsDados.ValorDoLiteral(valor))
     End Function
 
-    ''' <summary>A página pPagina (1, 2, ...) de pRegistrosPorPagina clientes.</summary>
+    ''' <summary>Page pPagina (1, 2, ...) of pRegistrosPorPagina clients.</summary>
     Public Function pesquisarGridPag(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal pInverterOrdem As Boolean, ByVal pRegistrosPorPagina As Integer, ByVal pPagina As Integer) As DataSet
         Dim RegInicial As Integer = Math.Max(0, (pPagina - 1) * pRegistrosPorPagina)
         Dim SQL As String = "select codcliente as 'Codigo', nomerazao as 'Nome/Razao Social', cpf as 'CPF', cnpj as 'CNPJ' from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor)
@@ -268,7 +268,7 @@ Public Class clnclientes
         Return dd.RetornarNumero("select count(codcliente) from " & vNomeEsquema & "tbclientes" & Filtro(campo, parametro, valor), clsDados.ValorDoLiteral(valor))
     End Function
 
-    ''' <summary>A lista da tela de consulta (FrmConsulta), até plimite linhas.</summary>
+    ''' <summary>The list for the search screen (FrmConsulta), up to plimite rows.</summary>
     Public Function pesquisarGridGeral(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal plimite As Integer) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select codcliente, nomerazao, nomefantasia, cpf, cnpj, cidadec, telefonecelular, telefonegeral, emailgeral from " & vNomeEsquema & "tbclientes" &
@@ -282,7 +282,7 @@ Public Class clnclientes
         Return dd.RetornarDataSet(SQL, clsDados.ValorDoLiteral(valor))
     End Function
 
-    ''' <summary>As ordens de serviço do cliente (aba O.S. do cadastro), 17 colunas nesta ordem.</summary>
+    ''' <summary>The client's service orders (O.S. tab of the register), 17 columns in this order.</summary>
     Public Function pesquisarGridOS(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim SQL As New System.Text.StringBuilder
         SQL.Append("select tbos.idos, tbtipoequipamento.descricao as tipoequipamento, tbos.descfabricante, tbos.descmarca, tbos.nrserie, tbos.nrpatrimonio, ")
@@ -297,7 +297,7 @@ Public Class clnclientes
         Return dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor))
     End Function
 
-    ''' <summary>As contas a receber do cliente (aba Financeiro do cadastro).</summary>
+    ''' <summary>The client's receivables (Financeiro tab of the register).</summary>
     Public Function pesquisarGridFinanceiro(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim SQL As New System.Text.StringBuilder
         SQL.Append("select tbcontacorrente.vencimento, tbcontacorrente.numerodoc, tbcontacorrente.tipodoc, tbcontacorrente.datadoc, tbcontacorrente.parcela, ")
@@ -310,7 +310,7 @@ Public Class clnclientes
         Return dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor))
     End Function
 
-    ''' <summary>Os produtos vendidos ao cliente (aba Produtos do cadastro e relatório), entre as duas datas quando são datas.</summary>
+    ''' <summary>The products sold to the client (Produtos tab of the register, and report), between the two dates when they are dates.</summary>
     Public Function pesquisarGridProdutos(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal pDataInicial As String, ByVal pDataFinal As String) As DataSet
         Dim SQL As New System.Text.StringBuilder
         SQL.Append("select a.dataorcamento, a.idorcamento, b.codproduto, c.descricao, d.sigla as unidade, b.qtd, '' as numserie, '' as numlacre, ")

@@ -1,5 +1,5 @@
-''' <summary>O cadastro dos produtos (pesquisar, gravar, editar) e as entradas e saídas que mudam o estoque:
-''' compras (tbentradaestoqueprodutos), vendas (tborcamentositens), reservas e empréstimos.</summary>
+''' <summary>The product register (pesquisar, gravar, editar) and the inflows and outflows that change the stock:
+''' purchases (tbentradaestoqueprodutos), sales (tborcamentositens), reservations and loans.</summary>
 Partial Public Class clnprodutos
 
     Public Function pesquisar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
@@ -7,7 +7,7 @@ Partial Public Class clnprodutos
         Return dd.RetornarDataSet("select * from " & vNomeEsquema & "tbprodutos where " & campo & " " & parametro & " @p0", clsDados.ValorDoLiteral(valor))
     End Function
 
-    ''' <summary>Os produtos com suas variações de grade (campos de a = produto, b = variação); pCodProduto 0 busca em todos.</summary>
+    ''' <summary>The products with their grid variations (fields of a = product, b = variation); pCodProduto 0 searches all of them.</summary>
     Public Function pesquisarVariacao(ByVal pCodProduto As Integer, ByVal campo As String, ByVal parametro As String, ByVal valor As String) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select a.*, b.idprodutovariacao, b.valorunitarioitem, b.valorcustoitem, b.estoqueatualitem from " & vNomeEsquema & "tbprodutos a " &
@@ -15,13 +15,13 @@ Partial Public Class clnprodutos
                                   If(pCodProduto > 0, " and a.codproduto = @p1", ""), clsDados.ValorDoLiteral(valor), pCodProduto)
     End Function
 
-    ''' <summary>O próximo código de produto (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next product code (the largest + 1; 1 when the table is empty).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(codproduto) from " & vNomeEsquema & "tbprodutos") + 1
     End Function
 
-    ' Colunas de gravar e editar, nesta ordem em Valores() (@p0 a @p74); @p75 é codproduto. As fotos vão depois, por GravarFotos.
+    ' Columns of gravar and editar, in this order in Valores() (@p0 to @p74); @p75 is codproduto. The photos go afterwards, through GravarFotos.
     Private Const Colunas As String = "descricao, descricaoamp, descricaored, aliquotaicms, basecalcicms, coddepartamento, codgrupoproduto, idvariacaolinha, idvariacaocoluna, codigodebarras, " &
                                       "codmarcamodelo, codmetodoformpreco, codorigem, codsittributaria, codsubgrupo, codultimofornecedor, comissaomaxima, controlaritensunitarios, custoembalagemcompra, custoembalagemvenda, " &
                                       "customedioproduto, frete, markup, databloqueio, datadesbloqueio, datainclusao, dataprecovenda, dataultimaalteracao, descontomaximo, fatorconversao, " &
@@ -72,7 +72,7 @@ Partial Public Class clnprodutos
         GravarFotos()
     End Sub
 
-    ' As fotos escolhidas (tmpfoto01 a 05, caminhos de arquivo) vão para tbimagens e o produto guarda o id de cada uma.
+    ' The chosen photos (tmpfoto01 to 05, file paths) go to tbimagens and the product keeps the id of each.
     Private Sub GravarFotos()
         Dim Fotos() As String = {tmpfoto01, tmpfoto02, tmpfoto03, tmpfoto04, tmpfoto05}
         Dim dd As New clsDados
@@ -83,8 +83,8 @@ Partial Public Class clnprodutos
         Next
     End Sub
 
-    ''' <summary>O estoque do produto (ou da variação pIdProdutoVariacao, quando maior que 0): o atual; o reservado nos
-    ''' orçamentos ainda válidos; o emprestado e não devolvido; e o livre, que é o atual sem esses dois.</summary>
+    ''' <summary>The stock of the product (or of variation pIdProdutoVariacao, when greater than 0): the current stock; the stock reserved in
+    ''' quotes still valid; the stock lent and not returned; and the free stock, which is the current one less those two.</summary>
     Public Sub buscarestoque(ByVal pCodProduto As Integer, ByVal pIdProdutoVariacao As Integer)
         Dim SQL As New System.Text.StringBuilder
         If pIdProdutoVariacao > 0 Then
@@ -103,10 +103,10 @@ Partial Public Class clnprodutos
         qtdestoquelivre = qtdestoqueatual - qtdestoquereservado - qtdestoqueemprestado
     End Sub
 
-    ''' <summary>Lança no estoque (pOperacao "+") ou tira dele ("-") os produtos da entrada pIdEntradaEstoque e marca a data
-    ''' em que a entrada foi lançada. Comprado em unidade diferente da de venda, a quantidade vai multiplicada pelo fator de
-    ''' conversão do produto e o custo dividido por ele. Ao lançar, o custo passa a ser o da compra, o fornecedor dela fica
-    ''' como o último, e, com pAtualizaPrecoVenda, o preço de venda muda na mesma proporção que o custo.</summary>
+    ''' <summary>Posts to stock (pOperacao "+") or takes out of it ("-") the products of entry pIdEntradaEstoque and marks the date
+    ''' the entry was posted. When bought in a unit other than the sale unit, the quantity is multiplied by the product's
+    ''' conversion factor and the cost divided by it. On posting, the cost becomes the purchase cost, its supplier becomes
+    ''' the last supplier, and, with pAtualizaPrecoVenda, the sale price changes in the same proportion as the cost.</summary>
     Public Sub atualizarEstoqueCompra(ByVal pIdEntradaEstoque As Integer, ByVal pOperacao As String, ByVal pAtualizaPrecoVenda As Boolean)
         Dim dd As New clsDados
         Dim ds As DataSet = dd.RetornarDataSet("select i.codproduto, i.qtd, i.unitario, i.undcompra, p.undvenda, coalesce(p.fatorconversao, 0) as fatorconversao, " &
@@ -132,8 +132,8 @@ Partial Public Class clnprodutos
                            If(pOperacao = "-", Nothing, CObj(Date.Today)), pIdEntradaEstoque)
     End Sub
 
-    ''' <summary>Tira do estoque (pOperacao "-") ou devolve a ele ("+") os produtos da venda pIdOrcamento: o do produto, o da
-    ''' variação vendida e, nos itens unitários reservados à venda, a data de saída.</summary>
+    ''' <summary>Takes out of stock (pOperacao "-") or returns to it ("+") the products of sale pIdOrcamento: the product's stock, the stock of the
+    ''' variation sold and, on the unit items reserved for the sale, the exit date.</summary>
     Public Sub atualizarEstoqueUsadoEmVenda(ByVal pIdOrcamento As Integer, ByVal pOperacao As String)
         Dim Sinal As String = If(pOperacao = "-", "-", "+")
         Dim dd As New clsDados

@@ -1,4 +1,4 @@
-''' <summary>Subgrupos de produto, cada um dentro de um grupo de tbgrupoproduto (tabela tbsubgrupoproduto).</summary>
+''' <summary>Product subgroups, each within a group of tbgrupoproduto (table tbsubgrupoproduto).</summary>
 Public Class clnsubgrupoproduto
 
     Public Property codsubgrupoproduto As Integer
@@ -22,13 +22,13 @@ Public Class clnsubgrupoproduto
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbsubgrupoproduto where " & Campo & "=@p0", ValorAProcurar))
     End Sub
 
-    ''' <summary>Como buscarPorCampo, só no grupo pCodGrupoProduto.</summary>
+    ''' <summary>Like buscarPorCampo, only within group pCodGrupoProduto.</summary>
     Public Sub buscarPorCampo2(ByVal Campo As String, ByVal ValorAProcurar As Object, ByVal pCodGrupoProduto As Integer)
         Dim dd As New clsDados
         Carregar(dd.RetornarDataSet("select * from " & vNomeEsquema & "tbsubgrupoproduto where " & Campo & "=@p0 and codgrupoproduto=@p1", ValorAProcurar, pCodGrupoProduto))
     End Sub
 
-    ''' <summary>O próximo código (o maior + 1; 1 com a tabela vazia).</summary>
+    ''' <summary>The next code (the largest + 1; 1 when the table is empty).</summary>
     Public Function buscarcod() As Integer
         Dim dd As New clsDados
         Return dd.RetornarNumero("select max(codsubgrupoproduto) from " & vNomeEsquema & "tbsubgrupoproduto") + 1
@@ -49,7 +49,7 @@ Public Class clnsubgrupoproduto
         dd.ExecutarComando("delete from " & vNomeEsquema & "tbsubgrupoproduto where codsubgrupoproduto = @p0", codsubgrupoproduto)
     End Sub
 
-    ''' <summary>A lista da tela de consulta: código, descrição e grupo (campos de a = subgrupo, b = grupo).</summary>
+    ''' <summary>The list for the search screen: code, description and group (fields of a = subgroup, b = group).</summary>
     Public Function consultar(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String) As DataSet
         Dim dd As New clsDados
         Return dd.RetornarDataSet("select a.codsubgrupoproduto as Codigo, a.descricao as Descricao, b.descricao as Grupo from " & vNomeEsquema & "tbsubgrupoproduto as a " &

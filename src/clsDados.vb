@@ -2,8 +2,8 @@ Imports MySql.Data.MySqlClient
 Imports Npgsql
 
 ''' <summary>
-''' Acesso ao banco de dados cat: MariaDB/MySQL (MySql.Data) quando vSGBD = 1, PostgreSQL (Npgsql) quando vSGBD = 0,
-''' sempre pela string de conexão strConexao.
+''' Access to the cat database: MariaDB/MySQL (MySql.Data) when vSGBD = 1, PostgreSQL (Npgsql) when vSGBD = 0,
+''' always through the connection string strConexao.
 ''' </summary>
 Public Class clsDados
 
@@ -14,7 +14,7 @@ Public Class clsDados
         Return New MySqlConnection(strConexao)
     End Function
 
-    ''' <summary>Os valores vão como parâmetros @p0, @p1, ... na ordem dada; Nothing e data vazia (Date.MinValue) vão como null.</summary>
+    ''' <summary>The values go as parameters @p0, @p1, ... in the given order; Nothing and an empty date (Date.MinValue) go as null.</summary>
     Private Function NovoComando(ByVal SQL As String, ByVal Conexao As Common.DbConnection, ByVal Valores() As Object) As Common.DbCommand
         Dim Comando As Common.DbCommand = Conexao.CreateCommand()
         Comando.CommandText = SQL
@@ -40,7 +40,7 @@ Public Class clsDados
             End Using
         End Using
         If ds.Tables.Count = 0 Then ds.Tables.Add(New DataTable)
-        ' A primeira tabela leva o nome da tabela do From, como lê FrmCep: ds.Tables("TbMunicipio").
+        ' The first table takes the name of the From table, as FrmCep reads it: ds.Tables("TbMunicipio").
         Dim Origem As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(SQL, "\bfrom\s+(?:\w+\.)?(\w+)", Text.RegularExpressions.RegexOptions.IgnoreCase)
         If Origem.Success AndAlso Not ds.Tables.Contains(Origem.Groups(1).Value) Then ds.Tables(0).TableName = Origem.Groups(1).Value
         Return ds
@@ -56,14 +56,14 @@ Public Class clsDados
     End Function
 
     ''' <summary>
-    ''' O código novo: um a mais que o número que a consulta devolve (o último código, "order by ... desc
-    ''' limit 1"); 1 quando não há linha. Depois de gravar, o código gravado é o código novo menos um.
+    ''' The new code: one more than the number the query returns (the last code, "order by ... desc
+    ''' limit 1"); 1 when there is no row. After writing, the code written is the new code less one.
     ''' </summary>
     Public Function RetornarIdNumerico(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Return RetornarNumero(SQL, Valores) + 1
     End Function
 
-    ''' <summary>O primeiro campo da primeira linha que a consulta devolve, como número; 0 quando não há linha.</summary>
+    ''' <summary>The first field of the first row the query returns, as a number; 0 when there is no row.</summary>
     Public Function RetornarNumero(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using Conexao As Common.DbConnection = NovaConexao()
             Conexao.Open()
@@ -75,7 +75,7 @@ Public Class clsDados
         End Using
     End Function
 
-    ''' <summary>Conexão aberta com o MariaDB/MySQL, para quem monta o próprio MySqlCommand.</summary>
+    ''' <summary>An open connection to MariaDB/MySQL, for callers that build their own MySqlCommand.</summary>
     Public Function AbrirBancoMy() As MySqlConnection
         Dim Conexao As New MySqlConnection(strConexao)
         Conexao.Open()
@@ -83,10 +83,10 @@ Public Class clsDados
     End Function
 
     ''' <summary>
-    ''' Grava o conteúdo do arquivo no campo blob do registro pValorChave de pTabela; quando informados,
-    ''' pCampoArquivo recebe o caminho do arquivo e pCampoTamanho o seu tamanho em bytes. Devolve False,
-    ''' sem gravar, quando o arquivo não existe, passa de vTamanhoMaximoImagens ou o caminho passa de 254 caracteres;
-    ''' sem arquivo (caminho vazio: nenhuma imagem escolhida) não grava nada e devolve True.
+    ''' Writes the file's content into the blob field of record pValorChave of pTabela; when given,
+    ''' pCampoArquivo receives the file's path and pCampoTamanho its size in bytes. Returns False,
+    ''' without writing, when the file does not exist, exceeds vTamanhoMaximoImagens or the path exceeds 254 characters;
+    ''' with no file (empty path: no image chosen) it writes nothing and returns True.
     ''' </summary>
     Public Function gravaBlobDeArquivoMy(ByVal pTabela As String, ByVal pCampoChave As String, ByVal pCampoBlob As String,
                                          ByVal pCampoArquivo As String, ByVal pCampoTamanho As String,
@@ -102,8 +102,8 @@ Public Class clsDados
     End Function
 
     ''' <summary>
-    ''' Grava o arquivo como imagem em tbimagens (campo logo): com pImagemId = 0 cria a imagem pOrdem da
-    ''' entidade (pEntidade, pIdEntidade); senão substitui a imagem da linha pImagemId.
+    ''' Writes the file as an image in tbimagens (field logo): with pImagemId = 0 it creates image pOrdem of the
+    ''' entity (pEntidade, pIdEntidade); otherwise it replaces the image of row pImagemId.
     ''' </summary>
     Public Function gravaBlobDeArquivoMyTbImagens(ByVal pLegenda As String, ByVal pMomento As Integer, ByVal pImagemId As Integer,
                                                   ByVal pEntidade As String, ByVal pIdEntidade As Object, ByVal pOrdem As Object,
@@ -121,8 +121,8 @@ Public Class clsDados
     End Function
 
     ''' <summary>
-    ''' Mostra em pImagem a imagem guardada no campo blob: a do registro pValorChave de pTabela ou, com
-    ''' pOrdem, a imagem de ordem pOrdem que tbimagens guarda para a entidade pTabela. False quando não há imagem.
+    ''' Shows in pImagem the image stored in the blob field: that of record pValorChave of pTabela or, with
+    ''' pOrdem, the image with order pOrdem that tbimagens stores for entity pTabela. False when there is no image.
     ''' </summary>
     Public Function retornaBlobDeArquivoMy(ByVal pTabela As String, ByVal pCampoChave As String, ByVal pValorChave As Object,
                                            ByVal pCampoBlob As String, Optional ByVal pOrdem As String = "",
@@ -137,7 +137,7 @@ Public Class clsDados
         Return True
     End Function
 
-    ''' <summary>A imagem do blob (como em retornaBlobDeArquivoMy) num MemoryStream; Nothing quando não há imagem.</summary>
+    ''' <summary>The blob's image (as in retornaBlobDeArquivoMy) in a MemoryStream; Nothing when there is no image.</summary>
     Public Function retornaBlobDeArquivoImagemMyEmStream(ByVal pTabela As String, ByVal pCampoChave As String, ByVal pValorChave As Object,
                                                          ByVal pCampoBlob As String, Optional ByVal pOrdem As String = "") As IO.MemoryStream
         Dim ds As DataSet
@@ -159,7 +159,7 @@ Public Class clsDados
         Return IO.File.ReadAllBytes(pArquivo)
     End Function
 
-    ''' <summary>Um valor que o chamador já escreveu como literal do SQL ('texto', '%texto%', 'aaaa-mm-dd', 10, null), devolvido como valor de parâmetro.</summary>
+    ''' <summary>A value the caller already wrote as an SQL literal ('text', '%text%', 'yyyy-mm-dd', 10, null), returned as a parameter value.</summary>
     Public Shared Function ValorDoLiteral(ByVal Literal As Object) As Object
         If Literal Is Nothing OrElse IsDBNull(Literal) Then Return DBNull.Value
         If Not TypeOf Literal Is String Then Return Literal

@@ -2,8 +2,8 @@ Imports MileRo.EvalExpression
 
 Namespace AppDomainLoader
 ''' <summary>
-''' O tipo que uma dll de funções das fórmulas expõe: ExecutorDeExpressao cria-o pelo nome e lhe passa
-''' os termos da expressão e o domínio de origem.
+''' The type that a DLL of formula functions exposes: ExecutorDeExpressao creates it by name and passes it
+''' the terms of the expression and the source domain.
 ''' </summary>
 Public Interface IExecutorDeDll
     Function Execute(ByVal lista As List(Of Expressao), ByVal domainOriginal As AppDomain) As Double
