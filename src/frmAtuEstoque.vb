@@ -1,7 +1,7 @@
 ''' <summary>
-''' Atualização do estoque (inventário): lista os produtos dos filtros escolhidos (clnprodutos.filtraDadosProdutos)
-''' e grava o estoque digitado em cada um. Cada acerto fica no log do cadastro de produtos como alteração do
-''' estoque atual, que o histórico do estoque mostra.
+''' Stock update (inventory): lists the products of the chosen filters (clnprodutos.filtraDadosProdutos)
+''' and saves the stock typed for each. Each adjustment goes into the product register's log as a change of
+''' the current stock, which the stock history shows.
 ''' </summary>
 Public Class frmAtuEstoque
 
@@ -59,7 +59,7 @@ Public Class frmAtuEstoque
         MarcaCodigo(cboCodMarcaModelo, lblCodMarcaModelo, "tbmarcamodelo", "descricao", "codmarcamodelo")
     End Sub
 
-    ''' <summary>Lista os produtos; a coluna Estoque é a única que se digita, e estoqueanterior guarda o valor lido.</summary>
+    ''' <summary>Lists the products; the Estoque column is the only one typed in, and estoqueanterior keeps the value read.</summary>
     Private Sub btnFiltrar_Click(sender As Object, e As EventArgs) Handles btnFiltrar.Click
         dsProdutos = New clnprodutos().filtraDadosProdutos(cboCodDepartamento, lblCodDepartamento, cboCodGrupoProduto, lblCodGrupoProduto,
                                                            cboCodSubGrupo, lblCodSubGrupo, cboFabricante, lblCodFabricante,
@@ -82,7 +82,7 @@ Public Class frmAtuEstoque
         dgvProdutos.Columns("qtdestoqueatual").DefaultCellStyle.Format = "N2"
     End Sub
 
-    ''' <summary>Grava o estoque dos produtos (ou das linhas da grade) cuja quantidade foi mudada.</summary>
+    ''' <summary>Saves the stock of the products (or of the variation grid's lines) whose quantity was changed.</summary>
     Private Sub btnAtualizar_Click(sender As Object, e As EventArgs) Handles btnAtualizar.Click
         If PodeAlterar(Me.Name) = False Then
             MsgBox("Você não tem permissão para essa operação neste local", MsgBoxStyle.Exclamation, Me.Text)

@@ -52,7 +52,7 @@ Public Class frmCapturaImagem
         NomeAleatorio = geraNumeroAleatorio(1, 300).ToString("000") & ".jpg"
         'grava imagem no diretorio temporario do projeto
         txtFoto01.Text = gravaImagemEmDisco2(picFoto01, NomeAleatorio)
-        'caminho local do endereço file:///
+        'local path of the file:/// address
         If txtFoto01.Text <> "" Then txtFoto01.Text = New Uri(txtFoto01.Text).LocalPath
 
         'verifica arquivo gerado para saber seu tamanho
@@ -86,7 +86,7 @@ Public Class frmCapturaImagem
                 ' This second path replaces the first in txtFoto01, so the owner receives the
                 ' resized file.
                 txtFoto01.Text = gravaImagemEmDiscoRPT(picFoto01, NomeAleatorio)
-                'caminho local do endereço file:///
+                'local path of the file:/// address
                 If txtFoto01.Text <> "" Then txtFoto01.Text = New Uri(txtFoto01.Text).LocalPath
             End If
 

@@ -4,7 +4,7 @@ Public Class frmCfop
         Return New clnCfop
     End Function
 
-    ''' <summary>O CFOP tem quatro algarismos (5102 ou 5.102).</summary>
+    ''' <summary>The CFOP has four digits (5102 or 5.102).</summary>
     Protected Overrides Function Critica() As String
         Dim Erros As String = MyBase.Critica()
         If Not txtcfop.Text.Replace(".", "").Trim Like "####" Then Erros &= "CFOP deve ter quatro algarismos" & Environment.NewLine

@@ -4,7 +4,7 @@ Public Class frmCodServicos
         Return New clnCodserv
     End Function
 
-    ''' <summary>O serviço é o defeito com sua causa e sua solução; não tem descrição própria.</summary>
+    ''' <summary>The service is the defect with its cause and its solution; it has no description of its own.</summary>
     Protected Overrides Function Critica() As String
         If GroupBox1.Controls("lbliddefeito").Text = "" Then Return "Defeito é obrigatório" & Environment.NewLine
         Return ""

@@ -1,8 +1,8 @@
 ''' <summary>
-''' Consulta de produtos por descrição, código ou código de barras, com filtros de grupo, subgrupo e status.
-''' O produto escolhido (OK ou duplo clique) vai para a tela dona: o código do cadastro de produtos, a pesquisa
-''' da venda ou, aberta pelo menu, um orçamento novo. Aberta como "Reajuste de Preços", o OK reajusta em um
-''' percentual o preço de venda dos produtos marcados (ou de todos os listados).
+''' Product search by description, code or barcode, with group, subgroup and status filters.
+''' The chosen product (OK or double click) goes to the owner form: the code of the product register, the sale's
+''' search or, when opened from the menu, a new quote. Opened as "Reajuste de Preços", OK adjusts by a
+''' percentage the sale price of the ticked products (or of all those listed).
 ''' </summary>
 Partial Public Class frmConsultaProdutos
 
@@ -29,8 +29,8 @@ Partial Public Class frmConsultaProdutos
     End Sub
 
     ''' <summary>
-    ''' Lista os produtos do texto pesquisado (descrição que o contenha; número de 8 dígitos ou mais é código de
-    ''' barras, menor é o código), do grupo, do subgrupo e do status escolhidos.
+    ''' Lists the products of the searched text (a description containing it; a number of 8 digits or more is a
+    ''' barcode, a shorter one is the code), of the chosen group, subgroup and status.
     ''' </summary>
     Private Sub Pesquisa(Optional pCampo As String = "", Optional pValor As String = "")
         If cboStatusProduto.SelectedIndex < 0 Then Exit Sub
@@ -67,7 +67,7 @@ Partial Public Class frmConsultaProdutos
         dtvPrecos.DataSource = Nothing
     End Sub
 
-    ''' <summary>Mostra o produto da linha pLinha da lista, sua imagem e seus preços nas condições de pagamento.</summary>
+    ''' <summary>Shows the product of line pLinha of the list, its image and its prices in the payment conditions.</summary>
     Private Sub mostraItem(pLinha As Integer)
         If pLinha < 0 Or pLinha >= ds.Tables(0).Rows.Count Then Exit Sub
         Dim vProduto As DataRow = CType(dtvProdutos.Rows(pLinha).DataBoundItem, DataRowView).Row
@@ -102,7 +102,7 @@ Partial Public Class frmConsultaProdutos
         dtvPrecos.DataSource = dsPrc.Tables(0)
     End Sub
 
-    ''' <summary>Leva o produto escolhido para a tela que abriu a consulta, ou reajusta os preços.</summary>
+    ''' <summary>Takes the chosen product to the form that opened the search, or adjusts the prices.</summary>
     Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
         If Reajuste() Then
             ReajustaPrecos()
@@ -118,13 +118,13 @@ Partial Public Class frmConsultaProdutos
         Me.Close()
     End Sub
 
-    ''' <summary>O produto escolhido para as telas de venda, ou um orçamento novo (frmConsultaProdutos.3.vb).</summary>
+    ''' <summary>The chosen product for the sales forms, or a new quote (frmConsultaProdutos.3.vb).</summary>
     Partial Private Sub DevolveProduto()
     End Sub
 
     ''' <summary>
-    ''' Pede o percentual e aplica ao preço de venda dos produtos marcados (ou de todos os listados);
-    ''' um percentual negativo reduz o preço.
+    ''' Asks for the percentage and applies it to the sale price of the ticked products (or of all those listed);
+    ''' a negative percentage lowers the price.
     ''' </summary>
     Private Sub ReajustaPrecos()
         Dim vLinhas As New List(Of DataGridViewRow)
@@ -176,7 +176,7 @@ Partial Public Class frmConsultaProdutos
         If txtPesquisaProduto.Text.Trim.Length <> 1 Then Pesquisa()
     End Sub
 
-    ''' <summary>Enter usa o primeiro produto da lista; seta para baixo passa para a lista.</summary>
+    ''' <summary>Enter uses the first product of the list; the down arrow moves to the list.</summary>
     Private Sub txtPesquisaProduto_KeyUp(sender As Object, e As KeyEventArgs) Handles txtPesquisaProduto.KeyUp
         If e.KeyCode = Keys.Down And dtvProdutos.Rows.Count > 0 Then dtvProdutos.Focus()
         If e.KeyCode = Keys.Enter And IsNumeric(lblCodigo.Text) Then cmdOk_Click(sender, e)
@@ -237,7 +237,7 @@ Partial Public Class frmConsultaProdutos
         If e.RowIndex >= 0 Then lblcodcondicoespgto.Text = dtvPrecos.Rows(e.RowIndex).Cells("codcondicoespgto").Value.ToString
     End Sub
 
-    ''' <summary>Só um produto escolhido pode ser usado.</summary>
+    ''' <summary>Only a chosen product can be used.</summary>
     Private Sub lblCodigo_TextChanged(sender As Object, e As EventArgs) Handles lblCodigo.TextChanged
         cmdOk.Enabled = IsNumeric(lblCodigo.Text) Or Reajuste()
     End Sub

@@ -1,4 +1,4 @@
-''' <summary>O produto escolhido volta para as telas de venda (de outras partes) que abriram a consulta.</summary>
+''' <summary>The chosen product goes back to the sales forms (of other parts) that opened the search.</summary>
 Partial Public Class frmConsultaProdutos
 
     Private Sub DevolveProduto()
@@ -8,7 +8,7 @@ Partial Public Class frmConsultaProdutos
             Case "FRMSAIDAESTOQUE"
                 frmSaidaEstoque.txtPesquisaProduto.Text = lblCodigo.Text
             Case Else
-                ' Aberta pelo menu: o produto começa um orçamento novo.
+                ' Opened from the menu: the product starts a new quote.
                 If PodeAcessar("FRMSAIDAESTOQUE", True) Then
                     frmSaidaEstoque.Tag = lblCodigo.Text
                     frmSaidaEstoque.MdiParent = Owner

@@ -2,8 +2,8 @@
 Partial Class frmConsultaProdutos
     Inherits System.Windows.Forms.Form
 
-    ' Pesquisa (GroupBox1), lista (GroupBox2), detalhes do produto escolhido (GroupBox3) e os preços dele em cada
-    ' condição de pagamento (GroupBox4).
+    ' Search (GroupBox1), list (GroupBox2), details of the chosen product (GroupBox3) and its prices in each
+    ' payment condition (GroupBox4).
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.ImageList1 = New ImageList(Me.components)

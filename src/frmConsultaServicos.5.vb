@@ -3,12 +3,12 @@ Partial Public Class frmConsultaServicos
 
     Friend WithEvents AlterarStatusManualToolStripMenuItem As ToolStripMenuItem
 
-    ''' <summary>Corre na thread da porta serial: só acrescenta a resposta do modem a vTextoModem.</summary>
+    ''' <summary>Runs on the serial port's thread: it only appends the modem's reply to vTextoModem.</summary>
     Private Sub PortaSerialCR_DataReceived(sender As Object, e As IO.Ports.SerialDataReceivedEventArgs) Handles PortaSerialCR.DataReceived
         vTextoModem += Convert.ToString(PortaSerialCR.ReadExisting()) & vbCrLf
     End Sub
 
-    ''' <summary>O status da O.S. selecionada por SMS ao celular do cliente (versões Single/Pro).</summary>
+    ''' <summary>The status of the selected service order by SMS to the client's mobile (Single/Pro editions).</summary>
     Private Sub btnSMS_Click(sender As Object, e As EventArgs) Handles btnSMS.Click
         If Not IsNumeric(lblCodigo.Text) Or dgvOs.CurrentRow Is Nothing Then Exit Sub
         If versaoComercial() = "FREE" Then
@@ -23,7 +23,7 @@ Partial Public Class frmConsultaServicos
         My.Forms.frmSMS.ShowDialog()
     End Sub
 
-    ''' <summary>O status manual escolhido filtra a pesquisa ("Todos" não filtra).</summary>
+    ''' <summary>The chosen manual status filters the search ("Todos" does not filter).</summary>
     Private Sub cboStatusManual_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboStatusManual.SelectedIndexChanged
         cboStatusManual_LostFocus(sender, e)
         cmdPesquisaSimilar_Click(sender, e)
@@ -38,7 +38,7 @@ Partial Public Class frmConsultaServicos
 
     End Sub
 
-    ''' <summary>Muda o status manual da O.S. selecionada (frmStatusManual) e pesquisa de novo.</summary>
+    ''' <summary>Changes the manual status of the selected service order (frmStatusManual) and searches again.</summary>
     Private Sub AlterarStatusManualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlterarStatusManualToolStripMenuItem.Click
         If Not IsNumeric(lblCodigo.Text) Then Exit Sub
         frmStatusManual.lblOS.Text = lblCodigo.Text

@@ -13,7 +13,7 @@ Partial Class frmFormaefetivapg
         Campo(Of TextBox)("txtnumconvenio", "Convênio:", 10, 142, 150)
         Campo(Of TextBox)("txtcodempresa", "Código da empresa:", 170, 142, 150)
         Campo(Of TextBox)("txtinstrucoes", "Instruções do boleto:", 10, 184, 510)
-        ' A imagem da forma (o QR Code do Pix que a venda mostra): o arquivo escolhido, o botão e a figura.
+        ' The payment method's image (the Pix QR Code the sale shows): the chosen file, the button and the picture.
         Me.txtarquivoimagem = Campo(Of TextBox)("txtarquivoimagem", "Imagem (QR Code do Pix):", 10, 226, 400)
         Me.cmdFoto = Campo(Of Button)("cmdFoto", "", 420, 226, 100)
         Me.cmdFoto.Text = "Imagem padrão"

@@ -4,13 +4,13 @@ Public Class frmFormaefetivapg
         Return New clnFormaefetivapg With {.arquivoimagem = "", .imagempadrao = ""}
     End Function
 
-    ' clnFormaefetivapg.buscar lê pelo código já dado.
+    ' clnFormaefetivapg.buscar reads by the code already set.
     Protected Overrides Sub Buscar(ByVal Dados As Object, ByVal Codigo As String)
         Dados.idformaefetivapg = CInt(Codigo)
         Dados.buscar()
     End Sub
 
-    ' A imagem da forma fica no blob logo (o que frmQrcodePix mostra na venda com Pix).
+    ' The payment method's image is kept in the logo blob (what frmQrcodePix shows in a sale by Pix).
     Protected Overrides Function Carregar(ByVal Codigo As String) As Boolean
         If Not MyBase.Carregar(Codigo) Then Return False
         If txtarquivoimagem.Text <> "" AndAlso Not New clsDados().retornaBlobDeArquivoMy("tbformaefetivapg", "idformaefetivapg", CInt(Codigo), "logo", "", picFoto) Then
@@ -30,7 +30,7 @@ Public Class frmFormaefetivapg
         GravaImagem(CInt(Codigo))
     End Sub
 
-    ' Como no grupo de produtos: o arquivo vai para o blob logo e seu caminho para arquivoimagem.
+    ' As in the product group: the file goes to the logo blob and its path to arquivoimagem.
     Private Sub GravaImagem(ByVal Codigo As Integer)
         If Not New clsDados().gravaBlobDeArquivoMy("tbformaefetivapg", "idformaefetivapg", "logo", "arquivoimagem", "", Codigo, txtarquivoimagem.Text.Trim) Then
             MsgBox("A imagem não foi gravada" & Chr(13) &
@@ -53,7 +53,7 @@ Public Class frmFormaefetivapg
         End Try
     End Sub
 
-    ' Sem arquivo (cancelar, novo, outro registro) a figura sai da tela.
+    ' With no file (cancel, new, another record) the picture leaves the screen.
     Private Sub txtarquivoimagem_TextChanged(sender As Object, e As EventArgs) Handles txtarquivoimagem.TextChanged
         If txtarquivoimagem.Text = "" Then picFoto.Image = Nothing
     End Sub

@@ -4,7 +4,7 @@ Public Class frmFormulas
         Return New clnFormulas
     End Function
 
-    ''' <summary>O editor monta a fórmula com os campos do uso informado e a devolve em txtformula.</summary>
+    ''' <summary>The editor builds the formula with the fields of the given use and returns it in txtformula.</summary>
     Private Sub btnEditor_Click(sender As Object, e As EventArgs) Handles btnEditor.Click
         frmEditorDeFormulas.lbluso.Text = Format(Val(txtuso.Text), "00")
         frmEditorDeFormulas.lblidformula.Text = txtCodigo.Text

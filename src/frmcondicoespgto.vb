@@ -4,7 +4,7 @@ Public Class frmcondicoespgto
         Return New clnCondicoesPgto
     End Function
 
-    ''' <summary>As parcelas: pelo menos uma; com mais de uma, o intervalo entre elas em dias.</summary>
+    ''' <summary>The instalments: at least one; with more than one, the interval between them in days.</summary>
     Protected Overrides Function Critica() As String
         Dim Erros As String = MyBase.Critica()
         Dim Parcelas As String = GroupBox1.Controls("txtqtdparcelas").Text

@@ -1,6 +1,6 @@
 Namespace EvalExpression
 
-''' <summary>Um número da expressão.</summary>
+''' <summary>A number of the expression.</summary>
 Public Class Numero
     Inherits Expressao
 
@@ -16,7 +16,7 @@ Public Class Numero
     End Function
 End Class
 
-''' <summary>Operação de dois termos: + - * / ^.</summary>
+''' <summary>Operation on two terms: + - * / ^.</summary>
 Public Class Operacao
     Inherits Expressao
 
@@ -29,7 +29,7 @@ Public Class Operacao
         Me.posicao = posicao
     End Sub
 
-    ''' <summary>+ e - valem 1, * e / valem 2, ^ vale 4 (o sinal de menos vale 3).</summary>
+    ''' <summary>+ and - rank 1, * and / rank 2, ^ ranks 4 (the minus sign ranks 3).</summary>
     Public ReadOnly Property precedencia As Integer
         Get
             Select Case simbolo
@@ -55,7 +55,7 @@ Public Class Operacao
     End Function
 End Class
 
-''' <summary>Sinal de menos antes de um termo.</summary>
+''' <summary>Minus sign before a term.</summary>
 Public Class Negativo
     Inherits Unario
 
@@ -73,9 +73,9 @@ Public Class Negativo
 End Class
 
 ''' <summary>
-''' Avalia expressões das fórmulas: números (ponto ou vírgula decimal), + - * / ^, sinal de menos e
-''' parênteses, com a precedência usual (^ antes de * e /, estes antes de + e -; ^ associa à
-''' direita). Expressão vazia vale 0.
+''' Evaluates the formulas' expressions: numbers (decimal point or comma), + - * / ^, minus sign and
+''' parentheses, with the usual precedence (^ before * and /, these before + and -; ^ associates to
+''' the right). An empty expression is 0.
 ''' </summary>
 Public Class Avaliador
 
@@ -85,8 +85,8 @@ Public Class Avaliador
     End Function
 
     ''' <summary>
-    ''' Monta a árvore pela pilha de operadores (AbrePar marca cada parêntese aberto) e a pilha de
-    ''' termos; posições contam a partir de 1.
+    ''' Builds the tree with the operator stack (AbrePar marks each open parenthesis) and the term
+    ''' stack; positions count from 1.
     ''' </summary>
     Public Shared Function monta(ByVal expressao As String) As Expressao
         Dim operadores As New Stack(Of Expressao)
@@ -131,7 +131,7 @@ Public Class Avaliador
                     End If
                 Else
                     Dim op As New Operacao(c, posicao)
-                    ' Reduz o que tem precedência maior, ou igual quando associa à esquerda (todos menos ^).
+                    ' Reduces what has higher precedence, or equal when it associates to the left (all but ^).
                     While operadores.Count > 0 AndAlso Not TypeOf operadores.Peek() Is AbrePar AndAlso
                         (precedencia(operadores.Peek()) > op.precedencia Or (precedencia(operadores.Peek()) = op.precedencia And c <> "^"c))
                         reduz(operadores, termos)
