@@ -1,6 +1,6 @@
 ''' <summary>
-''' Grupos de usuários e o que cada grupo pode fazer em cada formulário do sistema (tbalcadasgrupo);
-''' frmUsuario dá ao usuário as permissões do seu grupo.
+''' User groups and what each group may do in each form of the system (tbalcadasgrupo);
+''' frmUsuario gives a user the permissions of the user's group.
 ''' </summary>
 Public Class frmGrupousuarios
 
@@ -8,7 +8,7 @@ Public Class frmGrupousuarios
         Return New clnTabelas("tbgrupousuarios")
     End Function
 
-    ''' <summary>Mostra o grupo e suas permissões, com uma linha, ainda sem nada permitido, para cada formulário que não tinha.</summary>
+    ''' <summary>Shows the group and its permissions, adding a line, with nothing allowed yet, for each form that had none.</summary>
     Protected Overrides Function Carregar(ByVal Codigo As String) As Boolean
         If Not MyBase.Carregar(Codigo) Then Return False
         Dim dd As New clsDados
@@ -53,7 +53,7 @@ Public Class frmGrupousuarios
         MyBase.Excluir(Codigo)
     End Sub
 
-    ''' <summary>Sem grupo na tela, a lista de permissões fica vazia.</summary>
+    ''' <summary>With no group on screen, the permission list is empty.</summary>
     Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
         If Not IsNumeric(txtCodigo.Text) Then dgvAlcadas.Rows.Clear()
     End Sub

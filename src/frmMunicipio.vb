@@ -2,7 +2,7 @@ Public Class frmMunicipio
 
     Public Sub New()
         InitializeComponent()
-        ' O código do município é o do IBGE, digitado pelo usuário.
+        ' The city code is the IBGE one, typed by the user.
         CodigoInformado = True
     End Sub
 

@@ -24,7 +24,7 @@ Partial Public Class frmOrcamentoServ
         EncheCombo(cboIdSolucao, "tbsolucoes", "descricao", 0, 1)
         EncheComboCondicao(cboCodCondicaoPagamento, "tbcondicoespgto", "descricao", 0, 1, "aplicavela", "<>", "'2'")
         EncheCombo(cbostatus, "tbstatus", "idstatus", 0, 1)
-        ' Aberto junto da O.S., o orçamento é o da O.S. que está na tela.
+        ' Opened while the order form is open, the quote is that of the order shown there.
         For Each vForm As Form In MDIMenuPrinMileRo.MdiChildren
             If vForm.Name = "frmOrdemServico" Then
                 If IsNumeric(frmOrdemServico.txtCodigo.Text) Then txtCodigo.Text = frmOrdemServico.txtCodigo.Text
@@ -37,7 +37,7 @@ Partial Public Class frmOrcamentoServ
         End If
     End Sub
 
-    ''' <summary>A O.S. de txtCodigo (cliente, equipamento, defeito, situação) e o seu orçamento com intervenções, peças e valores.</summary>
+    ''' <summary>The order in txtCodigo (customer, equipment, defect, status) and its quote with interventions, parts and values.</summary>
     Private Sub carregaDados()
         Dim vOs As New clnOs
         vOs.Buscar("idos", CInt(txtCodigo.Text))
@@ -46,7 +46,7 @@ Partial Public Class frmOrcamentoServ
             txtCodigo.Text = ""
             Exit Sub
         End If
-        ' Carregada a O.S., o número só muda pelo Cancelar.
+        ' Once the order is loaded, its number changes only through Cancelar.
         txtCodigo.Enabled = False
         lblCodCliente.Text = vOs.codcliente
         lblnomecontato.Text = vOs.nomecontato
@@ -69,7 +69,7 @@ Partial Public Class frmOrcamentoServ
         vOrc.Buscar("idos", CInt(txtCodigo.Text))
         If vOrc.NumRegistros > 0 Then
             lblIdOrcamento.Text = vOrc.idorcamentoserv
-            ' A condição vem antes dos valores gravados, que substituem os dela.
+            ' The condition is set before the saved values, which replace the ones it gives.
             If BuscaDescricao(cboCodCondicaoPagamento, "tbcondicoespgto", "codcondicoespgto", vOrc.codcondicaopg, "descricao") Then lblCodCondicaoPg.Text = vOrc.codcondicaopg
             mskPrazoPgDias.Text = vOrc.prazopgdias
             If Year(vOrc.vencimento) > 1900 Then lblPrazoMaximoPg.Text = vOrc.vencimento.ToShortDateString
@@ -87,7 +87,7 @@ Partial Public Class frmOrcamentoServ
         vdadosoriginais = dadosatuais(TabPage3)
     End Sub
 
-    ''' <summary>Refaz mStatus com a situação gravada, que outra tela pode ter mudado.</summary>
+    ''' <summary>Refreshes mStatus from the saved status, which another form may have changed.</summary>
     Private Sub frmOrcamentoServ_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
         Dim vOs As New clnOs
@@ -95,7 +95,7 @@ Partial Public Class frmOrcamentoServ
         If vOs.NumRegistros > 0 Then mStatus = vOs.statusdaos
     End Sub
 
-    ''' <summary>O cliente: nome, chave de acesso, celular para SMS e a sua condição de pagamento padrão.</summary>
+    ''' <summary>The customer: name, access key, mobile for SMS and the customer's default payment condition.</summary>
     Private Sub lblCodCliente_TextChanged(sender As Object, e As EventArgs) Handles lblCodCliente.TextChanged
         If Not IsNumeric(lblCodCliente.Text.Trim) Then Exit Sub
         Dim vCliente As New clnclientes
@@ -114,7 +114,7 @@ Partial Public Class frmOrcamentoServ
         End If
     End Sub
 
-    ''' <summary>Não se altera o orçamento de uma O.S. aprovada (situação acima de 4).</summary>
+    ''' <summary>The quote of an approved order (status above 4) cannot be changed.</summary>
     Private Function possuiandamento() As Boolean
         If mStatus <> "" AndAlso CInt(mStatus) > 4 Then
             MsgBox("Não é possível alterar Orçamento de Serviços após ele ter sido aprovado." & vbCr & "A O.S. apresenta status: " & lblStatus.Text.Trim, MsgBoxStyle.Information, Me.Text)
@@ -171,7 +171,7 @@ Partial Public Class frmOrcamentoServ
         LimpaItem()
     End Sub
 
-    ''' <summary>A intervenção escolhida nos campos, e as suas peças na aba 2.</summary>
+    ''' <summary>Shows the intervention chosen in the fields, and its parts on tab 2.</summary>
     Private Sub lblidosintervencoes_TextChanged(sender As Object, e As EventArgs) Handles lblidosintervencoes.TextChanged
         If Not IsNumeric(lblidosintervencoes.Text) Then Exit Sub
         Dim vInt As New clnOsintervencoes
@@ -199,7 +199,7 @@ Partial Public Class frmOrcamentoServ
         If e.RowIndex >= 0 Then lblidosintervencoes.Text = dtvIntervencoes.Rows(e.RowIndex).Cells(0).Value.ToString
     End Sub
 
-    ''' <summary>Duplo clique leva às peças da intervenção.</summary>
+    ''' <summary>A double click goes to the intervention's parts.</summary>
     Private Sub dtvIntervencoes_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtvIntervencoes.CellContentDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         lblidosintervencoes.Text = dtvIntervencoes.Rows(e.RowIndex).Cells(0).Value.ToString
@@ -214,7 +214,7 @@ Partial Public Class frmOrcamentoServ
         If IsNumeric(cboidintervencao.Text) Then lblidosintervencoes.Text = cboidintervencao.Text
     End Sub
 
-    ''' <summary>O técnico padrão dos parâmetros para uma intervenção nova.</summary>
+    ''' <summary>The default technician of the parameters, for a new intervention.</summary>
     Private Sub buscaTecnicoPadrao()
         Dim oParametro As New clnParametros
         oParametro.Buscar("idparametro", 1)
@@ -311,7 +311,7 @@ Partial Public Class frmOrcamentoServ
         gravarOrcamento()
     End Sub
 
-    ''' <summary>O serviço padrão (tbcodserv) traz defeito, causa, solução, valor e tempo médios.</summary>
+    ''' <summary>The standard service (tbcodserv) brings its defect, cause, solution, average value and average time.</summary>
     Private Sub txtIdCodServico_LostFocus(sender As Object, e As EventArgs) Handles txtIdCodServico.LostFocus
         txtIdCodServico.BackColor = vCorPadraoCampo
         If Not IsNumeric(txtIdCodServico.Text) Then Exit Sub
@@ -336,7 +336,7 @@ Partial Public Class frmOrcamentoServ
         mskValor.Text = FormatNumber(CDec("0" & mskQtd.Text) * CDec("0" & mskunitario.Text), 2)
     End Sub
 
-    ''' <summary>O tempo gasto (hh:mm) entre o início e o fim informados.</summary>
+    ''' <summary>The time spent (hh:mm) between the start and end given.</summary>
     Private Sub mskhorario_LostFocus(sender As Object, e As EventArgs) Handles mskhorarioinicio.LostFocus, mskhorariofim.LostFocus
         sender.BackColor = vCorPadraoCampo
         If IsDate(mskhorarioinicio.Text) And IsDate(mskhorariofim.Text) Then
@@ -352,7 +352,7 @@ Partial Public Class frmOrcamentoServ
         txtIdCodServico_LostFocus(sender, e)
     End Sub
 
-    ''' <summary>O defeito informado na entrada vira o defeito constatado.</summary>
+    ''' <summary>The defect reported at check-in becomes the defect found.</summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         cboIdDefeito.Text = lbldefeitoinformado.Text
         If Not BuscaCodigoLabel(lblIdDefeito, "tbdefeitos", "descricao", cboIdDefeito.Text, "iddefeito") Then lblIdDefeito.Text = ""
@@ -378,7 +378,7 @@ Partial Public Class frmOrcamentoServ
         If cboIdCausa.Text.Trim = "" OrElse Not BuscaCodigoLabel(LblIdCausa, "tbcausas", "descricao", cboIdCausa.Text, "idcausa") Then LblIdCausa.Text = ""
     End Sub
 
-    ''' <summary>A solução escolhida vira a descrição do serviço quando esta ainda está vazia.</summary>
+    ''' <summary>The solution chosen becomes the service description while that is still empty.</summary>
     Private Sub cboIdSolucao_LostFocus(sender As Object, e As EventArgs) Handles cboIdSolucao.LostFocus, cboIdSolucao.SelectedValueChanged
         cboIdSolucao.BackColor = vCorPadraoCampo
         If cboIdSolucao.Text.Trim = "" OrElse Not BuscaCodigoLabel(lblIdSolucao, "tbsolucoes", "descricao", cboIdSolucao.Text, "idsolucao") Then
@@ -392,7 +392,7 @@ Partial Public Class frmOrcamentoServ
 
 #Region "Peças"
 
-    ''' <summary>As peças da intervenção escolhida (dtvProdutos) ou de todas as intervenções da O.S. (dtvProdutosGeral).</summary>
+    ''' <summary>The parts of the intervention chosen (dtvProdutos) or of all the order's interventions (dtvProdutosGeral).</summary>
     Private Sub AtualizaGridProdutos(ByVal pGrid As DataGridView)
         pGrid.Rows.Clear()
         Dim vGeral As Boolean = (pGrid.Name = "dtvProdutosGeral")
@@ -432,8 +432,8 @@ Partial Public Class frmOrcamentoServ
     End Sub
 
     ''' <summary>
-    ''' O produto pelo código (até 7 algarismos), pelo código de barras (8 ou mais) ou por parte da
-    ''' descrição; só um achado é aceito.
+    ''' The product by its code (up to 7 digits), its barcode (8 or more) or part of its
+    ''' description; only a single match is taken.
     ''' </summary>
     Private Sub buscaProduto()
         Dim vTexto As String = txtPesquisaProduto.Text.Trim
@@ -470,7 +470,7 @@ Partial Public Class frmOrcamentoServ
         buscaProduto()
     End Sub
 
-    ''' <summary>Os dados do produto escolhido: descrição, código de barras, preços, unidade e estoque.</summary>
+    ''' <summary>The data of the product chosen: description, barcode, prices, unit and stock.</summary>
     Private Sub lblCodigoProduto_TextChanged(sender As Object, e As EventArgs) Handles lblCodigoProduto.TextChanged
         If Not IsNumeric(lblCodigoProduto.Text) Then Exit Sub
         Dim vds As DataSet = New clnprodutos().pesquisar("codproduto", "=", lblCodigoProduto.Text, "System.Integer")
@@ -553,7 +553,7 @@ Partial Public Class frmOrcamentoServ
         atualizaItens()
     End Sub
 
-    ''' <summary>Depois de um item: os campos limpos, as peças da intervenção, os totais e o orçamento gravado.</summary>
+    ''' <summary>After an item: the fields cleared, the intervention's parts and the totals refreshed, and the quote saved.</summary>
     Private Sub atualizaItens()
         LimpaItem()
         AtualizaGridProdutos(dtvProdutos)
@@ -561,7 +561,7 @@ Partial Public Class frmOrcamentoServ
         gravarOrcamento()
     End Sub
 
-    ''' <summary>O item escolhido volta aos campos para alterar ou remover.</summary>
+    ''' <summary>The item chosen goes back to the fields, to be changed or removed.</summary>
     Private Sub dtvProdutos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtvProdutos.CellClick, dtvProdutos.CellContentClick, dtvProdutos.CellContentDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         Dim vLinha As DataGridViewRow = dtvProdutos.Rows(e.RowIndex)

@@ -4,8 +4,8 @@ Partial Public Class frmOrcamentoServ
 #Region "Valores"
 
     ''' <summary>
-    ''' Serviços (soma das intervenções), peças (qtd x (unitário - desconto)) e os custos da O.S.;
-    ''' uma soma sem linhas vem nula e fica 0,00.
+    ''' Services (sum of the interventions), parts (qty x (unit price - discount)) and the order's costs;
+    ''' a sum with no rows comes back null and becomes 0,00.
     ''' </summary>
     Public Sub CalculaValorTotal()
         If IsNumeric(txtCodigo.Text) Then
@@ -27,9 +27,9 @@ Partial Public Class frmOrcamentoServ
     End Sub
 
     ''' <summary>
-    ''' Total geral = serviços + peças + acréscimos (de peças, de serviços e o geral) - descontos (idem);
-    ''' a pagar é o total geral menos o adiantamento. Serviços 100,00 e peças 200,00 com 20,00 de
-    ''' desconto nas peças e 5,00 de acréscimo nos serviços dão 285,00.
+    ''' Grand total = services + parts + surcharges (on parts, on services and overall) - discounts (likewise);
+    ''' the amount to pay is the grand total less the advance. Services 100,00 and parts 200,00 with a
+    ''' 20,00 discount on parts and a 5,00 surcharge on services give 285,00.
     ''' </summary>
     Private Sub AtualizaValorOrcamento()
         Dim vTotal As Decimal = CDec("0" & lblValorServicos.Text) + CDec("0" & lblValorPecas.Text)
@@ -52,15 +52,16 @@ Partial Public Class frmOrcamentoServ
         dtvProdutosGeral.Rows.Clear()
     End Sub
 
-    ''' <summary>Percentual que pValor é de pBase (0 sem base).</summary>
+    ''' <summary>The percentage pValor is of pBase (0 with no base).</summary>
     Private Function percentual(ByVal pValor As String, ByVal pBase As String) As Decimal
         If CDec("0" & pBase) = 0 Then Return 0
         Return Math.Round(CDec("0" & pValor) * 100 / CDec("0" & pBase), 2)
     End Function
 
     ''' <summary>
-    ''' O cabeçalho do orçamento da O.S.: criado com o primeiro item e depois mantido com a condição,
-    ''' os valores, os acréscimos e descontos (em reais e em percentual) e a conclusão da tela.
+    ''' The header of the order's quote: created with the first item and then kept up to date with the
+    ''' condition, the values, the surcharges and discounts (in reais and as percentages) and the
+    ''' conclusion on screen.
     ''' </summary>
     Private Sub gravarOrcamento()
         Dim vOrc As New clnOrcamentosserv
@@ -105,8 +106,8 @@ Partial Public Class frmOrcamentoServ
     End Sub
 
     ''' <summary>
-    ''' A condição de pagamento escolhida: os seus percentuais sobre peças e serviços viram os
-    ''' descontos e acréscimos, e o prazo, o vencimento; abaixo do valor mínimo, avisa.
+    ''' The payment condition chosen: its percentages on parts and services become the discounts
+    ''' and surcharges, and its term the due date; below its minimum value, it warns.
     ''' </summary>
     Private Sub lblCodCondicaoPg_TextChanged(sender As Object, e As EventArgs) Handles lblCodCondicaoPg.TextChanged
         If Not IsNumeric(lblCodCondicaoPg.Text) OrElse CInt(lblCodCondicaoPg.Text) = 0 Then Exit Sub
@@ -208,7 +209,7 @@ Partial Public Class frmOrcamentoServ
         txtCodigo.Focus()
     End Sub
 
-    ''' <summary>A pesquisa de O.S. devolve o número escolhido em txtCodigo.</summary>
+    ''' <summary>The order search returns the number chosen in txtCodigo.</summary>
     Private Sub cmdPesquisar_Click(sender As Object, e As EventArgs) Handles cmdPesquisar.Click
         FrmConsulta.Tag = "TBORCAMENTOSERV"
         FrmConsulta.Owner = Me
@@ -229,14 +230,14 @@ Partial Public Class frmOrcamentoServ
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
-    ''' <summary>Gravar, excluir e imprimir pedem um orçamento gravado.</summary>
+    ''' <summary>Saving, deleting and printing need a saved quote.</summary>
     Private Sub lblIdOrcamento_TextChanged(sender As Object, e As EventArgs) Handles lblIdOrcamento.TextChanged
         cmdExcluir.Enabled = (lblIdOrcamento.Text.Trim <> "")
         btnImprimir.Enabled = cmdExcluir.Enabled
         btnLaudo.Enabled = cmdExcluir.Enabled
     End Sub
 
-    ''' <summary>A O.S. deste orçamento na sua tela.</summary>
+    ''' <summary>Shows the order of this quote on its own form.</summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
         frmOrdemServico.txtCodigo.Text = txtCodigo.Text
@@ -286,7 +287,7 @@ Partial Public Class frmOrcamentoServ
         frmImp.ShowDialog()
     End Sub
 
-    ''' <summary>Envia ao cliente o orçamento em PDF (gerado pela tela de impressão sem mostrá-lo).</summary>
+    ''' <summary>Sends the quote to the customer as a PDF (made by the print form without showing it).</summary>
     Private Sub btnEmail_Click(sender As Object, e As EventArgs) Handles btnEmail.Click
         If versaoComercial() = "FREE" Then
             MsgBox("Desculpe, opção não disponível para versões FREE." & Chr(13) & "vendas@fornecedor.example", MsgBoxStyle.Exclamation, "Adquira a Versão Completa do Sistema!")
@@ -342,7 +343,7 @@ Partial Public Class frmOrcamentoServ
         sender.BackColor = vCorPadraoCampo
     End Sub
 
-    ''' <summary>Valores em reais digitados como numa caixa registradora; quantidades com as casas da unidade.</summary>
+    ''' <summary>Amounts in reais typed as on a cash register; quantities with the unit's decimal places.</summary>
     Private Sub valor_KeyUp(sender As Object, e As KeyEventArgs) Handles mskAcrescimoPg.KeyUp, mskAcrescimoServ.KeyUp, mskDescontoPg.KeyUp, mskDescontoServ.KeyUp,
             mskQtd.KeyUp, mskQtdProduto.KeyUp, mskUnitarioProduto.KeyUp, mskValor.KeyUp, mskprecocusto.KeyUp, mskunitario.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
@@ -373,14 +374,14 @@ Partial Public Class frmOrcamentoServ
     End Sub
 
     Private Sub frmOrcamentoServ_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
-        ' Enter passa ao próximo campo, fora dos textos de várias linhas.
+        ' Enter moves to the next field, except in multiline text boxes.
         If e.KeyChar = Convert.ToChar(Keys.Enter) AndAlso Not (TypeOf ActiveControl Is TextBox AndAlso CType(ActiveControl, TextBox).Multiline) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    ''' <summary>F2, F3 e F4 incluem, alteram e removem a peça.</summary>
+    ''' <summary>F2, F3 and F4 add, change and remove the part.</summary>
     Private Sub frmOrcamentoServ_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F2

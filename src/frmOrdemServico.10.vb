@@ -6,13 +6,13 @@ Partial Public Class frmOrdemServico
 #Region "Cadastro"
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
-        ' Um código que não existe leva txtCodigo_LostFocus ao ramo de nova O.S.
+        ' A code that does not exist sends txtCodigo_LostFocus down the new order branch.
         txtCodigo.Enabled = True
         txtCodigo.Text = "0"
         txtCodigo_LostFocus(sender, e)
     End Sub
 
-    ''' <summary>A O.S. da tela nos campos de clnOs, para gravar ou alterar.</summary>
+    ''' <summary>The order on screen in the fields of clnOs, to save or change it.</summary>
     Private Function dadosDaTela() As clnOs
         Dim vOs As New clnOs
         vOs.idchamado = Val(cboidchamado.Text)
@@ -79,7 +79,7 @@ Partial Public Class frmOrdemServico
         Return vOs
     End Function
 
-    ''' <summary>Os dados mínimos de uma O.S.: cliente, tipo de equipamento e defeito informado.</summary>
+    ''' <summary>The minimum data of an order: customer, equipment type and reported defect.</summary>
     Private Function validaOS() As Boolean
         Dim bErro As New Text.StringBuilder
         If Val(lblCodCliente.Text) <= 0 Then bErro.Append(" O cliente é obrigatório").Append(Chr(13))
@@ -110,7 +110,7 @@ Partial Public Class frmOrdemServico
             Exit Sub
         End Try
         editouRegistro = False
-        ' A O.S. gravada volta à tela pelo seu número, pronta para imprimir.
+        ' The saved order is loaded again by its number, ready to print.
         txtCodigo.Text = vId
         txtCodigo_LostFocus(sender, e)
     End Sub
@@ -148,7 +148,7 @@ Partial Public Class frmOrdemServico
         If Not IsNumeric(txtCodigo.Text) Then
             MsgBox("Informe a OS", MsgBoxStyle.Critical, "Erro") : Exit Sub
         End If
-        ' Uma O.S. com orçamento ou entrega fica: exclui-se o orçamento antes, no próprio orçamento.
+        ' An order with a quote or a delivery cannot be deleted: the quote is deleted first, on the quote's own form.
         If IsNumeric(lblIdOrcamento.Text) Or IsDate(mskdataentrega.Text) Then
             MsgBox("Não é possível excluir uma OS com orçamento ou entregue", MsgBoxStyle.Exclamation, Me.Text) : Exit Sub
         End If
@@ -178,7 +178,7 @@ Partial Public Class frmOrdemServico
         txtCodigo.Focus()
     End Sub
 
-    ''' <summary>A pesquisa de O.S. (frmConsultaServicos) devolve o número escolhido em txtCodigo.</summary>
+    ''' <summary>The order search (frmConsultaServicos) returns the number chosen in txtCodigo.</summary>
     Private Sub cmdPesquisar_Click(sender As Object, e As EventArgs) Handles cmdPesquisar.Click
         cmdCancelar_Click(sender, e)
         frmConsultaServicos.MdiParent = Nothing
@@ -196,7 +196,7 @@ Partial Public Class frmOrdemServico
 
 #Region "Membros da tela"
 
-    ''' <summary>Rótulos e campos de veículo (placa, hodômetro, nível) ou de equipamento, conforme os parâmetros.</summary>
+    ''' <summary>Vehicle labels and fields (plate, odometer, fuel level) or equipment ones, as the parameters say.</summary>
     Private Sub configPerfilOs()
         Label48.Visible = vMostrarPlaca : mskplaca.Visible = vMostrarPlaca
         Label37.Visible = vMostrarHodometro : mskhodometro.Visible = vMostrarHodometro
@@ -216,8 +216,8 @@ Partial Public Class frmOrdemServico
     End Sub
 
     ''' <summary>
-    ''' Libera a parte da aba 2 que a posição da O.S. permite: aprovação, peças, conclusão e
-    ''' entrega; o que não é informado fica bloqueado.
+    ''' Enables the parts of tab 2 that the order's stage allows: approval, parts, conclusion and
+    ''' delivery; whatever is not passed stays locked.
     ''' </summary>
     Private Sub ConfigFormPosicaoOS(Optional pAprovacao As Boolean = False, Optional pPecas As Boolean = False,
                                     Optional pConclusao As Boolean = False, Optional pEntrega As Boolean = False)
@@ -235,8 +235,8 @@ Partial Public Class frmOrdemServico
     End Sub
 
     ''' <summary>
-    ''' As peças das intervenções pendentes da O.S. em dtvProdutos. Aprovado o orçamento (fora da
-    ''' carga da tela), avisa que a conclusão depende delas.
+    ''' The parts of the order's pending interventions in dtvProdutos. When the quote is approved
+    ''' (not while the form loads), warns that the conclusion depends on them.
     ''' </summary>
     Private Sub chkPendenciaPecas(pAprovado As Boolean, pCarregando As Boolean)
         dtvProdutos.Rows.Clear()
@@ -252,7 +252,7 @@ Partial Public Class frmOrdemServico
         End If
     End Sub
 
-    ''' <summary>As fotos da O.S. (tbimagens da entidade tbos) em dtvFotos.</summary>
+    ''' <summary>The order's photos (tbimagens of the tbos entity) in dtvFotos.</summary>
     Private Sub carregaFotosDaOs()
         dtvFotos.Rows.Clear()
         lblidimagem.Text = ""
@@ -281,7 +281,7 @@ Partial Public Class frmOrdemServico
         lbldataultimosms.Text = ""
     End Sub
 
-    ''' <summary>O texto do QR code da O.S. (número, entrada, cliente e valor) em picImagem, que a impressão leva.</summary>
+    ''' <summary>The order's QR code text (number, check-in, customer and value) in picImagem, which the printout carries.</summary>
     Private Sub GerarQRCode()
         txtUrl.Text = "OS Nº " & txtCodigo.Text & " Entrada: " & dtpdataentrada.Text & " Cliente: " & lblNomeRazao.Text & " Valor: " & lblValorTotalPg.Text
         Try
@@ -291,7 +291,7 @@ Partial Public Class frmOrdemServico
         End Try
     End Sub
 
-    ''' <summary>Avisa o cliente por e-mail do andamento da O.S. (o texto de andamento dos parâmetros, ou status e valor).</summary>
+    ''' <summary>Tells the customer by e-mail how the order stands (the progress text of the parameters, or status and value).</summary>
     Private Sub enviaremailandamento()
         If versaoComercial() = "FREE" Then Exit Sub
         Dim vPar As New clnParametros
@@ -302,7 +302,7 @@ Partial Public Class frmOrdemServico
         If vRetorno <> "" Then MsgBox(vRetorno, MsgBoxStyle.Exclamation, Me.Text)
     End Sub
 
-    ''' <summary>Envia pMensagem ao e-mail do contato, ou do cliente; "" quando enviou, senão o motivo.</summary>
+    ''' <summary>Sends pMensagem to the contact's e-mail, or else the customer's; "" when sent, otherwise the reason.</summary>
     Private Function enviaEmailOS(pMensagem As String) As String
         Dim vEmail As String = If(validEmail(txtEmailTbCont.Text.Trim), txtEmailTbCont.Text.Trim, vEmailCliente & "")
         Dim vRetorno As String = modOrdemServico.enviaEmailOS(vEmail, vNomeFantasia & " - O.S.: " & txtCodigo.Text, pMensagem)
@@ -310,7 +310,7 @@ Partial Public Class frmOrdemServico
         Return vRetorno
     End Function
 
-    ''' <summary>Uma página da O.S. na bobina (dsPrint de PesquisarRPT): cliente, equipamento, defeito, acessórios e datas.</summary>
+    ''' <summary>One page of the order on the coupon printer (dsPrint of PesquisarRPT): customer, equipment, defect, accessories and dates.</summary>
     Private Sub rptCupom(ByVal sender As Object, ByVal Relatorio As PrintPageEventArgs)
         Dim vFonte As New Font("Courier New", 6)
         Dim vLinha As DataRow = dsPrint.Tables(0).Rows(0)

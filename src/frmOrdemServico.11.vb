@@ -27,14 +27,14 @@ Partial Public Class frmOrdemServico
         sender.BackColor = vCorPadraoCampo
     End Sub
 
-    ''' <summary>Valores em reais digitados como numa caixa registradora.</summary>
+    ''' <summary>Amounts in reais typed as on a cash register.</summary>
     Private Sub valor_KeyUp(sender As Object, e As KeyEventArgs) Handles mskadiantamento.KeyUp, mskdistanciadeslocamento.KeyUp, mskvalorestimado.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
         sender.Text = FormataNum(sender, 10, e, 2)
         sender.SelectionStart = Len(sender.Text)
     End Sub
 
-    ''' <summary>Campos de número inteiro: só algarismos (de cima e do teclado numérico) e Backspace ficam.</summary>
+    ''' <summary>Whole-number fields: only digits (top row and keypad) and Backspace stay.</summary>
     Private Sub numero_KeyUp(sender As Object, e As KeyEventArgs) Handles txtidosgarantia.KeyUp, txtqtdacessorios.KeyUp, mskhodometro.KeyUp, cboidchamado.KeyUp
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
             sender.Text = Replace(sender.Text, Chr(e.KeyValue), "")
@@ -99,7 +99,7 @@ Partial Public Class frmOrdemServico
 
 #Region "Cliente e equipamento"
 
-    ''' <summary>O cliente escolhido: nome, documentos, celular e e-mail para os avisos, e os seus contatos.</summary>
+    ''' <summary>The customer chosen: name, documents, mobile and e-mail for the notices, and the customer's contacts.</summary>
     Private Sub lblCodCliente_TextChanged(sender As Object, e As EventArgs) Handles lblCodCliente.TextChanged
         lblNomeRazao.Text = ""
         cboNomeContatoTbCont.Items.Clear()
@@ -118,7 +118,7 @@ Partial Public Class frmOrdemServico
         For Each vLinha As DataRow In New clsDados().RetornarDataSet("select nomecontato from cat.tbclientecontatos where codcliente = @p0 order by nomecontato", vCliente.codcliente).Tables(0).Rows
             cboNomeContatoTbCont.Items.Add(vLinha("nomecontato").ToString.Trim)
         Next
-        ' Numa O.S. nova o próprio cliente é o contato até que se escolha outro.
+        ' On a new order the customer is the contact until another is chosen.
         If Not IsNumeric(txtCodigo.Text) Then
             cboNomeContatoTbCont.Text = lblNomeRazao.Text
             mskTelefoneTbCont.Text = vCliente.telefonecelular
@@ -126,7 +126,7 @@ Partial Public Class frmOrdemServico
         End If
     End Sub
 
-    ''' <summary>A pesquisa de pessoas devolve o cliente escolhido em lblCodCliente.</summary>
+    ''' <summary>The people search returns the customer chosen in lblCodCliente.</summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If txtPesqCliente.Text.Trim <> "" Then frmConsultaPessoas.Tag = txtPesqCliente.Text.Trim
         frmConsultaPessoas.Owner = Me
@@ -153,7 +153,7 @@ Partial Public Class frmOrdemServico
         End If
     End Sub
 
-    ''' <summary>Grava o telefone do contato na O.S. gravada.</summary>
+    ''' <summary>Saves the contact's phone in the saved order.</summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
         Dim vOs As New clnOs
@@ -163,7 +163,7 @@ Partial Public Class frmOrdemServico
         MsgBox("Telefone do contato atualizado", MsgBoxStyle.Information, Me.Text)
     End Sub
 
-    ''' <summary>Os equipamentos dos contratos do cliente; o escolhido preenche o equipamento da O.S.</summary>
+    ''' <summary>The equipment of the customer's contracts; the one chosen fills the order's equipment.</summary>
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         If Not IsNumeric(lblCodCliente.Text) Then
             MsgBox("Informe o cliente antes", MsgBoxStyle.Information, Me.Text) : Exit Sub
@@ -219,7 +219,7 @@ Partial Public Class frmOrdemServico
         End If
     End Sub
 
-    ''' <summary>O defeito padrão escolhido vira o defeito informado quando este ainda está vazio.</summary>
+    ''' <summary>The standard defect chosen becomes the reported defect while that is still empty.</summary>
     Private Sub cboDefeitoPadrao_LostFocus(sender As Object, e As EventArgs) Handles cboDefeitoPadrao.LostFocus, cboDefeitoPadrao.SelectedIndexChanged
         cboDefeitoPadrao.BackColor = vCorPadraoCampo
         If cboDefeitoPadrao.Text.Trim = "" OrElse Not BuscaCodigoLabel(lbliddefeito, "tbdefeitos", "descricao", cboDefeitoPadrao.Text, "iddefeito") Then
@@ -229,7 +229,7 @@ Partial Public Class frmOrdemServico
         If txtdescdefeito.Text.Trim = "" Then txtdescdefeito.Text = cboDefeitoPadrao.Text.Trim
     End Sub
 
-    ''' <summary>Numa O.S. nova, o chamado informado traz o cliente e a escolha do equipamento atendido.</summary>
+    ''' <summary>On a new order, the call given brings the customer and the choice of the equipment serviced.</summary>
     Private Sub cboidchamado_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboidchamado.SelectedIndexChanged
         If IsNumeric(txtCodigo.Text) Or Not IsNumeric(cboidchamado.Text) Then Exit Sub
         Dim vChamado As New clnChamados
@@ -254,7 +254,7 @@ Partial Public Class frmOrdemServico
         txtidosgarantia.Focus()
     End Sub
 
-    ''' <summary>Refaz o QR code da O.S. com os dados da tela.</summary>
+    ''' <summary>Remakes the order's QR code from the data on screen.</summary>
     Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
         If IsNumeric(txtCodigo.Text) Then GerarQRCode()
     End Sub
@@ -295,7 +295,7 @@ Partial Public Class frmOrdemServico
         BuscaCodigoLabel(lblEntreguePor, "tbusuario", "nome", cboentreguepor.Text, "codusuario")
     End Sub
 
-    ''' <summary>A conclusão exige o orçamento aprovado; sem data informada, conclui hoje e grava a O.S.</summary>
+    ''' <summary>Concluding needs the quote approved; with no date given, concludes today and saves the order.</summary>
     Private Sub btnConclusao_Click(sender As Object, e As EventArgs) Handles btnConclusao.Click
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
         If Not rbtAprovado.Checked Then
@@ -306,8 +306,8 @@ Partial Public Class frmOrdemServico
     End Sub
 
     ''' <summary>
-    ''' Grava a entrega (data, para quem, por quem, no campo, pago na retirada). Paga na retirada, o
-    ''' fechamento (frmFechaOS) recebe o valor; cancelado o fechamento, a entrega é desfeita.
+    ''' Saves the delivery (date, to whom, by whom, on site, paid on pickup). When paid on pickup, the
+    ''' closing (frmFechaOS) receives the amount; if the closing is cancelled, the delivery is undone.
     ''' </summary>
     Private Sub btnEntrega_Click(sender As Object, e As EventArgs) Handles btnEntrega.Click
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
@@ -356,7 +356,7 @@ Partial Public Class frmOrdemServico
         frmCapturaImagem.ShowDialog()
     End Sub
 
-    ''' <summary>Grava a foto de txtFoto1 (nova, na próxima ordem, ou a selecionada) com momento e legenda.</summary>
+    ''' <summary>Saves the photo in txtFoto1 (a new one, at the next position, or the selected one) with its time and caption.</summary>
     Private Sub btnGravar_Click(sender As Object, e As EventArgs) Handles btnGravar.Click
         If Not IsNumeric(txtCodigo.Text) Or Not IO.File.Exists(txtFoto1.Text) Then
             MsgBox("Informe a foto", MsgBoxStyle.Information, Me.Text) : Exit Sub
@@ -386,7 +386,7 @@ Partial Public Class frmOrdemServico
         If dtvFotos.CurrentRow IsNot Nothing Then lblidimagem.Text = dtvFotos.CurrentRow.Cells(0).Value & ""
     End Sub
 
-    ''' <summary>A foto selecionada em picfoto1, com a sua ordem, momento e legenda.</summary>
+    ''' <summary>The selected photo in picfoto1, with its position, time and caption.</summary>
     Private Sub lblidimagem_TextChanged(sender As Object, e As EventArgs) Handles lblidimagem.TextChanged
         If Not IsNumeric(lblidimagem.Text) Then Exit Sub
         Dim vImagem As New clnImagens
@@ -426,8 +426,9 @@ Partial Public Class frmOrdemServico
 #Region "Impressão e avisos"
 
     ''' <summary>
-    ''' Imprime o documento escolhido em cboPrint pela tela de impressão (a O.S. na bobina quando
-    ''' marcado Cupom); comprovante e recibos exigem a entrega, o certificado a conclusão.
+    ''' Prints the document chosen in cboPrint through the print form (the order on the coupon printer
+    ''' when Cupom is checked); the delivery receipt and the receipts need the delivery, the
+    ''' certificate the conclusion.
     ''' </summary>
     Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
@@ -493,7 +494,7 @@ Partial Public Class frmOrdemServico
 #Region "Janela"
 
     Private Sub frmOrdemServico_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        ' F2 abre uma nova O.S.
+        ' F2 opens a new order.
         If e.KeyCode = Keys.F2 Then cmdAdd_Click(sender, e)
     End Sub
 

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Check-list de uma ordem de serviço: o código é o da OS (a pesquisa TBOSCHK lista as OS), e a lista
-''' traz os itens do seu tipo de equipamento para marcar. Alterar grava as marcas; Excluir as apaga.
+''' Checklist of a service order: the code is the order's (the TBOSCHK search lists the orders), and the
+''' list brings the items of its equipment type to check. Alterar saves the checks; Excluir deletes them.
 ''' </summary>
 Public Class frmOrdemServicochk
 
@@ -34,7 +34,7 @@ Public Class frmOrdemServicochk
         Return ""
     End Function
 
-    ''' <summary>Sem OS na tela, a lista fica vazia.</summary>
+    ''' <summary>With no order on screen, the list is empty.</summary>
     Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
         If Not IsNumeric(txtCodigo.Text) Then
             Label2.Text = ""

@@ -1,7 +1,7 @@
 ''' <summary>
-''' Os botões do cadastro de produtos que abrem telas de outras partes: a pesquisa (FrmConsulta), o log
-''' (frmConsultaLog), o cadastro de encargos (frmEncargos), os itens unitários (frmProdutosGradePesquisa, que lê as
-''' telas de venda e de O.S.) e o histórico do estoque (frmLotes).
+''' The product form's buttons that open forms of other parts: the search (FrmConsulta), the log
+''' (frmConsultaLog), the charges form (frmEncargos), the unit items (frmProdutosGradePesquisa, which reads the
+''' sale and service order forms) and the stock history (frmLotes).
 ''' </summary>
 Partial Public Class frmProdutos
     Inherits System.Windows.Forms.Form
@@ -22,14 +22,14 @@ Partial Public Class frmProdutos
         End If
     End Sub
 
-    ''' <summary>Abre o cadastro de encargos para um encargo novo e recarrega a lista ao voltar.</summary>
+    ''' <summary>Opens the charges form for a new charge and reloads the list on return.</summary>
     Private Sub btnAddEncargo_Click(sender As Object, e As EventArgs) Handles btnAddEncargo.Click
         frmEncargos.Owner = Me
         frmEncargos.ShowDialog()
         EncheCombo(cboidencargo, "tbencargos", "descricao", 0, 1)
     End Sub
 
-    ''' <summary>Abre a pesquisa dos itens unitários do produto; o item escolhido fica marcado na lista.</summary>
+    ''' <summary>Opens the search of the product's unit items; the item chosen is marked in the list.</summary>
     Private Sub btnDetalhes_Click(sender As Object, e As EventArgs) Handles btnDetalhes.Click
         If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
         frmProdutosGradePesquisa.Owner = Me
@@ -43,7 +43,7 @@ Partial Public Class frmProdutos
         btnDetalhes_Click(sender, e)
     End Sub
 
-    ''' <summary>O histórico do estoque do produto, o mesmo que o cadastro de lotes mostra.</summary>
+    ''' <summary>The product's stock history, the same one the lots form shows.</summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
         Using vLotes As New frmLotes

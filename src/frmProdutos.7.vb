@@ -21,7 +21,7 @@ Partial Public Class frmProdutos
         MontaUf(cboUFST)
     End Sub
 
-    ''' <summary>Situações tributárias ativas (pAtivo) do regime da empresa (pSimplesNacional), pela descrição.</summary>
+    ''' <summary>The tax situations whose active flag is pAtivo, of the company's tax regime (pSimplesNacional), by description.</summary>
     Private Sub populaComboTribIcms(pAtivo As Boolean, pSimplesNacional As Boolean)
         EncheComboCondicao2(cboididtribicmsProd, "tbtribicms", "descricao", 0, 3, "ativo", "=", formatoBoleano(pAtivo), "simplesnacional", "=", formatoBoleano(pSimplesNacional))
     End Sub
@@ -45,8 +45,8 @@ Partial Public Class frmProdutos
     End Sub
 
     ''' <summary>
-    ''' Busca o produto do código digitado. Encontrado, mostra o cadastro para alteração; senão limpa a tela
-    ''' e "&lt;AUT&gt;" marca um produto novo para cmdIncluir.
+    ''' Looks up the product of the code typed. When found, shows its record for changing; otherwise clears the
+    ''' form and "&lt;AUT&gt;" marks a new product for cmdIncluir.
     ''' </summary>
     Private Sub txtCodProduto_LostFocus(sender As Object, e As EventArgs) Handles txtCodProduto.LostFocus
         txtCodProduto.BackColor = vCorPadraoCampo
@@ -133,18 +133,18 @@ Partial Public Class frmProdutos
         carregaGridtbprodutosvariacoes()
         btnCalcPrecoVenda.Enabled = True
         ParaAlterar(GroupBox2)
-        ' Estado gravado do cadastro, comparado com o de depois de uma alteração no log.
+        ' The record's saved state, compared in the log with the state after a change.
         vdadosoriginais = dadosatuais(GroupBox1)
     End Sub
 
-    ''' <summary>Mostra no combo a descrição e no label o código guardado no produto (0 deixa os dois vazios).</summary>
+    ''' <summary>Shows the description in the combo and the code stored in the product in the label (0 leaves both empty).</summary>
     Private Sub MostraCodigo(pCombo As ComboBox, pLabel As Label, pTabela As String, pCampoCodigo As String, pCodigo As Integer, pCampoDescricao As String)
         pLabel.Text = ""
         If pCodigo = 0 Then Exit Sub
         If BuscaDescricao(pCombo, pTabela, pCampoCodigo, pCodigo, pCampoDescricao) Then pLabel.Text = pCodigo.ToString
     End Sub
 
-    ''' <summary>Esvazia o que LimparForm não alcança: códigos dos combos, grades, imagens e saldos.</summary>
+    ''' <summary>Empties what LimparForm does not reach: the combos' codes, grids, images and balances.</summary>
     Private Sub LimpaProduto()
         For Each vLabel As Label In {lblUndCompra, lblUndVenda, lblCodDepartamento, lblCodGrupoProduto, lblCodSubGrupo, lblCodFabricante,
                                      lblCodMarcaModelo, lblCodUltimoFornecedor, lblCodMetodoFormPreco, lblidalmoxarifado, lblidvariacaolinha,
@@ -162,7 +162,7 @@ Partial Public Class frmProdutos
         dgv2.DataSource = Nothing
     End Sub
 
-    ''' <summary>Grava um produto novo com o que o identifica e completa o cadastro pela alteração.</summary>
+    ''' <summary>Saves a new product with what identifies it, then completes the record through the change (Alterar).</summary>
     Private Sub cmdIncluir_Click(sender As Object, e As EventArgs) Handles cmdIncluir.Click
         If PodeIncluir(Me.Name) = False Then
             MsgBox(vOperador & ". Você não tem permissão para essa operação nesse local", MsgBoxStyle.Exclamation, Me.Text)
@@ -197,7 +197,7 @@ Partial Public Class frmProdutos
         cmdAlterar_Click(sender, e)
     End Sub
 
-    ''' <summary>Campos sem os quais o produto não é gravado; True (e a mensagem) quando falta algum.</summary>
+    ''' <summary>Fields without which the product is not saved; True (and the message) when any is missing.</summary>
     Private Function ExisteCritica() As Boolean
         Dim vMsg As New StringBuilder
         If txtDescricao.Text.Trim = "" Then vMsg.Append("Informe a descrição do produto").Append(Chr(13))
@@ -248,7 +248,7 @@ Partial Public Class frmProdutos
         Me.Close()
     End Sub
 
-    ''' <summary>Os encargos só se gravam para um produto já gravado.</summary>
+    ''' <summary>Charges are saved only for a product already saved.</summary>
     Private Sub txtCodProduto_TextChanged(sender As Object, e As EventArgs) Handles txtCodProduto.TextChanged
         Dim vGravado As Boolean = IsNumeric(txtCodProduto.Text)
         btnadd.Enabled = vGravado
@@ -274,7 +274,7 @@ Partial Public Class frmProdutos
         MarcaCodigo(cboCodGrupoProduto, lblCodGrupoProduto, "tbgrupoproduto", "descricao", "codgrupoproduto")
     End Sub
 
-    ''' <summary>Os subgrupos oferecidos são os do grupo escolhido.</summary>
+    ''' <summary>The subgroups offered are those of the group chosen.</summary>
     Private Sub lblCodGrupoProduto_TextChanged(sender As Object, e As EventArgs) Handles lblCodGrupoProduto.TextChanged
         cboCodSubGrupo.Text = ""
         lblCodSubGrupo.Text = ""
@@ -309,7 +309,7 @@ Partial Public Class frmProdutos
         MarcaCodigo(cboUndCompra, lblUndCompra, "tbunidades", "descricao", "codunidade")
     End Sub
 
-    ''' <summary>A unidade de venda diz quantas casas decimais as quantidades do produto têm.</summary>
+    ''' <summary>The sales unit gives how many decimal places the product's quantities have.</summary>
     Private Sub cboUndVenda_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboUndVenda.SelectedIndexChanged
         MarcaCodigo(cboUndVenda, lblUndVenda, "tbunidades", "descricao", "codunidade")
         vCasasDecimais = 2
@@ -355,7 +355,7 @@ Partial Public Class frmProdutos
         MarcaCodigo(cboidtribcofinsprod, lblidtribcofins, "tbtribcofins", "descricao", "idtribcofins")
     End Sub
 
-    ''' <summary>Um produto inativo ou bloqueado leva a data em que deixou de estar ativo.</summary>
+    ''' <summary>An inactive or blocked product gets the date on which it stopped being active.</summary>
     Private Sub cboStatusProduto_SelectedValueChanged(sender As Object, e As EventArgs) Handles cboStatusProduto.SelectedValueChanged
         If cboStatusProduto.SelectedIndex > 0 And IsDate(mskDataBloqueio.Text) = False Then
             mskDataBloqueio.Text = Today.ToString("dd/MM/yyyy")
@@ -367,11 +367,11 @@ Partial Public Class frmProdutos
 #Region "Preço e estoque"
 
     ''' <summary>
-    ''' Preço de venda pelo método de formação de preço, sobre o produto gravado. O custo é o preço de custo
-    ''' mais embalagem (venda), frete, outros custos e os encargos do produto (aba Custos/Encargos).
-    ''' Método 1, margem sobre o custo: custo x (1 + margem/100).
-    ''' Método 2, margem sobre o preço de venda: custo / (1 - margem/100).
-    ''' Método 3, taxa de marcação: custo x (1 + taxa/100).
+    ''' Sale price by the pricing method, on the saved product. The cost is the cost price plus
+    ''' packaging (sale), freight, other costs and the product's charges (Custos/Encargos tab).
+    ''' Method 1, margin on cost: cost x (1 + margin/100).
+    ''' Method 2, margin on the sale price: cost / (1 - margin/100).
+    ''' Method 3, markup rate: cost x (1 + rate/100).
     ''' </summary>
     Private Sub btnCalcPrecoVenda_Click(sender As Object, e As EventArgs) Handles btnCalcPrecoVenda.Click
         If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
@@ -400,17 +400,17 @@ Partial Public Class frmProdutos
         mskDataPrecoVenda.Text = Today.ToString("dd/MM/yyyy")
     End Sub
 
-    ''' <summary>Estoque mínimo: o giro médio durante o prazo de reposição.</summary>
+    ''' <summary>Minimum stock: the average turnover over the replenishment lead time.</summary>
     Private Function calcEstoqueMinimo(pPrazoReposicao As Decimal, pGiroMedio As Decimal) As Decimal
         Return pPrazoReposicao * pGiroMedio
     End Function
 
-    ''' <summary>Ponto de pedido: o estoque mínimo mais o consumo do prazo de reposição (como clnprodutos.PontoDePedido).</summary>
+    ''' <summary>Reorder point: the minimum stock plus the consumption over the replenishment lead time (as clnprodutos.PontoDePedido).</summary>
     Private Function calcPontoDePedido(pPrazoReposicao As Decimal, pGiroMedio As Decimal, pEstoqueMinimo As Decimal) As Decimal
         Return pEstoqueMinimo + pGiroMedio * pPrazoReposicao
     End Function
 
-    ''' <summary>Estoque máximo: o estoque mínimo mais a reposição pedida no ponto de pedido.</summary>
+    ''' <summary>Maximum stock: the minimum stock plus the replenishment ordered at the reorder point.</summary>
     Private Function calcEstoqueMaximo(pEstoqueMinimo As Decimal, pPontoPedido As Decimal) As Decimal
         Return pEstoqueMinimo + pPontoPedido
     End Function
@@ -433,7 +433,7 @@ Partial Public Class frmProdutos
 
 #Region "Código de barras e imagens"
 
-    ''' <summary>Código de barras interno de 8 dígitos (EAN-8): 2, o tipo (1 produto), o código em 5 dígitos e o dígito verificador.</summary>
+    ''' <summary>Internal 8-digit barcode (EAN-8): 2, the type (1 product), the code in 5 digits and the check digit.</summary>
     Private Function CodigoDeBarras39(pCodigo As Integer, pTipo As String, pSequencia As Integer) As String
         Dim vCodigo As String = "2" & If(pTipo = "P", "1", "2") & (pCodigo Mod 100000).ToString("00000")
         Dim vSoma As Integer = 0
@@ -464,8 +464,8 @@ Partial Public Class frmProdutos
     End Sub
 
     ''' <summary>
-    ''' Escolhe a imagem pOrdem do produto e a guarda em tbimagens (caminho e conteúdo); ao gravar o produto
-    ''' (Alterar), ele passa a apontar para ela.
+    ''' Picks the product's image pOrdem and stores it in tbimagens (path and content); when the product is
+    ''' saved (Alterar), it points to it.
     ''' </summary>
     Private Sub AdicionaFoto(pOrdem As Integer, pFoto As TextBox, pImagem As PictureBox)
         If IsNumeric(txtCodProduto.Text) = False Then
@@ -488,7 +488,7 @@ Partial Public Class frmProdutos
         vHouveAlteracaoFoto = True
     End Sub
 
-    ''' <summary>Tira a imagem pOrdem do produto.</summary>
+    ''' <summary>Removes the product's image pOrdem.</summary>
     Private Sub RemoveFoto(pOrdem As Integer, pFoto As TextBox, pImagem As PictureBox)
         If IsNumeric(txtCodProduto.Text) = False Or (pFoto.Text.Trim = "" And pImagem.Image Is Nothing) Then Exit Sub
         If MsgBox("Deseja remover a imagem " & pOrdem & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") <> MsgBoxResult.Yes Then Exit Sub

@@ -9,7 +9,7 @@ Partial Public Class frmProdutos
         If pValor >= 0 And pValor < pCombo.Items.Count Then pCombo.SelectedIndex = pValor
     End Sub
 
-    ''' <summary>Mostra ICMS, IPI, PIS e COFINS gravados para o produto; os valores são a base vezes a alíquota.</summary>
+    ''' <summary>Shows the ICMS, IPI, PIS and COFINS saved for the product; the values are the base times the rate.</summary>
     Private Sub MostraTributos()
         Dim vCod As Integer = CInt(txtCodProduto.Text)
         Dim vIcms As New clnProdutosicms
@@ -83,7 +83,7 @@ Partial Public Class frmProdutos
         End If
     End Sub
 
-    ''' <summary>Um tributo só se grava para um produto já gravado e com a situação tributária escolhida.</summary>
+    ''' <summary>A tax is saved only for a product already saved and with the tax situation chosen.</summary>
     Private Function PodeGravarTributo(pSituacao As Label) As Boolean
         If PodeAlterar(Me.Name) = False Then
             MsgBox(vOperador & ". Você não tem permissão para essa operação nesse local", MsgBoxStyle.Exclamation, Me.Text)
@@ -203,7 +203,7 @@ Partial Public Class frmProdutos
         MostraTributos()
     End Sub
 
-    ''' <summary>Base, despesas aduaneiras e IOF do imposto de importação são campos do produto: gravam com ele.</summary>
+    ''' <summary>The import tax's base, customs expenses and IOF are product fields: they are saved with it.</summary>
     Private Sub btnGravaII_Click(sender As Object, e As EventArgs) Handles btnGravaII.Click
         cmdAlterar_Click(sender, e)
     End Sub
@@ -228,7 +228,7 @@ Partial Public Class frmProdutos
         End Try
     End Sub
 
-    ''' <summary>Gera os itens que faltam para o estoque atual e mostra a lista de novo.</summary>
+    ''' <summary>Makes the items missing for the current stock and shows the list again.</summary>
     Private Sub btnGerarItens_Click(sender As Object, e As EventArgs) Handles btnGerarItens.Click
         atualizaIntensUnitarios()
         atualizaGridGrade()
@@ -267,7 +267,7 @@ Partial Public Class frmProdutos
         ajudaContextual(Me, "Formação do preço de venda", vTexto.ToString)
     End Sub
 
-    ''' <summary>Lista os orçamentos que reservam o produto.</summary>
+    ''' <summary>Lists the quotes that reserve the product.</summary>
     Private Sub btnReservados_Click(sender As Object, e As EventArgs) Handles btnReservados.Click
         If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
         Dim vObjeto As New clnprodutos
@@ -313,8 +313,8 @@ Partial Public Class frmProdutos
     End Sub
 
     ''' <summary>
-    ''' As abas dos tributos (TabControl3) ficam abaixo das abas do produto quando a tela tem altura para as duas
-    ''' (maximizada); na altura de abertura só as do produto aparecem.
+    ''' The tax tabs (TabControl3) sit below the product tabs when the form is tall enough for both
+    ''' (maximized); at the opening height only the product tabs show.
     ''' </summary>
     Private Sub frmProdutos_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         Dim vAltura As Integer = GroupBox1.Height - TabControl1.Top - 8

@@ -1,7 +1,7 @@
 Partial Public Class frmProdutos
     Inherits System.Windows.Forms.Form
 
-    ' Cor de destaque no campo com o foco.
+    ' Highlight colour for the field with focus.
     Private Sub Campo_GotFocus(sender As Object, e As EventArgs) _
         Handles cboCodDepartamento.GotFocus, cboCodGrupoProduto.GotFocus, cboCodMarcaModelo.GotFocus, _
             cboCodSubGrupo.GotFocus, cboFabricante.GotFocus, cboTipoCalcIPI.GotFocus, cboTipoEstoque.GotFocus, _
@@ -17,7 +17,7 @@ Partial Public Class frmProdutos
         CType(sender, Control).BackColor = vCorDestaqueCampo
     End Sub
 
-    ' Cor padrão ao sair do campo.
+    ' Default colour when leaving the field.
     Private Sub Campo_LostFocus(sender As Object, e As EventArgs) _
         Handles cboCodDepartamento.LostFocus, cboCodGrupoProduto.LostFocus, cboCodMarcaModelo.LostFocus, _
             cboCodSubGrupo.LostFocus, cboCodUltimoFornecedor.LostFocus, cboFabricante.LostFocus, _
@@ -33,7 +33,7 @@ Partial Public Class frmProdutos
         CType(sender, Control).BackColor = vCorPadraoCampo
     End Sub
 
-    ' Campo numérico com o foco: zero apagado e texto selecionado para a digitação.
+    ' Numeric field with focus: a zero is cleared and the text selected for typing.
     Private Sub Numero_GotFocus(sender As Object, e As EventArgs) _
         Handles mskComissaoMaxima.GotFocus, mskCustoEmbalagemCompra.GotFocus, mskCustoEmbalagemVenda.GotFocus, _
             mskCustoReposicao.GotFocus, mskDescontoMaximo.GotFocus, mskFatorConversao.GotFocus, _
@@ -53,7 +53,7 @@ Partial Public Class frmProdutos
         vCampo.SelectAll()
     End Sub
 
-    ' Valores e percentuais: vazio vira zero, com duas casas.
+    ' Values and percentages: empty becomes zero, with two decimal places.
     Private Sub Valor_LostFocus(sender As Object, e As EventArgs) _
         Handles mskComissaoMaxima.LostFocus, mskCustoEmbalagemCompra.LostFocus, mskCustoEmbalagemVenda.LostFocus, _
             mskCustoReposicao.LostFocus, mskDescontoMaximo.LostFocus, mskFatorConversao.LostFocus, _
@@ -71,7 +71,7 @@ Partial Public Class frmProdutos
         vCampo.Text = FormatNumber(vCampo.Text, 2)
     End Sub
 
-    ' Quantidades: as casas decimais da unidade de venda.
+    ' Quantities: the decimal places of the sales unit.
     Private Sub Quantidade_LostFocus(sender As Object, e As EventArgs) _
         Handles mskGiroMedio.LostFocus, mskLoteEconomico.LostFocus, mskPontoPedido.LostFocus, _
             mskQtdEstoqueAtual.LostFocus, mskQtdEstoqueMaximo.LostFocus
@@ -81,7 +81,7 @@ Partial Public Class frmProdutos
         vCampo.Text = FormatNumber(vCampo.Text, vCasasDecimais)
     End Sub
 
-    ' Dias e contagens: sem casas decimais.
+    ' Days and counts: no decimal places.
     Private Sub Inteiro_LostFocus(sender As Object, e As EventArgs) _
         Handles mskPrazoReposicao.LostFocus, mskqSelo.LostFocus
         Dim vCampo As Control = CType(sender, Control)
@@ -90,7 +90,7 @@ Partial Public Class frmProdutos
         vCampo.Text = FormatNumber(vCampo.Text, 0)
     End Sub
 
-    ' Digitação como em caixa registradora (FormataNum).
+    ' Typing as on a cash register (FormataNum).
     Private Sub Valor_KeyUp(sender As Object, e As KeyEventArgs) _
         Handles mskComissaoMaxima.KeyUp, mskCustoEmbalagemCompra.KeyUp, mskCustoEmbalagemVenda.KeyUp, _
             mskCustoReposicao.KeyUp, mskDescontoMaximo.KeyUp, mskFatorConversao.KeyUp, mskFrete.KeyUp, _
@@ -124,7 +124,7 @@ Partial Public Class frmProdutos
         vCampo.SelectionStart = Len(vCampo.Text)
     End Sub
 
-    ' Eventos que não pedem ação nesta tela.
+    ' Events that need no action on this form.
     Private Sub SemAcao(sender As Object, e As EventArgs) _
         Handles Label20.Click, Label50.Click, TabPage1.Click, cboCodUltimoFornecedor.SelectedValueChanged, _
             cboTipoEstoque.SelectedValueChanged, cboUndVenda.SelectedValueChanged, _

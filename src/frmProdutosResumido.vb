@@ -1,7 +1,7 @@
 ''' <summary>
-''' Cadastro rápido de um produto não encontrado durante um orçamento ou venda: descrição, unidade, grupo e preços.
-''' Gravado, o produto volta para a tela dona (lblCodigoProduto, lblDescricaoProduto, lblCodUnd, mskQtdProduto,
-''' mskUnitarioProduto), que o acrescenta.
+''' Quick registration of a product not found during a quote or sale: description, unit, group and prices.
+''' Once saved, the product goes back to the owner form (lblCodigoProduto, lblDescricaoProduto, lblCodUnd, mskQtdProduto,
+''' mskUnitarioProduto), which adds it.
 ''' </summary>
 Public Class frmProdutosResumido
 
@@ -90,7 +90,7 @@ Public Class frmProdutosResumido
         Me.Close()
     End Sub
 
-    ''' <summary>Escreve o produto gravado no campo pNome da tela que abriu este cadastro.</summary>
+    ''' <summary>Writes the saved product into the field pNome of the form that opened this one.</summary>
     Private Sub Devolve(pNome As String, pValor As String)
         If Owner Is Nothing Then Exit Sub
         For Each vCampo As Control In Owner.Controls.Find(pNome, True)

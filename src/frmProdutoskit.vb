@@ -1,6 +1,6 @@
 ''' <summary>
-''' Os itens do kit que o cadastro de produtos abre (Montar Kit): cada produto do kit com quantidade e valor
-''' unitário; o preço de venda do kit é a soma dos itens (clnProdutoskit).
+''' The kit items, opened from the product form (Montar Kit): each product of the kit with its quantity and unit
+''' value; the kit's sale price is the sum of the items (clnProdutoskit).
 ''' </summary>
 Public Class frmProdutoskit
 
@@ -40,7 +40,7 @@ Public Class frmProdutoskit
         mskvalorunitario.Text = "0,00"
     End Sub
 
-    ''' <summary>O produto escolhido entra pelo seu preço de venda, que pode ser mudado para o kit.</summary>
+    ''' <summary>The product chosen comes in at its sale price, which can be changed for the kit.</summary>
     Private Sub cbocodprodutoitem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbocodprodutoitem.SelectedIndexChanged
         lblcodprodutoitem.Text = ""
         If cbocodprodutoitem.Text.Trim = "" Then Exit Sub
@@ -61,7 +61,7 @@ Public Class frmProdutoskit
         mskvalorunitario.Text = FormatNumber(vLinha.Cells("valorunitario").Value, 2)
     End Sub
 
-    ''' <summary>Grava o item: o mesmo produto no kit é alterado, não repetido.</summary>
+    ''' <summary>Saves the item: a product already in the kit is changed, not repeated.</summary>
     Private Sub btnadd_Click(sender As Object, e As EventArgs) Handles btnadd.Click
         If IsNumeric(txtCodigo.Text) = False Then Exit Sub
         If IsNumeric(lblcodprodutoitem.Text) = False Or IsNumeric(mskqtd.Text) = False OrElse CDec(mskqtd.Text) <= 0 Then

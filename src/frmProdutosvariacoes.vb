@@ -1,7 +1,7 @@
 ''' <summary>
-''' A grade do produto que o cadastro de produtos abre (Montar Grade): uma linha para cada item da variação de
-''' linha com um da de coluna (ex.: cor x tamanho), com código de barras, referência, estoque, custo e preço.
-''' O estoque do produto passa a ser a soma das linhas.
+''' The product's variation grid, opened from the product form (Montar Grade): a row for each item of the row variation
+''' with one of the column variation (e.g. colour x size), with barcode, reference, stock, cost and price.
+''' The product's stock becomes the sum of the rows.
 ''' </summary>
 Public Class frmProdutosvariacoes
 
@@ -58,7 +58,7 @@ Public Class frmProdutosvariacoes
         mskvalorunitarioitem.Text = FormatNumber(vLinha.Cells("valorunitarioitem").Value, 2)
     End Sub
 
-    ''' <summary>Grava a linha escolhida na grade ou, sem escolha, uma linha nova (uma só para cada linha x coluna).</summary>
+    ''' <summary>Saves the row chosen in the grid or, with none chosen, a new row (only one for each row x column).</summary>
     Private Sub btnadd_Click(sender As Object, e As EventArgs) Handles btnadd.Click
         If IsNumeric(txtCodigo.Text) = False Then Exit Sub
         If cboidvariacaoitemlinha.SelectedValue Is Nothing Or cboidvariacaoitemcoluna.SelectedValue Is Nothing Then
