@@ -2,7 +2,7 @@
 Partial Class FrmTabelas
     Inherits System.Windows.Forms.Form
 
-    'Descartar substituições de formulário para limpar a lista de componentes.
+    'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
@@ -14,7 +14,7 @@ Partial Class FrmTabelas
         End Try
     End Sub
 
-    'Exigido pelo Windows Form Designer
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerStepThrough()> _

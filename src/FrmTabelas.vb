@@ -1,13 +1,13 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Cadastro das tabelas simples de código e descrição; a tabela vem no Tag (TBFABRICANTE,
+''' Register of the simple code and description tables; the table comes in the Tag (TBFABRICANTE,
 ''' TBUNIDADES, TBDEPARTAMENTO, TBMETODOFORMPRECO, TBBANCOS, TBRAMOATUACAO, TBCAUSAS, TBSOLUCOES
-''' ou outra tabela cat.tb* com código na primeira coluna e descricao). Os cadastros das outras
-''' tabelas pequenas herdam este formulário: dão sua classe de dados (NovoDados) e acrescentam ao
-''' GroupBox1 seus campos, que se ligam pelo nome (txt, msk, chk ou lbl + campo) às propriedades da
-''' classe ou às colunas da tabela; onde a classe busca ou grava de outro modo, trocam Buscar,
-''' Carregar, Alterar ou Excluir. O código achado pela pesquisa (FrmConsulta) chega em txtCodigo.
+''' or another cat.tb* table with the code in its first column and descricao). The registers of the
+''' other small tables inherit this form: they give their data class (NovoDados) and add their fields
+''' to GroupBox1, bound by name (txt, msk, chk or lbl + field) to the properties of the class or to
+''' the columns of the table; where the class looks up or saves another way, they override Buscar,
+''' Carregar, Alterar or Excluir. The code found by the search (FrmConsulta) arrives in txtCodigo.
 ''' </summary>
 Public Class FrmTabelas
 
@@ -16,12 +16,12 @@ Public Class FrmTabelas
 
 #Region "O que cada cadastro diz"
 
-    ''' <summary>Título e campos a mais de cada tabela do Tag.</summary>
+    ''' <summary>Title and extra fields of each table of the Tag.</summary>
     Protected Overridable Sub Preparar()
         Select Case UCase(Tag)
             Case "TBFABRICANTE"
                 Text = "Fabricantes"
-                ' clnfabricante chama a descrição de nomefabricante.
+                ' clnfabricante calls the description nomefabricante.
                 txtDescricao.Name = "txtnomefabricante"
             Case "TBUNIDADES"
                 Text = "Unidades de Medida"
@@ -48,7 +48,7 @@ Public Class FrmTabelas
         End Select
     End Sub
 
-    ''' <summary>Um objeto novo da classe de dados da tabela.</summary>
+    ''' <summary>A new object of the table's data class.</summary>
     Protected Overridable Function NovoDados() As Object
         Select Case UCase(Tag)
             Case "TBFABRICANTE"
@@ -67,7 +67,7 @@ Public Class FrmTabelas
 
     Private mCampoChave As String
 
-    ''' <summary>A chave da tabela do Tag: sua primeira coluna, que a classe de dados traz com o mesmo nome.</summary>
+    ''' <summary>The key of the Tag's table: its first column, which the data class has under the same name.</summary>
     Protected Overridable ReadOnly Property CampoChave() As String
         Get
             If mCampoChave Is Nothing Then
@@ -79,8 +79,8 @@ Public Class FrmTabelas
     End Property
 
     ''' <summary>
-    ''' Lê o registro do código na classe de dados. As classes das tabelas do próprio FrmTabelas buscam
-    ''' pelo código dado antes; as dos cadastros que o herdam recebem campo e valor.
+    ''' Reads the record of the code into the data class. The classes of FrmTabelas' own tables look up
+    ''' by the code set beforehand; those of the registers that inherit it receive field and value.
     ''' </summary>
     Protected Overridable Sub Buscar(ByVal Dados As Object, ByVal Codigo As String)
         If TypeOf Dados Is clnTabelas Then
@@ -95,7 +95,7 @@ Public Class FrmTabelas
         End If
     End Sub
 
-    ''' <summary>Busca o registro do código e mostra seus dados; False quando não existe.</summary>
+    ''' <summary>Looks up the record of the code and shows its data; False when it does not exist.</summary>
     Protected Overridable Function Carregar(ByVal Codigo As String) As Boolean
         Dim Dados As Object = NovoDados()
         Buscar(Dados, Codigo)
@@ -104,7 +104,7 @@ Public Class FrmTabelas
         Return True
     End Function
 
-    ''' <summary>Grava um registro novo com os dados da tela e devolve o código que ele recebeu.</summary>
+    ''' <summary>Saves a new record with the screen's data and returns the code it was given.</summary>
     Protected Overridable Function Incluir() As Integer
         Dim Dados As Object = NovoDados()
         PegaDados(Dados)
@@ -114,7 +114,7 @@ Public Class FrmTabelas
         Return New clsDados().RetornarNumero("select max(" & CampoChave & ") from " & vNomeEsquema & LCase(Tag))
     End Function
 
-    ''' <summary>Grava os dados da tela no registro do código; o que a tela não mostra fica como estava.</summary>
+    ''' <summary>Saves the screen's data into the record of the code; what the screen does not show stays as it was.</summary>
     Protected Overridable Sub Alterar(ByVal Codigo As String)
         Dim Dados As Object = NovoDados()
         Buscar(Dados, Codigo)
@@ -128,13 +128,13 @@ Public Class FrmTabelas
         Dados.Excluir()
     End Sub
 
-    ''' <summary>Vazia quando os dados podem ser gravados; senão as mensagens, uma por linha.</summary>
+    ''' <summary>Empty when the data can be saved; otherwise the messages, one per line.</summary>
     Protected Overridable Function Critica() As String
         If txtDescricao.Text.Trim = "" Then Return "Descrição é obrigatório" & Environment.NewLine
         Return ""
     End Function
 
-    ''' <summary>True nas tabelas cujo código o usuário digita (município: código do IBGE) em vez de o banco dar.</summary>
+    ''' <summary>True for the tables whose code the user types (município: the IBGE code) instead of the database giving it.</summary>
     Protected CodigoInformado As Boolean = False
 
 #End Region
@@ -142,8 +142,8 @@ Public Class FrmTabelas
 #Region "Campos pelo nome"
 
     ''' <summary>
-    ''' Acrescenta ao GroupBox1 um campo com seu rótulo em cima (a caixa de marcar leva o rótulo
-    ''' como texto) e estica o formulário quando o campo passa do fim do GroupBox1.
+    ''' Adds to GroupBox1 a field with its label above it (a check box takes the label as its
+    ''' text) and stretches the form when the field goes past the end of GroupBox1.
     ''' </summary>
     Protected Function Campo(Of T As {Control, New})(ByVal Nome As String, ByVal Rotulo As String, ByVal X As Integer, ByVal Y As Integer, ByVal Largura As Integer) As T
         Dim Controle As New T
@@ -161,7 +161,7 @@ Public Class FrmTabelas
         Return Controle
     End Function
 
-    ''' <summary>Caixas de marcar chk + nome, com o nome por rótulo, quatro por linha a partir de Y; devolve o Y seguinte.</summary>
+    ''' <summary>Check boxes chk + name, labelled with the name, four per row from Y; returns the next Y.</summary>
     Protected Function Marcas(ByVal Y As Integer, ByVal ParamArray Nomes() As String) As Integer
         For i As Integer = 0 To Nomes.Length - 1
             Campo(Of CheckBox)("chk" & Nomes(i), Nomes(i), 10 + (i Mod 4) * 128, Y - 16 + (i \ 4) * 24, 125)
@@ -170,8 +170,9 @@ Public Class FrmTabelas
     End Function
 
     ''' <summary>
-    ''' Combo com as descrições de Tabela e, ao lado, o rótulo lbl + CampoCodigo com o código da escolhida,
-    ''' que é o que se grava; mostrar um código no rótulo escolhe sua descrição. O combo se enche no Load.
+    ''' Combo with the descriptions of Tabela and, beside it, the label lbl + CampoCodigo with the code of
+    ''' the chosen one, which is what is saved; showing a code in the label selects its description. The
+    ''' combo is filled on Load.
     ''' </summary>
     Protected Function Lista(ByVal Rotulo As String, ByVal X As Integer, ByVal Y As Integer, ByVal Largura As Integer,
                              ByVal Tabela As String, ByVal CampoCodigo As String, ByVal CampoDescricao As String) As ComboBox
@@ -197,7 +198,7 @@ Public Class FrmTabelas
         Return Combo
     End Function
 
-    ''' <summary>Os controles do GroupBox1, também os que estão dentro de outros.</summary>
+    ''' <summary>The controls of GroupBox1, including those inside other controls.</summary>
     Protected Function Campos(ByVal Pai As Control) As List(Of Control)
         Dim Lista As New List(Of Control)
         For Each Controle As Control In Pai.Controls
@@ -208,9 +209,9 @@ Public Class FrmTabelas
     End Function
 
     ''' <summary>
-    ''' O tipo do campo da classe de dados a que o controle se liga pelo nome, sem o prefixo (txt, msk,
-    ''' chk, lbl): uma propriedade da classe ou, em clnTabelas, uma coluna da tabela fora a chave.
-    ''' Nothing quando o controle não se liga a nenhum.
+    ''' The type of the data class field the control is bound to by its name without the prefix (txt,
+    ''' msk, chk, lbl): a property of the class or, in clnTabelas, a column of the table other than the
+    ''' key. Nothing when the control is bound to none.
     ''' </summary>
     Private Function TipoDoCampo(ByVal Dados As Object, ByVal Controle As Control) As Type
         If Controle Is txtCodigo OrElse Controle.Name.Length < 4 Then Return Nothing
@@ -230,7 +231,7 @@ Public Class FrmTabelas
         Return Prop.PropertyType
     End Function
 
-    ''' <summary>Mostra cada campo da classe de dados no controle de mesmo nome.</summary>
+    ''' <summary>Shows each field of the data class in the control of the same name.</summary>
     Protected Sub MostraDados(ByVal Dados As Object)
         For Each Controle As Control In Campos(GroupBox1)
             If TipoDoCampo(Dados, Controle) Is Nothing Then Continue For
@@ -242,7 +243,7 @@ Public Class FrmTabelas
                 Valor = CallByName(Dados, Nome, CallType.Get)
             End If
             If TypeOf Controle Is CheckBox Then
-                ' Marcado: True, 1 (ou -1) e "S".
+                ' Checked: True, 1 (or -1) and "S".
                 Dim Marca As String = If(Valor Is Nothing, "", UCase(Valor.ToString.Trim))
                 CType(Controle, CheckBox).Checked = Marca = "TRUE" Or Marca = "1" Or Marca = "-1" Or Marca = "S"
             ElseIf TypeOf Valor Is Date Then
@@ -253,7 +254,7 @@ Public Class FrmTabelas
         Next
     End Sub
 
-    ''' <summary>Passa cada controle para o campo de mesmo nome da classe de dados.</summary>
+    ''' <summary>Copies each control into the field of the same name of the data class.</summary>
     Protected Sub PegaDados(ByVal Dados As Object)
         For Each Controle As Control In Campos(GroupBox1)
             Dim Tipo As Type = TipoDoCampo(Dados, Controle)
@@ -274,7 +275,7 @@ Public Class FrmTabelas
         Next
     End Sub
 
-    ''' <summary>FrmTabelas pede acesso pela tabela, como o menu; os cadastros que o herdam, pelo nome do formulário.</summary>
+    ''' <summary>FrmTabelas asks for access by the table, as the menu does; the registers that inherit it, by the form's name.</summary>
     Private Function NomeAcesso() As String
         If Me.GetType Is GetType(FrmTabelas) Then Return UCase(Tag)
         Return Name
@@ -307,8 +308,8 @@ Public Class FrmTabelas
     End Sub
 
     ''' <summary>
-    ''' O código digitado é buscado ao sair do campo; o que outro formulário escreve nele (FrmConsulta)
-    ''' é buscado logo.
+    ''' A typed code is looked up on leaving the field; one that another form writes into it (FrmConsulta)
+    ''' is looked up at once.
     ''' </summary>
     Private Sub txtCodigo_TextChanged(sender As Object, e As EventArgs) Handles txtCodigo.TextChanged
         If Not Digitado And Not Buscando Then BuscaCodigo()
@@ -336,7 +337,7 @@ Public Class FrmTabelas
             ParaAlterar(GroupBox2)
             vdadosoriginais = dadosatuais(GroupBox1)
         Else
-            ' Código que não existe: o formulário fica pronto para um registro novo.
+            ' Unknown code: the form gets ready for a new record.
             LimparForm(GroupBox1)
             txtCodigo.Text = If(CodigoInformado, Codigo, "<AUT>")
             ParaGravar(GroupBox2)
@@ -380,7 +381,7 @@ Public Class FrmTabelas
             MsgBox("Ocorreu o erro: " & ex.Message & " ao tentar gravar o registro", MsgBoxStyle.Critical, Text)
             Exit Sub
         End Try
-        ' O registro gravado volta à tela com o código que recebeu.
+        ' The saved record comes back on screen with the code it was given.
         txtCodigo.Text = ""
         txtCodigo.Text = Codigo
     End Sub
@@ -449,7 +450,7 @@ Public Class FrmTabelas
         Close()
     End Sub
 
-    ' Sem borda (vFlatForm), o formulário se arrasta pelo fundo e mostra o título na margem esquerda.
+    ' Without a border (vFlatForm), the form is dragged by its background and shows its title in the left margin.
     Private isMouseDown As Boolean = False
     Private mouseOffset As Point
 

@@ -338,7 +338,7 @@ Partial Public Class MDIMenuPrinMileRo
         End Try
     End Sub
 
-    ' Janelas e Ajuda
+    ' Janelas and Ajuda
     Private Sub MenuCentralToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuCentralToolStripMenuItem.Click
         frmMenuAlternativo.MdiParent = Me
         frmMenuAlternativo.Show()

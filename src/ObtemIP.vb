@@ -1,11 +1,11 @@
-''' <summary>Nome e endereço IP desta estação.</summary>
+''' <summary>Name and IP address of this station.</summary>
 Public Class ObtemIP
 
     Public Shared Function ObtemHostName() As String
         Return System.Net.Dns.GetHostName()
     End Function
 
-    ''' <summary>O primeiro endereço IPv4 desta estação que não é o de loopback; "127.0.0.1" quando não há outro.</summary>
+    ''' <summary>The first IPv4 address of this station that is not the loopback one; "127.0.0.1" when there is no other.</summary>
     Public Shared Function ObtemEnderecoIP() As String
         Try
             For Each vEndereco As System.Net.IPAddress In System.Net.Dns.GetHostAddresses(ObtemHostName())

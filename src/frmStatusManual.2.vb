@@ -4,7 +4,7 @@ Partial Public Class frmStatusManual
         If cbostatus.Text.Trim = "" OrElse Not BuscaCodigoLabel(lblidstatus, "tbstatus", "descricao", cbostatus.Text, "idstatus") Then lblidstatus.Text = ""
     End Sub
 
-    ''' <summary>Grava o status manual escolhido na O.S. de lblOS.</summary>
+    ''' <summary>Saves the chosen manual status on the service order of lblOS.</summary>
     Private Sub cmdAlterar_Click(sender As Object, e As EventArgs) Handles cmdAlterar.Click
         If Not IsNumeric(lblOS.Text) Or Not IsNumeric(lblidstatus.Text) Then
             MsgBox("Informe o status manual da OS", MsgBoxStyle.Information, Me.Text)

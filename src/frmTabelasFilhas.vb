@@ -1,6 +1,6 @@
 ''' <summary>
-''' Cadastro das tabelas que pertencem a outra, escolhida pelo Tag: marcas/modelos de um fabricante
-''' (TBMARCAMODELO) e sub-grupos de um grupo de produtos (TBSUBGRUPOPRODUTO).
+''' Register of the tables that belong to another one, chosen by the Tag: brands/models of a
+''' manufacturer (TBMARCAMODELO) and sub-groups of a product group (TBSUBGRUPOPRODUTO).
 ''' </summary>
 Public Class frmTabelasFilhas
 

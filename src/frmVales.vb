@@ -1166,7 +1166,7 @@ Public Class frmVales
                 lcl.Gravar()
 
             Else
-                ''exclui a conta a receber do vale
+                ''deletes the vale's account receivable
                 lcl.idcc = CInt(lblidcc.Text)
                 lcl.Excluir()
             End If

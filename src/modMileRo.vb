@@ -1,9 +1,9 @@
 Imports System.Globalization
 
-''' <summary>Variáveis globais e rotinas comuns do sistema.</summary>
+''' <summary>Global variables and common routines of the system.</summary>
 Public Module modMileRo
 
-    ' Banco de dados: vSGBD = 1 MariaDB/MySQL, vSGBD = 0 PostgreSQL; as tabelas estão no esquema/banco cat.
+    ' Database: vSGBD = 1 MariaDB/MySQL, vSGBD = 0 PostgreSQL; the tables are in the cat schema/database.
     Public vSGBD As Integer = My.Settings.sgbd
     Public vIPServer As String = My.Settings.servidor
     Public vPortaBase As String = My.Settings.porta
@@ -16,7 +16,7 @@ Public Module modMileRo
     Public vRunAtServer As Boolean = False
     Public vPathImagens As String = ""
 
-    ' Usuário que entrou no sistema (frmLogin): código, login, nome, perfil ("3" = administrador) e senha guardada.
+    ' User logged into the system (frmLogin): code, login, name, profile ("3" = administrator) and stored password.
     Public varCodUsuario As Integer
     Public vUsuario As String = ""
     Public vOperador As String = ""
@@ -27,7 +27,7 @@ Public Module modMileRo
     Public vVersao As String = My.Application.Info.Version.ToString
     Public vVersaoOs As String = ""
 
-    ' Estado compartilhado entre as telas.
+    ' State shared between the screens.
     Public vCaixaAberto As Boolean = False
     Public vVendedorLogado As Boolean = False
     Public vVendaConcretizada As Boolean = False
@@ -37,7 +37,7 @@ Public Module modMileRo
     Public vNomeArquivoPDFGerado As String = ""
     Public vECF As String = ""
 
-    ' Parâmetros do sistema (tbparametros, linha 1), lidos por carregaparametros.
+    ' System parameters (tbparametros, row 1), read by carregaparametros.
     Public vParametrosAtivos As Boolean = False
     Public vNomeRazao As String = ""
     Public vNomeFantasia As String = ""
@@ -87,14 +87,14 @@ Public Module modMileRo
     Public vNumeroSMSC As String = ""
     Public vPortaModemSMS As String = ""
 
-    ' Licença registrada (tbparametros: chaveproduto, validade, qtdws, perfil), lida por configPerf.
-    ' Sem licença registrada e em vigor a versão é FREE (versaoComercial).
+    ' Registered licence (tbparametros: chaveproduto, validade, qtdws, perfil), read by configPerf.
+    ' Without a registered licence in force the edition is FREE (versaoComercial).
     Public vChaveProduto As String = ""
     Public vValidadeCopia As Date = Date.MinValue
     Public vQtdWsSistema As Integer
     Public vperfil As Integer
 
-    ' Cores das telas: campo com o foco (GotFocus) e campo sem o foco (LostFocus), fundos, fontes e status da agenda.
+    ' Screen colours: field with the focus (GotFocus) and field without it (LostFocus), backgrounds, fonts and schedule statuses.
     Public vCorDestaqueCampo As Color = Color.LightYellow
     Public vCorPadraoCampo As Color = Color.White
     Public vCorFundoFormulario As Color = SystemColors.Control
@@ -107,10 +107,10 @@ Public Module modMileRo
     Public vcorStatus4 As Color = Color.LightGray
     Public vcorStatus5 As Color = Color.LightCoral
 
-    ' Caractere ESC dos comandos das impressoras seriais.
+    ' ESC character of the serial printers' commands.
     Public Const ES As String = ChrW(27)
 
-    ''' <summary>Códigos de ação do log (tblog.acao), como os lê clnLog.</summary>
+    ''' <summary>Action codes of the log (tblog.acao), as clnLog reads them.</summary>
     Public Enum OpLogAcao
         acessar = 1
         incluir = 2
@@ -120,7 +120,7 @@ Public Module modMileRo
         outro = 6
     End Enum
 
-    ''' <summary>Bytes (um hash) escritos em hexadecimal.</summary>
+    ''' <summary>Bytes (a hash) written in hexadecimal.</summary>
     Public Function ByteArrayToString(ByVal Bytes() As Byte) As String
         Dim Texto As New System.Text.StringBuilder(Bytes.Length * 2)
         For Each b As Byte In Bytes
@@ -136,7 +136,7 @@ Public Module modMileRo
         Return "server=" & vIPServer & ";port=" & vPortaBase & ";User Id=" & vUserBanco & ";password=" & vPswBanco & ";database=cat;Persist Security Info=True;Allow User Variables=True;Convert Zero Datetime=True;SslMode=None"
     End Function
 
-    ''' <summary>Número digitado no formato do usuário (1.234,56) escrito no formato do SQL (1234.56).</summary>
+    ''' <summary>A number typed in the user's format (1.234,56) written in the SQL format (1234.56).</summary>
     Public Function FormatoDecimalSql(ByVal Valor As Object) As String
         Dim Texto As String = If(Valor Is Nothing OrElse IsDBNull(Valor), "", CStr(Valor)).Trim
         If Texto = "" Then Return "0"
@@ -147,7 +147,7 @@ Public Module modMileRo
         Return Numero.ToString(CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>Data entre aspas no formato do SQL ('aaaa-mm-dd'); null quando não há data.</summary>
+    ''' <summary>A date in quotes in the SQL format ('yyyy-mm-dd'); null when there is no date.</summary>
     Public Function FormatoDataSql(ByVal Valor As Object) As String
         If Valor Is Nothing OrElse IsDBNull(Valor) Then Return "null"
         Dim Data As Date
@@ -160,7 +160,7 @@ Public Module modMileRo
         Return "'" & Data.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "'"
     End Function
 
-    ''' <summary>Valor lógico no formato do banco: 1/0 no MariaDB, true/false no PostgreSQL.</summary>
+    ''' <summary>A boolean value in the database's format: 1/0 on MariaDB, true/false on PostgreSQL.</summary>
     Public Function formatoBoleano(ByVal Valor As Boolean) As String
         If vSGBD = 0 Then Return If(Valor, "true", "false")
         Return If(Valor, "1", "0")

@@ -1,9 +1,9 @@
-''' <summary>Rotinas das telas de ordem de serviço e do seu orçamento.</summary>
+''' <summary>Routines of the service order screens and of their quote.</summary>
 Public Module modOrdemServico
 
     ''' <summary>
-    ''' Envia pMensagem (HTML, com pAnexo quando informado) a pPara pelo servidor SMTP dos parâmetros,
-    ''' com cópia à empresa. Devolve "" quando enviou, senão o motivo.
+    ''' Sends pMensagem (HTML, with pAnexo when given) to pPara through the SMTP server of the
+    ''' parameters, with a copy to the company. Returns "" when sent, otherwise the reason.
     ''' </summary>
     Public Function enviaEmailOS(ByVal pPara As String, ByVal pAssunto As String, ByVal pMensagem As String, Optional ByVal pAnexo As String = "") As String
         If Not validEmail(pPara) Then Return "O cliente não possui e-mail válido"

@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Drawing.Printing
 
-''' <summary>Rotinas globais de serviços: internet, SMS, mensagens, textos, impressão, imagens e validações.</summary>
+''' <summary>Global service routines: internet, SMS, messages, texts, printing, images and validations.</summary>
 Public Module modServicos
 
     Private vAleatorio As New Random
@@ -9,8 +9,8 @@ Public Module modServicos
 #Region "Internet"
 
     ''' <summary>
-    ''' True quando o servidor de banco em pHost aceita conexão na porta do banco (vPortaBase).
-    ''' Com pMostraMsg avisa o usuário quando não aceita.
+    ''' True when the database server at pHost accepts a connection on the database port (vPortaBase).
+    ''' With pMostraMsg the user is warned when it does not.
     ''' </summary>
     Public Function IsOnline(ByVal pHost As String, ByVal pMostraMsg As Boolean) As Boolean
         Dim vOnline As Boolean = False
@@ -28,8 +28,8 @@ Public Module modServicos
     End Function
 
     ''' <summary>
-    ''' True quando o endereço responde (qualquer resposta HTTP conta). O endereço de teste das
-    ''' configurações (urlTesteInternet), quando informado, é consultado no lugar de pUrl.
+    ''' True when the address answers (any HTTP response counts). The test address of the settings
+    ''' (urlTesteInternet), when given, is asked instead of pUrl.
     ''' </summary>
     Public Function ExisteConexaoInternet(ByVal pUrl As String) As Boolean
         Dim vUrl As String = If(My.Settings.urlTesteInternet.Trim <> "", My.Settings.urlTesteInternet.Trim, pUrl)
@@ -47,7 +47,7 @@ Public Module modServicos
         End Try
     End Function
 
-    ''' <summary>True quando há acesso à internet (pelo endereço de teste das configurações).</summary>
+    ''' <summary>True when the internet can be reached (through the test address of the settings).</summary>
     Public Function conectadoInternet() As Boolean
         Return ExisteConexaoInternet("")
     End Function
@@ -57,22 +57,22 @@ Public Module modServicos
 #Region "SMS e mensagens"
 
     ''' <summary>
-    ''' Envia pelo serviço SMSBarato com a chave da conta. Devolve o texto que o serviço responde
-    ''' ("ERRO1-3" = sem saldo).
+    ''' Sends through the SMSBarato service with the account's key. Returns the text the service answers
+    ''' ("ERRO1-3" = no balance).
     ''' </summary>
     Public Function enviarSMSVia_SMSbarato(ByVal pTelefone As String, ByVal pMensagem As String, ByVal pChave As String) As String
         Return enviarSMSViaServico("smsbarato", pTelefone, pMensagem, pChave, "", "", "")
     End Function
 
-    ''' <summary>Envia pelo serviço SMS Legal com o usuário e a senha SMS 2 dos parâmetros. Devolve a resposta do serviço.</summary>
+    ''' <summary>Sends through the SMS Legal service with the SMS 2 user and password of the parameters. Returns the service's answer.</summary>
     Public Function enviarSMSVia_SMSLegal(ByVal pTelefone As String, ByVal pMensagem As String) As String
         Dim vConta As DataRow = contaSMS(2)
         Return enviarSMSViaServico("smslegal", pTelefone, pMensagem, vConta("chavesms2").ToString, vConta("usuariosms2").ToString, UnEncryptStr(vConta("senhausuariosms2").ToString, "CAT"), "")
     End Function
 
     ''' <summary>
-    ''' Envia pelo serviço LocaSMS com o usuário e a senha SMS 3 dos parâmetros; pTipo vai ao serviço
-    ''' como veio ("msg" ou "data"). Devolve a resposta do serviço, "SUCESSO" quando enviou.
+    ''' Sends through the LocaSMS service with the SMS 3 user and password of the parameters; pTipo goes
+    ''' to the service as given ("msg" or "data"). Returns the service's answer, "SUCESSO" when sent.
     ''' </summary>
     Public Function enviarSMSVia_LocaSMS(ByVal pTelefone As String, ByVal pMensagem As String, ByVal pTipo As String) As String
         Dim vConta As DataRow = contaSMS(3)
@@ -85,8 +85,8 @@ Public Module modServicos
     End Function
 
     ''' <summary>
-    ''' Posta o SMS no endereço do serviço: urlServicoSMS das configurações seguido do nome do
-    ''' serviço. Um erro de rede sobe para quem chamou, que grava o log de erro.
+    ''' Posts the SMS to the service's address: urlServicoSMS of the settings followed by the service's
+    ''' name. A network error goes up to the caller, which writes the error log.
     ''' </summary>
     Private Function enviarSMSViaServico(ByVal pServico As String, ByVal pTelefone As String, ByVal pMensagem As String, ByVal pChave As String, ByVal pUsuario As String, ByVal pSenha As String, ByVal pTipo As String) As String
         Dim vCampos As New System.Collections.Specialized.NameValueCollection
@@ -103,10 +103,10 @@ Public Module modServicos
     End Function
 
     ''' <summary>
-    ''' Monta a mensagem a partir do modelo dos parâmetros: pTipo 1 orçamento, 2 cobrança; pMeio 0
-    ''' e-mail, 1 SMS. Troca #Cliente#, #Valor#, #Multa#, #Juros#, #Total#, #Número#,
-    ''' #Vencimento#, #Histórico#, #ChaveWeb#, #LinkOS# e #CR# (nova linha: &lt;br&gt; no e-mail).
-    ''' Devolve "" quando não há modelo.
+    ''' Builds the message from the template of the parameters: pTipo 1 quote, 2 collection; pMeio 0
+    ''' e-mail, 1 SMS. Replaces #Cliente#, #Valor#, #Multa#, #Juros#, #Total#, #Número#,
+    ''' #Vencimento#, #Histórico#, #ChaveWeb#, #LinkOS# and #CR# (new line: &lt;br&gt; in the e-mail).
+    ''' Returns "" when there is no template.
     ''' </summary>
     Public Function geraMensagem(ByVal pTipo As Integer, ByVal pMeio As Integer, ByVal pCliente As Object, ByVal pValor As Object, ByVal pMulta As Object, ByVal pJuros As Object, ByVal pTotal As Object, ByVal pNumero As Object, ByVal pVencimento As Object, ByVal pHistorico As Object, ByVal pChaveWeb As String) As String
         Dim vCampo As String = If(pMeio = 0, "email", "sms") & If(pTipo = 1, "orcamento", "cobranca")
@@ -133,7 +133,7 @@ Public Module modServicos
         Return pValor.ToString
     End Function
 
-    ''' <summary>Grava pTexto num arquivo de log na pasta temporária (pNome_data_hora.txt) e devolve o caminho.</summary>
+    ''' <summary>Writes pTexto to a log file in the temporary folder (pNome_date_time.txt) and returns its path.</summary>
     Public Function geraLog(ByVal pNome As String, ByVal pTexto As String) As String
         Dim vArquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), pNome & "_" & Now.ToString("yyyyMMdd_HHmmss") & ".txt")
         IO.File.WriteAllText(vArquivo, pTexto)
@@ -144,7 +144,7 @@ Public Module modServicos
 
 #Region "Textos"
 
-    ''' <summary>O texto sem acentos nem cedilha ("Ação" vira "Acao").</summary>
+    ''' <summary>The text without accents or cedillas ("Ação" becomes "Acao").</summary>
     Public Function TirarAcento(ByVal pTexto As String) As String
         If pTexto Is Nothing Then Return ""
         Dim vTexto As New System.Text.StringBuilder
@@ -155,8 +155,8 @@ Public Module modServicos
     End Function
 
     ''' <summary>
-    ''' Valor em dinheiro por extenso: Extenso(1234.56, "reais", "real") = "mil duzentos e trinta e
-    ''' quatro reais e cinquenta e seis centavos". pValor pode vir como texto formatado ("1.234,56").
+    ''' A money amount in words: Extenso(1234.56, "reais", "real") = "mil duzentos e trinta e
+    ''' quatro reais e cinquenta e seis centavos". pValor may come as formatted text ("1.234,56").
     ''' </summary>
     Public Function Extenso(ByVal pValor As Object, ByVal pMoedaPlural As String, ByVal pMoedaSingular As String) As String
         Dim vValor As Decimal = Math.Round(Math.Abs(CDec(pValor)), 2)
@@ -197,7 +197,7 @@ Public Module modServicos
             If i > 1 Then vParte &= " " & If(vGrupos(i) = 1, vSingular(i), vPlural(i))
             If i = 1 And vGrupos(i) > 1 Then vParte &= " mil"
             If vTexto <> "" Then
-                ' "e" antes do último grupo quando ele é menor que cem ou centena redonda: "mil e cem", "dois milhões e quinhentos mil".
+                ' "e" before the last group when it is below a hundred or a round hundred: "mil e cem", "dois milhões e quinhentos mil".
                 vTexto &= If(i = vUltimo And (vGrupos(i) < 100 Or vGrupos(i) Mod 100 = 0), " e ", " ")
             End If
             vTexto &= vParte
@@ -223,8 +223,8 @@ Public Module modServicos
     End Function
 
     ''' <summary>
-    ''' CPF (000.000.000-00) ou CNPJ (00.000.000/0000-00) com máscara. pTipo "J" ou "1" é pessoa
-    ''' jurídica; um número que não tem os dígitos do tipo volta como veio.
+    ''' CPF (000.000.000-00) or CNPJ (00.000.000/0000-00) with its mask. pTipo "J" or "1" is a legal
+    ''' entity; a number without the digits of its kind comes back as it was.
     ''' </summary>
     Public Function MascaraCpfCnpj(ByVal pNumero As Object, ByVal pTipo As Object) As String
         Dim vNumero As String = If(pNumero Is Nothing OrElse IsDBNull(pNumero), "", pNumero.ToString.Trim)
@@ -236,13 +236,13 @@ Public Module modServicos
         Return vNumero
     End Function
 
-    ''' <summary>O primeiro nome ("" quando não há nome).</summary>
+    ''' <summary>The first name ("" when there is no name).</summary>
     Public Function primeiroNome(ByVal pNome As String) As String
         If pNome Is Nothing OrElse pNome.Trim = "" Then Return ""
         Return pNome.Trim.Split(" "c)(0)
     End Function
 
-    ''' <summary>Sexo provável pelo primeiro nome: "F" se termina em a, "M" se termina em o, senão "".</summary>
+    ''' <summary>Likely sex from the first name: "F" if it ends in a, "M" if it ends in o, otherwise "".</summary>
     Public Function SexoPeloNome(ByVal pNome As String) As String
         Dim vNome As String = TirarAcento(primeiroNome(pNome)).ToLower
         If vNome.EndsWith("a") Then Return "F"
@@ -251,9 +251,9 @@ Public Module modServicos
     End Function
 
     ''' <summary>
-    ''' Reduz o nome a pTamanho caracteres abreviando as palavras depois da primeira, da última para
-    ''' trás, a três letras e ponto ("PARAFUSO SEXTAVADO INOXIDAVEL" vira "PARAFUSO SEXTAVADO INO."), e
-    ''' corta no tamanho se ainda passar.
+    ''' Shortens the name to pTamanho characters by abbreviating the words after the first, from the
+    ''' last one backwards, to three letters and a dot ("PARAFUSO SEXTAVADO INOXIDAVEL" becomes
+    ''' "PARAFUSO SEXTAVADO INO."), and cuts it at that length if it is still longer.
     ''' </summary>
     Public Function reduznome(ByVal pNome As String, ByVal pTamanho As Integer) As String
         Dim vPalavras As List(Of String) = pNome.Trim.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries).ToList
@@ -264,13 +264,13 @@ Public Module modServicos
         Return Left(String.Join(" ", vPalavras), pTamanho)
     End Function
 
-    ''' <summary>Nome de arquivo único: o hash MD5, em hexadecimal, da data, da hora e do tipo.</summary>
+    ''' <summary>A unique file name: the MD5 hash, in hexadecimal, of the date, the time and the type.</summary>
     Public Function GeraNomeHash(ByVal pData As String, ByVal pHora As String, ByVal pTipo As String) As String
         Dim vBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(pData & pHora & pTipo)
         Return ByteArrayToString(System.Security.Cryptography.MD5.Create().ComputeHash(vBytes))
     End Function
 
-    ''' <summary>Número aleatório de pMinimo até pMaximo - 1.</summary>
+    ''' <summary>A random number from pMinimo to pMaximo - 1.</summary>
     Public Function geraNumeroAleatorio(ByVal pMinimo As Integer, ByVal pMaximo As Integer) As Integer
         Return vAleatorio.Next(pMinimo, pMaximo)
     End Function
@@ -288,22 +288,22 @@ Public Module modServicos
         Return vTelefone
     End Function
 
-    ''' <summary>Celular: DDD (dois dígitos de 1 a 9) e nove dígitos começando por 9, com ou sem máscara ((11) 98765-4321).</summary>
+    ''' <summary>Mobile phone: DDD (two digits from 1 to 9) and nine digits starting with 9, with or without the mask ((11) 98765-4321).</summary>
     Public Function isValidTelefoneCelular(ByVal pTelefone As String) As Boolean
         Return System.Text.RegularExpressions.Regex.IsMatch(digitosTelefone(pTelefone), "^[1-9]{2}9\d{8}$")
     End Function
 
-    ''' <summary>O celular sem a máscara (só os números, como vai aos serviços de SMS e WhatsApp), com a regra de isValidTelefoneCelular.</summary>
+    ''' <summary>The mobile phone without the mask (digits only, as sent to the SMS and WhatsApp services), by the rule of isValidTelefoneCelular.</summary>
     Public Function isValidTelefoneCelularSemMasc(ByVal pTelefone As String) As Boolean
         Return isValidTelefoneCelular(pTelefone)
     End Function
 
-    ''' <summary>Telefone fixo (DDD e oito dígitos começando de 2 a 5) ou celular, com ou sem máscara.</summary>
+    ''' <summary>Landline (DDD and eight digits starting with 2 to 5) or mobile phone, with or without the mask.</summary>
     Public Function isValidTelefone(ByVal pTelefone As String) As Boolean
         Return System.Text.RegularExpressions.Regex.IsMatch(digitosTelefone(pTelefone), "^[1-9]{2}[2-5]\d{7}$") Or isValidTelefoneCelular(pTelefone)
     End Function
 
-    ''' <summary>A mesma regra de validEmail (nome@dominio.ext, sem espaços).</summary>
+    ''' <summary>The same rule as validEmail (name@domain.ext, no spaces).</summary>
     Public Function IsValidEmail(ByVal pEmail As String) As Boolean
         Return validEmail(pEmail)
     End Function
@@ -313,8 +313,8 @@ Public Module modServicos
 #Region "Impressão"
 
     ''' <summary>
-    ''' Cabeçalho das páginas impressas: empresa, cidade/UF e título, a partir da margem esquerda
-    ''' mais pDeslocaX, e uma linha. Devolve a posição Y onde o corpo começa (pEspaco abaixo da linha).
+    ''' Header of the printed pages: company, city/UF and title, from the left margin plus pDeslocaX,
+    ''' and a line. Returns the Y position where the body starts (pEspaco below the line).
     ''' </summary>
     Public Function Cabecalho(ByVal Relatorio As PrintPageEventArgs, ByVal pTitulo As String, ByVal pDeslocaX As Integer, ByVal pEspaco As Integer) As Integer
         Dim vX As Single = Relatorio.MarginBounds.Left + pDeslocaX
@@ -337,7 +337,7 @@ Public Module modServicos
         Return CInt(vY + pEspaco)
     End Function
 
-    ''' <summary>Rodapé das páginas impressas: uma linha, a data de emissão à esquerda e o número da página à direita.</summary>
+    ''' <summary>Footer of the printed pages: a line, the date printed on the left and the page number on the right.</summary>
     Public Sub Rodape(ByVal Relatorio As PrintPageEventArgs, ByVal pPagina As Integer)
         Dim vFonte As New Font("Verdana", 7)
         Dim vY As Single = Relatorio.MarginBounds.Bottom + 5
@@ -347,7 +347,7 @@ Public Module modServicos
         Relatorio.Graphics.DrawString("Página " & pPagina, vFonte, Brushes.Black, Relatorio.MarginBounds.Right, vY + 2, vDireita)
     End Sub
 
-    ''' <summary>Cabeçalho do cupom (bobina): empresa, cidade/UF, título e traços, a partir de pPosY. Devolve a posição Y seguinte.</summary>
+    ''' <summary>Header of the receipt (roll paper): company, city/UF, title and dashes, from pPosY. Returns the next Y position.</summary>
     Public Function CabecalhoCupom(ByVal Relatorio As PrintPageEventArgs, ByVal pTitulo As String, ByVal pPosY As Integer) As Integer
         Dim vFonteEmpresa As New Font("Courier New", 8, FontStyle.Bold)
         Dim vFonte As New Font("Courier New", 6)
@@ -365,7 +365,7 @@ Public Module modServicos
         Return CInt(vY)
     End Function
 
-    ''' <summary>Rodapé do cupom em pPosY: traços, data de emissão e página.</summary>
+    ''' <summary>Footer of the receipt at pPosY: dashes, date printed and page.</summary>
     Public Sub RodapeCupom(ByVal Relatorio As PrintPageEventArgs, ByVal pPagina As Integer, ByVal pPosY As Integer)
         Dim vFonte As New Font("Courier New", 6)
         Relatorio.Graphics.DrawString(StrDup(44, "-"), vFonte, Brushes.Black, 0, pPosY)
@@ -377,19 +377,19 @@ Public Module modServicos
 #Region "Imagens"
 
     ''' <summary>
-    ''' Grava a imagem da caixa na pasta temporária como PNG, com a data e a hora antes do nome; se não
-    ''' conseguir, em vPathImagens. Devolve o endereço file:/// do arquivo, "" quando nenhuma gravação deu certo.
+    ''' Saves the box's image in the temporary folder as PNG, with the date and time before the name; if
+    ''' that fails, in vPathImagens. Returns the file:/// address of the file, "" when no save worked.
     ''' </summary>
     Public Function gravaImagemEmDisco(ByVal pBox As PictureBox, ByVal pNomeImagem As String) As String
         Return gravaImagem(pBox, pNomeImagem, System.Drawing.Imaging.ImageFormat.Png)
     End Function
 
-    ''' <summary>Como gravaImagemEmDisco, em JPEG (a foto capturada).</summary>
+    ''' <summary>As gravaImagemEmDisco, in JPEG (the captured photo).</summary>
     Public Function gravaImagemEmDisco2(ByVal pBox As PictureBox, ByVal pNomeImagem As String) As String
         Return gravaImagem(pBox, pNomeImagem, System.Drawing.Imaging.ImageFormat.Jpeg)
     End Function
 
-    ''' <summary>Como gravaImagemEmDisco2: a foto reduzida que vai aos relatórios.</summary>
+    ''' <summary>As gravaImagemEmDisco2: the reduced photo that goes to the reports.</summary>
     Public Function gravaImagemEmDiscoRPT(ByVal pBox As PictureBox, ByVal pNomeImagem As String) As String
         Return gravaImagem(pBox, pNomeImagem, System.Drawing.Imaging.ImageFormat.Jpeg)
     End Function
@@ -409,13 +409,13 @@ Public Module modServicos
         Return ""
     End Function
 
-    ''' <summary>Tamanho do arquivo em kB (arredondado para cima); 0 quando não existe.</summary>
+    ''' <summary>Size of the file in kB (rounded up); 0 when it does not exist.</summary>
     Public Function tamanhoArquivo(ByVal pArquivo As String) As UInteger
         If Not IO.File.Exists(pArquivo) Then Return 0
         Return CUInt(Math.Ceiling(New IO.FileInfo(pArquivo).Length / 1024))
     End Function
 
-    ''' <summary>O arquivo da imagem gravada para o registro (tabela, código e ordem em tbimagens); "" quando não há.</summary>
+    ''' <summary>The file of the image saved for the record (table, code and order in tbimagens); "" when there is none.</summary>
     Public Function buscaNomeImagem(ByVal pEntidade As String, ByVal pIdRegistro As Integer, ByVal pOrdem As Integer, ByVal pNomeHash As Boolean) As String
         Dim vImagens As New clnImagens
         vImagens.Buscar(pEntidade, pIdRegistro, pOrdem, pNomeHash)
@@ -423,7 +423,7 @@ Public Module modServicos
         Return ""
     End Function
 
-    ''' <summary>Mostra a imagem do arquivo na caixa, sem deixar o arquivo preso.</summary>
+    ''' <summary>Shows the file's image in the box without keeping the file locked.</summary>
     Public Function MostraImagem(ByVal pArquivo As String, ByVal pBox As PictureBox) As Boolean
         Dim vBytes As Byte() = IO.File.ReadAllBytes(pArquivo)
         pBox.Image = New Bitmap(New IO.MemoryStream(vBytes))
