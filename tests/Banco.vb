@@ -21,4 +21,9 @@ Public Module Banco
         Conectar()
         Call New clsDados().ExecutarComando(SQL)
     End Sub
+
+    ''' <summary>A mark that makes a test's names its own. A letter first: the searches take a text that reads as a number (1234E567) for a code.</summary>
+    Public Function Marca() As String
+        Return "M" & Guid.NewGuid.ToString("N").Substring(0, 7).ToUpper
+    End Function
 End Module

@@ -106,10 +106,6 @@ Partial Public Class FerramentasTests
         Application.DoEvents()
     End Sub
 
-    Private Shared Function Marca() As String
-        Return Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
-    End Function
-
     Private Shared Function PastaTemporaria() As String
         Dim Pasta As String = Path.Combine(Path.GetTempPath(), "milero-" & Marca())
         Directory.CreateDirectory(Pasta)

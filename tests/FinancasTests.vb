@@ -118,11 +118,6 @@ Partial Public Class FinancasTests
         Return CInt(Valor("select max(" & pChave & ") from cat." & pTabela))
     End Function
 
-    Private Shared Function Marca() As String
-        ' A letter first: the searches take a text that reads as a number (1234E567) for a code.
-        Return "M" & Guid.NewGuid.ToString("N").Substring(0, 7).ToUpper
-    End Function
-
     <Fact>
     Public Sub Repetir_a_conta_vence_no_mesmo_dia_dos_meses_seguintes_ou_no_ultimo_dia_do_mes_mais_curto()
         Dim m As String = Marca()
