@@ -513,7 +513,8 @@ Public Module modMileRo
 
     ''' <summary>Shows pTexto under pTitulo in the contextual help window (frmAjudaContextual), owned by pForm.</summary>
     Public Sub ajudaContextual(ByVal pForm As Form, ByVal pTitulo As String, ByVal pTexto As String)
-        ' The default instance is shown, as frmImp prints the help from it.
+        ' The default instance is shown, as frmImp prints the help from it; the one the menu left open is disposed first (Mono ignores Close while a modal form disables it).
+        If frmAjudaContextual.Visible Then frmAjudaContextual.Dispose()
         Using Ajuda As Form = frmAjudaContextual
             Ajuda.Controls.Find("lblTitulo", True)(0).Text = pTitulo
             Ajuda.Controls.Find("txtAjuda", True)(0).Text = pTexto

@@ -205,7 +205,8 @@ Namespace PrintReportSample
         Private proxima As Integer
 
         Public Sub New(report As Microsoft.Reporting.WinForms.LocalReport, printerName As String)
-            linhas = report.Linhas()
+            ' A value's line breaks (the help's text) give lines of their own.
+            linhas = report.Linhas().SelectMany(Function(l) l.Split({vbCrLf, vbLf}, StringSplitOptions.None)).ToList()
             impressora = printerName
         End Sub
 
@@ -223,16 +224,19 @@ Namespace PrintReportSample
 
         Protected Overrides Sub OnPrintPage(e As PrintPageEventArgs)
             MyBase.OnPrintPage(e)
+            ' In points Mono measures and places a string as it draws it; in the page's hundredths of
+            ' an inch it measured smaller and placed x and y as points. The margins come in hundredths.
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            Dim margens As New RectangleF(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
             Using fonte As New Font("Courier New", 8)
-                Dim y As Single = e.MarginBounds.Top
-                While proxima < linhas.Count AndAlso y + fonte.GetHeight(e.Graphics) <= e.MarginBounds.Bottom
-                    ' Mono takes a string's own x and y in the printer's units (points), not the
-                    ' page's hundredths of an inch (the lines ran past the paper's foot), but moves
-                    ' it by the transform in page units.
-                    e.Graphics.TranslateTransform(e.MarginBounds.Left, y)
-                    e.Graphics.DrawString(linhas(proxima).Replace(vbTab, "  "), fonte, Brushes.Black, 0, 0)
-                    e.Graphics.TranslateTransform(-e.MarginBounds.Left, -y)
-                    y += fonte.GetHeight(e.Graphics)
+                Dim y As Single = margens.Top
+                While proxima < linhas.Count
+                    ' A line longer than the margins' width wraps within it, and y moves down by the height drawn.
+                    Dim texto As String = linhas(proxima).Replace(vbTab, "  ")
+                    Dim alto As Single = Math.Max(fonte.GetHeight(e.Graphics), e.Graphics.MeasureString(texto, fonte, CInt(margens.Width)).Height)
+                    If y + alto > margens.Bottom Then Exit While
+                    e.Graphics.DrawString(texto, fonte, Brushes.Black, New RectangleF(margens.Left, y, margens.Width, alto))
+                    y += alto
                     proxima += 1
                 End While
             End Using

@@ -434,6 +434,19 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub Ajuda_de_uma_tela_com_a_ajuda_do_menu_aberta_mostra_a_da_tela()
+        Dim m = Menu()
+        Item(m, "ToolStripMenuItem54").PerformClick()
+        Item(m, "ToolStripMenuItem66").PerformClick()
+        Application.DoEvents()
+        Dim Titulo As String = ""
+        Using d As New Dialogos(Sub(a) Titulo = CType(a, frmAjudaContextual).lblTitulo.Text)
+            m.MdiChildren.OfType(Of frmProdutos).Single.btnHelpEstoque.PerformClick()
+        End Using
+        Assert.Equal("Estoque", Titulo)
+    End Sub
+
+    <Fact>
     Public Sub Alertas_contam_as_contas_vencidas()
         Dim m = Menu()
         Item(m, "AlertasToolStripMenuItem").PerformClick()
