@@ -2,12 +2,18 @@ Namespace EvalExpression
 Public Class AssemblyLoader
     Private Shared executorDomain As AppDomain
     Private dllcache As Dictionary(Of String, ExecutorDeAssembly)
+    Private Shared instanceCount As Integer
+    Private disposed As Boolean
 
     Public Sub New()
         dllcache = New Dictionary(Of String, ExecutorDeAssembly)
+        System.Threading.Interlocked.Increment(instanceCount)
     End Sub
 
     Private Sub Dispose(ByVal disposing As Boolean)
+        If disposed Then Return
+        disposed = True
+        If System.Threading.Interlocked.Decrement(instanceCount) > 0 Then Return
         If executorDomain IsNot Nothing Then
             Try
                 AppDomain.Unload(executorDomain)
@@ -43,7 +49,7 @@ Public Class AssemblyLoader
             Dim processor As ExecutorDeAssembly = Nothing
             ' --- Check, if the Processor for the non-shadowCopyfile was already created ---
             If Me.dllcache.TryGetValue(fileName + " " + typeName, processor) Then
-                Return Nothing
+                Return New FunctionWrapper(fileName, typeName, processor)
             End If
             Try
                 If processor Is Nothing Then
