@@ -162,7 +162,7 @@ Public Class FrmCep
         Select Case e.KeyCode
             Case Keys.Escape
                 Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
         'Verifica se é número
@@ -371,6 +371,7 @@ Public Class FrmCep
             e.Graphics.TranslateTransform(5, ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(vTexto, vFont, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            vFont.Dispose()
         End If
     End Sub
 
