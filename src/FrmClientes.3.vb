@@ -44,6 +44,7 @@ Partial Public Class FrmClientes
     Private Sub BuscaDadosReferencias(ByVal CodigoClienteReferencia As Integer)
         Dim clienteRef As New clnclientereferencias
         clienteRef.codclientereferencia = CodigoClienteReferencia
+        Try
         clienteRef.buscar()
         Cursor = Cursors.WaitCursor
         Refresh()
@@ -71,8 +72,13 @@ Partial Public Class FrmClientes
             mskValor.Text = clienteRef.valor
             If clienteRef.dataadmissao.Year > 1 Then mskDataAdmissao.Text = clienteRef.dataadmissao
         End If
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message)
+            LimparForm(Me.GroupBox3)
+        Finally
         Cursor = Cursors.Default
         Refresh()
+        End Try
     End Sub
     Private Sub dgvReferencias_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvReferencias.CellDoubleClick
 
@@ -266,6 +272,7 @@ Partial Public Class FrmClientes
         Dim clienteCont As New clnclientecontatos
 
         clienteCont.codclientecontato = CodigoClienteContato
+        Try
         clienteCont.buscar()
 
         ' A blank contact name means no record was found, and the fields keep their current
@@ -284,6 +291,10 @@ Partial Public Class FrmClientes
             chkSms_cobranca.Checked = clienteCont.sms_cobranca
             chkSms_orcamento.Checked = clienteCont.sms_orcamento
         End If
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message)
+            LimparForm(Me.GroupBox4)
+        End Try
     End Sub
 
     ''' <summary>
