@@ -263,18 +263,23 @@ Partial Public Class FrmClientes
 
         Try
             objClientes.gravar()
-            ' Codigo is taken as buscarcod minus one, e.g. 158 gives 157, and a result of 0 is
-            ' raised to 1. The same value is logged and put back into txtCodCliente.
-            Codigo = objClientes.buscarcod - 1
-            If Codigo = 0 Then Codigo = 1
-            ' Any exception from gravar, buscarcod or gravaLog reaches the same handler, so a
-            ' failure after gravar has run still clears GroupBox1 and skips the success message.
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
             ' The entered data is lost and the settings are left untouched.
             LimparForm(Me.GroupBox1)
             Exit Sub
+        End Try
+
+        Try
+            ' Codigo is taken as buscarcod minus one, e.g. 158 gives 157, and a result of 0 is
+            ' raised to 1. The same value is logged and put back into txtCodCliente.
+            Codigo = objClientes.buscarcod - 1
+            If Codigo = 0 Then Codigo = 1
+            ' An exception from buscarcod or gravaLog is shown, but the record is already stored,
+            ' so GroupBox1 is kept and the success message still follows.
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
         End Try
 
         MsgBox("Cliente Cadastrado com sucesso", MsgBoxStyle.Information, "Sucesso")
