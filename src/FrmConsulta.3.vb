@@ -382,7 +382,7 @@ Partial Public Class FrmConsulta
             SendKeys.Send("{TAB}")
             Me.Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
