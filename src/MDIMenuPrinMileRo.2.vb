@@ -108,8 +108,8 @@ Partial Public Class MDIMenuPrinMileRo
     End Sub
 
     Private Sub MDIMenuPrinMileRo_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
-        ' Any error in the login dialog or in configStatus jumps to the empty label, so activation
-        ' always finishes silently and no error reaches the user.
+        ' Any error in the login dialog or in configStatus jumps to the label, which shows the
+        ' error message to the user before activation finishes.
         On Error GoTo trata_erro
         ' Activated fires every time this window regains focus, including right after the modal
         ' login closes. The dialog is shown again on each activation until LoginSis becomes True.
@@ -119,6 +119,7 @@ Partial Public Class MDIMenuPrinMileRo
         configStatus()
         Exit Sub
 trata_erro:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub configBotoes()
