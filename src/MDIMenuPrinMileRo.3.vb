@@ -56,6 +56,7 @@ Partial Public Class MDIMenuPrinMileRo
             frmParametros.ShowDialog()
             If vParametrosAtivos = False Then
                 Application.Exit()
+                End
             End If
         End If
 
