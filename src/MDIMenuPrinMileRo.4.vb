@@ -442,11 +442,17 @@ Partial Public Class MDIMenuPrinMileRo
                     frmConsultaProdutos.Close()
                 End If
             Next
+            If frmConsultaProdutos.Visible Then
+                frmConsultaProdutos.Close()
+            End If
             frmConsultaProdutos.Owner = Nothing
             frmConsultaProdutos.Owner = Me
             frmConsultaProdutos.Text = "Reajuste de Preços"
             ' Price adjustment runs modal and only for vAdmin "3"; other users get no message.
             frmConsultaProdutos.ShowDialog()
+            ' A closed modal form is only hidden. It is disposed here, so that the next search (the
+            ' PDV's) gets a new lookup, not one that still adjusts prices.
+            frmConsultaProdutos.Dispose()
         End If
     End Sub
 
