@@ -49,11 +49,12 @@ Public Class NFEletronica
     End Sub
 
     Public Sub NFRef(ByVal CAMPO_refNFe As String, Optional ByVal CAMPO_refCTe As String = "")
+        drNFref = dsNFe.Tables("NFref").NewRow
         With drNFref
             .Item("refNFe") = CAMPO_refNFe
+            If CAMPO_refCTe <> "" Then .Item("refCTe") = CAMPO_refCTe
         End With
-        ' drNFref is a single row for the instance. A second call re-adds it and Rows.Add throws
-        ' ArgumentException.
+        ' Each call starts a new drNFref row, so one invoice can hold several references.
         dsNFe.Tables("NFref").Rows.Add(drNFref)
     End Sub
 
@@ -102,8 +103,8 @@ Public Class NFEletronica
     End Sub
 
     ''' <summary>
-    ''' CEP and fone are Integer, so values above 2,147,483,647 cannot be passed. Leading zeros are
-    ''' dropped, so a CEP written 01234567 is stored as 1234567. The optional CRT and CNAE default
+    ''' CEP and fone are Integer, so values above 2,147,483,647 cannot be passed. CEP is stored
+    ''' padded to eight digits, so 1234567 is stored as 01234567. The optional CRT and CNAE default
     ''' to "", so an empty string is stored, not DBNull.
     ''' </summary>
     Public Sub Gerar_Emitente(ByVal CAMPO_CNPJ As String, _
@@ -146,7 +147,7 @@ Public Class NFEletronica
             .Item("xBairro") = CAMPO_xBairro
             .Item("xMun") = CAMPO_xMun
             .Item("UF") = CAMPO_UF
-            .Item("CEP") = CAMPO_CEP
+            .Item("CEP") = CAMPO_CEP.ToString("00000000")
             ' cPais is always 1058 here. Only xPais comes from the caller.
             .Item("cPais") = 1058
             .Item("xPais") = CAMPO_xPais
@@ -155,15 +156,13 @@ Public Class NFEletronica
             ' creation.
             .Item("emit_Id") = dremit.Item("emit_Id")
         End With
-        ' Writes cUF into the first row of the ide table, not into the dride field. The ide table
-        ' must therefore already hold a row, or Rows(0) throws IndexOutOfRangeException. The value
-        ' is fixed and does not follow CAMPO_UF.
-        dsNFe.Tables("ide").Rows(0).Item("cUF") = "MG"
+        ' Writes cUF into the dride field, following CAMPO_UF.
+        dride.Item("cUF") = CAMPO_UF
     End Sub
 
     ''' <summary>
     ''' Same Integer limits on CEP and fone as Gerar_Emitente: values above 2,147,483,647 are
-    ''' rejected and leading zeros are lost.
+    ''' rejected, and CEP is stored padded to eight digits.
     ''' </summary>
     Public Sub Gerar_destinatario(ByVal CAMPO_CNPJ As String, _
                                ByVal CAMPO_CPF As String, _
@@ -200,7 +199,7 @@ Public Class NFEletronica
             .Item("xBairro") = CAMPO_xBairro
             .Item("xMun") = CAMPO_xMun
             .Item("UF") = CAMPO_UF
-            .Item("CEP") = CAMPO_CEP
+            .Item("CEP") = CAMPO_CEP.ToString("00000000")
             ' cPais is always 1058 here. Only xPais comes from the caller.
             .Item("cPais") = 1058
             .Item("xPais") = CAMPO_xPais
@@ -213,8 +212,8 @@ Public Class NFEletronica
     Public _TotaisIndice As String
     ''' <summary>
     ''' INDICE_Prod is zero-based. This call adds the imposto and ICMS rows that the ICMS group
-    ''' methods later link to through ICMS_Id. drImposto and drICMS are single rows for the
-    ''' instance, so a second call re-adds them and Rows.Add throws ArgumentException.
+    ''' methods later link to through ICMS_Id. Each call starts new drImposto and drICMS rows, so
+    ''' every product gets its own.
     ''' </summary>
     Public Sub Gerar_Produtos(ByVal INDICE_Prod As Integer, _
     ByVal CAMPO_cProd As Integer, _
@@ -274,6 +273,8 @@ Public Class NFEletronica
             .Item("det_Id") = drdet.Item("det_Id")
         End With
 
+        drImposto = dsNFe.Tables("imposto").NewRow
+        drICMS = dsNFe.Tables("ICMS").NewRow
         With drImposto
             ' "det_id" reaches the det_Id column because lookup ignores case when only one column
             ' matches.
@@ -815,7 +816,7 @@ Public Class NFEletronica
     ''' Takes both the rate fields and the unit fields in one call.
     ''' </summary>
     Public Sub PISOutr(CAMPO_CST, CAMPO_vBC, CAMPO_pPIS, CAMPO_qBCProd, CAMPO_vAliqProd, CAMPO_vPIS)
-        Dim drPISOutr = dsNFe.Tables("PISOutr").NewRow
+        drPISOutr = dsNFe.Tables("PISOutr").NewRow
 
         With drPISOutr
             .Item("CST") = CAMPO_CST
@@ -1343,7 +1344,7 @@ Public Class NFEletronica
     Private drICMSSN101 As DataRow = dsNFe.Tables("ICMSSN101").NewRow
     Private drICMSSN102 As DataRow = dsNFe.Tables("ICMSSN102").NewRow
     Private drICMSSN201 As DataRow = dsNFe.Tables("ICMSSN201").NewRow
-    Private drICMSSN202 As DataRow = dsNFe.Tables("ICMSSN202 ").NewRow
+    Private drICMSSN202 As DataRow = dsNFe.Tables("ICMSSN202").NewRow
     Private drICMSSN500 As DataRow = dsNFe.Tables("ICMSSN500").NewRow
     Private drICMSSN900 As DataRow = dsNFe.Tables("ICMSSN900").NewRow
 
