@@ -117,11 +117,10 @@ Public Class clnAlcadasgrupo
         Dim TipoValor As System.Type
         TipoValor = ValorAProcurar.GetType
         If TipoValor.ToString = "System.String" Or TipoValor.ToString = "System.Char" Then
-            sql = "Select * From cat.tbalcadasgrupo Where " & Campo & "='" & ValorAProcurar & "' and idgrupousuario = " & pIdgrupo & ""
+            sql = "Select * From cat.tbalcadasgrupo Where " & Campo & "='" & Replace(ValorAProcurar.ToString, "'", "''") & "' and idgrupousuario = " & pIdgrupo & ""
         Else
             sql = "Select * From cat.tbalcadasgrupo Where " & Campo & "=" & ValorAProcurar & " and idgrupousuario = " & pIdgrupo & ""
         End If
-        sql = Replace(sql, "''", "'")
 
         Dim dt As DataSet
         Dim bd As New clsDados
