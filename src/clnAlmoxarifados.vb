@@ -149,13 +149,12 @@ Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim ValorTipo As Type = ValorAProcurar.GetType
         If ValorTipo.ToString = "System.String" Or ValorTipo.ToString = "System.Char" Then
             'se for texto colocamos aspas
-            sSql = "Select * From cat.tbalmoxarifados Where " & Campo & "='" & ValorAProcurar & "'"
+            sSql = "Select * From cat.tbalmoxarifados Where " & Campo & "='" & Replace(ValorAProcurar.ToString, "'", "''") & "'"
         Else
             'se for valor numerico nao colocamos aspas, isso vale para inteiro (int), double, decimal, single, etc
             sSql = "Select * From cat.tbalmoxarifados Where " & Campo & "=" & ValorAProcurar & ""
 
         End If
-        sSql = Replace(sSql, "''", "'")
         Dim dt As DataSet
         Dim clsDd As New clsDados
         dt = clsDd.RetornarDataSet(sSql)
