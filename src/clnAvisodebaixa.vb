@@ -59,13 +59,12 @@ Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim ValorTipo As Type = ValorAProcurar.GetType
         If ValorTipo.ToString = "System.String" Or ValorTipo.ToString = "System.Char" Then
             'se for texto colocamos aspas
-            sSql = "Select * From cat.tbavisodebaixa Where " & Campo & "='" & ValorAProcurar & "'"
+            sSql = "Select * From cat.tbavisodebaixa Where " & Campo & "='" & Replace(IIf(vSGBD <> 0, Replace(CStr(ValorAProcurar), "\", "\\"), CStr(ValorAProcurar)), "'", "''") & "'"
         Else
             'se for valor numerico nao colocamos aspas, isso vale para inteiro (int), double, decimal, single, etc
             sSql = "Select * From cat.tbavisodebaixa Where " & Campo & "=" & ValorAProcurar & ""
 
         End If
-        sSql = Replace(sSql, "''", "'")
         Dim dt As DataSet
         Dim clsDd As New clsDados
         dt = clsDd.RetornarDataSet(sSql)
@@ -97,7 +96,6 @@ Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
             sSql = "Select * From cat.tbavisodebaixa Where " & Campo & "=" & ValorAProcurar & "  and idaviso = " & pIdPk & " "
 
         End If
-        sSql = Replace(sSql, "''", "'")
         Dim dt As DataSet
         Dim clsDd As New clsDados
         dt = clsDd.RetornarDataSet(sSql)
