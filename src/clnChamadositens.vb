@@ -262,13 +262,10 @@ Public Class clnChamadositens
         tipo = ValorAProcurar.GetType()
 
         If (tipo.ToString() = "System.String") Or (tipo.ToString() = "System.Char") Then
-            strSQL = "Select * From cat.tbchamadositens Where " & Campo & "='" & ValorAProcurar & "'"
+            strSQL = "Select * From cat.tbchamadositens Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             strSQL = "Select * From cat.tbchamadositens Where " & Campo & "=" & ValorAProcurar & ""
         End If
-
-
-        strSQL = Replace(strSQL, "''", "'")
 
         mdb = New clsDados
 
