@@ -53,7 +53,7 @@ Public Class clnEcf
         Else
             SQL = "Select * From cat.tbecf Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        SQL = Replace(SQL, "''", "'")
+        If ValorAProcurar.ToString <> "" Then SQL = Replace(SQL, "''", "'")
         Dim objDados As New clsDados
         dt = objDados.RetornarDataSet(SQL)
         NumRegistros = dt.Tables(0).Rows.Count
