@@ -142,7 +142,7 @@ Public Class clnEcfcupom
         Else
             sql = "Select * From cat.tbecfcupom Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        sql = Replace(sql, "''", "'")
+        If CStr(ValorAProcurar) <> "" Then sql = Replace(sql, "''", "'")
 
         Dim dd As New clsDados
         Dim ds As DataSet
