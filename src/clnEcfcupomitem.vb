@@ -162,7 +162,7 @@ Public Class clnEcfcupomitem
         Else
             sql = "Select * From cat.tbecfcupomitem Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        sql = Replace(sql, "''", "'")
+        If Not sql.EndsWith("=''") Then sql = Replace(sql, "''", "'")
 
         Dim dd As New clsDados
         Dim ds As DataSet
