@@ -62,11 +62,10 @@ Public Class clnFormapgtoitens
         Dim Valor As Type
         Valor = ValorAProcurar.GetType
         If Valor.ToString = "System.String" Or Valor.ToString = "System.Char" Then
-            SQL = "Select * From cat.tbformapgtoitens Where " & Campo & "='" & ValorAProcurar & "'"
+            SQL = "Select * From cat.tbformapgtoitens Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             SQL = "Select * From cat.tbformapgtoitens Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        SQL = Replace(SQL, "''", "'")
 
 
         Dim Conexao As New clsDados
@@ -92,11 +91,10 @@ Public Class clnFormapgtoitens
         Dim Valor As Type
         Valor = ValorAProcurar.GetType
         If Valor.ToString = "System.String" Or Valor.ToString = "System.Char" Then
-            SQL = "Select * From cat.tbformapgtoitens Where " & Campo & "='" & ValorAProcurar & "' and " & Campo2 & "='" & ValorAProcurar2 & "';"
+            SQL = "Select * From cat.tbformapgtoitens Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "' and " & Campo2 & "='" & Replace(ValorAProcurar2, "'", "''") & "';"
         Else
             SQL = "Select * From cat.tbformapgtoitens Where " & Campo & "=" & ValorAProcurar & " and " & Campo2 & "=" & ValorAProcurar2 & ";"
         End If
-        SQL = Replace(SQL, "''", "'")
 
 
         Dim Conexao As New clsDados
