@@ -65,12 +65,10 @@ Public Class clnFormulas
         t = ValorAProcurar.GetType
 
         If t.ToString = "System.String" Or t.ToString = "System.Char" Then
-            sSql = "Select * From cat.tbformulas Where " & Campo & "='" & ValorAProcurar & "'"
+            sSql = "Select * From cat.tbformulas Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             sSql = "Select * From cat.tbformulas Where " & Campo & "=" & ValorAProcurar & ""
         End If
-
-        sSql = Replace(sSql, "''", "'")
 
         Dim objDs As DataSet
 
@@ -172,11 +170,10 @@ Public Class clnFormulas
         t = pValorAProcurar.GetType
 
         If t.ToString = "System.String" Or t.ToString = "System.Char" Then
-            sSql = "Select " + pPropriedade + " from cat." & sTabela & " Where " & pCampo & " " & pOperador & " '" & pValorAProcurar & "'"
+            sSql = "Select " + pPropriedade + " from cat." & sTabela & " Where " & pCampo & " " & pOperador & " '" & Replace(CStr(pValorAProcurar), "'", "''") & "'"
         Else
             sSql = "Select " + pPropriedade + " from cat." & sTabela & " Where " & pCampo & " " & pOperador & " " & pValorAProcurar & ""
         End If
-        sSql = Replace(sSql, "''", "'")
         Dim objDs As DataSet
         Dim clsD As New clsDados
         objDs = clsD.RetornarDataSet(sSql)
@@ -287,7 +284,7 @@ Public Class clnFormulas
     'Monta a expressão com base nos parametros utilizados
     Private Function montaExpressaoPadrao(pstrFormula As String, pCampo As String, pId As Integer, pOrigem As Integer, pIdItemNfe As Integer, pIdCupom As Integer) As String
         If pstrFormula = "" Then Return ""
-        Dim vxFormula As String = ""
+        Dim vxFormula As String = pstrFormula
         'Verifica se a fórmula contem <
         Dim haCalculo As Boolean = False
         For index As Integer = 0 To vPropriedadeIcms.Length - 1
