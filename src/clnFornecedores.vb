@@ -427,6 +427,7 @@ Public Class clnFornecedores
         Dim dtsPesquisa As DataSet
         Dim objDados As New clsDados
         dtsPesquisa = objDados.RetornarDataSet(ComandoSQL)
+        Me.numregistros = dtsPesquisa.Tables(0).Rows.Count
         If dtsPesquisa.Tables(0).Rows.Count > 0 Then
             'mostra os dados para serem alterados
             If Not IsDBNull(dtsPesquisa.Tables(0).Rows(0).Item("codfornecedor")) Then Me.codfornecedor = dtsPesquisa.Tables(0).Rows(0).Item("codfornecedor")
@@ -512,25 +513,25 @@ Public Class clnFornecedores
 
         strComando.Append("update " & vNomeEsquema & "tbfornecedores ")
         strComando.Append("set ")
-        strComando.Append(" naturezajuridica='" & Mid(mnaturezajuridica, 1, 1) & "'")
-        strComando.Append(", cnpj='" & mcnpj & "'")
-        strComando.Append(", cpf='" & mcpf & "'")
-        strComando.Append(", inscricaoestadual='" & minscricaoestadual & "'")
-        strComando.Append(", inscricaomunicipal='" & minscricaomunicipal & "'")
-        strComando.Append(", nomerazao='" & Replace(mnomerazao, "'", "`") & "'")
-        strComando.Append(", nomefantasia='" & mnomefantasia & "'")
-        strComando.Append(", cep='" & mcep & "'")
-        strComando.Append(", logradouro='" & mlogradouro & "'")
-        strComando.Append(", bairro='" & mbairro & "'")
-        strComando.Append(", numero='" & mnumero & "'")
-        strComando.Append(", complemento='" & mcomplemento & "'")
-        strComando.Append(", uf='" & muf & "'")
-        strComando.Append(", cidade='" & IIf(Not IsDBNull(Me.cidade), Me.cidade.Replace("'", "`"), "") & "'")
-        strComando.Append(", caixapostal='" & mcaixapostal & "'")
-        strComando.Append(", telefonegeral='" & mtelefonegeral & "'")
-        strComando.Append(", telefonefax='" & mtelefonefax & "'")
-        strComando.Append(", telefonecelular='" & mtelefonecelular & "'")
-        strComando.Append(", codmunibge='" & mcodmunibge & "'")
+        strComando.Append(" naturezajuridica='" & SqlTexto(Mid(mnaturezajuridica, 1, 1)) & "'")
+        strComando.Append(", cnpj='" & SqlTexto(mcnpj) & "'")
+        strComando.Append(", cpf='" & SqlTexto(mcpf) & "'")
+        strComando.Append(", inscricaoestadual='" & SqlTexto(minscricaoestadual) & "'")
+        strComando.Append(", inscricaomunicipal='" & SqlTexto(minscricaomunicipal) & "'")
+        strComando.Append(", nomerazao='" & SqlTexto(Replace(mnomerazao, "'", "`")) & "'")
+        strComando.Append(", nomefantasia='" & SqlTexto(mnomefantasia) & "'")
+        strComando.Append(", cep='" & SqlTexto(mcep) & "'")
+        strComando.Append(", logradouro='" & SqlTexto(mlogradouro) & "'")
+        strComando.Append(", bairro='" & SqlTexto(mbairro) & "'")
+        strComando.Append(", numero='" & SqlTexto(mnumero) & "'")
+        strComando.Append(", complemento='" & SqlTexto(mcomplemento) & "'")
+        strComando.Append(", uf='" & SqlTexto(muf) & "'")
+        strComando.Append(", cidade='" & SqlTexto(IIf(Not IsDBNull(Me.cidade), Me.cidade.Replace("'", "`"), "")) & "'")
+        strComando.Append(", caixapostal='" & SqlTexto(mcaixapostal) & "'")
+        strComando.Append(", telefonegeral='" & SqlTexto(mtelefonegeral) & "'")
+        strComando.Append(", telefonefax='" & SqlTexto(mtelefonefax) & "'")
+        strComando.Append(", telefonecelular='" & SqlTexto(mtelefonecelular) & "'")
+        strComando.Append(", codmunibge='" & SqlTexto(mcodmunibge) & "'")
         strComando.Append(", prazomedioentrega=" & mprazomedioentrega)
         strComando.Append(", comissaomediaconsig=" & comissao)
         strComando.Append(", multamediaatraso=" & multa)
@@ -538,12 +539,12 @@ Public Class clnFornecedores
         strComando.Append(", codramoatuacao=" & mcodramoatuacao)
         strComando.Append(", codtransportadorapref=" & mcodtransportadorapref)
         strComando.Append(", codcondicoespgto=" & mcodcondicoespgto)
-        strComando.Append(", enderecoweb='" & menderecoweb & "'")
+        strComando.Append(", enderecoweb='" & SqlTexto(menderecoweb) & "'")
 
-        strComando.Append(", emailgeral='" & memailgeral & "'")
-        strComando.Append(", observacoes='" & Replace(mobservacoes, "'", "`") & "'")
-        strComando.Append(", status='" & mstatus & "'")
-        strComando.Append(", motivobloqueio='" & mmotivobloqueio & "'")
+        strComando.Append(", emailgeral='" & SqlTexto(memailgeral) & "'")
+        strComando.Append(", observacoes='" & SqlTexto(Replace(mobservacoes, "'", "`")) & "'")
+        strComando.Append(", status='" & SqlTexto(mstatus) & "'")
+        strComando.Append(", motivobloqueio='" & SqlTexto(mmotivobloqueio) & "'")
         strComando.Append(", databloqueio=" & FormatoDataSql(mdatabloqueio))
         strComando.Append(", dataatucadastral=" & FormatoDataSql(mdataatucadastral))
         strComando.Append(", usuarioinclusao=" & musuarioinclusao)
@@ -551,7 +552,7 @@ Public Class clnFornecedores
         strComando.Append(", usuarioultimaalteracao=" & musuarioultimaalteracao)
         strComando.Append(", transportadora=" & mtransportadora)
         strComando.Append(", ")
-        strComando.Append("suframa='" & Replace((msuframa), "'", "") & "'")
+        strComando.Append("suframa='" & SqlTexto(Replace((msuframa), "'", "")) & "'")
         strComando.Append(", dataultimaalteracao=" & FormatoDataSql(mdataultimaalteracao))
 
         strComando.Append("")
@@ -639,25 +640,25 @@ Public Class clnFornecedores
         strComando.Append(" values (")
         If vGerarCodigo Then strComando.Append(mcodfornecedor & ",")
         strComando.Append(" '" & naturezajuridica & "'")
-        strComando.Append(", '" & cnpj & "'")
-        strComando.Append(", '" & cpf & "'")
-        strComando.Append(", '" & minscricaoestadual & "'")
-        strComando.Append(", '" & minscricaomunicipal & "'")
-        strComando.Append(", '" & mnomerazao.Replace("'", "`") & "'")
-        strComando.Append(", '" & mnomefantasia & "'")
-        strComando.Append(", '" & mcep & "'")
-        strComando.Append(", '" & mlogradouro & "'")
-        strComando.Append(", '" & mbairro & "'")
-        strComando.Append(", '" & mnumero & "'")
-        strComando.Append(", '" & mcomplemento & "'")
-        strComando.Append(", '" & muf & "'")
-        strComando.Append(", '" & IIf(Not IsDBNull(Me.cidade), Me.cidade.Replace("'", "`"), "") & "'")
-        strComando.Append(", '" & mcaixapostal & "'")
-        strComando.Append(", '" & mtelefonegeral & "'")
-        strComando.Append(", '" & mtelefonefax & "'")
-        strComando.Append(", '" & mtelefonecelular & "'")
+        strComando.Append(", '" & SqlTexto(cnpj) & "'")
+        strComando.Append(", '" & SqlTexto(cpf) & "'")
+        strComando.Append(", '" & SqlTexto(minscricaoestadual) & "'")
+        strComando.Append(", '" & SqlTexto(minscricaomunicipal) & "'")
+        strComando.Append(", '" & SqlTexto(mnomerazao.Replace("'", "`")) & "'")
+        strComando.Append(", '" & SqlTexto(mnomefantasia) & "'")
+        strComando.Append(", '" & SqlTexto(mcep) & "'")
+        strComando.Append(", '" & SqlTexto(mlogradouro) & "'")
+        strComando.Append(", '" & SqlTexto(mbairro) & "'")
+        strComando.Append(", '" & SqlTexto(mnumero) & "'")
+        strComando.Append(", '" & SqlTexto(mcomplemento) & "'")
+        strComando.Append(", '" & SqlTexto(muf) & "'")
+        strComando.Append(", '" & SqlTexto(IIf(Not IsDBNull(Me.cidade), Me.cidade.Replace("'", "`"), "")) & "'")
+        strComando.Append(", '" & SqlTexto(mcaixapostal) & "'")
+        strComando.Append(", '" & SqlTexto(mtelefonegeral) & "'")
+        strComando.Append(", '" & SqlTexto(mtelefonefax) & "'")
+        strComando.Append(", '" & SqlTexto(mtelefonecelular) & "'")
         strComando.Append(", ")
-        strComando.Append("'" & Replace((mcodmunibge), "'", "") & "'")
+        strComando.Append("'" & SqlTexto(Replace((mcodmunibge), "'", "")) & "'")
         strComando.Append(", " & mprazomedioentrega & "")
         strComando.Append(", " & comissao & "")
         strComando.Append(", " & multa & "")
@@ -665,11 +666,11 @@ Public Class clnFornecedores
         strComando.Append(", " & mcodramoatuacao & "")
         strComando.Append(", " & mcodtransportadorapref & "")
         strComando.Append(", " & mcodcondicoespgto & "")
-        strComando.Append(", '" & menderecoweb & "'")
-        strComando.Append(", '" & memailgeral & "'")
-        strComando.Append(", '" & mobservacoes.Replace("'", "`") & "'")
-        strComando.Append(", '" & mstatus & "'")
-        strComando.Append(", '" & mmotivobloqueio & "'")
+        strComando.Append(", '" & SqlTexto(menderecoweb) & "'")
+        strComando.Append(", '" & SqlTexto(memailgeral) & "'")
+        strComando.Append(", '" & SqlTexto(mobservacoes.Replace("'", "`")) & "'")
+        strComando.Append(", '" & SqlTexto(mstatus) & "'")
+        strComando.Append(", '" & SqlTexto(mmotivobloqueio) & "'")
         strComando.Append(", " & FormatoDataSql(mdatabloqueio) & "")
         strComando.Append(", " & FormatoDataSql(mdataatucadastral) & "")
         strComando.Append(", " & musuarioinclusao & "")
@@ -677,7 +678,7 @@ Public Class clnFornecedores
         strComando.Append(", " & FormatoDataSql(mdatainclusao) & "")
         strComando.Append(", " & musuarioultimaalteracao & "")
         strComando.Append(", ")
-        strComando.Append("'" & Replace((msuframa), "'", "") & "'")
+        strComando.Append("'" & SqlTexto(Replace((msuframa), "'", "")) & "'")
         strComando.Append(", " & FormatoDataSql(mdataultimaalteracao) & "")
         strComando.Append(");")
         'Executa o comando
@@ -795,15 +796,14 @@ Public Class clnFornecedores
 
     Public Sub BuscarPorCampo(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim strComando As String
-        If ValorAProcurar = "" Then Exit Sub
+        If ValorAProcurar Is Nothing OrElse ValorAProcurar.ToString = "" Then Exit Sub
         Dim Tipo As Type
         Tipo = ValorAProcurar.GetType
         If Tipo.ToString = "System.String" Or Tipo.ToString = "System.Char" Then
-            strComando = "Select * From cat.tbfornecedores Where " & Campo & "='" & ValorAProcurar & "'"
+            strComando = "Select * From cat.tbfornecedores Where " & Campo & "='" & SqlTexto(ValorAProcurar.ToString) & "'"
         Else
             strComando = "Select * From cat.tbfornecedores Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        strComando = Replace(strComando, "''", "'")
         Dim dtsFornecedores As DataSet
         Dim objdados As New clsDados
         dtsFornecedores = objdados.RetornarDataSet(strComando)
@@ -851,4 +851,10 @@ Public Class clnFornecedores
             End If
         End With
     End Sub
+
+    Private Function SqlTexto(ByVal valor As String) As String
+        If valor Is Nothing Then Return ""
+        If vSGBD <> 0 Then valor = valor.Replace("\", "\\")
+        Return valor.Replace("'", "''")
+    End Function
 End Class
