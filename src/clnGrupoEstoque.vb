@@ -274,13 +274,11 @@ Public Class clnProdutoscofins
         If (vTipoCampo.ToString = ("System.String") Or _
             vTipoCampo.ToString = ("System.Char")) Then
             vSql = "Select * From cat.tbprodutoscofins " & _
-                   "Where " & Campo & "='" & ValorAProcurar & "'"
+                   "Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             vSql = "Select * From cat.tbprodutoscofins " & _
                    "Where " & Campo & "=" & ValorAProcurar & ""
         End If
-
-        vSql = Replace(vSql, "''", "'")
 
         ds = BD.RetornarDataSet(vSql)
 
