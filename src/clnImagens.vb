@@ -298,7 +298,7 @@ Public Class clnImagens
 
     Sub Gravar()
         Dim sql As New System.Text.StringBuilder
-        mimagempadrao = Replace(mimagempadrao, "\", "/")
+        mimagempadrao = If(Replace(mimagempadrao, "\", "/"), "")
         If vSGBD = 0 Then
             sql.Append("insert into cat.tbimagens ")
             sql.Append(" (")
@@ -322,9 +322,9 @@ Public Class clnImagens
             If Me.mimagempadrao.Trim <> "" Then
                 sql.Append(" '" & TratarTexto(mimagempadrao) & "', ")
             End If
-            sql.Append("'" & Replace(Me.mentidade, "'", "") & "', ")
+            sql.Append("'" & TratarTexto(Me.mentidade) & "', ")
             sql.Append(Me.midentidade & ",")
-            sql.Append("'" & Replace(Me.mlegenda, "'", "") & "', ")
+            sql.Append("'" & TratarTexto(Me.mlegenda) & "', ")
             sql.Append(Me.mmomento & ",")
             sql.Append(Me.ordem)
             sql.Append(");")
@@ -345,9 +345,9 @@ Public Class clnImagens
             If Me.mimagempadrao.Trim <> "" Then
                 sql.Append(" '" & TratarTexto(mimagempadrao) & "', ")
             End If
-            sql.Append("'" & Replace(Me.mentidade, "'", "") & "', ")
+            sql.Append("'" & TratarTexto(Me.mentidade) & "', ")
             sql.Append(Me.midentidade & ",")
-            sql.Append("'" & Replace(Me.mlegenda, "'", "") & "', ")
+            sql.Append("'" & TratarTexto(Me.mlegenda) & "', ")
             sql.Append(Me.mmomento & ",")
             sql.Append(Me.ordem)
             sql.Append(");")
@@ -371,7 +371,7 @@ Public Class clnImagens
         sql.Append(Me.mordem)
         sql.Append(", ")
         sql.Append("legenda='")
-        sql.Append(Replace(Me.mlegenda, "'", ""))
+        sql.Append(TratarTexto(Me.mlegenda))
         sql.Append("', ")
         sql.Append("momento=")
         sql.Append(Me.momento)
@@ -385,7 +385,7 @@ Public Class clnImagens
         Dim dbc As New clsDados
         dbc.ExecutarComando(sql.ToString())
         If vSGBD = 0 Then
-            If Me.mimagempadrao.Trim <> "" Then
+            If Not String.IsNullOrWhiteSpace(Me.mimagempadrao) Then
                 salvaimagem()
             End If
         End If
