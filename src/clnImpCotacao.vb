@@ -270,7 +270,7 @@ Public Class clnImpCotacao
         strSQL.Append("   tbpedidosprodutos.qtd,")
         strSQL.Append("   tbpedidosprodutos.unitario,")
         strSQL.Append("   tbpedidosprodutos.unitario * tbpedidosprodutos.qtd as total,")
-        strSQL.Append("   (select sum(tbpedidosprodutos.unitario * tbpedidosprodutos.qtd) from cat.tbpedidosprodutos tbpedidosprodutos INNER JOIN cat.tbpedidos tbpedidos ON tbpedidosprodutos.idpedido=tbpedidos.idpedido WHERE tbpedidos.idpedido= " & pIdPedido & ") as totalgeral,")
+        strSQL.Append("   (select sum(pp.unitario * pp.qtd) from cat.tbpedidosprodutos pp WHERE pp.idpedido=tbpedidos.idpedido) as totalgeral,")
         strSQL.Append("   tbunidades.sigla,")
         strSQL.Append("   tb_transportadora.nomerazao as transportadora,")
         strSQL.Append("   tbpedidos.datapedido")
