@@ -153,7 +153,7 @@ Public Class clnImpEtiquetaProduto
     Public Function apagatiquetastemp() As Boolean
         Dim Dados As New clsDados
 
-        Dados.ExecutarComando("delete from cat.tbetiquetastmp where idetiquetatmp > 0 or codproduto > 0;")
+        Dados.ExecutarComando("delete from cat.tbetiquetastmp where idetiquetatmp > 0 and codproduto > 0;")
 
         Dados = Nothing
 
