@@ -121,11 +121,10 @@ Public Class clnItemnfecofins
         Dim strSQL As String
         Dim tipo As System.Type = ValorAProcurar.GetType()
         If tipo.ToString = "System.String" Or tipo.ToString = "System.Char" Then
-            strSQL = "Select * From cat.tbitemnfecofins Where " & Campo & "='" & ValorAProcurar & "'"
+            strSQL = "Select * From cat.tbitemnfecofins Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             strSQL = "Select * From cat.tbitemnfecofins Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        strSQL = Replace(strSQL, "''", "'")
         Dim rsDomain As DataSet
         Dim db As New clsDados
         rsDomain = db.RetornarDataSet(strSQL)
