@@ -146,7 +146,7 @@ Public Class clnLog
                    "when acao = 3 then 'Alterou Registro' when acao = 4 then 'Excluiu registro' " &
                    "when acao = 5 then 'Imprimiu' when acao = 6 then 'Outro' " &
                    "when acao = 9 then 'Erro interno do sistema' else '' end as acao, estacao, mid(descoutraacao,1,80) as 'Outra acao' " &
-                   "From cat.tblog Where " & Campo & "='" & ValorAProcurar & "' and formulario = '" & pFormulario & "' order by idlog desc"
+                   "From cat.tblog Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "' and formulario = '" & pFormulario & "' order by idlog desc"
         Else
             pSQL = "Select idlog, nomeform as formulario, idregistro as codigo, usuario, data, horario, case " &
                    "when acao=1 then 'Acessou a Tela' when acao = 2 then 'Incluiu Registro' " &
@@ -207,7 +207,7 @@ Public Class clnLog
     Sub BuscarLogOutro(pTexto As String, pIdRegistro As String, pData As String)
         Dim pSQL As String
         Dim dr As DataSet
-        pSQL = "Select * From cat.tblog Where idregistro = " & pIdRegistro & " and data =" & FormatoDataSql(pData) & " and descoutraacao = '" & pTexto & "' order by data desc"
+        pSQL = "Select * From cat.tblog Where idregistro = " & pIdRegistro & " and data =" & FormatoDataSql(pData) & " and descoutraacao = '" & Replace(pTexto, "'", "") & "' order by data desc"
         Dim cDados As New clsDados
         dr = cDados.RetornarDataSet(pSQL)
         Me.NumRegistros = dr.Tables(0).Rows.Count
@@ -297,7 +297,7 @@ Public Class clnLog
         strSQL.Append("'" & Replace(mformulario, "'", "") & "'")
         strSQL.Append(", ")
         strSQL.Append("nomeform=")
-        strSQL.Append("'" & Replace(mformulario, "'", "") & "'")
+        strSQL.Append("'" & Replace(mnomeform, "'", "") & "'")
         strSQL.Append(", ")
         strSQL.Append("acao=")
         strSQL.Append("" & macao & "")
