@@ -39,15 +39,19 @@ Public Class clnMotivosnaprov
         BuscarCod = vdados.RetornarIdNumerico(vSql)
         If BuscarCod = 0 Then BuscarCod = 1
     End Function
+    Private Shared Function EscaparSql(ByVal pValor As String) As String
+        Dim vTexto As String = Replace(pValor, "'", "''")
+        If vSGBD <> 0 Then vTexto = Replace(vTexto, "\", "\\")
+        Return vTexto
+    End Function
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim vSql As String
         Dim vTipo As Type = ValorAProcurar.GetType
         If vTipo.ToString = "System.String" Or vTipo.ToString = "System.Char" Then
-            vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "='" & ValorAProcurar & "'"
+            vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "='" & EscaparSql(CStr(ValorAProcurar)) & "'"
         Else
             vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        vSql = Replace(vSql, "''", "'")
         Dim vdataset As DataSet
         Dim vdados As New clsDados
         vdataset = vdados.RetornarDataSet(vSql)
@@ -62,11 +66,10 @@ Public Class clnMotivosnaprov
         Dim vSql As String
         Dim vTipo As Type = ValorAProcurar.GetType
         If vTipo.ToString = "System.String" Or vTipo.ToString = "System.Char" Then
-            vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "='" & ValorAProcurar & "' and idmotivonaprov = " & pIdPk & " "
+            vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "='" & EscaparSql(CStr(ValorAProcurar)) & "' and idmotivonaprov = " & pIdPk & " "
         Else
             vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "=" & ValorAProcurar & "  and idmotivonaprov = " & pIdPk & " "
         End If
-        vSql = Replace(vSql, "''", "'")
         Dim vdataset As DataSet
         Dim vdados As New clsDados
         vdataset = vdados.RetornarDataSet(vSql)
@@ -87,7 +90,7 @@ Public Class clnMotivosnaprov
         sql.Append(") ")
 
         sql.Append(" VALUES (")
-        sql.Append("'" & Replace(mdescricao, "'", "") & "'")
+        sql.Append("'" & EscaparSql(Replace(mdescricao, "'", "")) & "'")
         sql.Append(", ")
         sql.Append("" & minviavel & "")
         sql.Append(");")
@@ -107,7 +110,7 @@ Public Class clnMotivosnaprov
         sql.Append("Update cat.tbmotivosnaprov ")
         sql.Append("set ")
         sql.Append("descricao=")
-        sql.Append("'" & Replace(mdescricao, "'", "") & "'")
+        sql.Append("'" & EscaparSql(Replace(mdescricao, "'", "")) & "'")
         sql.Append(", ")
         sql.Append("inviavel=")
         sql.Append("" & minviavel & "")
