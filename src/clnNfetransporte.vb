@@ -207,12 +207,10 @@ Public Class clnNfetransporte
 
         tipo = ValorAProcurar.GetType
         If tipo.ToString() = "System.String" Or tipo.ToString() = "System.Char" Then
-            Sql = "Select * From cat.tbnfetransporte Where " & Campo & "='" & ValorAProcurar & "'"
+            Sql = "Select * From cat.tbnfetransporte Where " & Campo & "='" & Replace(ValorAProcurar.ToString(), "'", "''") & "'"
         Else
             Sql = "Select * From cat.tbnfetransporte Where " & Campo & "=" & ValorAProcurar & ""
         End If
-
-        Sql = Replace(Sql, "''", "'")
 
         Dim Dados As New clsDados
         Dim Tb As DataSet
