@@ -120,7 +120,7 @@ Public Class clnNfevolumes
         Else
             SQL = "Select * From cat.tbnfevolumes Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        SQL = Replace(SQL, "''", "'")
+        If Not SQL.EndsWith("''") Then SQL = Replace(SQL, "''", "'")
         Dim tabela As DataSet
         Dim objDados As New clsDados
         tabela = objDados.RetornarDataSet(SQL)
