@@ -233,7 +233,6 @@ Public Class clnOrcamentosservformaspg
         Dim TipoValor As Type = ValorAProcurar.GetType()
         Dim Sql As String
         Sql = "Select * From cat.tborcamentosservfpg Where idorcamentoserv = " & Campo & " and codformapgto = " & ValorAProcurar & " and numch = '" & Replace(pNumch, "'", "") & "' and banco = '" & Replace(pBanco, "'", "") & "' "
-        Sql = Replace(Sql, "''", "'")
 
         Dim Dados As New clsDados
         Dim ds As DataSet
