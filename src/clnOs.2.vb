@@ -9,15 +9,13 @@ Partial Public Class clnOs
 
         If tipo.ToString = "System.String" Or tipo.ToString = "System.Char" Then
 
-            strSQL = "Select * From cat.tbos Where " & Campo & "='" & ValorAProcurar & "'"
+            strSQL = "Select * From cat.tbos Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
 
         Else
 
             strSQL = "Select * From cat.tbos Where " & Campo & "=" & ValorAProcurar & ""
 
         End If
-
-        strSQL = Replace(strSQL, "''", "'")
 
         Dim dst As DataSet
         Dim lcontrole As New clsDados
