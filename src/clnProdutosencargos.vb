@@ -93,13 +93,11 @@ Public Class clnProdutosencargos
         Select Case ValorAProcurar.GetType.ToString
             Case "System.String", "System.Char"
                 StrSQL = "Select * From cat.tbprodutosencargos " & _
-                         "Where " & Campo & "='" & ValorAProcurar & "'"
+                         "Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
             Case Else
                 StrSQL = "Select * From cat.tbprodutosencargos " & _
                          "Where " & Campo & "=" & ValorAProcurar & ""
         End Select
-
-        StrSQL = Replace(StrSQL, "''", "'")
 
         Dim ds As DataSet
         Dim cn As New clsDados
