@@ -231,11 +231,10 @@ Public Class clnProdutosicms
         Dim dstRetorno As DataSet
         tipoDado = ValorAProcurar.GetType
         If tipoDado.ToString = "System.String" Or tipoDado.ToString = "System.Char" Then
-            strSQL = "Select * From cat.tbprodutosicms Where " & Campo & "='" & ValorAProcurar & "'"
+            strSQL = "Select * From cat.tbprodutosicms Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             strSQL = "Select * From cat.tbprodutosicms Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        strSQL = Replace(strSQL, "''", "'")
         Dim objDados As New clsDados
         dstRetorno = objDados.RetornarDataSet(strSQL)
         NumRegistros = dstRetorno.Tables(0).Rows.Count
