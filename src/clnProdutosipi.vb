@@ -162,11 +162,10 @@ Public Class clnProdutosipi
         Dim Tipo As Type = ValorAProcurar.GetType
         Dim Comando As String
         If Tipo.ToString = "System.String" Or Tipo.ToString = "System.Char" Then
-            Comando = "Select * From cat.tbprodutosipi Where " & Campo & "='" & ValorAProcurar & "'"
+            Comando = "Select * From cat.tbprodutosipi Where " & Campo & "='" & Replace(ValorAProcurar, "'", "''") & "'"
         Else
             Comando = "Select * From cat.tbprodutosipi Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        Comando = Replace(Comando, "''", "'")
         Dim banco As New clsDados
         Dim RegistroBD As DataSet
         RegistroBD = banco.RetornarDataSet(Comando)
