@@ -336,11 +336,10 @@ Public Class clnTribicms
         Dim strSQL As String
         Dim Retorno As DataSet
         If (ValorAProcurar.GetType().ToString = "System.String" Or ValorAProcurar.GetType().ToString = "System.Char") Then
-            strSQL = "Select * From cat.tbtribicms Where " + Campo + "='" & ValorAProcurar & "'"
+            strSQL = "Select * From cat.tbtribicms Where " + Campo + "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             strSQL = "Select * From cat.tbtribicms Where " + Campo + "=" & ValorAProcurar & ""
         End If
-        strSQL = Replace(strSQL, "''", "'")
         Dim objDados As New clsDados
         Retorno = objDados.RetornarDataSet(strSQL)
         mNumRegistros = Retorno.Tables(0).Rows.Count
