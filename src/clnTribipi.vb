@@ -225,12 +225,10 @@ Public Class clnTribipi
         Dim objDados As New clsDados
 
         If TipoDoCampo.ToString = "System.String" Or TipoDoCampo.ToString = "System.Char" Then
-            MySQL = "Select * From cat.tbtribipi Where " & Campo & "='" & ValorAProcurar & "'"
+            MySQL = "Select * From cat.tbtribipi Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             MySQL = "Select * From cat.tbtribipi Where " & Campo & "=" & ValorAProcurar & ""
         End If
-
-        MySQL = Replace(MySQL, "''", "'")
 
         dstTabela = objDados.RetornarDataSet(MySQL)
         NumRegistros = dstTabela.Tables(0).Rows.Count
