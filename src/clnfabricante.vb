@@ -174,7 +174,7 @@ Public Class clnfabricante
     Public Function buscarcod() As Integer
         Dim SQL As String
         If vSGBD = 0 Then
-            SQL = "select top 1 (codfabricante) from " & vNomeEsquema & "tbfabricante order by codfabricante desc"
+            SQL = "select codfabricante from " & vNomeEsquema & "tbfabricante order by codfabricante desc limit 1"
         Else
             SQL = "select codfabricante from " & vNomeEsquema & "tbfabricante order by codfabricante desc limit 1"
         End If
@@ -209,7 +209,7 @@ Public Class clnfabricante
         dd.ExecutarComando(SQL.ToString)
 
         If vSGBD = 0 Then
-            If mimagempadrao.Trim <> "" Then salvaimagem()
+            If mimagempadrao.Trim <> "" And Not IsNumeric(mimagempadrao.Trim) Then salvaimagem()
         End If
 
 
@@ -235,14 +235,14 @@ Public Class clnfabricante
             SQL.Append(" (")
             If vGerarCodigo Then SQL.Append("codfabricante,")
             SQL.Append("nomefabricante")
-            If imagempadrao.Trim <> "" Then SQL.Append(", imagempadrao")
-            If imagempadrao.Trim <> "" Then SQL.Append(", arquivoimagem")
+            If Trim(imagempadrao) <> "" Then SQL.Append(", imagempadrao")
+            If Trim(imagempadrao) <> "" Then SQL.Append(", arquivoimagem")
             SQL.Append(") ")
             SQL.Append(" values (")
             If vGerarCodigo Then SQL.Append(" " & mcodfabricante & ", ")
             SQL.Append(" '" & Replace(mnomefabricante, "'", "''") & "'")
-            If imagempadrao.Trim <> "" Then SQL.Append(", lo_import('" & Replace(imagempadrao, "'", "''") & "') ")
-            If imagempadrao.Trim <> "" Then SQL.Append(", '" & Replace(imagempadrao, "'", "''") & "' ")
+            If Trim(imagempadrao) <> "" Then SQL.Append(", lo_import('" & Replace(imagempadrao, "'", "''") & "') ")
+            If Trim(imagempadrao) <> "" Then SQL.Append(", '" & Replace(imagempadrao, "'", "''") & "' ")
             SQL.Append(");")
         Else
             SQL.Append("insert into " & vNomeEsquema & "tbfabricante ")
