@@ -99,7 +99,7 @@ Public Class clngrupoproduto
     Public Function buscarcod() As Int32
         Dim strSQL As String
         If vSGBD = 0 Then
-            strSQL = "select top 1 (codgrupoproduto) from " + vNomeEsquema + "tbgrupoproduto order by codgrupoproduto desc"
+            strSQL = "select (codgrupoproduto) from " + vNomeEsquema + "tbgrupoproduto order by codgrupoproduto desc limit 1 "
         Else
             strSQL = "select (codgrupoproduto) from " + vNomeEsquema + "tbgrupoproduto order by codgrupoproduto desc limit 1 "
         End If
