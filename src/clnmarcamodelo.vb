@@ -158,11 +158,10 @@ Public Class clnmarcamodelo
         Dim vSql As String
         Dim vTipo As Type = ValorAProcurar.GetType
         If vTipo.ToString = "System.String" Or vTipo.ToString = "System.Char" Then
-            vSql = "Select * From cat.tbmarcamodelo Where " & Campo & "='" & ValorAProcurar & "'"
+            vSql = "Select * From cat.tbmarcamodelo Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             vSql = "Select * From cat.tbmarcamodelo Where " & Campo & "=" & ValorAProcurar & ""
         End If
-        vSql = Replace(vSql, "''", "'")
         Dim vdataset As DataSet
         Dim vdados As New clsDados
         vdataset = vdados.RetornarDataSet(vSql)
@@ -177,11 +176,10 @@ Public Class clnmarcamodelo
         Dim vSql As String
         Dim vTipo As Type = ValorAProcurar.GetType
         If vTipo.ToString = "System.String" Or vTipo.ToString = "System.Char" Then
-            vSql = "Select * From cat.tbmarcamodelo Where " & Campo & "='" & ValorAProcurar & "' and codfabricante = " & pCodFabricante & ""
+            vSql = "Select * From cat.tbmarcamodelo Where " & Campo & "='" & Replace(CStr(ValorAProcurar), "'", "''") & "' and codfabricante = " & pCodFabricante & ""
         Else
             vSql = "Select * From cat.tbmarcamodelo Where " & Campo & "=" & ValorAProcurar & " and codfabricante = " & pCodFabricante & ""
         End If
-        vSql = Replace(vSql, "''", "'")
         Dim vdataset As DataSet
         Dim vdados As New clsDados
         vdataset = vdados.RetornarDataSet(vSql)
