@@ -190,7 +190,7 @@ Public Class clnmunicipio
         strSQL.Append("Update cat.tbmunicipio ")
         strSQL.Append("set ")
         strSQL.Append("descricao=")
-        strSQL.Append("'" & Replace(Me.mdescricao, "'", "") & "'")
+        strSQL.Append("'" & Replace(Me.mdescricao, "'", "''") & "'")
         strSQL.Append(", ")
         strSQL.Append("coduf=")
         strSQL.Append("'" & Replace(Me.mcoduf, "'", "") & "'")
@@ -236,7 +236,7 @@ Public Class clnmunicipio
 
         strSQL.Append("'" & Replace(Me.mcodmunibge, "'", "''") & "'")
         strSQL.Append(", ")
-        strSQL.Append("'" & Replace(Me.mdescricao, "'", "") & "'")
+        strSQL.Append("'" & Replace(Me.mdescricao, "'", "''") & "'")
         strSQL.Append(", ")
         strSQL.Append("'" & Replace(Me.mcoduf, "'", "") & "'")
         strSQL.Append(", ")
