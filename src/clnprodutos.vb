@@ -610,10 +610,10 @@ Partial Public Class clnprodutos
 
     Public Property pesoporbalanca() As Decimal
         Get
-            Return mpesoporbalanca
+            Return If(mpesoporbalanca, 1D, 0D)
         End Get
         Set(ByVal Value As Decimal)
-            mpesoporbalanca = Value
+            mpesoporbalanca = (Value <> 0D)
         End Set
     End Property
 
