@@ -722,6 +722,7 @@ Public Class frmAgenda
             e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(drawString, BackgrndFont, Brushes.White, 0, 0, System.Drawing.StringFormat.GenericTypographic)
+            BackgrndFont.Dispose()
         End If
     End Sub
 
