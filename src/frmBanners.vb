@@ -99,6 +99,7 @@ Public Class frmBanners
             Dim ds As DataSet
             Dim vDados As New clsDados
             vidpromocao = 0
+            vlinkCompra = ""
 
             If vMostrarSoLinksCat = False Then
                 ds = vDados.RetornarDataSet("select nome, ramo from tbregistrocat where nome = '" & SqlTexto(vNomeRazao) & "' group by nome, ramo order by idregistrocat desc limit 1;")
