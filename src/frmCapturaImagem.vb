@@ -66,11 +66,11 @@ Public Class frmCapturaImagem
                 'verifica proporcao que vai reduzir
                 Dim nProporcao As Decimal = (CInt(Tmn) / vTamanhoMaximoImagens)
                 'guarda dimensao da janela final
-                Dim vNovaAltura As Integer = picFoto01.Image.Height - (picFoto01.Image.Height * (nProporcao / CType(100, Decimal)))
-                ' Each side shrinks by nProporcao percent, not by that factor. With 600 kB against
-                ' a 300 kB limit, nProporcao is 2, so a height of 480 becomes 480 - 9.6 = 470.4,
-                ' stored as 470.
-                Dim vNovaLargura As Integer = picFoto01.Image.Width - (picFoto01.Image.Width * (nProporcao / CType(100, Decimal)))
+                Dim vNovaAltura As Integer = CInt(picFoto01.Image.Height / Math.Sqrt(nProporcao))
+                ' Each side is divided by the square root of nProporcao, so the pixel count shrinks
+                ' by that factor. With 600 kB against a 300 kB limit, nProporcao is 2, so a height
+                ' of 480 becomes 480 / 1.414 = 339.4, stored as 339.
+                Dim vNovaLargura As Integer = CInt(picFoto01.Image.Width / Math.Sqrt(nProporcao))
 
                 'redimenciona a imagem
                 Dim objImagem As Bitmap
