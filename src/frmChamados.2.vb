@@ -128,17 +128,17 @@ Partial Public Class frmChamados
             Case Keys.Escape
                 Me.Close()
 
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
 
         ' Keys 48–57 are the top-row digits and 96–105 the numeric keypad digits; for any other
-        ' key, every character whose code equals the key value is stripped from the text, e.g.
-        ' pressing A (65) removes all "A" characters.
+        ' key, every character matching the key value, ignoring case, is stripped from the text, e.g.
+        ' pressing A (65) removes all "A" and "a" characters.
         If ((e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105)) Then
             ' Key value 8 is Backspace, which must never strip a character.
             If e.KeyValue <> 8 Then
-                txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+                txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
                 ' The caret goes back to the end, because rewriting Text resets the selection.
                 txtCodigo.SelectionStart = Len(txtCodigo.Text)
             End If
