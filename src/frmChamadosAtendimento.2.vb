@@ -130,6 +130,7 @@ Partial Public Class frmChamadosAtendimento
             e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(Texto1, myFont1, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            myFont1.Dispose()
         End If
     End Sub
 
