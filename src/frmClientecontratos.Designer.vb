@@ -782,7 +782,7 @@ Partial Class frmClientecontratos
         'txtnumero
         '
         Me.txtnumero.Location = New System.Drawing.Point(341, 156)
-        Me.txtnumero.Mask = "(99) 0000-0000"
+        Me.txtnumero.Mask = "(99) 0000-00009"
         Me.txtnumero.Name = "txtnumero"
         Me.txtnumero.Size = New System.Drawing.Size(98, 20)
         Me.txtnumero.TabIndex = 35
