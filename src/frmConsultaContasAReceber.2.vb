@@ -4,7 +4,7 @@ Partial Public Class frmConsultaContasAReceber
     Private Sub frmConsultaContasAReceber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         If e.KeyChar = Convert.ToChar(Keys.Return) Then
-            If sender.Name <> "Dgv1" Then
+            If Not Dgv1.ContainsFocus Then
                 e.Handled = True
                 SendKeys.Send("{TAB}")
             Else
@@ -295,7 +295,7 @@ Partial Public Class frmConsultaContasAReceber
 
     Private Sub cboStatus_GotFocus(sender As Object, e As EventArgs) Handles cboStatus.GotFocus
         cboStatus.BackColor = vCorDestaqueCampo
-        cboStatus.SelectedIndex = 0
+        If cboStatus.SelectedIndex < 0 Then cboStatus.SelectedIndex = 0
     End Sub
 
     Private Sub cboStatus_LostFocus(sender As Object, e As EventArgs) Handles cboStatus.LostFocus
