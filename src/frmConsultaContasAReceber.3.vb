@@ -351,10 +351,12 @@ Partial Public Class frmConsultaContasAReceber
 
         Next
 
-        cmbCampo.Items.Clear()
-        For campo = 0 To pds.Tables(0).Columns.Count - 1
-            cmbCampo.Items.Add(apelidoCampoConta(0, pds.Tables(0).Columns(campo).ColumnName.ToString))
-        Next
+        If cmbCampo.Items.Count = 0 Then
+            cmbCampo.Items.Clear()
+            For campo = 0 To pds.Tables(0).Columns.Count - 1
+                cmbCampo.Items.Add(apelidoCampoConta(0, pds.Tables(0).Columns(campo).ColumnName.ToString))
+            Next
+        End If
         pBar.Visible = False
         pBar.Minimum = 0
         Me.Cursor = Cursors.Default
