@@ -35,7 +35,7 @@ Partial Public Class frmConsultaContasAReceber
         ' reminder.
         If pValorPago > 0 Then  'agradecimento pela quitação
 
-            msg = "Identificamos o pagamento no valor de " & FormatNumber(pValorPago, 2).Replace(Chr(10), " ") & " reais. " & vNomeRazao & " agradece. " & vCelularCliente
+            msg = "Identificamos o pagamento no valor de " & FormatNumber(pValorPago, 2).Replace(Chr(10), " ") & " reais. " & vNomeRazao & " agradece. " & pTelefoneEmpresa
             ' Cut to 160 characters, one SMS.
             msg = Mid(msg, 1, 160)
             msg = TirarAcento(msg)
@@ -100,9 +100,9 @@ Partial Public Class frmConsultaContasAReceber
         End If
 
 
-        ' Method 1 stops only on ERRO1-3, method 3 on anything but SUCESSO; either way the
+        ' Method 1 stops only on ERRO1-3, method 3 on any non-empty status but SUCESSO; either way the
         ' contacts get nothing and the status is returned. With method 3 an unsent account message
-        ' leaves sendStatus empty, which also stops here.
+        ' leaves sendStatus empty, which does not stop here.
         If vmetodoenviosms = 1 Then 'SMSBarato
 
             If sendStatus = "ERRO1-3" Then
@@ -111,7 +111,7 @@ Partial Public Class frmConsultaContasAReceber
 
         ElseIf vmetodoenviosms = 3 Then 'LocaSMS
 
-            If sendStatus <> "SUCESSO" Then
+            If sendStatus <> "" And sendStatus <> "SUCESSO" Then
                 Return sendStatus
             End If
 
@@ -417,7 +417,13 @@ Partial Public Class frmConsultaContasAReceber
 
             'se for enviar para o cliente, envia p/ o email principal (pdv) + emails dos contatos (pdv + configurados no cadastro de contatos)
             If pEmailCliente.Trim <> "" Then
-                msg.To.Add(New System.Net.Mail.MailAddress(pEmailCliente.Trim))
+                Try
+                    msg.To.Add(New System.Net.Mail.MailAddress(pEmailCliente.Trim))
+                Catch ex As FormatException
+                    msg.Dispose()
+                    resposta = "O e-mail " & pEmailCliente & " do cliente " & pNomeCliente & " não é válido."
+                    Return resposta
+                End Try
                 If pEmailContato <> "" Then
                     msg.CC.Add(New System.Net.Mail.MailAddress(pEmailContato))
                 End If
@@ -542,6 +548,9 @@ Partial Public Class frmConsultaContasAReceber
             resposta = "Não foi possível enviar o e-mail. Contacte o administrador do sistema " & Chr(13) & "Erro: " & ex.Message & Chr(13) & "1) Verifique se está conectado com a internet" & Chr(13) & "2) Certifique-se que seu antivirus não esteja bloqueando o envio (desabilite-o temporariamente) 3) Desabilite as informações associadas à porta 25 das Contas SSL em seu anti-vírus"
         End Try
 
+        msg.Dispose()
+        smtp.Dispose()
+
         Return resposta
     End Function
 
@@ -622,6 +631,7 @@ Partial Public Class frmConsultaContasAReceber
             e.Graphics.RotateTransform(-90)
 
             e.Graphics.DrawString(lable1, fntMargem, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            fntMargem.Dispose()
 
         End If
     End Sub
