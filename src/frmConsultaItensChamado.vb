@@ -157,6 +157,7 @@ Public Class frmConsultaItensChamado
             e.Graphics.RotateTransform(-90)
 
             e.Graphics.DrawString(mess, fntBolditalic, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            fntBolditalic.Dispose()
 
         End If
 
