@@ -125,6 +125,7 @@ Public Class frmConsultaLog
         Dgv2.Columns(2).Visible = False
 
         Cursor = Cursors.Default
+        Text = "Consulta Log (auditoria)"
 
     End Sub
 
