@@ -38,6 +38,7 @@ Public Class frmConsultaPessoas
             e.Graphics.TranslateTransform((5), (Me.ClientSize.Height - 15))
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(texto, myFont, Brushes.White, 0, 0, System.Drawing.StringFormat.GenericTypographic)
+            myFont.Dispose()
         End If
     End Sub
 #End Region
@@ -468,7 +469,7 @@ Public Class frmConsultaPessoas
     End Sub
 
     Private Sub btnProximo_Click(sender As Object, e As EventArgs) Handles btnProximo.Click
-        If (dtvPessoas.RowCount = mskRegistrosPorPagina.Text) Then
+        If (vNumPagina < vUltimaPagina) Then
             vNumPagina += 1
             Call AtualizaGridPessoas2()
         Else
