@@ -104,6 +104,7 @@ Public Class frmConsultaPrecos
             ' Kept without the currency prefix because CalculaValorTotal and
             ' lblCodCondicaoPg_TextChanged convert this text to Decimal.
             lblValorTotalOperacao.Text = dsProdutos.Tables(0).Rows(0).Item("precodevenda").ToString().Trim()
+            lblCodCondicaoPg_TextChanged(lblCodCondicaoPg, EventArgs.Empty)
 
             ' A positive promotional price replaces this value; the labels above still show
             ' precodevenda.
@@ -178,9 +179,7 @@ Public Class frmConsultaPrecos
     Private Sub LimpaCamposProduto()
         lblDescricaoProduto.Text = ""
         lblCodUnd.Text = ""
-        ' Clearing the condition code fires lblCodCondicaoPg_TextChanged, which zeroes both rates,
-        ' so a new lookup shows the price without any condition until the code is set again.
-        lblCodCondicaoPg.Text = ""
+        ' The condition code is kept, so a new lookup shows the price with the selected condition.
 
         lblEstoqueAtual.Text = "0,00"
 
