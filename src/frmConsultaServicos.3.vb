@@ -50,11 +50,11 @@ Partial Public Class frmConsultaServicos
                     p3 = "'" & Replace(Me.Tag.ToString.Trim.Trim, "'", "") & "'"
                 End If
             Else                        '' se é número (idos)
-                ' A numeric Tag searches by order number; p3 keeps the typed search text, not the
-                ' Tag.
+                ' A numeric Tag searches by order number; p3 takes the Tag, not the typed search
+                ' text.
                 p1 = "a.idos"
                 p2 = "="
-                p3 = p3 & ""
+                p3 = Me.Tag.ToString.Trim
             End If
 
 
@@ -76,8 +76,8 @@ Partial Public Class frmConsultaServicos
         ds = voStatus.PesquisarOSPag(p1, p2, p3, p4, mskEntradaInicial.Text, mskEntradaFinal.Text, vstatus, vfiltrostatus, mskRegistrosPorPagina.Text, vNumPagina, rbEntrada.Checked, vLaboratorio)
 
         ' Zero or less records per page skips the count, which also avoids dividing by zero;
-        ' vUltimaPagina then keeps its earlier value. CInt throws if the mask holds no number.
-        If CInt(mskRegistrosPorPagina.Text) > 0 Then
+        ' vUltimaPagina then keeps its earlier value, as it does when the mask holds no number.
+        If IsNumeric(mskRegistrosPorPagina.Text) AndAlso CInt(mskRegistrosPorPagina.Text) > 0 Then
             vTotalRegistros = voStatus.PesquisarOSPagNumRegistros(p1, p2, p3, p4, mskEntradaInicial.Text, mskEntradaFinal.Text, vstatus, vfiltrostatus, mskRegistrosPorPagina.Text, vNumPagina)
             ' The quotient is stored in vUltimaPagina and x is what that storing lost. A positive
             ' x adds a page for a partly filled last one: with 23 records at 10 per page, if 2.3
@@ -141,6 +141,7 @@ Partial Public Class frmConsultaServicos
             vDataFimGarantia = ""
             vDataPrevista = ""
             vStatusManual = ""
+            vGarantia = 0
 
             vDiasAtraso = 0
             vCelular = ""
@@ -234,7 +235,7 @@ Partial Public Class frmConsultaServicos
 
             Dim vFabMarca As String
             vFabMarca = ds.Tables(0).Rows(i).Item("fabricante").ToString
-            If Not IsDBNull(ds.Tables(0).Rows(i).Item("marca").ToString) Then vFabMarca = vFabMarca & "/" & ds.Tables(0).Rows(i).Item("marca").ToString
+            If ds.Tables(0).Rows(i).Item("marca").ToString <> "" Then vFabMarca = vFabMarca & "/" & ds.Tables(0).Rows(i).Item("marca").ToString
 
             Dim vIdOs As String
             ' Order numbers are padded to five digits: 42 becomes "00042".
@@ -281,7 +282,7 @@ Partial Public Class frmConsultaServicos
             pbConsulta.PerformStep()
         Next
 
-        If CInt(mskRegistrosPorPagina.Text) > 0 And a > 0 Then
+        If a > 0 AndAlso CInt(mskRegistrosPorPagina.Text) > 0 Then
             vTotalRegistros = vTotalRegistros - a
             vUltimaPagina = vTotalRegistros / CInt(mskRegistrosPorPagina.Text)
             x = vTotalRegistros / CInt(mskRegistrosPorPagina.Text) - vUltimaPagina
@@ -368,6 +369,7 @@ Partial Public Class frmConsultaServicos
             For j = 0 To ds.Tables(0).Rows.Count() - 1
                 vValorParcela = vValorParcela + ds.Tables(0).Rows(j).Item("valor")
                 vComprou = vComprou + ds.Tables(0).Rows(j).Item("valorpago")
+                If j = 0 OrElse CDate(ds.Tables(0).Rows(j).Item("vencimento")) < vVencimento Then vVencimento = CDate(ds.Tables(0).Rows(j).Item("vencimento"))
             Next
 
             If vComprou = 0 And vValorParcela = 0 Then
@@ -411,7 +413,7 @@ Partial Public Class frmConsultaServicos
         ' Enter moves to the next control like Tab. From dgvOs it confirms instead, but only when
         ' lblCodigo holds a number.
         If e.KeyChar = Convert.ToChar(13) Then
-            If sender.Name <> "dgvOs" Then
+            If Me.ActiveControl IsNot dgvOs Then
                 ' Marking the key handled stops the Enter itself from reaching the control.
                 e.Handled = True
                 SendKeys.Send("{TAB}")
