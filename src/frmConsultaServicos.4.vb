@@ -281,7 +281,7 @@ Partial Public Class frmConsultaServicos
         End If
         smtp.Host = vSmtpServer
         smtp.Port = vPortaSMTP
-        smtp.Credentials = New System.Net.NetworkCredential(vEmailEmissor, vSenhaEmail)
+        smtp.Credentials = New System.Net.NetworkCredential(If(Trim(vUsuarioEmail) = "", vEmailEmissor, vUsuarioEmail), vSenhaEmail)
         msg.IsBodyHtml = True
         msg.Subject = clnParametro.nomefantasia.Trim & " - O.S.: " & pIdOs
         ' A finished order that has not been handed over gets a pickup or delivery request,
@@ -331,6 +331,9 @@ Partial Public Class frmConsultaServicos
     "1) Verifique se está conectado com a internet" & Chr(13) & _
     "2) Certifique-se que seu antivirus não esteja bloqueando o envio (desabilite-o temporariamente)" & _
     " 3) Desabilite as informações associadas à porta 25 das Contas SSL em seu anti-vírus"
+        Finally
+            smtp.Dispose()
+            msg.Dispose()
         End Try
     End Function
 
@@ -371,6 +374,7 @@ Partial Public Class frmConsultaServicos
             e.Graphics.TranslateTransform(5, ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(vTexto, fnt, System.Drawing.Brushes.White, 0, 0, System.Drawing.StringFormat.GenericTypographic)
+            fnt.Dispose()
         End If
     End Sub
 
@@ -459,11 +463,11 @@ Partial Public Class frmConsultaServicos
                 frmImp.lblvalor3.Text = " "
             End If
         End If
-        ' Slot 3 is shared with the overdue filter. When both apply, this condition replaces the
-        ' "is null" one set above.
+        ' Slot 3 is shared with the overdue filter, which sets the same "is null" condition
+        ' above.
         If chkNaoEntregues.Checked Then
             frmImp.lblcampo3.Text = "dataentrega"
-            frmImp.lblparametro3.Text = "is not null"
+            frmImp.lblparametro3.Text = "is null"
             frmImp.lblvalor3.Text = " "
         End If
         ' The manual status filter applies only when a specific status is chosen and lblidstatus
