@@ -103,10 +103,12 @@ Partial Public Class frmConsultaServicos
 
     End Sub
     Private Sub chklaboratorio_CheckedChanged(sender As Object, e As EventArgs) Handles chklaboratorio.CheckedChanged
+        ' The designer's Checked = True runs this before the form has a Tag, so that first
+        ' refresh fails and is not reported.
         Try
             AtualizaGridOS()
         Catch ex As Exception
-
+            If Visible Then MsgBox("Ocorreu o erro: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
 
     End Sub
