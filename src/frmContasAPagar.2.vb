@@ -3,6 +3,8 @@ Imports System.Math
 Partial Public Class frmContasAPagar
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
     Private Sub frmContasAReceber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Enter moves to the next control as Tab would, so Enter never submits or types a newline
         ' here.
@@ -62,7 +64,7 @@ Partial Public Class frmContasAPagar
         ' For a key outside the top-row and keypad digits, the matching character is removed and
         ' the caret goes to the end.
         If ((e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9)) And e.KeyValue <> Keys.Back Then
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If
     End Sub
@@ -83,7 +85,7 @@ Partial Public Class frmContasAPagar
         Dim objRegistro2 As MileRo.clnCodcontabil
 
         objRegistro.Buscar("idcc", txtCodigo.Text, "P")
-        If objRegistro.NumRegistros > 0 Then
+        If objRegistro.NumRegistros > 0 And Not vNovoRegistro Then
             lblidos.Text = objRegistro.idos
             lblidorcamento.Text = objRegistro.idorcamento
             mskvalor.Text = objRegistro.valor
@@ -194,10 +196,12 @@ Partial Public Class frmContasAPagar
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
-        ' Entry 99999 is looked up. When it does not exist, the else branch above clears the form
-        ' for a new entry.
+        ' Entry 99999 is looked up. The flag sends it to the else branch above, which clears the
+        ' form for a new entry.
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         Call txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     ''' <summary>
