@@ -143,6 +143,7 @@ Partial Public Class frmContasAPagar
         If cbotipobaixa.SelectedIndex = 1 Then
 
             Call btnSoma_Click(sender, e)
+            If mskvalorpago.Text.Trim = "" Then mskvalorpago.Text = "0,00"
             ' lblMontante is refreshed by btnSoma_Click just above, so the balance uses the
             ' current total. For example, a total of 500,00 with 200,00 paid leaves 300,00. Zero
             ' or less means the payment covers everything and is not partial.
