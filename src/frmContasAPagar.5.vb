@@ -139,6 +139,7 @@ Partial Public Class frmContasAPagar
             e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90.0F)
             e.Graphics.DrawString(vStr, vFont, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            vFont.Dispose()
         End If
     End Sub
 
@@ -192,6 +193,9 @@ Partial Public Class frmContasAPagar
             ' every other one.
             editaCheque(CInt(lblIdformaefetivapg.Text) = vCodCodFormaPgCheque)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Text)
+            lblIdformaefetivapg.Text = ""
+            editaCheque(False)
         End Try
     End Sub
 
