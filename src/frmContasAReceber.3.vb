@@ -3,6 +3,8 @@ Imports System.Math
 Partial Public Class frmContasAReceber
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
     ''' <summary>
     ''' Fills the combos before any entry is loaded, so the codes read from a loaded entry can be
     ''' matched against their descriptions.
@@ -200,14 +202,14 @@ Partial Public Class frmContasAReceber
         Select Case e.KeyCode
             Case Keys.Escape
                 Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space, Keys.Left, Keys.Right, Keys.Up, Keys.Down
                 Return
         End Select
 
         ' Keeps top-row digits (48 to 57), keypad digits (96 to 105) and backspace (8). Any other
         ' key's character is removed from the text and the caret moves to the end.
         If ((e.KeyValue < 48) Or (e.KeyValue > 57)) And ((e.KeyValue < 96) Or (e.KeyValue > 105)) And (e.KeyValue <> 8) Then
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
             Exit Sub
         End If
@@ -245,7 +247,7 @@ Partial Public Class frmContasAReceber
 
         cont.Buscar("idcc", txtCodigo.Text, "R")
 
-        If cont.NumRegistros > 0 Then
+        If cont.NumRegistros > 0 And Not vNovoRegistro Then
 
             lblidos.Text = cont.idos
             lblidorcamento.Text = cont.idorcamento
@@ -374,10 +376,12 @@ Partial Public Class frmContasAReceber
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
 
-        ' Any numeric code makes the handler run the lookup. When no entry has this code, its else
-        ' branch clears the form and prepares a new entry.
+        ' Any numeric code makes the handler run the lookup. The flag sends it to its else
+        ' branch, which clears the form and prepares a new entry.
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     '######################  Geral ######################
