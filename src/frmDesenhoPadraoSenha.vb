@@ -31,20 +31,22 @@ Public Class frmDesenhoPadraoSenha
     End Sub
 
     Private Sub drawMyline(ByVal px As Integer, ByVal py As Integer)
-        ' The first marker only records the start point, because vClique is already 1 here. Lines
-        ' begin from the second marker.
+        ' The first marker after a reset or load only records the start point. Lines begin from the
+        ' second marker.
         Dim pT As Point = New Point(px + 2, py + 2)
-        If vClique > 1 Then
+        If Not firstDraw Then
             Pintura.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             Pintura.DrawLine(Caneta, pontoInicial, pT)
             PictureBox1.Image = PintarBitmap
         End If
         pontoInicial = pT
+        firstDraw = False
     End Sub
     Dim pontoInicial As New Point(0, 0)
     Dim pontoFinal As New Point(1, 1)
     Private Sub reseta()
         vClique = 0
+        firstDraw = True
         vx = 0
         vy = 0
         oldx = 0
@@ -56,6 +58,8 @@ Public Class frmDesenhoPadraoSenha
         PictureBox1.Image = PictureBox1.BackgroundImage
         ' The drawing goes into a copy of the background, so a reset always starts again from the
         ' empty pattern.
+        If Pintura IsNot Nothing Then Pintura.Dispose()
+        If PintarBitmap IsNot Nothing Then PintarBitmap.Dispose()
         PintarBitmap = New Bitmap(PictureBox1.Image)
         Pintura = Graphics.FromImage(PintarBitmap)
     End Sub
@@ -166,6 +170,7 @@ Public Class frmDesenhoPadraoSenha
 
         ' This collapses a doubled separator when vPathImagens already ends in a backslash.
         txtFoto1.Text = (vPathImagens.Trim & "\" & "img" & vNomeArquivo & ".bmp").ToString.Replace("\\", "\")
+        If vPathImagens.Trim.StartsWith("\\") Then txtFoto1.Text = "\" & txtFoto1.Text
 
         ' The file must exist before the blob call reads it from this path.
         PintarBitmap.Save(txtFoto1.Text)
