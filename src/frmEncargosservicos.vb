@@ -28,6 +28,7 @@ Public Class frmEncargosservicos
     End Sub
     Private Sub frmEncargosservicos_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -208,8 +209,13 @@ Public Class frmEncargosservicos
         ' Nothing is deleted or logged unless the answer is Yes.
         resp = MsgBox("Confirma ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção")
         If resp = MsgBoxResult.Yes Then
-            oDAO.Excluir()
-            gravaLog(vUsuario, vOperador, Name, Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
+            Try
+                oDAO.Excluir()
+                gravaLog(vUsuario, vOperador, Name, Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+                Exit Sub
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Aviso")
             Exit Sub
@@ -325,7 +331,7 @@ Public Class frmEncargosservicos
         If vFlatForm Then
 
             Dim sFonte As String = "Arial"
-            Dim fFonte As New Font(sFonte, 10, FontStyle.Bold)
+            Using fFonte As New Font(sFonte, 10, FontStyle.Bold)
             Dim Texto As String = Me.Text.ToUpper
 
             ' The origin moves to the bottom-left and rotates -90°, so the title reads upward
@@ -333,6 +339,7 @@ Public Class frmEncargosservicos
             e.Graphics.TranslateTransform(5, ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(Texto, fFonte, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            End Using
 
         End If
     End Sub
