@@ -58,10 +58,10 @@ Partial Public Class frmEntradaestoque
                 Exit Sub
         End Select
         ' Runs on key release, so the typed character is already in the text. Any key outside the
-        ' top-row and keypad digits strips every occurrence of the character matching its key code
-        ' from the whole field, not just the last one.
+        ' top-row and keypad digits strips every occurrence of the character matching its key code,
+        ' in either case, from the whole field, not just the last one.
         If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             ' Assigning Text resets the caret, so it is put back at the end for typing to
             ' continue.
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
