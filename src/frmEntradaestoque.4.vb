@@ -111,9 +111,10 @@ Partial Public Class frmEntradaestoque
 
                                                     End If
                                                     If child2.Name = "cMun" Then
-                                                        ' cMun is seven digits, and this keeps digits two to
-                                                        ' six, so "1234567" gives "23456".
-                                                        objfornecedores.codmunibge = Mid(child2.Innertext, 2, 5)
+                                                        ' cMun is seven digits. The two-digit state code is
+                                                        ' dropped and the other five are kept, as FrmCep stores
+                                                        ' city codes, so "1234567" gives "34567".
+                                                        objfornecedores.codmunibge = Mid(child2.Innertext, 3, 5)
                                                     End If
                                                 Next
                                             Else
@@ -145,16 +146,18 @@ Partial Public Class frmEntradaestoque
                                                 End If
                                             End If
                                         Next
-                                        ' These values are set after the loop. nomefantasia is set
-                                        ' empty here, so the xFant value read above is not kept.
+                                        ' These values are set after the loop. For a new supplier
+                                        ' nomefantasia is set empty here, so the xFant value read above is not kept.
                                         objfornecedores.nomerazao = nomefornecedor.ToString
-                                        objfornecedores.nomefantasia = ""
                                         objfornecedores.naturezajuridica = "1"
                                         objfornecedores.status = 1
-                                        objfornecedores.datainclusao = Date.Today
                                         objfornecedores.transportadora = False
                                         objfornecedores.cpf = ""
-                                        objfornecedores.observacoes = "IMPORTADO ARQUIVO XML ENTRADA PRODUTOS"
+                                        If codfornecedor = 0 Then
+                                            objfornecedores.nomefantasia = ""
+                                            objfornecedores.datainclusao = Date.Today
+                                            objfornecedores.observacoes = "IMPORTADO ARQUIVO XML ENTRADA PRODUTOS"
+                                        End If
                                         Try
                                             ' A new supplier's code is read back as buscarcod - 1,
                                             ' the same pattern used after every insert in this
@@ -223,7 +226,7 @@ Partial Public Class frmEntradaestoque
                                                             objtransportadora.cidade = Mid(child2.Innertext, 1, 60)
                                                         End If
                                                         If child2.Name = "IE" Then
-                                                            ufplacaveiculo = Mid(child2.Innertext, 1, 14)
+                                                            objtransportadora.inscricaoestadual = Mid(child2.Innertext, 1, 14)
                                                         End If
                                                     Next
                                                     objtransportadora.nomefantasia = ""
@@ -265,10 +268,9 @@ Partial Public Class frmEntradaestoque
                                                         MessageBox.Show("Erro gravando dados do fornecedor/transportadora" & vbCr & ex.Message, "Erro")
                                                     End Try
                                                 End If
-                                                placaveiculo = ""
-
-                                                ufplacaveiculo = ""
                                                 If child.Name = "veicTransp" Then
+                                                    placaveiculo = ""
+                                                    ufplacaveiculo = ""
                                                     For Each child2 As XmlElement In child
                                                         If child2.Name = "placa" Then
                                                             placaveiculo = child2.Innertext
@@ -306,7 +308,9 @@ Partial Public Class frmEntradaestoque
                                                 Dim numeroduplicata As String = ""
                                                 Dim auxiliar As Integer = 0
                                                 For Each child2 As XmlElement In cada3
-                                                    auxiliar = auxiliar + 1
+                                                    If child2.Name = "dup" Then
+                                                        auxiliar = auxiliar + 1
+                                                    End If
                                                     If child2.Name = "fat" Then
                                                         For Each child3 As XmlElement In child2
                                                             If child3.Name = "nFat" Then
@@ -333,10 +337,10 @@ Partial Public Class frmEntradaestoque
                                                         Next
                                                     End If
                                                     ' One row is added for every child of cobr,
-                                                    ' including fat, and auxiliar counts them all. Take
+                                                    ' including fat, and auxiliar counts only dup. Take
                                                     ' nFat "123" followed by two dup elements: the rows
-                                                    ' are numbered 1, 2 and 3 as "123-01", "123-02" and
-                                                    ' "123-03". The first row has an empty due date, so
+                                                    ' are numbered 0, 1 and 2 as "123-00", "123-01" and
+                                                    ' "123-02". The first row has an empty due date, so
                                                     ' the IsDate test at 807 drops it. The loop at 806
                                                     ' reads cells by the names nTituloFatura, Valor and
                                                     ' Vencimento, so the argument order here must follow
@@ -644,14 +648,16 @@ Partial Public Class frmEntradaestoque
                                         ' item fields.
                                         If child.Name = "imposto" Then
                                             For Each child2 As XmlElement In child
-                                                ' Only the vBC, pICMS and vICMS of the ICMS10 group
-                                                ' are read. For any other ICMS group the item's ICMS
-                                                ' fields are left as they were, yet codICMS is still
-                                                ' resolved below.
+                                                ' The vBC, pICMS and vICMS of whichever ICMS group is
+                                                ' present are read. Fields the group lacks stay 0,
+                                                ' and codICMS is resolved below.
                                                 If child2.Name = "ICMS" Then
                                                     codICMS = 0
+                                                    objentradasestoqueprod.bcalcicms = 0
+                                                    objentradasestoqueprod.aliqicms = 0
+                                                    objentradasestoqueprod.valoricms = 0
                                                     For Each child3 As XmlElement In child2
-                                                        If child3.Name = "ICMS10" Then
+                                                        If child3.Name.StartsWith("ICMS") Then
                                                             For Each child4 As XmlElement In child3
                                                                 If child4.Name = "vBC" Then
 
@@ -670,7 +676,7 @@ Partial Public Class frmEntradaestoque
                                                         Dim objencargos As New clnEncargos
                                                         ' The encargo used is the first one whose
                                                         ' description contains "ICMS", and one is created
-                                                        ' when none exists. Any error here is swallowed and
+                                                        ' when none exists. Any error here shows a message and
                                                         ' leaves codICMS at 0, so no ICMS link is written
                                                         ' for this item.
                                                         Dim dtEncargos As DataSet = objencargos.Pesquisar("descricao", "like", "'%ICMS%'", "System.String")
@@ -688,7 +694,7 @@ Partial Public Class frmEntradaestoque
                                                         End If
                                                         dtEncargos.Dispose()
                                                     Catch ex As Exception
-
+                                                        MsgBox("Ocorreu o erro: " & ex.Message, vbCritical, Me.Text)
                                                     End Try
 
                                                 Else
@@ -736,7 +742,7 @@ Partial Public Class frmEntradaestoque
                                                             End If
                                                             dtEncargos.Dispose()
                                                         Catch ex As Exception
-
+                                                            MsgBox("Ocorreu o erro: " & ex.Message, vbCritical, Me.Text)
                                                         End Try
 
                                                     Else
@@ -776,7 +782,7 @@ Partial Public Class frmEntradaestoque
                                                                 End If
                                                                 dtEncargos.Dispose()
                                                             Catch ex As Exception
-
+                                                                MsgBox("Ocorreu o erro: " & ex.Message, vbCritical, Me.Text)
                                                             End Try
 
                                                         Else
@@ -819,7 +825,7 @@ Partial Public Class frmEntradaestoque
                                                                     End If
                                                                     dtEncargos.Dispose()
                                                                 Catch ex As Exception
-
+                                                                    MsgBox("Ocorreu o erro: " & ex.Message, vbCritical, Me.Text)
                                                                 End Try
                                                             Else
 
@@ -849,17 +855,17 @@ Partial Public Class frmEntradaestoque
                                                 objprodencargos.codproduto = codproduto
                                                 objprodencargos.idencargo = codICMS
                                                 objprodencargos.Buscar2()
-                                                ' The base percentage is the tax base over the unit
-                                                ' price, capped at 100. With unitario 10.00 and vBC
+                                                ' The base percentage is the tax base over the line
+                                                ' total, capped at 100. With total 10.00 and vBC
                                                 ' 6.00 it is 60, and any vBC of 10.00 or more gives
-                                                ' 100. When unitario is 0, any base of zero or more
+                                                ' 100. When total is 0, any base of zero or more
                                                 ' takes this first branch, which keeps the zero out
                                                 ' of the division.
-                                                If objentradasestoqueprod.bcalcicms >= unitario Then
+                                                If objentradasestoqueprod.bcalcicms >= total Then
 
                                                     objprodencargos.percentualbasedecalculo = 100
                                                 Else
-                                                    objprodencargos.percentualbasedecalculo = (objentradasestoqueprod.bcalcicms / unitario) * 100
+                                                    objprodencargos.percentualbasedecalculo = (objentradasestoqueprod.bcalcicms / total) * 100
                                                 End If
 
                                                 objprodencargos.percentual = objentradasestoqueprod.aliqicms
@@ -879,11 +885,11 @@ Partial Public Class frmEntradaestoque
                                                 objprodencargos.codproduto = codproduto
                                                 objprodencargos.idencargo = codIPI
                                                 objprodencargos.Buscar2()
-                                                If objentradasestoqueprod.bcalcipi >= unitario Then
+                                                If objentradasestoqueprod.bcalcipi >= total Then
 
                                                     objprodencargos.percentualbasedecalculo = 100
                                                 Else
-                                                    objprodencargos.percentualbasedecalculo = (objentradasestoqueprod.bcalcipi / unitario) * 100
+                                                    objprodencargos.percentualbasedecalculo = (objentradasestoqueprod.bcalcipi / total) * 100
                                                 End If
 
                                                 objprodencargos.percentual = objentradasestoqueprod.aliqipi
@@ -900,11 +906,11 @@ Partial Public Class frmEntradaestoque
                                                 objprodencargos.Buscar2()
                                                 ' COFINS and PIS use the local rate and base read
                                                 ' above, not fields on the item object.
-                                                If vBCCOFINS >= unitario Then
+                                                If vBCCOFINS >= total Then
 
                                                     objprodencargos.percentualbasedecalculo = 100
                                                 Else
-                                                    objprodencargos.percentualbasedecalculo = (vBCCOFINS / unitario) * 100
+                                                    objprodencargos.percentualbasedecalculo = (vBCCOFINS / total) * 100
                                                 End If
                                                 objprodencargos.percentual = pCOFINS
                                                 If objprodencargos.NumRegistros = 0 Then
@@ -918,11 +924,11 @@ Partial Public Class frmEntradaestoque
                                                 objprodencargos.codproduto = codproduto
                                                 objprodencargos.idencargo = codPIS
                                                 objprodencargos.Buscar2()
-                                                If vBCPIS >= unitario Then
+                                                If vBCPIS >= total Then
 
                                                     objprodencargos.percentualbasedecalculo = 100
                                                 Else
-                                                    objprodencargos.percentualbasedecalculo = (vBCPIS / unitario) * 100
+                                                    objprodencargos.percentualbasedecalculo = (vBCPIS / total) * 100
                                                 End If
                                                 objprodencargos.percentual = pPIS
                                                 If objprodencargos.NumRegistros = 0 Then
@@ -982,12 +988,12 @@ Partial Public Class frmEntradaestoque
                             objentradaestoquefaturas.multa = multaparcela
                             objentradaestoquefaturas.moradia = jurosparcela
                             objentradaestoquefaturas.referentea = 0
-                            ' A bill that fails to save is skipped without a message, and the
+                            ' A bill that fails to save shows a message and is skipped, and the
                             ' final message still appears.
                             Try
                                 objentradaestoquefaturas.Gravar()
                             Catch ex As Exception
-
+                                MsgBox("Ocorreu o erro: " & ex.Message, vbCritical, Me.Text)
                             End Try
                         End If
                     Next
