@@ -1271,7 +1271,7 @@ Partial Class frmEntradaestoque
         Me.lbltotalpedido.ForeColor = System.Drawing.SystemColors.ControlDarkDark
         Me.lbltotalpedido.ImageAlign = System.Drawing.ContentAlignment.BottomRight
         Me.lbltotalpedido.ImageKey = "(none)"
-        Me.lbltotalpedido.Location = New System.Drawing.Point(586, 906)
+        Me.lbltotalpedido.Location = New System.Drawing.Point(586, 236)
         Me.lbltotalpedido.Name = "lbltotalpedido"
         Me.lbltotalpedido.Size = New System.Drawing.Size(88, 17)
         Me.lbltotalpedido.TabIndex = 40
