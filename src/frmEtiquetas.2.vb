@@ -52,16 +52,16 @@ Partial Public Class frmEtiquetas
         Select Case e.KeyCode
             Case Keys.Escape
                 Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
 
         ' True when the key is neither a top-row digit nor a keypad digit.
         Dim s As Boolean = ((e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9))
         If s = True And (Not (e.KeyValue = Keys.Back)) Then
-            ' The key code is turned back into a character and every copy of it is removed from
-            ' the code box.
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            ' The key code is turned back into a character and every copy of it, in either case, is
+            ' removed from the code box.
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             ' Setting Text moves the caret, so it is put back at the end.
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If
