@@ -357,12 +357,17 @@ Partial Public Class frmEtiquetas
         Dim vMsgBox As Integer
         vMsgBox = MsgBox("Confirma ?", vbYesNo + vbQuestion, "Atenção")
         If vMsgBox = vbYes Then
-            ' Excluir runs outside a Try, so an exception from it ends the handler before the log
-            ' and the success message.
-            etiqueta.Excluir()
-            ' The log uses the snapshots from the last lookup and edit, not a fresh read of the
-            ' form.
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            ' An exception from Excluir is reported and ends the handler before the log and the
+            ' success message.
+            Try
+                etiqueta.Excluir()
+                ' The log uses the snapshots from the last lookup and edit, not a fresh read of the
+                ' form.
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", vbCritical + vbOKOnly, Me.Text)
+                Exit Sub
+            End Try
         Else
             MsgBox("Operação Cancelada", vbInformation + vbOKOnly, "Aviso")
             Exit Sub
