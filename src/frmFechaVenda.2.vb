@@ -44,9 +44,8 @@ Partial Public Class frmFechaVenda
             mskValorRecebido.Text = "0,00"
         End If
 
-        ' Negative change is never shown. While the sale is underpaid the label keeps whatever it
-        ' held before.
-        If vTroco >= 0 Then lblTroco.Text = FormatNumber(vTroco, 2)
+        ' Negative change is never shown. While the sale is underpaid the label shows zero.
+        If vTroco >= 0 Then lblTroco.Text = FormatNumber(vTroco, 2) Else lblTroco.Text = "0,00"
     End Sub
 #End Region
 #Region "CONFIRMA VENDA"
@@ -110,6 +109,7 @@ Partial Public Class frmFechaVenda
                 dsBusca = clnOrcamentosformaspg.Pesquisar("idorcamento", "=", lblIdOrcamento.Text, "System.String")
                 If dsBusca.Tables(0).Rows.Count > 0 Then
                     For ii = 0 To dsBusca.Tables(0).Rows.Count - 1
+                        clnCaixamovimento = New clnCaixamovimento
                         clnCaixamovimento.codcontabil = vCodContabilVendaProdutos
                         clnCaixamovimento.datamovimento = Date.Today
                         ' Only the net amount enters the register. For example, 50,00 paid with
@@ -142,12 +142,13 @@ Partial Public Class frmFechaVenda
                             End If
                         End If
                         clnCaixamovimento.idformaefetivapg = dsBusca.Tables(0).Rows(ii).Item("codformapgto")
-                        ' A failed row shows a message and the loop goes on to the next row, so
-                        ' the other rows are still booked.
+                        ' A failed row shows a message and cancels the operation in the outer
+                        ' handler.
                         Try
                             If vValorMovimento > 0 Then clnCaixamovimento.Gravar()
                         Catch ex As Exception
                             MsgBox("Erro ao gravar movimento do caixa" & Chr(13) & ex.Message, MsgBoxStyle.Critical, "Atualiza movimento do caixa")
+                            Throw
                         End Try
                     Next
                 End If
@@ -341,6 +342,7 @@ Partial Public Class frmFechaVenda
                         End If
                     Catch ex As Exception
                         MsgBox("Erro ao tentar atualizar contas a receber: " & Chr(13) & ex.Message, MsgBoxStyle.Critical, Me.Name)
+                        Throw
                     End Try
                     'ATUALIZA INFORMAÇÕES PARA A PRÓXIMA PARCELA
                     dataVencimento = dataVencimento.AddDays(vFrequenciaParcelas)
@@ -395,8 +397,8 @@ Partial Public Class frmFechaVenda
             Exit Sub
         End Try
 
-        ' This is reached even when the inner handlers caught errors in cash, receivable, stock or
-        ' commission posting.
+        ' This is reached even when the inner handlers caught errors in the down payment's cash
+        ' entry, stock or commission posting.
         vVendaConcretizada = True
         MsgBox("Operação realizada com sucesso", MsgBoxStyle.Information, Text)
 
@@ -526,10 +528,9 @@ Partial Public Class frmFechaVenda
                 clnOrcamentosSv.AtualizaStatusInicial()
 
             Catch ex As Exception
-                ' The caller gets no signal of this failure, and confirmaVenda goes on posting
-                ' with the values on the form.
+                ' The failure is passed on to the caller, so confirmaServico stops before posting.
                 MsgBox("Ocorreu um erro ao tentar alterar o orçamento: " & ex.Message, MsgBoxStyle.Critical, Text)
-                Exit Sub
+                Throw
             End Try
             clnOrcamentosSv = Nothing
         End If
