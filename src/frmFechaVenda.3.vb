@@ -21,16 +21,16 @@ Partial Public Class frmFechaVenda
 
         Dim vDataFechamento As Date = Date.Today
 
-        '#### BUSCAR DATA DE ENTREGA DA O.S. ###
-        If Me.Owner.Name = "frmOrdemServico" Then
-            vDataFechamento = frmOrdemServico.mskdataentrega.Text
-            Call editaCondicoes()
-        End If
-
-        Dim vCont As Integer
-        Dim vPrazoMaximoEditado As Integer
-        vPrazoMaximoEditado = vOrcamento.prazopgdias
         Try
+            '#### BUSCAR DATA DE ENTREGA DA O.S. ###
+            If Me.Owner.Name = "frmOrdemServico" Then
+                vDataFechamento = frmOrdemServico.mskdataentrega.Text
+                Call editaCondicoes()
+            End If
+
+            Dim vCont As Integer
+            Dim vPrazoMaximoEditado As Integer
+            vPrazoMaximoEditado = vOrcamento.prazopgdias
 
             ' A term of 1 day or less is treated as cash: the recorded payment forms go to the
             ' daily cash. A longer term creates instalment receivables instead.
@@ -107,12 +107,15 @@ Partial Public Class frmFechaVenda
                             .operacao = "C"
                             ' The species codes are DI for cash, CH for cheque and OU for every
                             ' other payment form.
+                            .numcheque = ""
+                            .venctoch = Nothing
+                            .codbanco = Nothing
                             If vRetorno.Tables(0).Rows(vCont).Item("codformapgto") = vCodCodFormaPgDinheiro Then
                                 .especie = "DI"
                             ElseIf vRetorno.Tables(0).Rows(vCont).Item("codformapgto") = vCodCodFormaPgCheque Then
                                 .especie = "CH"
                                 .numcheque = vRetorno.Tables(0).Rows(vCont).Item("numch")
-                                ' A cheque without a due date leaves venctoch untouched.
+                                ' A cheque without a due date leaves venctoch cleared.
                                 If Not IsDBNull(vRetorno.Tables(0).Rows(vCont).Item("vencimentoch")) Then
                                     .venctoch = vRetorno.Tables(0).Rows(vCont).Item("vencimentoch")
                                 End If
@@ -123,14 +126,16 @@ Partial Public Class frmFechaVenda
                             End If
                             .idformaefetivapg = vRetorno.Tables(0).Rows(vCont).Item("codformapgto")
 
-                            ' A failed write only shows a message. The loop goes on and the
-                            ' operation still ends as successful.
+                            ' A failed write shows a message and stops the operation without
+                            ' marking it as concluded.
                             Try
                                 If vValor > 0 Then
                                     .Gravar()
                                 End If
                             Catch ex As Exception
                                 MsgBox("Erro ao gravar movimento do caixa" & Chr(13) & ex.Message, vbCritical, "Atualiza movimento do caixa")
+                                vVendaConcretizada = False
+                                Exit Sub
                             End Try
 
                         Next
@@ -206,12 +211,22 @@ Partial Public Class frmFechaVenda
                 ' Earlier automatic entries for the O.S. or call are removed before the
                 ' instalments are written, so a new closing replaces the previous one.
                 If lbltipo.Text = "S" Then
-                    vCaixamovimento.ExcluirMvAutomatico("idos", vOs)
+                    If Not vCaixamovimento.ExcluirMvAutomatico("idos", vOs) Then
+                        MsgBox("O caixa do dia do movimento está fechado. Não é possível alterar a forma de recebimento.", _
+                                 MsgBoxStyle.Exclamation, Me.Text)
+                        vVendaConcretizada = False
+                        Exit Sub
+                    End If
                     vContaCorrente.ExcluirMvAutomatico("idos", vOs, "R")
                     vContaCorrente.idos = vOs
                     vContaCorrente.idchamado = 0
                 Else
-                    vCaixamovimento.ExcluirMvAutomatico("idchamado", vChamado)
+                    If Not vCaixamovimento.ExcluirMvAutomatico("idchamado", vChamado) Then
+                        MsgBox("O caixa do dia do movimento está fechado. Não é possível alterar a forma de recebimento.", _
+                                 MsgBoxStyle.Exclamation, Me.Text)
+                        vVendaConcretizada = False
+                        Exit Sub
+                    End If
                     vContaCorrente.ExcluirMvAutomatico("idchamado", vChamado, "R")
                     vContaCorrente.idos = 0
                     vContaCorrente.idchamado = vChamado
@@ -268,7 +283,7 @@ Partial Public Class frmFechaVenda
                         .valor = vValorParcela
                         .tipo = "R"
                         .tipodoc = "0"
-                        .numerodoc = vChamado
+                        .numerodoc = If(vOs > 0, vOs, vChamado)
                         .datadoc = Date.Today
                         .idorcamento = "0"
                         If vOs = 0 Then
@@ -319,7 +334,9 @@ Partial Public Class frmFechaVenda
                                     vCaixaMovEntrada.tipodoc = "0"
                                     vCaixaMovEntrada.numerodoc = vOs
                                     vCaixaMovEntrada.idos = vOs
+                                    vCaixaMovEntrada.idorcamento = CInt(lblIdOrcamento.Text)
                                     If vOs = 0 Then
+                                        vCaixaMovEntrada.idchamado = vChamado
                                         vCaixaMovEntrada.historico = "REF." & vHistFixo & "ATENDIMENTO CHAMADO Nº " & vChamado & ""
                                     Else
                                         vCaixaMovEntrada.tipodoc = "4"
@@ -340,6 +357,8 @@ Partial Public Class frmFechaVenda
                             End If
                         Catch ex As Exception
                             MsgBox("Erro ao tentar atualizar contas a receber: " & Chr(13) & ex.Message, vbCritical, Me.Name)
+                            vVendaConcretizada = False
+                            Exit Sub
                         End Try
                     End With
 
@@ -454,6 +473,9 @@ Partial Public Class frmFechaVenda
                         .idosadiantamento = vOs
                         .idchamado = 0
                         .operacao = "C"
+                        .numcheque = ""
+                        .venctoch = Nothing
+                        .codbanco = Nothing
                         If vRetorno.Tables(0).Rows(vCont).Item("codformapgto") = vCodCodFormaPgDinheiro Then
                             .especie = "DI"
                         ElseIf vRetorno.Tables(0).Rows(vCont).Item("codformapgto") = vCodCodFormaPgCheque Then
@@ -475,6 +497,8 @@ Partial Public Class frmFechaVenda
                             End If
                         Catch ex As Exception
                             MsgBox("Erro ao gravar movimento do caixa" & Chr(13) & ex.Message, vbCritical, "Atualiza movimento do caixa")
+                            vVendaConcretizada = False
+                            Exit Sub
                         End Try
 
                     Next
