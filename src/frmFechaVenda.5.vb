@@ -218,6 +218,7 @@ Partial Public Class frmFechaVenda
 
                 lblHash.Text = vOrcamentos.autenticacao
 
+                mskPrazoPgDias.Text = vOrcamentos.prazopgdias
                 ' A blank term becomes "0" so CInt does not throw.
                 If mskPrazoPgDias.Text.Trim = "" Then mskPrazoPgDias.Text = "0"
                 Dim npz As Integer = CInt(mskPrazoPgDias.Text)
@@ -437,10 +438,9 @@ Partial Public Class frmFechaVenda
 
                 vValorTotalOriginal = FormatNumber(vval, 2)
                 lblValorTotalPg.Text = FormatNumber(vval, 2)
-                ' The received field is prefilled with the raw valortotal, not the adjusted total.
-                ' Example: valortotal 500, surcharges 20, discounts 50 gives 470,00 due and 500,00
-                ' prefilled.
-                mskValorRecebido.Text = FormatNumber(vOrcamentosserv.valortotal, 2)
+                ' The received field is prefilled with the adjusted total. Example: valortotal 500,
+                ' surcharges 20, discounts 50 gives 470,00 due and 470,00 prefilled.
+                mskValorRecebido.Text = FormatNumber(vval, 2)
                 mskDescontoPg.Text = nvd
                 mskAcrescimoPg.Text = nva
                 mskPrazoPgDias.Text = vOrcamentosserv.prazopgdias
@@ -493,9 +493,9 @@ Partial Public Class frmFechaVenda
         End If
 
         ' A term of 0 or 1 day is handled as a cash sale. Its automatic cash movements are removed
-        ' only while today's register is open. A term above 1 removes nothing here. The
-        ' current-account branch runs only when the term text is not numeric.
-        If IsNumeric(mskPrazoPgDias.Text) Then
+        ' only while today's register is open. A term above 1, or a term text that is not
+        ' numeric, runs the current-account branch.
+        If IsNumeric(mskPrazoPgDias.Text) AndAlso CInt(mskPrazoPgDias.Text) <= 1 Then
             If CInt(mskPrazoPgDias.Text) > 1 Then
 
             Else
