@@ -146,6 +146,8 @@ Public Class frmFluxodeCaixa
             PreviewDlg.WindowState = FormWindowState.Maximized
             PreviewDlg.ShowInTaskbar = True
             PreviewDlg.ShowDialog()
+            PreviewDlg.Dispose()
+            Doc.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message + vbCrLf + ex.StackTrace, MsgBoxStyle.Critical)
@@ -166,7 +168,7 @@ Public Class frmFluxodeCaixa
         Dim vLinhaAtual As Integer = 0
         Dim vFontePadrao As String = "Verdana"
         Dim vfonte As String = "Arial"
-        Dim vRegistroAtual As Integer = 0
+        Dim vRegistroAtual As Integer = registroAtualFluxo
         Dim vTotalMes As Double = 0.0
         Dim Formatacao As New StringFormat()
         ' With right-to-left direction, the x given to DrawString is the right edge of the text,
@@ -202,8 +204,8 @@ Public Class frmFluxodeCaixa
         Dim vFimDoRelatorio As Boolean = False
         Dim vvalor As Double = 0.0
 
-        ' vRegistroAtual is local and restarts at 0 on every page, while the row used for amounts
-        ' is the form-level registroAtualFluxo.
+        ' vRegistroAtual is local and restarts on every page at the form-level registroAtualFluxo,
+        ' the row used for amounts.
         While vRegistroAtual <= dsPrint.Tables(0).Rows.Count - 1 And vLinhaAtual < MargemInferior
             vTipo = dsPrint.Tables(0).Rows(vRegistroAtual)("tipo")
             If vRegistroAtual > 0 Then
@@ -218,7 +220,7 @@ Public Class frmFluxodeCaixa
             vdesloca = vdesloca + 1
             ' Rows must arrive grouped by tipo and then by conta: these loops compare each row
             ' with the previous values and print a header or subtotal whenever a value changes.
-            While vTipo = dsPrint.Tables(0).Rows(vRegistroAtual)("tipo")
+            While vTipo = dsPrint.Tables(0).Rows(vRegistroAtual)("tipo") And vLinhaAtual < MargemInferior
                 vContabil = dsPrint.Tables(0).Rows(vRegistroAtual)("conta")
                 vLinhaAtual = linha + (vdesloca * FonteTitulo.GetHeight(Relatorio.Graphics))
                 Relatorio.Graphics.DrawString(vContabil, fonteNormal, Brushes.Black, MargemEsquerda, vLinhaAtual, New StringFormat)
@@ -279,19 +281,23 @@ Public Class frmFluxodeCaixa
                             Relatorio.Graphics.DrawString("¹ Retiradas/Sangrias no caixa não contabilizados como débito", FonteItem, Brushes.Black, MargemEsquerda, vLinhaAtual, New StringFormat)
 
                         End If
-                        ' Resetting to the first row lets a later pass over the same document,
-                        ' such as printing from the preview, start from the beginning.
+                        ' Resetting to the first row and page lets a later pass over the same
+                        ' document, such as printing from the preview, start from the beginning.
                         registroAtualFluxo = 0
 
                         Rodape(Relatorio, paginaAtual)
+                        paginaAtual = 1
+                        Relatorio.HasMorePages = False
                         Exit Sub
                     Else
                         ' Once the bottom margin is reached, HasMorePages asks PrintDocument for
                         ' another page, and the outer loop condition stops drawing on this one.
                         If vLinhaAtual >= MargemInferior Then
-                            Relatorio.HasMorePages = True
-                            Rodape(Relatorio, paginaAtual)
-                            paginaAtual += 1
+                            If Not Relatorio.HasMorePages Then
+                                Relatorio.HasMorePages = True
+                                Rodape(Relatorio, paginaAtual)
+                                paginaAtual += 1
+                            End If
                         Else
                             Relatorio.HasMorePages = False
                         End If
@@ -319,6 +325,12 @@ Public Class frmFluxodeCaixa
             End While
 
         End While
+
+        If Not Relatorio.HasMorePages And registroAtualFluxo <= qtdRegistros - 1 Then
+            Relatorio.HasMorePages = True
+            Rodape(Relatorio, paginaAtual)
+            paginaAtual += 1
+        End If
 
     End Sub
 
@@ -373,6 +385,7 @@ Public Class frmFluxodeCaixa
         Dim MargemInferior As Single = Relatorio.MarginBounds.Bottom
         Dim PenDaLinha As New Pen(Color.LightGray, 0.5)
         Dim vFontePadrao As String = "Verdana"
+        fonteNormal.Dispose()
         fonteNormal = New Font(vFontePadrao, 7)
         Dim FonteTitulo As New Font(vFontePadrao, 8, FontStyle.Bold)
         Dim vdesloca As Integer = 0
@@ -406,6 +419,9 @@ Public Class frmFluxodeCaixa
         ' under the row's text.
         Relatorio.Graphics.DrawLine(PenDaLinha, MargemEsquerda + (vColunaMes(0) - vDistanciaCol), pLinha + 12, MargemDireita, pLinha + 12)
         vTotalValorMes(vMes) = vTotalValorMes(vMes) + vValorMes(vMes)
+        PenDaLinha.Dispose()
+        FonteTitulo.Dispose()
+        Formatacao.Dispose()
 
         Return vdesloca + pLinhaAtual
     End Function
