@@ -32,7 +32,7 @@ Public Class frmGeneros
         Select Case e.KeyCode
             Case Keys.Escape
                 Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
         ' Only top-row digits (&H30-&H39), keypad digits (&H60-&H69) and Backspace (8) are kept;
@@ -176,8 +176,12 @@ Public Class frmGeneros
         ' MsgBox returns a MsgBoxResult, which is stored as an Integer and compared with vbYes.
         vReg = MsgBox("Confirma ?", vbQuestion + vbYesNo, "Atencao")
         If vReg = vbYes Then
-            vclnGeneros.Excluir()
-            MsgBox("Registro Excluido com Sucesso", 64, "Aviso")
+            Try
+                vclnGeneros.Excluir()
+                MsgBox("Registro Excluido com Sucesso", 64, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operacao Cancelada", 64, "Aviso")
         End If
