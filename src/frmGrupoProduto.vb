@@ -64,7 +64,7 @@ Public Class frmGrupoProduto
         Select Case e.KeyCode 'Acrescentei em 14/03/2008 
             Case Keys.Escape
                 Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
 
@@ -105,7 +105,11 @@ Public Class frmGrupoProduto
 
                 txtNomeArquivo.Text = grupoproduto.arquivoimagem
                 If grupoproduto.arquivoimagem.Trim <> "" Then
-                    MostraImagem(grupoproduto.arquivoimagem)
+                    Try
+                        MostraImagem(grupoproduto.arquivoimagem)
+                    Catch ex As Exception
+                        MsgBox("A imagem não pôde ser carregada", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+                    End Try
                     btnRemoverImagem.Enabled = True
                 Else
                     btnRemoverImagem.Enabled = False
@@ -254,7 +258,7 @@ Public Class frmGrupoProduto
     End Function
     ''' <summary>
     ''' There is no Try here. A missing or unreadable file raises into the caller. SelecionarImagem
-    ''' catches it, txtCodigo_LostFocus does not.
+    ''' and txtCodigo_LostFocus catch it.
     ''' </summary>
     Private Function MostraImagem(ByVal nmArquivo As String)
         Dim FS As New System.IO.FileStream(nmArquivo, IO.FileMode.Open, IO.FileAccess.Read)
@@ -481,8 +485,12 @@ Public Class frmGrupoProduto
                                               " " & clngrupoproduto.descricao.Trim.Trim & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção"))
         ' 6 is MsgBoxResult.Yes. Either answer clears the form and re-enables code entry.
         If vbRESULT = 6 Then 'SIM
-            clngrupoproduto.excluir()
-            MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Try
+                clngrupoproduto.excluir()
+                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
         End If
