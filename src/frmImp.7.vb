@@ -5,14 +5,14 @@ Partial Public Class frmImp
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Builds the detailed order report for a date range. Here pCampoData only picks the title
-    ''' suffix: the query always runs with True and 0.
+    ''' Builds the detailed order report for a date range. pCampoData goes to the query and also
+    ''' picks the title suffix.
     ''' </summary>
     Private Sub impOSAnalitico(ByVal pArquivoReport As String, pDataInicial As String, pDataFinal As String, Optional ByVal pCampoData As Integer = 0)
 
         Dim comm As New MySqlDataAdapter
         Dim dcProdutos As clnImpPrecos = New clnImpPrecos
-        Dim ds As DataSet = dcProdutos.PesquisarRPTUsadoOS(pDataInicial, pDataFinal, True, 0)
+        Dim ds As DataSet = dcProdutos.PesquisarRPTUsadoOS(pDataInicial, pDataFinal, True, pCampoData)
 
         ' Only the first table is checked and bound. An empty result warns the user and closes the
         ' form instead of showing a blank report.
