@@ -292,9 +292,9 @@ Partial Public Class frmImp
         pNomeImagem = Replace(Date.Today.ToString, "/", "") & Replace(TimeOfDay.ToShortTimeString, ":", "") & "_" & pNomeImagem
         pNomeImagem = Replace(Replace(pNomeImagem, ":", ""), "%", "")
         Dim absoluteUriString As String = New Uri(IO.Path.GetTempPath + pNomeImagem).AbsoluteUri
-        Dim absolutePath As String = New Uri(IO.Path.GetTempPath + pNomeImagem).AbsolutePath
+        Dim absolutePath As String = New Uri(IO.Path.GetTempPath + pNomeImagem).LocalPath
         absolutePath = Replace(absolutePath, "%", "")
-        absoluteUriString = Replace(absoluteUriString, "%", "")
+        absoluteUriString = New Uri(absolutePath).AbsoluteUri
         If File.Exists(absolutePath) Then
             File.Delete(absolutePath)
         End If
@@ -341,7 +341,7 @@ Partial Public Class frmImp
         Dim nomeHash As String
         Dim caminhoTemp As String
         Dim bytes As Byte()
-        Dim fs As FileStream
+        Dim fs As FileStream = Nothing
         Dim mimeType As String
         Dim encoding As String
         Dim filenameExtension As String
@@ -361,6 +361,10 @@ Partial Public Class frmImp
             caminho = caminhoTemp
         Catch ex As Exception
             caminho = ""
+            Try
+                If fs IsNot Nothing Then fs.Close()
+            Catch
+            End Try
 
         End Try
         ' The second attempt runs only when no file reached the temp folder, and only if
@@ -385,6 +389,10 @@ Partial Public Class frmImp
                     fs.Close()
                 Catch ex As Exception
                     caminho = ""
+                    Try
+                        If fs IsNot Nothing Then fs.Close()
+                    Catch
+                    End Try
                 End Try
             End If
         End If
