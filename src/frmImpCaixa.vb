@@ -46,11 +46,11 @@ Public Class frmImpCaixa
     ''' grouping is chosen.
     ''' </summary>
     Private Sub chkContabil_CheckedChanged(sender As Object, e As EventArgs) Handles chkContabil.CheckedChanged
-        chkGrafico.Visible = chkContabil.Checked
+        chkGrafico.Visible = chkContabil.Checked Or chkFormaRec.Checked
     End Sub
 
     Private Sub chkFormaRec_CheckedChanged(sender As Object, e As EventArgs) Handles chkFormaRec.CheckedChanged
-        chkGrafico.Visible = chkFormaRec.Checked
+        chkGrafico.Visible = chkContabil.Checked Or chkFormaRec.Checked
     End Sub
 
 End Class
