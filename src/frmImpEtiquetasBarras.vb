@@ -22,7 +22,8 @@ Public Class frmImpEtiquetasBarras
     Dim paginaAtual As Integer = 1
     Dim RelatorioTitulo As String
     ''' <summary>
-    ''' Filled only when cboetiquetas loses focus. Used only to check the starting row and column.
+    ''' Filled in Load from the default template and when cboetiquetas loses focus. Used only to
+    ''' check the starting row and column.
     ''' rpEtiqueta declares locals with the same names that hide these fields.
     ''' </summary>
     Dim vQtdEl As Integer = 0
@@ -99,6 +100,12 @@ Public Class frmImpEtiquetasBarras
         cboFabricante.Text = "TODOS"
 
         vidEtiqueta = 1
+        Dim objEtiqueta As New clnEtiquetas
+        objEtiqueta.Buscar("idetiqueta", vidEtiqueta)
+        If objEtiqueta.NumRegistros > 0 Then
+            vQtdEl = objEtiqueta.etiquetaporlinha
+            vQtdLp = objEtiqueta.linhasporpagina
+        End If
         cboTipo.SelectedIndex = 0
         cbotipoproduto.SelectedIndex = 0
     End Sub
@@ -148,7 +155,7 @@ Public Class frmImpEtiquetasBarras
                     If System.IO.File.Exists(vBarra2) Then System.IO.File.Delete(vBarra2)
                 End If
                 Dim objDados As New clsDados
-                objDados.gravaBlobDeArquivoMyTbImagens("Barras Código", 0, vImagemId, "tbprodutos", pCodigo, "88", vBarra)
+                objDados.gravaBlobDeArquivoMyTbImagens("Barras Código", 0, vImagemId, "tbprodutos", pCodigoProduto, "88", vBarra)
                 objetoNegocios = Nothing
             End If
         Catch Excecao As Exception
@@ -217,11 +224,10 @@ Public Class frmImpEtiquetasBarras
         ' characters may remain.
         pNomeImagem = Replace(Date.Today.ToString, "/", "") & Replace(TimeOfDay.ToShortTimeString, ":", "") & "_" & pNomeImagem
         pNomeImagem = Replace(Replace(pNomeImagem, ":", ""), "%", "")
-        Dim vArquivoImagem As String = New Uri(System.IO.Path.GetTempPath() & pNomeImagem).AbsoluteUri
-        Dim vArquivoImagemBase As String = New Uri(System.IO.Path.GetTempPath() & pNomeImagem).AbsolutePath
+        Dim vArquivoImagem As String = New Uri(System.IO.Path.GetTempPath() & pNomeImagem).ToString
+        Dim vArquivoImagemBase As String = New Uri(System.IO.Path.GetTempPath() & pNomeImagem).LocalPath
         ' "%" is stripped from both forms in the same way, so the returned URI names the file
-        ' actually written. A space escaped as "%20" ends up as "20", e.g. "a b.png" becomes
-        ' "a20b.png".
+        ' actually written. Both forms are unescaped, so a space or an accented letter is kept.
         vArquivoImagemBase = Replace(vArquivoImagemBase, "%", "")
         vArquivoImagem = Replace(vArquivoImagem, "%", "")
         ' Any leftover file with the same name is removed first. The save exception is swallowed,
@@ -236,8 +242,8 @@ Public Class frmImpEtiquetasBarras
         End Try
         If Not System.IO.File.Exists(vArquivoImagemBase) Then
             If vPathImagens <> "" Then
-                vArquivoImagem = New Uri(vPathImagens & pNomeImagem).AbsoluteUri
-                vArquivoImagemBase = New Uri(vPathImagens & pNomeImagem).AbsolutePath
+                vArquivoImagem = New Uri(vPathImagens & pNomeImagem).ToString
+                vArquivoImagemBase = New Uri(vPathImagens & pNomeImagem).LocalPath
                 vArquivoImagemBase = Replace(vArquivoImagemBase, "%", "")
                 vArquivoImagem = Replace(vArquivoImagem, "%", "")
                 If System.IO.File.Exists(vArquivoImagemBase) Then
@@ -307,6 +313,12 @@ Public Class frmImpEtiquetasBarras
             Dim rp As New PrintDocument
             registroAtual = 0
             AddHandler rp.PrintPage, AddressOf rpEtiqueta
+            ' The paper size comes from the template, in hundredths of an inch.
+            Dim objEtiqueta As New clnEtiquetas
+            objEtiqueta.Buscar("idetiqueta", vidEtiqueta)
+            If objEtiqueta.NumRegistros > 0 Then
+                rp.DefaultPageSettings.PaperSize = New PaperSize("Etiqueta", Convert.ToInt32(objEtiqueta.largurapapel * 10 / 25.4 * 100), Convert.ToInt32(objEtiqueta.alturapapel * 10 / 25.4 * 100))
+            End If
             ' "Direto impressora" prints only when the print dialog returns OK. Otherwise a
             ' maximized preview at 100% zoom is shown.
             If RadioButton2.Checked Then
@@ -316,6 +328,7 @@ Public Class frmImpEtiquetasBarras
                 If resp2 = Windows.Forms.DialogResult.OK Then
                     rp.Print()
                 End If
+                pd.Dispose()
             Else
                 Dim pd As New PrintPreviewDialog
                 pd.Document = rp
@@ -325,7 +338,9 @@ Public Class frmImpEtiquetasBarras
                 pd.WindowState = FormWindowState.Maximized
                 pd.ShowInTaskbar = True
                 pd.ShowDialog()
+                pd.Dispose()
             End If
+            rp.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.Critical)
         End Try
@@ -364,10 +379,13 @@ Public Class frmImpEtiquetasBarras
         Dim nf5 As String = "Arial Narrow"
         Dim nf6 As String = "Arial Narrow"
 
-        ' If a previous rendering used up all rows, the count starts again at 0. This lets a
-        ' second rendering of the same document, such as printing from the preview, start from the
-        ' first row.
-        If registroAtual >= dsPrint.Tables(0).Rows.Count Then registroAtual = 0
+        ' If a previous rendering used up all rows, the count starts again at 0 and the starting
+        ' row and column are read again. This lets a second rendering of the same document, such
+        ' as printing from the preview, start from the same position.
+        If registroAtual >= dsPrint.Tables(0).Rows.Count Then
+            registroAtual = 0
+            paginaAtual = 1
+        End If
         Dim vC1 As String = ""
         Dim vC2 As String = ""
         Dim vC3 As String = ""
@@ -402,9 +420,9 @@ Public Class frmImpEtiquetasBarras
         auso = objetoNegocios.uso
         vAlturaBarras = objetoNegocios.alturacb
         vLarguraBarras = objetoNegocios.larguracb
-        Relatorio.PageSettings.PaperSize = New System.Drawing.Printing.PaperSize("Etiqueta", Convert.ToInt32(objetoNegocios.largurapapel * 10), Convert.ToInt32(objetoNegocios.alturapapel * 10))
-        Relatorio.PageSettings.PaperSize.Height = Convert.ToInt32(objetoNegocios.alturapapel * 10)
-        Relatorio.PageSettings.PaperSize.Width = Convert.ToInt32(objetoNegocios.largurapapel * 10)
+        Relatorio.PageSettings.PaperSize = New System.Drawing.Printing.PaperSize("Etiqueta", Convert.ToInt32(objetoNegocios.largurapapel * 10 / 25.4 * 100), Convert.ToInt32(objetoNegocios.alturapapel * 10 / 25.4 * 100))
+        Relatorio.PageSettings.PaperSize.Height = Convert.ToInt32(objetoNegocios.alturapapel * 10 / 25.4 * 100)
+        Relatorio.PageSettings.PaperSize.Width = Convert.ToInt32(objetoNegocios.largurapapel * 10 / 25.4 * 100)
         ' Offsets of the six text lines inside a label: 4 mm apart, starting 0.2 mm below the top
         ' edge (0.2, 4.2, ..., 20.2).
         Dim vDeslocamento1 As Single = 0.2
@@ -490,11 +508,9 @@ Public Class frmImpEtiquetasBarras
                             If objetoNegocios.c1 > 0 Then
                                 vC1 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c1, registroAtual)
                                 If vC1 <> "BARRAS" Then
-                                    ' The text is cut to (distanciahorizontal − margemlateral)
-                                    ' characters, a count taken from millimetre values. For
-                                    ' example, 50 and 5 become 500 − 50, so 450 characters are
-                                    ' kept.
-                                    If chkCortar.Checked Then vC1 = Mid(vC1, 1, vDistanciaHorizontal - vMargemEsquerda)
+                                    ' The text is shortened until it fits the label width, less
+                                    ' the 0.5 mm offset it is drawn at.
+                                    If chkCortar.Checked Then vC1 = cortaTexto(Relatorio.Graphics, vC1, f, Convert.ToSingle(vLarguraEtiqueta - 0.5))
                                     escreveLinha(Relatorio.Graphics, vC1, f, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento1)
                                 ElseIf vC1 = "BARRAS" Then
                                     ' The barcode text is the product code padded to 6 digits,
@@ -516,14 +532,17 @@ Public Class frmImpEtiquetasBarras
                                     If ms IsNot Nothing Then
                                         Dim rect1a As Rectangle = New Rectangle(CInt(vPosicaoX + 0.5), CInt(vPosicaoY + vDeslocamento1), CInt(vLarguraBarras), CInt(vAlturaBarras))
                                         ' Create Image from Memory Stream and Draw It on Graphics
-                                        Relatorio.Graphics.DrawImage(Image.FromStream(ms), rect1a)
+                                        Using vImg As Image = Image.FromStream(ms)
+                                            Relatorio.Graphics.DrawImage(vImg, rect1a)
+                                        End Using
+                                        ms.Dispose()
                                     End If
                                 End If
                             End If
                             If objetoNegocios.c2 > 0 Then
                                 vC2 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c2, registroAtual)
                                 If vC2 <> "BARRAS" Then
-                                    If chkCortar.Checked Then vC2 = Mid(vC2, 1, vDistanciaHorizontal - vMargemEsquerda)
+                                    If chkCortar.Checked Then vC2 = cortaTexto(Relatorio.Graphics, vC2, fEt2, Convert.ToSingle(vLarguraEtiqueta - 0.5))
                                     escreveLinha(Relatorio.Graphics, vC2, fEt2, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento2)
                                 ElseIf vC2 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
@@ -537,14 +556,17 @@ Public Class frmImpEtiquetasBarras
                                     If ms IsNot Nothing Then
                                         Dim rect2a As Rectangle = New Rectangle(CInt(vPosicaoX + 0.5), CInt(vPosicaoY + vDeslocamento2), CInt(vLarguraBarras), CInt(vAlturaBarras))
                                         ' Create Image from Memory Stream and Draw It on Graphics
-                                        Relatorio.Graphics.DrawImage(Image.FromStream(ms), rect2a)
+                                        Using vImg As Image = Image.FromStream(ms)
+                                            Relatorio.Graphics.DrawImage(vImg, rect2a)
+                                        End Using
+                                        ms.Dispose()
                                     End If
                                 End If
                             End If
                             If objetoNegocios.c3 > 0 Then
                                 vC3 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c3, registroAtual)
                                 If vC3 <> "BARRAS" Then
-                                    If chkCortar.Checked Then vC3 = Mid(vC3, 1, vDistanciaHorizontal - vMargemEsquerda)
+                                    If chkCortar.Checked Then vC3 = cortaTexto(Relatorio.Graphics, vC3, fEt3, Convert.ToSingle(vLarguraEtiqueta - 0.5))
                                     escreveLinha(Relatorio.Graphics, vC3, fEt3, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento3)
                                 ElseIf vC3 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
@@ -558,14 +580,17 @@ Public Class frmImpEtiquetasBarras
                                     If ms IsNot Nothing Then
                                         Dim rect3a As Rectangle = New Rectangle(CInt(vPosicaoX + 0.5), CInt(vPosicaoY + vDeslocamento3), CInt(vLarguraBarras), CInt(vAlturaBarras))
                                         ' Create Image from Memory Stream and Draw It on Graphics
-                                        Relatorio.Graphics.DrawImage(Image.FromStream(ms), rect3a)
+                                        Using vImg As Image = Image.FromStream(ms)
+                                            Relatorio.Graphics.DrawImage(vImg, rect3a)
+                                        End Using
+                                        ms.Dispose()
                                     End If
                                 End If
                             End If
                             If objetoNegocios.c4 > 0 Then
                                 vC4 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c4, registroAtual)
                                 If vC4 <> "BARRAS" Then
-                                    If chkCortar.Checked Then vC4 = Mid(vC4, 1, vDistanciaHorizontal - vMargemEsquerda)
+                                    If chkCortar.Checked Then vC4 = cortaTexto(Relatorio.Graphics, vC4, fEt4, Convert.ToSingle(vLarguraEtiqueta - 0.5))
                                     escreveLinha(Relatorio.Graphics, vC4, fEt4, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento4)
                                 ElseIf vC4 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
@@ -579,14 +604,17 @@ Public Class frmImpEtiquetasBarras
                                     If ms IsNot Nothing Then
                                         Dim rect4a As Rectangle = New Rectangle(CInt(vPosicaoX + 0.5), CInt(vPosicaoY + vDeslocamento4), CInt(vLarguraBarras), CInt(vAlturaBarras))
                                         ' Create Image from Memory Stream and Draw It on Graphics
-                                        Relatorio.Graphics.DrawImage(Image.FromStream(ms), rect4a)
+                                        Using vImg As Image = Image.FromStream(ms)
+                                            Relatorio.Graphics.DrawImage(vImg, rect4a)
+                                        End Using
+                                        ms.Dispose()
                                     End If
                                 End If
                             End If
                             If objetoNegocios.c5 > 0 Then
                                 vC5 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c5, registroAtual)
                                 If vC5 <> "BARRAS" Then
-                                    If chkCortar.Checked Then vC5 = Mid(vC5, 1, vDistanciaHorizontal - vMargemEsquerda)
+                                    If chkCortar.Checked Then vC5 = cortaTexto(Relatorio.Graphics, vC5, fEt5, Convert.ToSingle(vLarguraEtiqueta - 0.5))
                                     escreveLinha(Relatorio.Graphics, vC5, fEt5, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento5)
                                 ElseIf vC5 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
@@ -600,14 +628,17 @@ Public Class frmImpEtiquetasBarras
                                     If ms IsNot Nothing Then
                                         Dim rect5a As Rectangle = New Rectangle(CInt(vPosicaoX + 0.5), CInt(vPosicaoY + vDeslocamento5), CInt(vLarguraBarras), CInt(vAlturaBarras))
                                         ' Create Image from Memory Stream and Draw It on Graphics
-                                        Relatorio.Graphics.DrawImage(Image.FromStream(ms), rect5a)
+                                        Using vImg As Image = Image.FromStream(ms)
+                                            Relatorio.Graphics.DrawImage(vImg, rect5a)
+                                        End Using
+                                        ms.Dispose()
                                     End If
                                 End If
                             End If
                             If objetoNegocios.c6 > 0 Then
                                 vC6 = retornaConteudo(objetoNegocios.uso, objetoNegocios.c6, registroAtual)
                                 If vC6 <> "BARRAS" Then
-                                    If chkCortar.Checked Then vC6 = Mid(vC6, 1, vDistanciaHorizontal - vMargemEsquerda)
+                                    If chkCortar.Checked Then vC6 = cortaTexto(Relatorio.Graphics, vC6, fEt6, Convert.ToSingle(vLarguraEtiqueta - 0.5))
                                     escreveLinha(Relatorio.Graphics, vC6, fEt6, Convert.ToSingle(vPosicaoX + 0.5), vPosicaoY + vDeslocamento6)
                                 ElseIf vC6 = "BARRAS" Then
                                     Dim vCod As String = CInt(dsPrint.Tables(0).Rows(registroAtual)("codproduto")).ToString("000000")
@@ -622,7 +653,10 @@ Public Class frmImpEtiquetasBarras
                                     If ms IsNot Nothing Then
                                         Dim rect6a As Rectangle = New Rectangle(CInt(vPosicaoX + 0.5), CInt(vPosicaoY + vDeslocamento6), CInt(vLarguraBarras), CInt(vAlturaBarras))
                                         ' Create Image from Memory Stream and Draw It on Graphics
-                                        Relatorio.Graphics.DrawImage(Image.FromStream(ms), rect6a)
+                                        Using vImg As Image = Image.FromStream(ms)
+                                            Relatorio.Graphics.DrawImage(vImg, rect6a)
+                                        End Using
+                                        ms.Dispose()
                                     End If
                                 End If
                             End If
@@ -693,6 +727,21 @@ Public Class frmImpEtiquetasBarras
             Case 1
             Case 2
         End Select
+    End Function
+
+    ''' <summary>
+    ''' Shortens pTexto from the end until it fits pLargura millimetres. The text is measured in
+    ''' pixels and turned into millimetres, because Mono measures in device units whatever the
+    ''' PageUnit.
+    ''' </summary>
+    Private Function cortaTexto(g As Graphics, pTexto As String, pFonte As Font, pLargura As Single) As String
+        Dim vUnidade As GraphicsUnit = g.PageUnit
+        g.PageUnit = GraphicsUnit.Pixel
+        Do While pTexto.Length > 0 AndAlso g.MeasureString(pTexto, pFonte).Width * 25.4 / g.DpiX > pLargura
+            pTexto = pTexto.Substring(0, pTexto.Length - 1)
+        Loop
+        g.PageUnit = vUnidade
+        Return pTexto
     End Function
 
     Private Sub txtCodigoInicial_LostFocus(sender As Object, e As EventArgs) Handles txtCodigoInicial.LostFocus
@@ -1015,6 +1064,7 @@ Public Class frmImpEtiquetasBarras
         cboCodMarcaModelo.BackColor = vCorPadraoCampo
 
         If cboCodMarcaModelo.Text.Trim = "" Or cboCodMarcaModelo.Text = "TODOS" Then
+            lblCodMarcaModelo.Text = ""
             carregarDados()
             Exit Sub
         End If
@@ -1141,8 +1191,8 @@ Public Class frmImpEtiquetasBarras
     End Sub
 
     ''' <summary>
-    ''' Checked against linhasporpagina of the template last chosen in cboetiquetas. Before any
-    ''' choice that limit is 0, so every value above 0 is reset to 1.
+    ''' Checked against linhasporpagina of the template in use, the default one until a choice is
+    ''' made in cboetiquetas.
     ''' </summary>
     Private Sub txtLinhaInicial_LostFocus(sender As Object, e As EventArgs) Handles txtLinhaInicial.LostFocus
         If Not IsNumeric(txtLinhaInicial.Text) Then txtLinhaInicial.Text = "1"
@@ -1157,7 +1207,7 @@ Public Class frmImpEtiquetasBarras
     End Sub
 
     ''' <summary>
-    ''' Same check against etiquetaporlinha. It is also 0 until a template is chosen.
+    ''' Same check against etiquetaporlinha.
     ''' </summary>
     Private Sub txtColunaInicial_LostFocus(sender As Object, e As EventArgs) Handles txtColunaInicial.LostFocus
         If Not IsNumeric(txtColunaInicial.Text) Then txtColunaInicial.Text = "1"
