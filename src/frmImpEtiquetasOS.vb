@@ -111,6 +111,11 @@ Public Class frmImpEtiquetasOS
                 ' resumes from this field.
                 registroAtual = 0
                 AddHandler documento.PrintPage, AddressOf rpEtiqueta
+                Dim objPapel As New clnEtiquetas
+                objPapel.Buscar("idetiqueta", vidEtiqueta)
+                ' Template paper size in centimetres, converted to hundredths of an inch.
+                If objPapel.NumRegistros > 0 Then documento.DefaultPageSettings.PaperSize = New PaperSize("Etiqueta", CInt(objPapel.largurapapel * 1000 / 25.4), CInt(objPapel.alturapapel * 1000 / 25.4))
+                objPapel = Nothing
                 If RadioButton2.Checked Then
                     Dim dlgImpressora As New PrintDialog
                     dlgImpressora.Document = documento
@@ -118,6 +123,7 @@ Public Class frmImpEtiquetasOS
                     ' The job prints only if the dialog is confirmed. Cancelling discards the
                     ' temporary records already generated.
                     If resultado = Windows.Forms.DialogResult.OK Then documento.Print()
+                    dlgImpressora.Dispose()
                 Else
                     Dim dlgVisualizar As New PrintPreviewDialog
                     dlgVisualizar.Document = documento
@@ -127,7 +133,9 @@ Public Class frmImpEtiquetasOS
                     dlgVisualizar.WindowState = FormWindowState.Maximized
                     dlgVisualizar.ShowInTaskbar = True
                     dlgVisualizar.ShowDialog()
+                    dlgVisualizar.Dispose()
                 End If
+                documento.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message & vbCrLf & ex.StackTrace, MsgBoxStyle.Critical)
             End Try
@@ -140,6 +148,7 @@ Public Class frmImpEtiquetasOS
         Relatorio.Graphics.PageUnit = GraphicsUnit.Millimeter
         Dim formato As New StringFormat
         formato.FormatFlags = StringFormatFlags.DirectionRightToLeft
+        Dim formatoTexto As New StringFormat
         Dim fonte1, fonte2, fonte3, fonte4, fonte5, fonte6 As Font
         Dim caneta As New Pen(Color.LightGray, 0.2F)
         Dim linhasCalculadas As Integer = 1
@@ -152,7 +161,10 @@ Public Class frmImpEtiquetasOS
         ' Each page event continues from registroAtual; once a pass has used every record it goes
         ' back to 0, so a second rendering of the same document (print from preview) starts again
         ' at the first label.
-        If Not registroAtual < dsPrint.Tables(0).Rows.Count Then registroAtual = 0
+        If Not registroAtual < dsPrint.Tables(0).Rows.Count Then
+            registroAtual = 0
+            paginaAtual = 1
+        End If
         Dim conteudo1 As String = ""
         Dim conteudo2 As String = ""
         Dim conteudo3 As String = ""
@@ -187,9 +199,9 @@ Public Class frmImpEtiquetasOS
             uso = objEtiqueta.uso
             alturaCodBarras = objEtiqueta.alturacb
             larguraCodBarras = objEtiqueta.larguracb
-            Relatorio.PageSettings.PaperSize = New PaperSize("Etiqueta", CInt(objEtiqueta.largurapapel * 10), CInt(objEtiqueta.alturapapel * 10))
-            Relatorio.PageSettings.PaperSize.Height = CInt(objEtiqueta.alturapapel * 10)
-            Relatorio.PageSettings.PaperSize.Width = CInt(objEtiqueta.largurapapel * 10)
+            Relatorio.PageSettings.PaperSize = New PaperSize("Etiqueta", CInt(objEtiqueta.largurapapel * 1000 / 25.4), CInt(objEtiqueta.alturapapel * 1000 / 25.4))
+            Relatorio.PageSettings.PaperSize.Height = CInt(objEtiqueta.alturapapel * 1000 / 25.4)
+            Relatorio.PageSettings.PaperSize.Width = CInt(objEtiqueta.largurapapel * 1000 / 25.4)
             ' The six text lines are stacked 4 mm apart, starting 0.2 mm below the top edge of the
             ' label.
             Dim deslocamento1 As Single = 0.2F
@@ -251,8 +263,8 @@ Public Class frmImpEtiquetasOS
             Dim linhaAtual As Integer = 0
             Dim linhaInicial As Integer = 1
             Dim colunaInicial As Integer = 1
-            If IsNumeric(txtLinhaInicial.Text) Then linhaInicial = CInt(txtLinhaInicial.Text)
-            If IsNumeric(txtColunaInicial.Text) Then colunaInicial = CInt(txtColunaInicial.Text)
+            If paginaAtual = 1 AndAlso IsNumeric(txtLinhaInicial.Text) Then linhaInicial = CInt(txtLinhaInicial.Text)
+            If paginaAtual = 1 AndAlso IsNumeric(txtColunaInicial.Text) Then colunaInicial = CInt(txtColunaInicial.Text)
             ' Stops when the page's rows are filled or when registroAtual reaches the record
             ' count.
             Do While linhaAtual < linhasPorPagina AndAlso Not registroAtual > qtdRegistros - 1
@@ -279,37 +291,37 @@ Public Class frmImpEtiquetasOS
                                     conteudo1 = retornaConteudo(objEtiqueta.uso, objEtiqueta.c1, registroAtual, CInt(objEtiqueta.larguradaetiqueta))
                                     ' Content equal to "BARRAS" is not drawn as text.
                                     If conteudo1 <> "BARRAS" Then
-                                        Relatorio.Graphics.DrawString(conteudo1, fonte1, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento1, New StringFormat)
+                                        Relatorio.Graphics.DrawString(conteudo1, fonte1, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento1, formatoTexto)
                                     End If
                                 End If
                                 If objEtiqueta.c2 > 0 Then
                                     conteudo2 = retornaConteudo(objEtiqueta.uso, objEtiqueta.c2, registroAtual, CInt(objEtiqueta.larguradaetiqueta))
                                     If conteudo2 <> "BARRAS" Then
-                                        Relatorio.Graphics.DrawString(conteudo2, fonte2, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento2, New StringFormat)
+                                        Relatorio.Graphics.DrawString(conteudo2, fonte2, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento2, formatoTexto)
                                     End If
                                 End If
                                 If objEtiqueta.c3 > 0 Then
                                     conteudo3 = retornaConteudo(objEtiqueta.uso, objEtiqueta.c3, registroAtual, CInt(objEtiqueta.larguradaetiqueta))
                                     If conteudo3 <> "BARRAS" Then
-                                        Relatorio.Graphics.DrawString(conteudo3, fonte3, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento3, New StringFormat)
+                                        Relatorio.Graphics.DrawString(conteudo3, fonte3, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento3, formatoTexto)
                                     End If
                                 End If
                                 If objEtiqueta.c4 > 0 Then
                                     conteudo4 = retornaConteudo(objEtiqueta.uso, objEtiqueta.c4, registroAtual, CInt(objEtiqueta.larguradaetiqueta))
                                     If conteudo4 <> "BARRAS" Then
-                                        Relatorio.Graphics.DrawString(conteudo4, fonte4, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento4, New StringFormat)
+                                        Relatorio.Graphics.DrawString(conteudo4, fonte4, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento4, formatoTexto)
                                     End If
                                 End If
                                 If objEtiqueta.c5 > 0 Then
                                     conteudo5 = retornaConteudo(objEtiqueta.uso, objEtiqueta.c5, registroAtual, CInt(objEtiqueta.larguradaetiqueta))
                                     If conteudo5 <> "BARRAS" Then
-                                        Relatorio.Graphics.DrawString(conteudo5, fonte5, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento5, New StringFormat)
+                                        Relatorio.Graphics.DrawString(conteudo5, fonte5, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento5, formatoTexto)
                                     End If
                                 End If
                                 If objEtiqueta.c6 > 0 Then
                                     conteudo6 = retornaConteudo(objEtiqueta.uso, objEtiqueta.c6, registroAtual, CInt(objEtiqueta.larguradaetiqueta))
                                     If conteudo6 <> "BARRAS" Then
-                                        Relatorio.Graphics.DrawString(conteudo6, fonte6, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento6, New StringFormat)
+                                        Relatorio.Graphics.DrawString(conteudo6, fonte6, Brushes.Black, CSng(posicaoX + 0.5), CSng(posicaoY) + deslocamento6, formatoTexto)
                                     End If
                                 End If
                             End If
@@ -330,7 +342,16 @@ Public Class frmImpEtiquetasOS
                     Relatorio.HasMorePages = False
                 End If
             Loop
+            fonte1.Dispose()
+            fonte2.Dispose()
+            fonte3.Dispose()
+            fonte4.Dispose()
+            fonte5.Dispose()
+            fonte6.Dispose()
         End If
+        caneta.Dispose()
+        formato.Dispose()
+        formatoTexto.Dispose()
     End Sub
 
     ''' <summary>
