@@ -84,6 +84,16 @@ Public Class frmImpRels
         ' used as the report name, so the table's column order matters.
         Label4.Text = dgv1.Rows(e.RowIndex).Cells(2).Value.ToString
 
+        ' Select-all is offered only when the report has no first parameter. If the box was
+        ' checked, unchecking it runs chkTodos_CheckedChanged, which enables all four code and
+        ' date fields; the tp_selecao lines below then set them again.
+        If dgv1.Rows(e.RowIndex).Cells("nm_param01").Value.ToString.Trim = "" Then
+            chkTodos.Enabled = True
+        Else
+            chkTodos.Enabled = False
+            chkTodos.Checked = False
+        End If
+
         ' tp_selecao "I" enables the code range and "P" enables the date range. Any other value
         ' disables both.
         txtCodigoInicial.Enabled = dgv1.Rows(e.RowIndex).Cells("tp_selecao").Value.ToString = "I"
@@ -91,16 +101,6 @@ Public Class frmImpRels
 
         dtpDataInicial.Enabled = dgv1.Rows(e.RowIndex).Cells("tp_selecao").Value.ToString = "P"
         dtpDataFinal.Enabled = dgv1.Rows(e.RowIndex).Cells("tp_selecao").Value.ToString = "P"
-
-        ' Select-all is offered only when the report has no first parameter. If the box was
-        ' checked, unchecking it runs chkTodos_CheckedChanged, which enables all four code and
-        ' date fields regardless of tp_selecao.
-        If dgv1.Rows(e.RowIndex).Cells("nm_param01").Value.ToString.Trim = "" Then
-            chkTodos.Enabled = True
-        Else
-            chkTodos.Enabled = False
-            chkTodos.Checked = False
-        End If
 
         montaParametros(dgv1.Rows(e.RowIndex).Cells("id_relatorio").Value)
     End Sub
@@ -139,7 +139,7 @@ Public Class frmImpRels
         Select Case e.KeyCode
             Case Keys.Escape
                 Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
 
@@ -164,7 +164,7 @@ Public Class frmImpRels
         Select Case e.KeyCode
             Case Keys.Escape
                 Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
 
@@ -280,7 +280,7 @@ Public Class frmImpRels
     Private Sub chkImpressora_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkImpressora.CheckedChanged
         ' Printing directly excludes PDF and email, and checking it clears both.
         chkPdf.Enabled = Not chkImpressora.Checked
-        chkEmail.Enabled = Not chkImpressora.Checked
+        chkEmail.Enabled = Not chkImpressora.Checked AndAlso chkPdf.Checked
 
         If chkImpressora.Checked Then
             chkPdf.Checked = False
