@@ -24,7 +24,12 @@ Public Class frmImpSerial
                 .NewLine = Chr(13) + Chr(10)
                 ' If Open throws, the button states below are never reached and the form stays in
                 ' its closed state.
-                .Open()
+                Try
+                    .Open()
+                Catch ex As Exception
+                    MsgBox("Erro tentando abrir a porta serial..." + Chr(13) + ex.Message, vbCritical, Me.Text)
+                    Exit Sub
+                End Try
                 Me.Button2.Enabled = False
                 Me.writeButton.Enabled = True
                 Me.Button3.Enabled = True
@@ -75,11 +80,11 @@ Public Class frmImpSerial
 
     Private Sub textoRecebido(ByVal [text] As String)
 
-        ' On a non-UI thread this calls itself again through Invoke on the UI thread. Invoke
-        ' blocks until the text has been appended, so chunks keep their arrival order.
+        ' On a non-UI thread this calls itself again through BeginInvoke on the UI thread.
+        ' BeginInvoke queues the call without waiting, and queued chunks keep their arrival order.
         If Me.TextBox2.InvokeRequired Then
             Dim x As New setTextCallBack(AddressOf textoRecebido)
-            Me.Invoke(x, New Object() {(text)})
+            Me.BeginInvoke(x, New Object() {(text)})
         Else
             Me.TextBox2.Text &= text
         End If
@@ -145,7 +150,11 @@ Public Class frmImpSerial
             Dim printDialog As PrintDialog = New PrintDialog
             printDialog.PrinterSettings = New Printing.PrinterSettings
             If printDialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-                imprimeArquivo(openFileDialog.FileName)
+                Try
+                    RawPrinterHelper.SendFileToPrinter(printDialog.PrinterSettings.PrinterName, openFileDialog.FileName)
+                Catch ex As System.Exception
+                    MsgBox("Erro tentando enviar dados para o driver da impressora..." + Chr(13) + ex.Message, vbCritical, Me.Text)
+                End Try
             End If
         End If
     End Sub
