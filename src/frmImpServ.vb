@@ -268,7 +268,7 @@ Public Class frmImpServ
             ' for Serviço em Atraso.
             If chkNaoEntregues.Checked = True Then
                 frmImp.lblcampo3.Text = "dataentrega"
-                frmImp.lblparametro3.Text = "is not null"
+                frmImp.lblparametro3.Text = "is null"
                 frmImp.lblvalor3.Text = " "
             End If
 
