@@ -77,9 +77,6 @@ Public Class frmInformaPgto
         If InStr(vSmtpserver, "desenvolvedor.example") > 1 Then SmtpMail.EnableSsl = False
 
         SmtpMail.Host = vSmtpserver
-        ' The port is stored as a string. A non-numeric value throws here, outside the Try, so the
-        ' exception reaches the caller.
-        SmtpMail.Port = vSmtpporta
         SmtpMail.Credentials = New System.Net.NetworkCredential(vEmail, vSmtpSenha)   'seu email e senha para logar no servidor smtp
         mail.IsBodyHtml = True
 
@@ -106,6 +103,9 @@ Public Class frmInformaPgto
             ' The attachment is built inside the Try, so a bad receipt path gives the failure
             ' message and returns False. An empty label means no attachment.
             If pAnexo <> "" Then mail.Attachments.Add(New System.Net.Mail.Attachment(pAnexo)) 'attachments disponíveis na versão 2 do dot NET
+            ' The port is stored as a string. A non-numeric value throws here, inside the Try, so the
+            ' failure message is shown and False is returned.
+            SmtpMail.Port = vSmtpporta
             SmtpMail.Send(mail)
 
             MsgBox("E-mail enviado com sucesso!", MsgBoxStyle.Information, Me.Text)
@@ -117,6 +117,8 @@ Public Class frmInformaPgto
             MsgBox("Não foi possível enviar o e-mail. Contacte o desenvolvedor pelo e-mail: contato@desenvolvedor.example" & Chr(13) & ex.Message & Chr(13) & "1) Verifique se está conectado na internet" & Chr(13) & "2) Certifique-se que seu antivirus não esteja bloqueando a porta SMTP " & vSmtpporta & " (desabilite-o temporariamente)", MsgBoxStyle.Information, Me.Text)
             Return False
         Finally
+            mail.Dispose()
+            SmtpMail.Dispose()
         End Try
     End Function
 
