@@ -324,8 +324,14 @@ Public Class frmLogin
             Exit Sub
         End If
 
-        'Se chegou até aqui, o usuário existe e digitou a senha certa.
         Dim CRY As New ClsCrypto
+        If PasswordTextBox.Text.ToLower <> CRY.clsCrypto(vSenha, False, UsernameTextBox.Text, True).ToLower Then
+            MsgBox("Senha incorreta!", MsgBoxStyle.Critical, Me.Text)
+            txtnovasenha.Text = ""
+            txtrepete.Text = ""
+            Exit Sub
+        End If
+        'Se chegou até aqui, o usuário existe e digitou a senha certa.
         Dim vUs As New clnUsuario
         vUs.senhausuario = CRY.clsCrypto(txtnovasenha.Text.ToLower, True, UsernameTextBox.Text, True)
         'Trocando no banco de dados a senha nova
@@ -454,13 +460,14 @@ Public Class frmLogin
         vEmailAdm = cCron.emailprincipal
         Dim CRY As New ClsCrypto
         carregadados()
+        If String.IsNullOrEmpty(vEmailEmpresa) Then Return False
         'O programa envia para o email do destinatário
         vPara = ""
         If validEmail(vEmailUsuario.ToLower) Then
             vPara = vEmailUsuario.ToLower
         Else
             If vusuarioesquecido = "ADMIN" Then
-                If vEmailEmpresa.Trim <> "" Then
+                If Not String.IsNullOrEmpty(vEmailAdm) AndAlso vEmailAdm.Trim <> "" Then
                     vPara = vEmailAdm.ToLower
                 Else
                     MsgBox("Não existe um e-mail cadastrado para a empresa nem um e-mail válido cadastrado para o ADMIN", MsgBoxStyle.Information, "Enviar Email")
@@ -492,7 +499,7 @@ Public Class frmLogin
         smtp.Port = vPortaSmtp
 
         'O usuário remetente de e-mail, não o destinatário da mensagem
-        smtp.Credentials = New System.Net.NetworkCredential(vEmailEmpresa, vSenhaEmail)
+        smtp.Credentials = New System.Net.NetworkCredential(If(Trim(vUsuarioEmail) = "", vEmailEmpresa, vUsuarioEmail), vSenhaEmail)
 
         'Definimos a mensagem que será enviada para o corpo
         vmensagem.IsBodyHtml = True  'Se a mensagem que será enviada é apenas texto, é FALSE
@@ -536,6 +543,9 @@ Public Class frmLogin
             MsgBox("Não foi possível enviar o e-mail." & vbCr & exc.Message, MsgBoxStyle.Information, Me.Text)
             gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Esqueceu a senha, mas o envio apresentou erro: " & exc.Message, varCodUsuario, vdadosoriginais, vdadosatuais, "")
             Contemeravinculo = False
+        Finally
+            smtp.Dispose()
+            vmensagem.Dispose()
         End Try
 
         Return Contemeravinculo
