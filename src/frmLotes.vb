@@ -51,7 +51,7 @@ Public Class frmLotes
 
     Private Sub txtCodigo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigo.KeyUp
         Select Case e.KeyCode
-            Case Keys.Back Or Keys.Delete Or Keys.Up Or Keys.Down Or Keys.Left Or Keys.Right Or Keys.Home Or Keys.End Or Keys.Insert Or Keys.PageUp Or Keys.PageDown Or Keys.Tab Or Keys.ShiftKey Or Keys.Space
+            Case Keys.Back, Keys.Delete, Keys.Up, Keys.Down, Keys.Left, Keys.Right, Keys.Home, Keys.End, Keys.Insert, Keys.PageUp, Keys.PageDown, Keys.Tab, Keys.ShiftKey, Keys.Space
                 Exit Sub
             Case Keys.Escape
                 Me.Close()
@@ -343,8 +343,13 @@ Public Class frmLotes
         If msg = MsgBoxResult.Yes Then
             ' The log is written only after Excluir returns, using the snapshot taken when the lot
             ' was loaded.
-            vlote.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CType(txtCodigo.Text, Integer), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Try
+                vlote.Excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CType(txtCodigo.Text, Integer), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+                Exit Sub
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
             Exit Sub
@@ -545,7 +550,7 @@ Public Class frmLotes
     Private Sub frmLotes_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If vFlatForm Then
             Dim sFont As String = "Arial"
-            Dim fMinhaFont As New Font(sFont, 10, FontStyle.Bold)
+            Using fMinhaFont As New Font(sFont, 10, FontStyle.Bold)
             Dim texto As String = Me.Text.ToUpper
             ' The title is drawn in upper case along the left edge, reading bottom to top. It
             ' starts 5 px from the left and 15 px above the bottom.
@@ -553,6 +558,7 @@ Public Class frmLotes
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(texto, fMinhaFont, Brushes.White, _
                         0.0F, 0.0F, StringFormat.GenericTypographic)
+            End Using
         End If
     End Sub
 
@@ -632,14 +638,15 @@ Public Class frmLotes
                         ' instead. For example, antes 12 and depois 8 show Qtd 4 and a balance of
                         ' 8.
                         diff = Math.Abs(vlog.Tables(0).Rows(k)("depois") - vlog.Tables(0).Rows(k)("antes"))
-                        ' A row that throws while being built is dropped without any message.
+                        ' A row that throws while being built is dropped and a message is shown.
                         Try
 
-                            arrayEstoque.Add(New Estoque With {.Acao = "[B]", .Data = vData, .DataSort = vtexto1 & vhora, .Horario = Mid(vhora, 1, 5), .Usuario = tabelaEstoque.Tables(0).Rows(j)("usuario"), .Descricao = "Alteração do Estoque Atual de: " & vlog.Tables(0).Rows(k)("antes") & " para: " & vlog.Tables(0).Rows(k)("depois"), .Qtd = FormatNumber(diff, 3), .Operacao = vSinal, .Saldo = vlog.Tables(0).Rows(k)("depois")})
+                            arrayEstoque.Add(New Estoque With {.Acao = "[B]", .Data = vData, .DataSort = vtexto1 & vhora, .Horario = Mid(vhora, 1, 5), .Usuario = tabelaEstoque.Tables(0).Rows(j)("usuario").ToString, .Descricao = "Alteração do Estoque Atual de: " & vlog.Tables(0).Rows(k)("antes") & " para: " & vlog.Tables(0).Rows(k)("depois"), .Qtd = FormatNumber(diff, 3), .Operacao = vSinal, .Saldo = vlog.Tables(0).Rows(k)("depois")})
                             If IsDate(vData) Then
                                 If CType(vData, Date) <= "02/08/2019" Then lesIniciaris = True
                             End If
                         Catch ex As Exception
+                            MsgBox("Ocorreu o erro: " & ex.Message & " ao montar uma linha do histórico", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
 
                         End Try
 
@@ -679,7 +686,7 @@ Public Class frmLotes
                         If Not IsDBNull(loros.horarioinicio) Then
                             vhora = loros.horarioinicio
                         End If
-                        arrayEstoque.Add(New Estoque With {.Acao = "[C]", .Data = vData, .DataSort = vtexto1 & vhora, .Horario = "", .Usuario = vhora, .Descricao = "Reservado para OS Nº: " & loros.idos.ToString("000000") & " Item: " & CType(tabelaEstoque.Tables(0).Rows(i)("item"), Integer).ToString("00") & " Qtd.: " & FormatNumber(tabelaEstoque.Tables(0).Rows(i)("qtd"), 3) & " " & vorcamento, .Qtd = FormatNumber((tabelaEstoque.Tables(0).Rows(i)("qtd")), 3), .Operacao = vSinal, .Saldo = qtddisponivelContinua})
+                        arrayEstoque.Add(New Estoque With {.Acao = "[C]", .Data = vData, .DataSort = vtexto1 & vhora, .Horario = vhora, .Usuario = "", .Descricao = "Reservado para OS Nº: " & loros.idos.ToString("000000") & " Item: " & CType(tabelaEstoque.Tables(0).Rows(i)("item"), Integer).ToString("00") & " Qtd.: " & FormatNumber(tabelaEstoque.Tables(0).Rows(i)("qtd"), 3) & " " & vorcamento, .Qtd = FormatNumber((tabelaEstoque.Tables(0).Rows(i)("qtd")), 3), .Operacao = vSinal, .Saldo = qtddisponivelContinua})
                         If CType(vData, Date) <= "02/08/2019" Then lesIniciaris = True
                     End If
                 Else
@@ -723,14 +730,15 @@ Public Class frmLotes
                         vorcamento = "Orçamento¹"
                         vSinal = ""
                     End If
+                    vUsuario = ""
                     If Not IsDBNull(lorcamento.codvendedor) Then
                         lvend.Buscar("codusuario", lorcamento.codvendedor)
                         If lvend.NumRegistros = 1 Then vUsuario = lvend.usuario
                     End If
                     If Not IsDBNull(lorcamento.horarioorcamento) Then vhora = lorcamento.horarioorcamento
-                    arrayEstoque.Add(New Estoque With {.Acao = "[D]", .Data = lorcamento.dataorcamento.ToShortDateString, .DataSort = vtexto1 & vhora, .Horario = vhora, .Usuario = vUsuario, .Descricao = vorcamento & " Nº: " & lorcamento.idorcamento.ToString("000000") & " Item: " & CType(tabelaEstoque.Tables(0).Rows(i)("item"), Integer).ToString("00") & " Qtd.: " & FormatNumber(tabelaEstoque.Tables(0).Rows(i)("qtd"), 3), .Qtd = FormatNumber((tabelaEstoque.Tables(0).Rows(i)("qtd")), 2), .Operacao = vSinal, .Saldo = qtddisponivelContinua})
-                    If IsDate(vtexto1) Then
-                        If CType(vtexto1, Date) <= "02/08/2019" Then lesIniciaris = True
+                    arrayEstoque.Add(New Estoque With {.Acao = "[D]", .Data = lorcamento.dataorcamento.ToShortDateString, .DataSort = vtexto1 & vhora, .Horario = vhora, .Usuario = vUsuario, .Descricao = vorcamento & " Nº: " & lorcamento.idorcamento.ToString("000000") & " Item: " & CType(tabelaEstoque.Tables(0).Rows(i)("item"), Integer).ToString("00") & " Qtd.: " & FormatNumber(tabelaEstoque.Tables(0).Rows(i)("qtd"), 3), .Qtd = FormatNumber((tabelaEstoque.Tables(0).Rows(i)("qtd")), 3), .Operacao = vSinal, .Saldo = qtddisponivelContinua})
+                    If IsDate(lorcamento.dataorcamento) Then
+                        If lorcamento.dataorcamento <= "02/08/2019" Then lesIniciaris = True
                     End If
                 End If
             End If
@@ -782,10 +790,10 @@ Public Class frmLotes
         End If
 
 
-        ' Rows are ordered by the Date field, not by DataSort. List.Sort is not stable, so rows
-        ' sharing a date may come out in any order, and that order changes the running balance.
+        ' Rows are ordered by the Date field and then by Horario, not by DataSort, so rows sharing a
+        ' date follow their time. Rows without a time come first on their date.
         ' Rows with no date carry 1 January 1900 and sort first.
-        arrayEstoque.Sort(Function(x, y) x.Data.CompareTo(y.Data))
+        arrayEstoque = arrayEstoque.OrderBy(Function(x) x.Data).ThenBy(Function(x) x.Horario).ToList()
         Dim sb As StringBuilder = New StringBuilder()
         ' The balance is reset here because the loops above only collected rows. The shown balance
         ' comes entirely from the replay below.
