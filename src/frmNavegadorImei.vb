@@ -18,11 +18,14 @@ Public Class frmNavegadorImei
             imei = frmOrdemServico.txtimei.Text
             ' If the field cannot be reached, the error is ignored and the page still opens, only
             ' without the IMEI.
-            Try
-                webb1.Document.GetElementById("form:imeiInput").SetAttribute("value", imei)
-            Catch ex As Exception
+            AddHandler webb1.DocumentCompleted,
+                Sub(s As Object, ev As WebBrowserDocumentCompletedEventArgs)
+                    Try
+                        webb1.Document.GetElementById("form:imeiInput").SetAttribute("value", imei)
+                    Catch ex As Exception
 
-            End Try
+                    End Try
+                End Sub
 
         Else
             webb1.Navigate(vLinkConsultaIMEI)
