@@ -54,8 +54,8 @@ Partial Class frmNavegadorWhatsApp
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(800, 450)
-        Me.Controls.Add(Me.BrowserPanel)
         Me.Controls.Add(Me.btnSair)
+        Me.Controls.Add(Me.BrowserPanel)
         Me.Name = "frmNavegadorWhatsApp"
         Me.Text = "frmNavegadorWhatsApp"
         Me.ResumeLayout(False)
