@@ -4,7 +4,7 @@ Imports CefSharp.WinForms
 Imports CefSharp.WinForms.ChromiumWebBrowser
 
 Public Class frmNavegadorWhatsApp
-    Public WithEvents browser As New ChromiumWebBrowser
+    Public WithEvents browser As ChromiumWebBrowser
     Private Sub frmNavegadorWhatsApp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Without a connection the form stays open, but no browser is ever added to the panel.
         If ExisteConexaoInternet("https://www.google.com") = False Then
@@ -19,9 +19,9 @@ Public Class frmNavegadorWhatsApp
         ' query value.
         Dim WHATS_WEB_URL As String = "https://web.whatsapp.com/send?phone='+5500900000000'" & "&text=" & Uri.EscapeDataString(message)
 
-        ' This local control, not the browser field, is the one placed on the panel and given the
+        ' The browser field holds the control placed on the panel and given the
         ' script.
-        Dim browser As New ChromiumWebBrowser(WHATS_WEB_URL)
+        browser = New ChromiumWebBrowser(WHATS_WEB_URL)
         BrowserPanel.Controls.Add(browser)
         browser.Dock = DockStyle.Fill
 
@@ -36,6 +36,9 @@ Public Class frmNavegadorWhatsApp
 
     Private Sub frmNavegadorWhatsApp_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         BrowserPanel.Controls.Clear()
+        If browser IsNot Nothing Then
+            browser.Dispose()
+        End If
     End Sub
 
     Private Function VerificaNavegador() As Boolean
