@@ -177,11 +177,10 @@ Partial Public Class frmOrcamentoServicoRapido
 
     End Sub
     Private Sub txtIdCodServico_KeyUp(sender As Object, e As KeyEventArgs) Handles txtIdCodServico.KeyUp
-        ' Keeps only top-row digits (48 to 57), numeric keypad digits (96 to 105) and Backspace
-        ' (8). Any other key has its character stripped from the text, and the caret moves to the
-        ' end so typing continues after the edit.
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            txtIdCodServico.Text = Replace(txtIdCodServico.Text, Chr(e.KeyValue), "")
+        ' Keeps only the digits 0 to 9. Any other character is stripped from the text, and the
+        ' caret moves to the end so typing continues after the edit.
+        If System.Text.RegularExpressions.Regex.IsMatch(txtIdCodServico.Text, "[^0-9]") Then
+            txtIdCodServico.Text = System.Text.RegularExpressions.Regex.Replace(txtIdCodServico.Text, "[^0-9]", "")
             txtIdCodServico.SelectionStart = Len(txtIdCodServico.Text)
         End If
     End Sub
