@@ -323,6 +323,10 @@ Partial Public Class frmOrcamentoServicoRapido
             limpaFormIntervencao()
             AtualizaGridProdutos(dtvProdutos)
             limpaTotais()
+            ' Clearing the id turns Gravar off too; it stays on, as for an order without a quote,
+            ' so the next service saved makes a new quote.
+            lblIdOrcamento.Text = ""
+            cmdAlterar.Enabled = True
             MsgBox("Oçamento excluído com sucesso", MsgBoxStyle.Information, Me.Text)
             cbocodtecnico.Focus()
         Catch ex As Exception
