@@ -151,13 +151,12 @@ Partial Public Class frmOrdemServico
             cmdAdd_Click(sender, e)
             Exit Sub
         End If
-        txtCodigo.Enabled = False
-
         If Not IsNumeric(txtCodigo.Text) Then
 
             txtCodigo.Text = ""
             Exit Sub
         End If
+        txtCodigo.Enabled = False
 
         Dim vOs As New clnOs
         If IsNumeric(txtCodigo.Text) Then
