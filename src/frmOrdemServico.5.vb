@@ -12,8 +12,8 @@ Partial Public Class frmOrdemServico
 
     Private Sub cboTipoEquipamento_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTipoEquipamento.LostFocus
         cboTipoEquipamento.BackColor = vCorPadraoCampo
-        ' This handler also runs when focus moves to cmdIncluir. In that case the type code is
-        ' cleared and no lookup or insert prompt happens.
+        ' The sender is always the combo, so this never exits: the lookup also runs when focus
+        ' moves to cmdIncluir, whose save needs the type code.
         If sender.Name = "cmdIncluir" Then
             lblCodTipoEquipamento.Text = ""
             Exit Sub
@@ -156,7 +156,7 @@ Partial Public Class frmOrdemServico
             End If
         End If
 
-        If sender.Name = "cmdIncluir" Then
+        If Me.ActiveControl IsNot Nothing AndAlso Me.ActiveControl.Name = "cmdIncluir" Then
             lblidmotivonaprov.Text = ""
             Exit Sub
         End If
@@ -347,7 +347,6 @@ Partial Public Class frmOrdemServico
                 vOs.dataaprovacao = CDate(mskdataaprovacao.Text)
             End If
             vOs.idos = txtCodigo.Text
-            lblCodCliente.Text = vOs.codcliente
             Try
                 vOs.AtualizaAprovacao()
                 MsgBox("Atualização do status da OS realizada com sucesso", MsgBoxStyle.Information, Me.Text)
