@@ -77,6 +77,7 @@ Partial Public Class frmOrdemServico
                     End With
                     prtPreviewDialog.ShowInTaskbar = True
                     prtPreviewDialog.ShowDialog()
+                    prtPreviewDialog.Dispose()
 
                 End If
             Catch ex As Exception
