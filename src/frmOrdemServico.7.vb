@@ -125,10 +125,13 @@ Partial Public Class frmOrdemServico
                         dtpdataalerta.Text = vcln.dataalerta
                     End If
                 End If
-                If Not IsDate(vcln.dataultimoemail) Then
+                ' As above, a date not after 1900 (none stored) leaves the label blank.
+                lbldataultimoemail.Text = ""
+                lbldataultimosms.Text = ""
+                If Year(vcln.dataultimoemail) > 1900 Then
                     lbldataultimoemail.Text = vcln.dataultimoemail
                 End If
-                If Not IsDate(vcln.dataultimosms) Then
+                If Year(vcln.dataultimosms) > 1900 Then
                     lbldataultimosms.Text = vcln.dataultimosms
                 End If
             Else
