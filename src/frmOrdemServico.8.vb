@@ -221,6 +221,7 @@ Partial Public Class frmOrdemServico
             dadosOS.EditarStatusManual()
         Catch ex As Exception
             MsgBox("Erro atualizando status manual da OS: " & vbCr & ex.Message, MsgBoxStyle.Critical, Text)
+            Exit Sub
         End Try
 
         gravaLog(vUsuario, vOperador, Name, Text, 6, "Alteração de status manual para " & cbostatus.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
