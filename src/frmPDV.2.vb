@@ -314,7 +314,7 @@ Partial Public Class frmPDV
         nValorAcres = CDbl(Me.mskAcrescimoPg.Text)
         ' Zero amounts leave the percentage labels as they were.
         If Me.mskDescontoPg.Text.Trim <> "0" And Me.mskDescontoPg.Text <> "0,00" Then
-            If nValorDesc > 0 Then
+            If nValorDesc > 0 AndAlso nValorTotal <> 0 Then
                 ' A positive amount needs a nonzero operation total. For example, 10,00 off 200,00
                 ' gives 5,00%.
                 nPercDesc = (nValorDesc / nValorTotal) * 100
@@ -322,7 +322,7 @@ Partial Public Class frmPDV
             End If
         End If
         If Me.mskAcrescimoPg.Text.Trim <> "0" And Me.mskAcrescimoPg.Text <> "0,00" Then
-            If nValorAcres > 0 Then
+            If nValorAcres > 0 AndAlso nValorTotal <> 0 Then
                 nPercAcres = (nValorAcres / nValorTotal) * 100
                 Me.lblPercAcrescimoPg.Text = FormatNumber(nPercAcres, 2)
             End If
