@@ -194,14 +194,9 @@ Partial Public Class frmPDV
                 End If
                 vLote = Nothing
             End If
-            ' Must be reset before incluirKit, which sets it to True. Components are written here,
-            ' before the discount and stock checks further down, so those checks do not stop them
-            ' being stored.
+            ' Must be reset before incluirKit, which sets it to True. Components are written only
+            ' after the discount and stock checks further down have passed.
             vKitProdutos = False
-            '' este trecho abaixo foi removido do laço "SE", pois ao identificar o código de barras com LEITOR, este passava direto, sem inserir os produtos do KIT
-            If vProduto.tipoproduto = 2 And IsNumeric(lblCodigoProduto.Text) Then
-                Call incluirKit()
-            End If
 
             Dim vmaxdesconto As Decimal = 0
             Dim vencontrado As Boolean = False
@@ -251,11 +246,14 @@ Partial Public Class frmPDV
                     sberro.Append("Com a quantidade a ser vendida, o produto ficará com estoque abaixo de zero. Diminua a quantidade a vender!").Append(Environment.NewLine)
                 End If
             End If
-            ' On error nothing is written for this item. A header created above, and any kit
-            ' components, remain.
+            ' On error nothing is written for this item. A header created above remains.
             If sberro.ToString <> "" Then
                 MsgBox(sberro.ToString, MsgBoxStyle.Exclamation, Me.Text)
             Else
+                '' este trecho abaixo foi removido do laço "SE", pois ao identificar o código de barras com LEITOR, este passava direto, sem inserir os produtos do KIT
+                If vProduto.tipoproduto = 2 And IsNumeric(lblCodigoProduto.Text) Then
+                    Call incluirKit()
+                End If
                 '*** Resultado da pesquisa
                 '*** Caso seja produto > 1 é necessário abrir a tela qtdcompra e correspondencia
                 '*** Busca a correspondencia feita na tela abaixo, por exemplo: tamanho G cor amarela
@@ -301,6 +299,15 @@ Partial Public Class frmPDV
                         If produtosVariacao.NumRegistros = 1 Then
                             mskUnitarioProduto.Text = FormatNumber(produtosVariacao.valorunitarioitem, 2)
                             lblprecocusto.Text = FormatNumber(produtosVariacao.valorcustoitem, 2)
+                        End If
+
+                        If IsNumeric(mskDescontoProduto.Text) And IsNumeric(mskUnitarioProduto.Text) Then
+                            If (CDbl(mskDescontoProduto.Text) >= CDbl(mskUnitarioProduto.Text)) And CDbl(mskUnitarioProduto.Text) <> 0 Then
+                                MsgBox("O valor unitário não pode ser menor ou igual ao valor do desconto", MsgBoxStyle.Exclamation, Me.Text)
+                                produtosVariacao = Nothing
+                                vProduto = Nothing
+                                Exit Sub
+                            End If
                         End If
 
                     End If
