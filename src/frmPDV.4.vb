@@ -73,7 +73,7 @@ Partial Public Class frmPDV
         vOrcamentositens.idorcamento = txtCodigo.Text
         vOrcamentositens.item = lblItem.Text
         Dim vresposta As Integer
-        vresposta = MsgBox("Deseja remover: " & vbCr & vOrcamentositens.codproduto & " " & lblDescricaoProduto.Text.Trim & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção")
+        vresposta = MsgBox("Deseja remover: " & vbCr & lblCodigoProduto.Text.Trim & " " & lblDescricaoProduto.Text.Trim & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção")
         Try
             If vresposta = 6 Then
                 vOrcamentositens.Excluir()
@@ -89,7 +89,7 @@ Partial Public Class frmPDV
         ' Grade rows tied to this operation are processed only when BuscarDisponivel finds any.
         Dim vGrade As New clnProdutosgrade
         vGrade.BuscarDisponivel("idorcamento", txtCodigo.Text)
-        If vGrade.NumRegistros > 0 Then
+        If vresposta = 6 AndAlso vGrade.NumRegistros > 0 Then
             vGrade.removeItemDeOrcamento("idorcamento", txtCodigo.Text)
         End If
         vGrade = Nothing
@@ -133,7 +133,7 @@ Partial Public Class frmPDV
             vMsg.Append(vbCr)
         End If
 
-        If IsNumeric(mskDescontoProduto.Text) Then
+        If IsNumeric(mskDescontoProduto.Text) AndAlso IsNumeric(mskUnitarioProduto.Text) AndAlso CDbl(mskUnitarioProduto.Text) = 0 Then
             If CDbl(mskDescontoProduto.Text) >= CDbl(mskUnitarioProduto.Text) Then
                 vMsg.Append("O valor unitário não pode ser menor ou igual ao valor do desconto")
                 vMsg.Append(vbCr)
@@ -291,7 +291,7 @@ Partial Public Class frmPDV
         If Mid(cboOperacao.Text, 1, 1) = "2" And IsNumeric(lblCodCliente.Text) And IsNumeric(lblCodCondicaoPg.Text) Then
             'se não permitir vender a prazo pra clientes não cadastrados
             If vpermitirvendaaprazoconsumidor = False And
-                (CInt(lblCodCliente.Text) = vCodClienteConsumidor And CInt(mskPrazoPgDias.Text) > 0) Then
+                (CInt(lblCodCliente.Text) = vCodClienteConsumidor AndAlso IsNumeric(mskPrazoPgDias.Text) AndAlso CInt(mskPrazoPgDias.Text) > 0) Then
                 'avisa q não 
                 vMsg.Append("Para essa condição de pagamento é necessário que o cliente seja cadastrado" & vbCr & "Informe os dados do comprador!!")
                 vMsg.Append(vbCr)
