@@ -7,6 +7,8 @@ Partial Public Class frmPDV
 
 #Region "Rotinas de impressão de rpt do orçamento"
 
+    Private vProximoItemCupom As Integer = 0
+
 
     ''' <summary>
     ''' Draws one page of the sale receipt from dsPrint: header, two lines per item, totals,
@@ -138,7 +140,7 @@ Partial Public Class frmPDV
         ' height of 1000 with 10 per line gives 90. Each item takes two of these lines.
         vQtdLinhas = CType(Relatorio.MarginBounds.Height / barcodeTam.GetHeight(Relatorio.Graphics) - 10, Integer)
 
-        vItemQtd = 0
+        vItemQtd = vProximoItemCupom
 
         qtdRegistros = dsPrint.Tables(0).Rows.Count
 
@@ -193,7 +195,7 @@ Partial Public Class frmPDV
                 Relatorio.Graphics.DrawString(FormatNumber(dsPrint.Tables(0).Rows(vItemQtd).Item("unitario"), 2), barcodeEnt, Brushes.Black, MargemEsquerda + 111, vPosY, DrawFormat)
                 ' Discounts are summed only in the narrow layout, which has no discount column,
                 ' and are printed once below the items.
-                vTotalDesconto += dsPrint.Tables(0).Rows(vItemQtd).Item("descontoitem")
+                vTotalDesconto += dsPrint.Tables(0).Rows(vItemQtd).Item("descontoitem") * dsPrint.Tables(0).Rows(vItemQtd).Item("qtd")
                 Relatorio.Graphics.DrawString(FormatNumber(vContaQtd, 2), barcodeEnt, Brushes.Black, MargemEsquerda + 190, vPosY, DrawFormat)
             End If
 
@@ -203,6 +205,8 @@ Partial Public Class frmPDV
             vVlrSomaGeral = vVlrSomaGeral + vContaQtd
 
         Loop
+
+        vProximoItemCupom = vItemQtd
 
         ' 36 is the narrow width set above, so this line only appears on 57 mm rolls that have
         ' some discount.
@@ -339,7 +343,16 @@ Partial Public Class frmPDV
             Relatorio.HasMorePages = True
         Else
             Relatorio.HasMorePages = False
+            vProximoItemCupom = 0
         End If
+
+        Fonte10.Dispose()
+        barcodeTam.Dispose()
+        barcodeEnt.Dispose()
+        Fonte10Negrito.Dispose()
+        caneta.Dispose()
+        formato.Dispose()
+        DrawFormat.Dispose()
 
     End Sub
 
@@ -348,6 +361,7 @@ Partial Public Class frmPDV
     ''' for this job. Cancelling the dialog cancels the whole job.
     ''' </summary>
     Private Sub InicializaRelatorio(ByVal sender As Object, ByVal Relatorio As PrintEventArgs) Handles pdoc.BeginPrint
+        vProximoItemCupom = 0
 
         If MostrarCaixaDeImpressoras = True Then
             Dim dialogo As New PrintDialog
@@ -421,7 +435,14 @@ Partial Public Class frmPDV
                 'se usuário selecionou o local, executa
                 If objSave.ShowDialog = Windows.Forms.DialogResult.OK Then
                     'salva na pasta informada
-                    picImagem.Image.Save(objSave.FileName)
+                    Select Case objSave.FilterIndex
+                        Case 2
+                            picImagem.Image.Save(objSave.FileName, Drawing.Imaging.ImageFormat.Jpeg)
+                        Case 3
+                            picImagem.Image.Save(objSave.FileName, Drawing.Imaging.ImageFormat.Bmp)
+                        Case Else
+                            picImagem.Image.Save(objSave.FileName, Drawing.Imaging.ImageFormat.Png)
+                    End Select
                 End If
             Catch ex As Exception
                 MessageBox.Show("Erro : " & ex.Message, "Erro", _
