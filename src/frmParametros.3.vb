@@ -85,11 +85,11 @@ Partial Public Class frmParametros
         Dim s As String
 
         If cbometodoenviosms.SelectedIndex = 1 Then 'sms barato
-            If txtusuariosms.Text = "" Or txtsenhausuariosms.Text = "" Then
+            If txtchaveapisms.Text = "" Or txtusuariosms.Text = "" Or txtsenhausuariosms.Text = "" Then
                 MsgBox("Necessário informar a usuário/senha", MsgBoxStyle.Exclamation, Me.Text)
             Else
                 s = ""
-                ' Only the key box is passed to the query for index 1. User and password only
+                ' Only the key box is passed to the query for index 1. Key, user and password
                 ' decide whether the query runs at all.
                 s = ModMileRo.consultarSaldoSMSVia_SMSbarato(txtchaveapisms.Text)
 
@@ -121,7 +121,7 @@ Partial Public Class frmParametros
 
         ElseIf cbometodoenviosms.SelectedIndex = 3 Then 'via_LocaSMS
 
-            ' Index 3 is the only branch that also requires the key box to be filled.
+            ' Index 3, like index 1, also requires the key box to be filled.
             If txtchaveapisms.Text = "" Or txtusuariosms.Text = "" Or txtsenhausuariosms.Text = "" Then
                 MsgBox("Necessário informar a usuário API/senha API", MsgBoxStyle.Exclamation, Me.Text)
             Else
