@@ -203,6 +203,7 @@ Partial Public Class frmParametros
                     oclicons.codcliente = vCodClienteConsumidor
                     oclicons.atualizaendereco()
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
             End If
         End If
