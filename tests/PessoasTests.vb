@@ -271,11 +271,13 @@ Public Class PessoasTests
         Campo(forn, "cboNaturezaJuridica").SelectedIndex = 0
         Campo(forn, "txtNomeRazao").Text = "FORNECEDOR TESTE LTDA"
         Campo(forn, "mskCNPJ").Text = "11222333000181"
+        Campo(forn, "txtNomeFantasia").Text = "CASA D'AGUA"
         Using msg As New Mensagens
             Clica(forn, "cmdIncluir")
             Assert.Equal({"Fornecedor Cadastrado com sucesso"}, msg.Textos)
         End Using
         Dim codigo As Object = Valor("select codfornecedor from cat.tbfornecedores where cnpj = '11222333000181'")
+        Assert.Equal("CASA D'AGUA", Valor("select nomefantasia from cat.tbfornecedores where codfornecedor = " & codigo))
         Assert.Equal(codigo.ToString, Campo(forn, "txtCodFornecedor").Text)
 
         Campo(forn, "txtNomeContatoTbCont").Text = "ANA VENDAS"
