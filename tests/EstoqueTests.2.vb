@@ -206,6 +206,9 @@ Partial Public Class EstoqueTests
                  "', 0, 0.5, 0.5, 2.5, 6.5, 2.5, 6.3, 10, 40, 3, 10, 29.7, 21, 2, 8, 7)")
         Executar("delete from cat.tbimagens where entidade = 'tbprodutos' and ordem = 88 and identidade = " & codproduto)
         vTamanhoMaximoImagens = 0 ' the barcode picture is stored whatever image limit another test left
+        ' A service order's label waiting in the same table is not cleared by the products' labels.
+        Executar("insert into cat.tbetiquetastmp (idos, qtd) values (999999, 1)")
+        Dim idEtiquetaOS As Integer = CInt(Valor("select max(idetiquetatmp) from cat.tbetiquetastmp"))
 
         Dim f As frmImpEtiquetasBarras = Abre(Of frmImpEtiquetasBarras)()
         Digita(f, "cboetiquetas", vModelo, "txtqtd")
@@ -222,6 +225,7 @@ Partial Public Class EstoqueTests
         Clica(f, "cmdConfirma")
 
         Assert.Equal(2, CInt(Valor("select count(*) from cat.tbetiquetastmp where codproduto = " & codproduto)))
+        Assert.Equal(1, CInt(Valor("select count(*) from cat.tbetiquetastmp where idetiquetatmp = " & idEtiquetaOS)))
         If Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then
             ' With no printer installed the preview cannot lay out the sheet, and says so.
             Assert.True(Dlg.Contem("No printers are installed"))
