@@ -547,4 +547,21 @@ Public Class RelatoriosTests
         Assert.Equal("150,00", Parametro("pValor"))
     End Sub
 
+    <Fact>
+    Public Sub Pedidos_do_periodo_cada_um_com_o_seu_total()
+        Dim Fornecedor As Integer = Id("insert into cat.tbfornecedores (naturezajuridica, nomerazao) values ('2', 'FORNECEDOR DA COTAÇÃO')")
+        Dim Produto As Integer = Id("insert into cat.tbprodutos (descricao, statusproduto) values ('PRODUTO DA COTAÇÃO', '1')")
+        Dim Pedidos As New List(Of Integer)
+        For Each Itens As String In {"2, 10", "1, 5"}
+            Pedidos.Add(Id("insert into cat.tbpedidos (codfornecedor, datapedido) values (" & Fornecedor & ", curdate())"))
+            Executar("insert into cat.tbpedidosprodutos (idpedido, codproduto, qtd, unitario) values (" & Pedidos.Last & ", " & Produto & ", " & Itens & ")")
+        Next
+        Imp.lblCod1.Text = "0"
+        Imp.dpDataInicial.Value = Date.Today
+        Imp.dpDataFinal.Value = Date.Today
+        Mostra("COTAÇÃO/PEDIDO")
+        Dim Total = Function(pPedido As Integer) CDec(Dados("dsPedidos").Rows.Cast(Of DataRow).First(Function(r) CInt(r("idpedido")) = pPedido)("totalgeral"))
+        Assert.Equal({20D, 5D}, {Total(Pedidos(0)), Total(Pedidos(1))})
+    End Sub
+
 End Class
