@@ -342,6 +342,21 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub Reajuste_de_precos_abre_com_a_consulta_de_produtos_ja_aberta()
+        Dim m = Menu()
+        Item(m, "ProdutosToolStripMenuItem2").PerformClick()
+        Application.DoEvents()
+        Assert.Contains(m.OwnedForms, Function(f) f.Name = "frmConsultaProdutos" AndAlso f.Visible)
+        Dim Titulo As String = ""
+        Using r As New Respostas, d As New Dialogos(Sub(f) Titulo = f.Text)
+            Item(m, "ReajusteDePreçosToolStripMenuItem").PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"frmConsultaProdutos"}, d.Nomes)
+        End Using
+        Assert.Equal("Reajuste de Preços", Titulo)
+    End Sub
+
+    <Fact>
     Public Sub Primeira_execucao_abre_os_parametros()
         vParametrosAtivos = False
         Using r As New Respostas, d As New Dialogos(Sub(f) vParametrosAtivos = True)
