@@ -463,6 +463,29 @@ Public Class PessoasTests
     End Sub
 
     <Fact>
+    Public Sub Pesquisa_de_pessoas_para_na_ultima_pagina_cheia()
+        Executar("delete from cat.tbclientes where nomerazao like 'PAGINA CHEIA TESTE%'")
+        For i As Integer = 1 To 4
+            Executar("insert into cat.tbclientes (naturezajuridica, nomerazao, status) values ('2', 'PAGINA CHEIA TESTE " & i & "', '1')")
+        Next
+        Dim f As Form = New frmConsultaPessoas
+        Campo(f, "lblTabela").Text = "TBCLIENTES"
+        Abre(f)
+        Campo(f, "mskRegistrosPorPagina").Text = "2"
+        Campo(f, "txtPesquisaPessoa").Text = "PAGINA CHEIA TESTE"
+        Clica(f, "btnPesquisaPessoa")
+        Clica(f, "btnProximo")
+        Assert.Equal("Pág.: 2/2", Campo(f, "lblQtd").Text)
+        Using msg As New Mensagens
+            Clica(f, "btnProximo")
+            Assert.Equal({"ùltima página!"}, msg.Textos)
+        End Using
+        Assert.Equal("Pág.: 2/2", Campo(f, "lblQtd").Text)
+        Assert.Equal(2, CType(Campo(f, "dtvPessoas"), DataGridView).RowCount)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub Log_mostra_o_que_gravaLog_registrou_do_cliente()
         Dim codigo As Integer = NovoCliente("CLIENTE LOG TESTE")
         Dim cli As Form = CarregaCliente(Padrao("FrmClientes"), codigo)
