@@ -622,7 +622,7 @@ Public Class OsTests
         Executar("update cat.tbos set prometidopara = curdate() - interval 2 day where idos = " & vAtrasada)
         NovaOS(vCliente, vTipo)
         Dim vEntregue As Integer = NovaOS(vCliente, vTipo)
-        Executar("update cat.tbos set dataentrega = curdate(), dataconclusao = curdate() where idos = " & vEntregue)
+        Executar("update cat.tbos set dataentrega = curdate(), dataconclusao = curdate(), garantiaemdias = 90 where idos = " & vEntregue)
         NovoOrcamento(vEntregue, 70D, 0, True)
         Dim busca As Form = Padrao("frmConsultaServicos")
         busca.Tag = ""
@@ -631,6 +631,8 @@ Public Class OsTests
         Clica(busca, "cmdPesquisaSimilar")
         Dim Grade As DataGridView = Campo(busca, "dgvOs")
         Assert.Equal(3, Grade.Rows.Count)
+        ' The warranty days are the delivered order's own; the rows after it have none.
+        Assert.Equal({90, 0, 0}, Grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("garantiaemdias").Value)))
         Assert.Equal("APENAS VERSÕES SINGLE/PRO", Grade.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("idos").Value) = vEntregue).Cells("situacaopagamento").Value)
         CType(Campo(busca, "chkNaoEntregues"), CheckBox).Checked = True
         Application.DoEvents()
