@@ -159,6 +159,17 @@ Partial Public Class VendasTests
             Assert.Equal(80D, CDec(Valor("select valorservicos from cat.tborcamentosserv where idos = " & vOs)))
             Assert.Equal(30D, CDec(Valor("select valorprodutos from cat.tborcamentosserv where idos = " & vOs)))
             Assert.Equal(110D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
+            ' Deleted, the quote is made anew by the next service saved on the same screen.
+            o.cmdExcluir.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(0, CInt(Valor("select count(*) from cat.tborcamentosserv where idos = " & vOs)))
+            o.cbocodtecnico.SelectedIndex = -1
+            o.cbocodtecnico.SelectedItem = "T" & Sufixo
+            o.txtIdCodServico.Text = vServico.ToString
+            Sai(o.txtIdCodServico, o.txtdescsolucao)
+            o.cmdAlterar.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(110D, CDec(Valor("select valortotal from cat.tborcamentosserv where idos = " & vOs)))
         End Using
     End Sub
 
