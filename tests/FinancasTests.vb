@@ -154,6 +154,34 @@ Partial Public Class FinancasTests
     End Sub
 
     <Fact>
+    Public Sub Fluxo_de_caixa_impresso_em_mais_de_uma_pagina_termina_na_ultima_conta()
+        Dim m As String = Marca()
+        Executar("delete from cat.tbcontacorrente where year(vencimento) = 2016 or year(datapgamento) = 2016")
+        For i As Integer = 1 To 120
+            Dim conta As Integer = Novo("tbcodcontabil", "descricao, tipo", "'CONTA " & m & " " & i.ToString("000") & "', 'C'", "codcontabil")
+            Executar("insert into cat.tbcontacorrente (tipo, codcontabil, valor, vencimento, valorpago, somar) values ('R', " & conta & ", 10, '2016-03-10', 0, 1)")
+        Next
+        Dim tela As Form = Abre(New frmFluxodeCaixa)
+        Escolhe(tela, "cboAno", "2016")
+        Dim Privado As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(frmFluxodeCaixa).GetField("dsPrint", Privado).SetValue(tela, New clnContacorrente().PesquisarFluxoDeCaixaPrevisto("ano", "=", 2016))
+        ' The report's page handler drawn as the preview draws it; a runaway report is stopped at 10 pages.
+        Dim paginas As Integer = 0
+        Using doc As New Drawing.Printing.PrintDocument
+            doc.DefaultPageSettings.Landscape = True
+            doc.PrintController = New Drawing.Printing.PreviewPrintController
+            AddHandler doc.PrintPage, Sub(s, a) GetType(frmFluxodeCaixa).GetMethod("rptFluxoDeCaixaPrevisto", Privado).Invoke(tela, {s, a})
+            AddHandler doc.PrintPage, Sub(s, a)
+                                          paginas += 1
+                                          If paginas >= 10 Then a.HasMorePages = False
+                                      End Sub
+            doc.Print()
+        End Using
+        tela.Close()
+        Assert.InRange(paginas, 2, 9)
+    End Sub
+
+    <Fact>
     Public Sub Comissoes_de_vendas_nao_detectadas_sao_lancadas_e_as_de_orcamentos_nao()
         Dim m As String = Marca()
         Dim vendedor As Integer = Novo("tbusuario", "usuario, nome, comissaovendas, momentocomissaoprod", "'V" & m & "', 'VENDEDOR " & m & "', 5, '1'", "codusuario")
