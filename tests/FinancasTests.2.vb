@@ -132,6 +132,21 @@ Partial Public Class FinancasTests
     End Sub
 
     <Fact>
+    Public Sub Nova_conta_a_receber_comeca_vazia_mesmo_com_a_conta_99999_gravada()
+        Dim m As String = Marca()
+        Executar("insert into cat.tbcontacorrente (idcc, tipo, tipodoc, historico, valor, vencimento, datadoc, parcela, somar) values (99999, 'R', '0', 'CONTA 99999 " & m & "', 10, current_date, current_date, 1, 1)")
+        Try
+            Dim tela As Form = Abre(New frmContasAReceber)
+            Clica(tela, "cmdAdd")
+            Assert.Equal("<AUT>", Campo(tela, "txtCodigo").Text)
+            Assert.Equal("", Campo(tela, "txthistorico").Text)
+            tela.Close()
+        Finally
+            Executar("delete from cat.tbcontacorrente where idcc = 99999")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Codigos_contabeis_de_credito_e_de_debito_entram_nas_listas_de_contas_a_receber_e_a_pagar()
         Dim m As String = Marca()
         Dim cadastro As Form = Abre(New frmcodcontabil)
