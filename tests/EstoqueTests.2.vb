@@ -387,8 +387,11 @@ Partial Public Class EstoqueTests
         Assert.Equal(70.5D, CDec(vFaturas.Rows(0)("valor")))
         Assert.Equal(New Date(2024, 6, 10), CDate(vFaturas.Rows(0)("vencimento")))
 
+        ' Importing again keeps what the supplier's record already holds.
+        Executar("update cat.tbfornecedores set observacoes = 'FORNECEDOR DESDE 2010' where codfornecedor = " & vEntrada.codfornecedor)
         f.LeituraXML(ArquivoDeTeste("nfe-exemplo.xml"))
         Assert.True(Dlg.Contem("Esta NFe já foi importada"))
+        Assert.Equal("FORNECEDOR DESDE 2010", Valor("select observacoes from cat.tbfornecedores where codfornecedor = " & vEntrada.codfornecedor))
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tbentradaestoque where numdocumento = '000012345'")))
         Assert.Equal(vEntrada.identradaestoque.ToString, C(Of TextBox)(f, "txtCodigo").Text)
     End Sub
