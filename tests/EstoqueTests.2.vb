@@ -384,6 +384,7 @@ Partial Public Class EstoqueTests
 
         Dim vFaturas As DataTable = New clnEntradaestoquefaturas().Pesquisar(vEntrada.identradaestoque).Tables(0)
         Assert.Equal(2, vFaturas.Rows.Count)
+        Assert.Equal("12345-01", vFaturas.Rows(0)("numero"))
         Assert.Equal(70.5D, CDec(vFaturas.Rows(0)("valor")))
         Assert.Equal(New Date(2024, 6, 10), CDate(vFaturas.Rows(0)("vencimento")))
 
