@@ -97,6 +97,24 @@ Partial Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub Dinheiro_depois_de_cheque_entra_no_caixa_sem_os_dados_do_cheque()
+        Executar("insert into cat.tbformaefetivapg (descricao) values ('CHEQUE " & Sufixo & "')")
+        Dim vCheque As Integer = Valor("select max(idformaefetivapg) from cat.tbformaefetivapg")
+        Executar("update cat.tbparametros set codcodformapgcheque = " & vCheque & " where idparametro = 1")
+        carregaparametros()
+        Using j As New Janelas
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "3*" & NovoProduto(10, 50))
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Executar("insert into cat.tborcamentosfpg (idorcamento, codformapgto, valor, numch, banco, vencimentoch) values (" & vVenda & ", " & vCheque & ", 10, '123', '341', curdate())")
+            Conclui(j, f, "DINHEIRO " & Sufixo, "20,00")
+            Dim vMovimentos As DataTable = New clsDados().RetornarDataSet("select especie, numcheque, codbanco, venctoch from cat.tbcaixamovimento where idorcamento = @p0 order by idcaixamovimento", vVenda).Tables(0)
+            Assert.Equal({"CH|123|341", "DI||0"}, vMovimentos.Rows.Cast(Of DataRow).Select(Function(r) r("especie") & "|" & r("numcheque") & "|" & r("codbanco")))
+            Assert.True(IsDBNull(vMovimentos.Rows(1)("venctoch")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Pix_mostra_o_QR_da_forma_e_o_cupom_leva_o_QR_do_valor()
         Dim vFigura As String = IO.Path.Combine(IO.Path.GetTempPath, "pix" & Sufixo & ".png")
         Call New Drawing.Bitmap(40, 40).Save(vFigura, Drawing.Imaging.ImageFormat.Png)
