@@ -3,6 +3,8 @@ Imports System.Text
 Partial Public Class FrmClientes
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
     Private Sub FrmClientes_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Tag = "TBCLIENTES"
         ConfigForm(Me)
@@ -75,6 +77,7 @@ Partial Public Class FrmClientes
             e.Graphics.TranslateTransform(5, ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(Me.Text.ToUpper, vFont, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            vFont.Dispose()
         End If
     End Sub
 
@@ -89,7 +92,7 @@ Partial Public Class FrmClientes
         Dim objClientes As New clnclientes
         objClientes.codcliente = CInt(txtCodCliente.Text)
         objClientes.buscar()
-        If objClientes.nomerazao <> "" Then
+        If objClientes.nomerazao <> "" And Not vNovoRegistro Then
             cboNaturezaJuridica.SelectedIndex = Val(Mid(objClientes.naturezajuridica, 1, 1)) - 1
             txtNomeRazao.Text = objClientes.nomerazao.Trim
             txtNomeFantasia.Text = objClientes.nomefantasia
@@ -197,7 +200,7 @@ Partial Public Class FrmClientes
                 Exit Sub
         End Select
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            txtCodCliente.Text = Replace(txtCodCliente.Text, Chr(e.KeyValue), "")
+            txtCodCliente.Text = Replace(txtCodCliente.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodCliente.SelectionStart = Len(txtCodCliente.Text)
         End If
     End Sub
@@ -209,8 +212,10 @@ Partial Public Class FrmClientes
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodCliente.Text = "99999"
         txtCodCliente_LostFocus(sender, e)
+        vNovoRegistro = False
         txtNomeRazao.Focus()
     End Sub
 
@@ -352,9 +357,13 @@ Partial Public Class FrmClientes
         Dim objClientes As New clnclientes
         objClientes.codcliente = CInt(txtCodCliente.Text)
         If MsgBox("Deseja excluir: " & Chr(13) & txtCodCliente.Text & " " & txtNomeRazao.Text.Trim & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
-            objClientes.excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodCliente.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
-            MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Try
+                objClientes.excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodCliente.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
         End If
@@ -396,6 +405,7 @@ Partial Public Class FrmClientes
             PreviewDlg.Text = Me.Text & " - " & txtNomeRazao.Text
             PreviewDlg.WindowState = FormWindowState.Maximized
             PreviewDlg.ShowDialog()
+            PreviewDlg.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
