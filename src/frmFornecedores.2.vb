@@ -3,6 +3,8 @@ Imports System.Text
 Partial Public Class frmFornecedores
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
     ''' <summary>
     ''' Loads the supplier whose code was typed; an unknown code puts the form in new-record mode
     ''' with "&lt;AUT&gt;".
@@ -15,7 +17,7 @@ Partial Public Class frmFornecedores
         Dim objFornecedores As New clnFornecedores
         objFornecedores.codfornecedor = CInt(txtCodFornecedor.Text)
         objFornecedores.buscar()
-        If objFornecedores.numregistros > 0 Then
+        If objFornecedores.numregistros > 0 And Not vNovoRegistro Then
             cboNaturezaJuridica.SelectedIndex = Val(Mid(objFornecedores.naturezajuridica, 1, 1)) - 1
             txtNomeRazao.Text = objFornecedores.nomerazao.Trim
             txtNomeFantasia.Text = objFornecedores.nomefantasia
@@ -75,7 +77,7 @@ Partial Public Class frmFornecedores
                 Exit Sub
         End Select
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            txtCodFornecedor.Text = Replace(txtCodFornecedor.Text, Chr(e.KeyValue), "")
+            txtCodFornecedor.Text = Replace(txtCodFornecedor.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodFornecedor.SelectionStart = Len(txtCodFornecedor.Text)
         End If
     End Sub
@@ -84,8 +86,10 @@ Partial Public Class frmFornecedores
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodFornecedor.Text = "99999"
         txtCodFornecedor_LostFocus(sender, e)
+        vNovoRegistro = False
         txtNomeRazao.Focus()
     End Sub
 
@@ -240,9 +244,13 @@ Partial Public Class frmFornecedores
         Dim objFornecedores As New clnFornecedores
         objFornecedores.codfornecedor = CInt(txtCodFornecedor.Text)
         If MsgBox("Deseja excluir: " & Chr(13) & txtCodFornecedor.Text & " " & txtNomeRazao.Text.Trim & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
-            objFornecedores.excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodFornecedor.Text, vdadosoriginais, vdadosatuais, "tbfornecedores")
-            MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Try
+                objFornecedores.excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodFornecedor.Text, vdadosoriginais, vdadosatuais, "tbfornecedores")
+                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
         End If
