@@ -9,6 +9,7 @@ Partial Public Class frmUsuario
     ''' Set when a photo is picked, captured or removed, so saving writes the blob only then.
     ''' </summary>
     Dim vHouveAlteracaoFoto As Boolean
+    Private vNovoRegistro As Boolean = False
 
     Public Sub New()
         InitializeComponent()
@@ -32,7 +33,7 @@ Partial Public Class frmUsuario
         txtCodigo.Enabled = False
         Dim objUsuario As New clnUsuario
         objUsuario.Buscar("codusuario", CInt(txtCodigo.Text))
-        If objUsuario.NumRegistros > 0 Then
+        If objUsuario.NumRegistros > 0 And Not vNovoRegistro Then
             txtUsuario.Text = objUsuario.usuario
             txtNome.Text = objUsuario.nome
             txtDepartamento.Text = objUsuario.departamento
@@ -90,7 +91,7 @@ Partial Public Class frmUsuario
                 Exit Sub
         End Select
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If
     End Sub
@@ -99,8 +100,10 @@ Partial Public Class frmUsuario
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
         txtUsuario.Focus()
     End Sub
 
@@ -240,12 +243,16 @@ Partial Public Class frmUsuario
         Dim objUsuario As New clnUsuario
         objUsuario.codusuario = CInt(txtCodigo.Text)
         If MsgBox("Deseja excluir: " & Chr(13) & txtCodigo.Text & " " & txtNome.Text.Trim & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
-            objUsuario.Excluir()
-            Dim alcada As New clnAlcada
-            alcada.codusuario = objUsuario.codusuario
-            alcada.excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
-            MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Try
+                objUsuario.Excluir()
+                Dim alcada As New clnAlcada
+                alcada.codusuario = objUsuario.codusuario
+                alcada.excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
         End If
