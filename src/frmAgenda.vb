@@ -34,6 +34,7 @@ Public Class frmAgenda
     Dim vdadosoriginais As Array
     Dim vdadosatuais As Array
     Private DataInclusao As Date
+    Private vNovoRegistro As Boolean = False
     Private Sub frmAgenda_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The Tag holds the table name: frmConsulta reads it in cmdPesquisar_Click and gravaLog
         ' receives it in lower case.
@@ -120,7 +121,7 @@ Public Class frmAgenda
 
             clnAgenda.Buscar("idagenda", Me.txtCodigo.Text())
 
-            If clnAgenda.NumRegistros > 0 Then
+            If clnAgenda.NumRegistros > 0 And Not vNovoRegistro Then
                 ' A year of 1900 or earlier is treated as no date, leaving the picker as it was.
                 If Year(clnAgenda.data) > 1900 Then
                     Me.mskdata.Text = clnAgenda.data
@@ -186,12 +187,14 @@ Public Class frmAgenda
         clnHorario = Nothing
     End Sub
     ''' <summary>
-    ''' Looks up code 99999; when no such booking exists the lookup puts the form in new-booking
-    ''' mode with "&lt;AUT&gt;".
+    ''' Looks up code 99999; the flag sends the lookup to its else branch, which puts the form in
+    ''' new-booking mode with "&lt;AUT&gt;".
     ''' </summary>
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         Me.txtCodigo.Text = "99999"
         Call txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     Private Sub cmdIncluir_Click(sender As Object, e As EventArgs) Handles cmdIncluir.Click
@@ -444,14 +447,17 @@ Public Class frmAgenda
         Dim Msgs As Integer
         Msgs = MsgBox("Confirma ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Atenção")
         If Msgs = vbYes Then
-            clnAgenda.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", Me.txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Try
+                clnAgenda.Excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", Me.txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
             Exit Sub
         End If
-
-        MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
 
         Call LimparForm(Me.GroupBox1)
         Call Liberar(Me.GroupBox2)
