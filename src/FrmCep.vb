@@ -88,8 +88,12 @@ Public Class FrmCep
             resp = MsgBox("Deseja excluir: CEP " & vCep.cep & " " & vCep.descricao.Trim & " ?", vbQuestion + vbYesNo, "Atenção")
             ' 6 is the Yes answer of MsgBox.
             If resp = 6 Then
-                vCep.excluir()
-                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+                Try
+                    vCep.excluir()
+                    MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+                Catch ex As Exception
+                    MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+                End Try
             Else
                 MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
             End If
