@@ -180,7 +180,11 @@ Public Class frmLogin
             If vUs.foto <> 0 Then
                 Me.txtFoto01.Text = buscaNomeImagem("tbusuario", vUs.codusuario, 1, False)
                 If Me.txtFoto01.Text.Trim <> "" Then
-                    MostraImagem(txtFoto01.Text, LogoPictureBox)
+                    Try
+                        MostraImagem(txtFoto01.Text, LogoPictureBox)
+                    Catch ex As Exception
+                        MsgBox("A imagem não pôde ser carregada", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+                    End Try
                 End If
             End If
         Else
@@ -495,9 +499,6 @@ Public Class frmLogin
         smtp.EnableSsl = vUsarSSL
         smtp.Host = vSmtpServer
 
-        'porta SMTP, geralmente porta 25 ou 465
-        smtp.Port = vPortaSmtp
-
         'O usuário remetente de e-mail, não o destinatário da mensagem
         smtp.Credentials = New System.Net.NetworkCredential(If(Trim(vUsuarioEmail) = "", vEmailEmpresa, vUsuarioEmail), vSenhaEmail)
 
@@ -531,6 +532,8 @@ Public Class frmLogin
         vmensagem.Body = sbMsgEmail.ToString
 
         Try
+            'porta SMTP, geralmente porta 25 ou 465
+            smtp.Port = vPortaSmtp
             smtp.Send(vmensagem)
             'exibe mensagem em tela caso a mensagem tenha sido enviada!
             MsgBox("E-mail enviado com sucesso para " & vPara, MsgBoxStyle.Information, Me.Text)
