@@ -81,6 +81,9 @@ Public Class frmSuporte
         Catch ex As Exception
             MsgBox("Não foi possível enviar a solicitação." & vbCr & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
             Exit Sub
+        Finally
+            Mensagem.Dispose()
+            Smtp.Dispose()
         End Try
         gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Solicitação de suporte: " & txtAssunto.Text, 0, vdadosoriginais, vdadosatuais, "")
         MsgBox("Solicitação enviada ao suporte", MsgBoxStyle.Information, Me.Text)
