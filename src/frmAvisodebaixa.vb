@@ -9,6 +9,7 @@ Public Class frmAvisodebaixa
     Dim vdadosoriginais As Array
     Dim vdadosatuais As Array
     Dim DataInclusao As DateTime
+    Private vNovoRegistro As Boolean = False
 
     ''' <summary>
     ''' With KeyPreview on, the form sees every key first. Enter becomes Tab. Any other key typed
@@ -35,6 +36,7 @@ Public Class frmAvisodebaixa
 
     Private Sub frmAvisodebaixa_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -53,18 +55,19 @@ Public Class frmAvisodebaixa
 
     ''' <summary>
     ''' Keeps only top-row digit keys (key codes 48–57). Any other key code removes every occurrence
-    ''' of Chr(code) from the text, e.g. key A (65) deletes all "A". Escape closes the form.
+    ''' of Chr(code), ignoring case, from the text, e.g. key A (65) deletes all "A" and "a". Escape
+    ''' closes the form.
     ''' </summary>
     Private Sub txtCodigo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigo.KeyUp
         Select Case e.KeyCode
             Case Keys.Escape
                 Call Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
         If e.KeyValue < 48 Or e.KeyValue > 57 Then
             If Not e.KeyValue = 8 Then
-                txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+                txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
                 txtCodigo.SelectionStart = Len(txtCodigo.Text)
             End If
         End If
@@ -89,7 +92,7 @@ Public Class frmAvisodebaixa
         Dim clnAvisodebaixa As New clnAvisodebaixa
         clnAvisodebaixa.idaviso = txtCodigo.Text
         clnAvisodebaixa.Buscar("idaviso", txtCodigo.Text)
-        If clnAvisodebaixa.NumRegistros > 0 Then
+        If clnAvisodebaixa.NumRegistros > 0 And Not vNovoRegistro Then
             cboidcodbaixa.Text = clnAvisodebaixa.idcodbaixa
             txtDescricao.Text = clnAvisodebaixa.descricao
             txtDescricao.Text = txtDescricao.Text.Trim()
@@ -127,12 +130,14 @@ Public Class frmAvisodebaixa
     End Sub
 
     ''' <summary>
-    ''' Forces a lookup of notice 99999. When no such notice exists, the form goes into new-record
-    ''' mode.
+    ''' Forces a lookup of notice 99999. The flag sends it to its not-found branch, so the form goes
+    ''' into new-record mode.
     ''' </summary>
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
 
@@ -276,15 +281,19 @@ Public Class frmAvisodebaixa
         ' Pergunta se o usuario está realmente seguro da remoção do registro
         Dim Resposta As Integer = MsgBox("A exclusão desse Aviso de Baixa fará com que o agrupamento de contas volte ao estado original" & Chr(13) & "Confirma a Exclusão ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção")
         If Resposta = MsgBoxResult.Yes Then
-            clnAvisodebaixa.Excluir()
-            ' A deletion is logged as operation 4 and only after the user confirms.
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Try
+                clnAvisodebaixa.Excluir()
+                ' A deletion is logged as operation 4 and only after the user confirms.
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
             Exit Sub
         End If
 
-        MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
         Call cmdCancelar_Click(sender, e)
         txtCodigo.Enabled = True
         txtCodigo.Focus()
@@ -430,6 +439,7 @@ Public Class frmAvisodebaixa
             e.Graphics.TranslateTransform(5.0F, CSng(ClientSize.Height - 15))
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(vTexto, objFont, Brushes.White, CSng(0), CSng(0), StringFormat.GenericTypographic)
+            objFont.Dispose()
         End If
     End Sub
 
