@@ -11,6 +11,8 @@ Public Class frmVariacoes
 
     Dim DataInclusao As Date
 
+    Private vNovoRegistro As Boolean = False
+
     Private Sub frmVariacoes_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then
             e.Handled = True
@@ -36,6 +38,7 @@ Public Class frmVariacoes
 
     Private Sub frmVariacoes_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -55,14 +58,14 @@ Public Class frmVariacoes
         Select Case e.KeyCode
             Case Keys.Escape 'Sair
                 Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
 
         ' Keys outside 48-57 (main-row digits), other than Backspace (8), have their character
-        ' removed from the whole text. Typing "A" (65) removes every "A".
+        ' removed from the whole text, ignoring case. Typing "A" (65) removes every "A" and "a".
         If (e.KeyValue < 48 Or e.KeyValue > 57) And e.KeyValue <> 8 Then   'Não deixa digitar nada invalido em campos só numericos
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If
     End Sub
@@ -89,7 +92,7 @@ Public Class frmVariacoes
         vConta.idvariacao = txtCodigo.Text
         vConta.Buscar("idvariacao", txtCodigo.Text)
 
-        If vConta.NumRegistros > 0 Then 'Existe
+        If vConta.NumRegistros > 0 And Not vNovoRegistro Then 'Existe
             txtdescricao.Text = vConta.descricao
 
             txtdescricao.Text = txtdescricao.Text.Trim
@@ -122,11 +125,14 @@ Public Class frmVariacoes
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
-        ' The code has to be numeric to pass the check in txtCodigo_LostFocus. When no record has
-        ' it, that handler clears the form and switches to insert mode with "<AUT>".
+        ' The code has to be numeric to pass the check in txtCodigo_LostFocus. The flag sends that
+        ' handler to its not-found branch, which clears the form and switches to insert mode with
+        ' "<AUT>".
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         GroupBox3.Enabled = False
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     Private Sub cmdIncluir_Click(sender As Object, e As EventArgs) Handles cmdIncluir.Click
@@ -264,14 +270,17 @@ Public Class frmVariacoes
 
         Dim vResp As Integer = MsgBox("Confirma ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Atenção")
         If vResp = MsgBoxResult.Yes Then
-            vConta.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Try
+                vConta.Excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " + ex.Message + "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
             Exit Sub
         End If
-
-        MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
 
         LimparForm(GroupBox1)
         Liberar(GroupBox2)
@@ -367,6 +376,7 @@ Public Class frmVariacoes
             e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(the_text, fonte, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            fonte.Dispose()
         End If
     End Sub
 
