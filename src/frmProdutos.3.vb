@@ -107,14 +107,14 @@ Partial Public Class frmProdutos
         Select Case e.KeyCode
             Case Keys.Escape
                 Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
 
         ' 48-57 are top-row digits, 96-105 keypad digits and 8 Backspace; any other key removes
-        ' that character and runs the product search.
+        ' that character, ignoring case, and runs the product search.
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And (e.KeyValue <> 8) Then
-            txtCodProduto.Text = Replace(txtCodProduto.Text, Chr(e.KeyValue), "")
+            txtCodProduto.Text = Replace(txtCodProduto.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodProduto.SelectionStart = Len(txtCodProduto.Text)
             btnPesquisaProduto_Click(sender, e)
         End If

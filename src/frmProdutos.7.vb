@@ -3,6 +3,8 @@ Imports System.Text
 Partial Public Class frmProdutos
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
 #Region "Cadastro"
 
     Private Sub PreencheCombos()
@@ -39,8 +41,10 @@ Partial Public Class frmProdutos
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodProduto.Text = "99999"
         txtCodProduto_LostFocus(sender, e)
+        vNovoRegistro = False
         txtDescricao.Focus()
     End Sub
 
@@ -56,7 +60,7 @@ Partial Public Class frmProdutos
         vObjeto.codproduto = CInt(txtCodProduto.Text)
         vObjeto.buscar()
         LimpaProduto()
-        If vObjeto.NumRegistros = 0 Then
+        If vObjeto.NumRegistros = 0 Or vNovoRegistro Then
             LimparForm(GroupBox1)
             txtCodProduto.Text = "<AUT>"
             cboStatusProduto.SelectedIndex = 0

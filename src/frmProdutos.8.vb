@@ -309,6 +309,7 @@ Partial Public Class frmProdutos
             e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(Me.Text.ToUpper, fonte, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            fonte.Dispose()
         End If
     End Sub
 

@@ -98,6 +98,7 @@ Partial Public Class frmProdutos
     Private Sub btnPesquisaProduto_Click(sender As System.Object, e As System.EventArgs) Handles btnPesquisaProduto.Click
         cmdCancelar_Click(sender, e)
         Try
+            If frmConsultaProdutos.Visible Then frmConsultaProdutos.Close()
             frmConsultaProdutos.Owner = Me
             frmConsultaProdutos.Tag = ""
             frmConsultaProdutos.ShowDialog()
