@@ -274,7 +274,9 @@ Partial Public Class frmConsultaProdutos
         If vFlatForm Then
             e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
-            e.Graphics.DrawString(Me.Text.ToUpper, New Font("Arial", 10, FontStyle.Bold), Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            Using fonte As New Font("Arial", 10, FontStyle.Bold)
+                e.Graphics.DrawString(Me.Text.ToUpper, fonte, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            End Using
         End If
     End Sub
 
