@@ -1,5 +1,7 @@
 Public Class frmGeneros
 
+    Private vNovoRegistro As Boolean = False
+
     ''' <summary>
     ''' With KeyPreview on, Enter becomes Tab, and any other key typed outside txtCodigo while it is
     ''' blank first runs cmdAdd_Click and stops there.
@@ -36,11 +38,11 @@ Public Class frmGeneros
                 Exit Sub
         End Select
         ' Only top-row digits (&H30-&H39), keypad digits (&H60-&H69) and Backspace (8) are kept;
-        ' for any other key, every character with that key's code is removed from the text and the
-        ' caret goes to the end.
+        ' for any other key, every character with that key's code, ignoring case, is removed from
+        ' the text and the caret goes to the end.
         If ((e.KeyValue < &H30) Or (e.KeyValue > &H39)) And _
         ((e.KeyValue < &H60) Or (e.KeyValue > &H69)) And Not e.KeyValue = 8 Then
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If
     End Sub
@@ -56,7 +58,7 @@ Public Class frmGeneros
         Call vclnGeneros.Buscar("idgenero", txtCodigo.Text)
         ' If the record is found, the form is in edit mode. If not, the form is cleared and
         ' "<AUT>" marks a new record for cmdIncluir.
-        If vclnGeneros.NumRegistros > 0 Then
+        If vclnGeneros.NumRegistros > 0 And Not vNovoRegistro Then
             mskcodigogenero.Text = vclnGeneros.codigogenero
             txtdescricao.Text = vclnGeneros.descricao
             txtdescricao.Text = txtdescricao.Text.Trim
@@ -69,10 +71,12 @@ Public Class frmGeneros
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
-        ' Runs the same lookup as leaving the field. The new-record branch is taken only when no
-        ' record has id 99999.
+        ' Runs the same lookup as leaving the field. The flag sends it to the new-record branch,
+        ' even when a record has id 99999.
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     Private Sub cmdIncluir_Click(sender As Object, e As EventArgs) Handles cmdIncluir.Click
