@@ -11,6 +11,7 @@ Public Class frmGrupoProduto
     ''' </summary>
     Private vHouveAlteracaoFoto As Boolean
     Dim clnTabela
+    Private vNovoRegistro As Boolean = False
 
     ''' <summary>
     ''' Enter is turned into Tab. While the code is blank and focus is on another control, any other
@@ -96,7 +97,7 @@ Public Class frmGrupoProduto
         grupoproduto.codgrupoproduto = CInt(txtCodigo.Text)
         grupoproduto.buscar()
 
-        If grupoproduto.descricao <> "" Then
+        If grupoproduto.descricao <> "" And Not vNovoRegistro Then
             txtDescricao.Text = grupoproduto.descricao
 
             ' vSGBD = 0 shows the image from the stored file path. Any other value reads it from
@@ -142,12 +143,14 @@ Public Class frmGrupoProduto
     End Sub
 
     ''' <summary>
-    ''' Puts 99999 in the code and runs the lookup directly. New-record mode depends on buscar
-    ''' finding no description for that code.
+    ''' Puts 99999 in the code and runs the lookup directly. The flag sends it to new-record mode,
+    ''' even when buscar finds a description for that code.
     ''' </summary>
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
         txtDescricao.Focus()
     End Sub
 
