@@ -5,6 +5,7 @@ Public Class frmLotes
     Dim vdadosoriginais As Array
     Dim vdadosatuais As Array
     Dim DataInclusao As Date
+    Private vNovoRegistro As Boolean = False
     ''' <summary>
     ''' Enter is turned into Tab so it moves to the next field. If a key reaches any control other
     ''' than txtCodigo while the code is empty, cmdAdd_Click runs first, so typing into a field
@@ -59,7 +60,7 @@ Public Class frmLotes
         ' Only top-row digits (48–57), numpad digits (96–105) and backspace (8) are kept. Any
         ' other key has its character removed and the caret is moved to the end.
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If
     End Sub
@@ -80,7 +81,7 @@ Public Class frmLotes
         vlote.idlote = txtCodigo.Text
         vlote.Buscar("idlote", txtCodigo.Text)
 
-        If vlote.NumRegistros > 0 Then
+        If vlote.NumRegistros > 0 And Not vNovoRegistro Then
             txtnumerolote.Text = CType(vlote.numerolote, String)
             txtnumerolote.Text = txtnumerolote.Text.Trim
             cbocodproduto.Text = CType(vlote.codproduto, String)
@@ -126,12 +127,14 @@ Public Class frmLotes
     End Sub
 
     ''' <summary>
-    ''' This forces a lookup of id 99999 through txtCodigo_LostFocus. If no lot has that id, the
-    ''' form clears and enters insert mode with "&lt;AUT&gt;".
+    ''' This forces a lookup of id 99999 through txtCodigo_LostFocus. The flag sends it past the
+    ''' match, so the form clears and enters insert mode with "&lt;AUT&gt;".
     ''' </summary>
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     Private Sub cmdIncluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIncluir.Click
