@@ -6,6 +6,7 @@ Public Class frmEncargosservicos
     Dim vdadosoriginais As Array
     Dim vdadosatuais As Array
     Dim DataInclusao As DateTime
+    Private vNovoRegistro As Boolean = False
 
     Private Sub frmEncargosservicos_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Convert.ToChar(Keys.Enter) Then
@@ -44,13 +45,13 @@ Public Class frmEncargosservicos
         Select Case e.KeyCode
             Case Keys.Escape
                 Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
         ' Any key whose code is outside the digit row (48 to 57), other than backspace, has its
-        ' character removed from every position in the code.
+        ' character, in either case, removed from every position in the code.
         If (e.KeyValue < 48 Or e.KeyValue > 57) And e.KeyValue <> 8 Then
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If
     End Sub
@@ -68,7 +69,7 @@ Public Class frmEncargosservicos
         Dim oDao As New clnEncargosservicos
         oDao.idencargosservicos = CInt(txtCodigo.Text)
         oDao.Buscar("idencargosservicos", txtCodigo.Text)
-        If oDao.NumRegistros > 0 Then
+        If oDao.NumRegistros > 0 And Not vNovoRegistro Then
             txtdescricao.Text = oDao.descricao
             txtdescricao.Text = txtdescricao.Text.Trim
             ' FormatNumber uses the current culture and two decimals. For example, a stored 5
@@ -88,10 +89,12 @@ Public Class frmEncargosservicos
         End If
     End Sub
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
-        ' New-record mode depends on the lookup finding nothing for 99999. If that code exists,
-        ' its record is loaded instead.
+        ' The flag sends the lookup of 99999 to its not-found branch, so new-record mode follows
+        ' even when that code exists.
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
         ' This must come after the lookup, because clearing the form in the not-found branch would
         ' wipe the default 100,00.
         mskpercentualbasecalc.Text = "100,00"
