@@ -477,7 +477,9 @@ Public Class FrmTabelas
         If vFlatForm Then
             e.Graphics.TranslateTransform(0, ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
-            e.Graphics.DrawString(Text.ToUpper, New Font("Arial", 8, FontStyle.Bold), Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            Using fonte As New Font("Arial", 8, FontStyle.Bold)
+                e.Graphics.DrawString(Text.ToUpper, fonte, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            End Using
         End If
     End Sub
 
