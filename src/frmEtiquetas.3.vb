@@ -2,6 +2,8 @@ Imports System.Text
 Partial Public Class frmEtiquetas
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
 #Region "CRUD"
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
         txtCodigo.BackColor = vCorPadraoCampo
@@ -20,7 +22,7 @@ Partial Public Class frmEtiquetas
         etiquetas.idetiqueta = txtCodigo.Text
         'aqui esta pesquisando
         etiquetas.Buscar("idetiqueta", txtCodigo.Text)
-        If etiquetas.NumRegistros > 0 Then  'encontrou
+        If etiquetas.NumRegistros > 0 And Not vNovoRegistro Then  'encontrou
             txtdescricao.Text = etiquetas.descricao
             txtdescricao.Text = txtdescricao.Text.Trim
 
@@ -94,10 +96,12 @@ Partial Public Class frmEtiquetas
         Next
     End Sub
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
-        ' Opens a new record by looking up code 99999. If a layout with that code exists, it is
-        ' loaded instead of the form being cleared.
+        ' Opens a new record by looking up code 99999. The flag sends it to the not-found branch,
+        ' so the form is cleared even when a layout with that code exists.
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
     Private Sub cmdIncluir_Click(sender As Object, e As EventArgs) Handles cmdIncluir.Click
         If Not PodeIncluir(Me.Name) Then
