@@ -8,6 +8,7 @@ Imports System.Text
 Partial Public Class frmEntradaestoque
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
 
 
 #Region "Metodos Personalizados"
@@ -33,7 +34,7 @@ Partial Public Class frmEntradaestoque
         End If
         vArmazenar.Buscar("identradaestoque", txtCodigo.Text)
 
-        If vArmazenar.NumRegistros > 0 Then
+        If vArmazenar.NumRegistros > 0 And Not vNovoRegistro Then
 
             cbotipodocumento.SelectedIndex = vArmazenar.tipodocumento
             txtnumdocumento.Text = vArmazenar.numdocumento
@@ -104,8 +105,8 @@ Partial Public Class frmEntradaestoque
             vdadosoriginais = dadosatuais(GroupBox1)
             Me.Top = MDIMenuPrinMileRo.Top
         Else
-            ' No entry has this code, so the form is set up for a new record. "<AUT>" marks the
-            ' code as one to be generated on save.
+            ' No entry has this code, or cmdAdd asked for a new one, so the form is set up for a
+            ' new record. "<AUT>" marks the code as one to be generated on save.
             LimparForm(GroupBox1)
             txtCodigo.Text = "<AUT>"
             ParaGravar(GroupBox2)
@@ -143,11 +144,13 @@ Partial Public Class frmEntradaestoque
 #Region "Botoes"
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
-        ' The form is cleared, then code 99999 is looked up. If no entry has that code, the form
-        ' ends up in new-record state with "<AUT>".
+        ' The form is cleared, then code 99999 is looked up. The flag sends the lookup to its
+        ' new-record branch, so the form ends up in new-record state with "<AUT>".
         cmdCancelar_Click(sender, e)
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     ''' <summary>
@@ -411,9 +414,13 @@ Partial Public Class frmEntradaestoque
                 ' It runs before Excluir, so the stock is reversed while the entry still exists.
                 vreverteentrada.atualizarEstoqueCompra(CInt(txtCodigo.Text), "-", chkAtuPrecoVenda.Checked)
             End If
-            vExcluir.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
-            MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Try
+                vExcluir.Excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
+                MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
         End If
@@ -505,9 +512,10 @@ Partial Public Class frmEntradaestoque
         End If
         If e.KeyCode = 63 Then Exit Sub
         ' Only top-row digits (48–57), keypad digits (96–105) and Backspace are kept. For any
-        ' other key, the character with that key code is removed and the caret moves to the end.
+        ' other key, the character with that key code, in either case, is removed and the caret
+        ' moves to the end.
         If (e.KeyValue < 48 Or e.KeyValue > 57) And ((e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8) Then
-            Me.mskidpedido.Text = Replace(mskidpedido.Text, Chr(e.KeyValue), "")
+            Me.mskidpedido.Text = Replace(mskidpedido.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             Me.mskidpedido.SelectionStart = Len(mskidpedido.Text)
         End If
     End Sub

@@ -700,12 +700,15 @@ Partial Public Class frmEntradaestoque
                                                 Else
                                                     If child2.Name = "IPI" Then
                                                         codIPI = 0
+                                                        objentradasestoqueprod.aliqipi = 0
+                                                        objentradasestoqueprod.bcalcipi = 0
+                                                        objentradasestoqueprod.valoripi = 0
                                                         For Each child3 As XmlElement In child2
                                                             If child3.Name = "cEnq" Then
 
                                                             End If
                                                             ' Only IPITrib carries rates. Under other IPI groups
-                                                            ' the item's IPI fields are not changed.
+                                                            ' the item's IPI fields stay 0.
                                                             If child3.Name = "IPITrib" Then
                                                                 For Each child4 As XmlElement In child3
                                                                     If child4.Name = "pIPI" Then
