@@ -27,7 +27,7 @@ Partial Public Class frmSaidaEstoque
             oOrcamento.Buscar("idorcamento", txtCodigo.Text)
 
 
-            If oOrcamento.NumRegistros > 0 Then
+            If oOrcamento.NumRegistros > 0 And Not vNovoRegistro Then
 
                 If BuscaDescricao(cboVendedor, "tbusuario", "codusuario", oOrcamento.codvendedor, "nome") = True Then
                     lblIdVendedor.Text = oOrcamento.codvendedor
@@ -108,8 +108,8 @@ Partial Public Class frmSaidaEstoque
                 btnConfirmarOperacao.Enabled = True
 
             Else
-                ' No quotation with that number: the group is cleared and the code shows the
-                ' "<AUT>" placeholder.
+                ' No quotation with that number, or btnNovo asked for a new one: the group is
+                ' cleared and the code shows the "<AUT>" placeholder.
                 LimparForm(Me.GroupBox1)
                 txtCodigo.Text = "<AUT>"
                 cboVendedor.Focus()

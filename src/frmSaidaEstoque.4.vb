@@ -134,7 +134,7 @@ Partial Public Class frmSaidaEstoque
         objOrcamentosItens.idorcamento = txtCodigo.Text
         objOrcamentosItens.item = lblItem.Text
         Dim resp As Integer = MsgBox("Deseja remover: " & Chr(13) _
-                                     & objOrcamentosItens.codproduto & " " & lblDescricaoProduto.Text.Trim & " ?", MsgBoxStyle.YesNo + vbQuestion, "Atenção")
+                                     & lblCodigoProduto.Text.Trim & " " & lblDescricaoProduto.Text.Trim & " ?", MsgBoxStyle.YesNo + vbQuestion, "Atenção")
 
         'Tenta executar a exclusão de um item da tabela
         Try
@@ -152,7 +152,7 @@ Partial Public Class frmSaidaEstoque
         'Então esta será removida
         Dim objPrevenda As New clnProdutosgrade
         objPrevenda.BuscarDisponivel("idorcamento", txtCodigo.Text)
-        If objPrevenda.NumRegistros > 0 Then
+        If resp = 6 AndAlso objPrevenda.NumRegistros > 0 Then
             ' Removes the pre-sale rows of the whole quote, not only those of the removed item.
             objPrevenda.removeItemDeOrcamento("idorcamento", CInt(txtCodigo.Text))
         End If

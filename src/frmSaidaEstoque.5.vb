@@ -1,6 +1,8 @@
 Partial Public Class frmSaidaEstoque
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
     Private Sub ConfigTab(ByVal pTab As TabControl)
         For Each vPagina As TabPage In pTab.TabPages
             vPagina.BackColor = vCorFundoFormulario
@@ -8,13 +10,16 @@ Partial Public Class frmSaidaEstoque
     End Sub
 
     ''' <summary>
-    ''' Starts a new operation: code 99999 is looked up, and when no quote has it the form clears and
-    ''' shows "&lt;AUT&gt;". The quote itself is written when its first product is added.
+    ''' Starts a new operation: code 99999 is looked up, and the flag sends the lookup to its
+    ''' not-found branch, so the form clears and shows "&lt;AUT&gt;". The quote itself is written when
+    ''' its first product is added.
     ''' </summary>
     Private Sub btnNovo_Click(sender As Object, e As EventArgs) Handles btnNovo.Click
         LimpaFormSaidaEstoque()
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
         cboOperacao.SelectedIndex = 0
         If Not IsNumeric(lblCodCliente.Text) Then lblCodCliente.Text = vCodClienteConsumidor
         txtPesquisaProduto.Focus()
@@ -34,6 +39,9 @@ Partial Public Class frmSaidaEstoque
     Private Sub btnPesquisaProduto_Click(sender As Object, e As EventArgs) Handles btnPesquisaProduto.Click
         ' Text after "*" is the search term, as in the product lookup ("3*parafuso" searches "parafuso").
         Dim i As Integer = InStr(txtPesquisaProduto.Text.Trim, "*") + 1
+        If frmConsultaProdutos.Visible Then
+            frmConsultaProdutos.Close()
+        End If
         frmConsultaProdutos.Owner = Me
         frmConsultaProdutos.Tag = Mid(txtPesquisaProduto.Text.Trim, i, 100)
         frmConsultaProdutos.ShowDialog()
