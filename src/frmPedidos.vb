@@ -5,6 +5,7 @@
 Public Class frmPedidos
     Dim vdadosoriginais As Array
     Dim vdadosatuais As Array
+    Dim vNovoRegistro As Boolean = False
 
     Private Sub frmPedidos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Tag = "TBPEDIDOS"
@@ -22,14 +23,14 @@ Public Class frmPedidos
         txtCodigo.BackColor = vCorDestaqueCampo
     End Sub
 
-    ''' <summary>Loads the quote with this code, or readies a new one ("&lt;AUT&gt;") when there is none.</summary>
+    ''' <summary>Loads the quote with this code, or readies a new one ("&lt;AUT&gt;") when there is none or cmdAdd asks for one.</summary>
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
         txtCodigo.BackColor = vCorPadraoCampo
         If txtCodigo.Text.Trim = "" Or Not IsNumeric(txtCodigo.Text) Then Exit Sub
         txtCodigo.Enabled = False
         Dim vPedido As New clnPedidos
         vPedido.Buscar("idpedido", CInt(txtCodigo.Text))
-        If vPedido.NumRegistros > 0 Then
+        If vPedido.NumRegistros > 0 And Not vNovoRegistro Then
             cbotipo.SelectedIndex = vPedido.tipo
             If vPedido.datapedido > Date.MinValue Then mskdatapedido.Text = vPedido.datapedido.ToString("dd/MM/yyyy")
             If BuscaDescricao(cbocodfornecedor, "tbfornecedores", "codfornecedor", vPedido.codfornecedor, "nomerazao") Then lblcodfornecedor.Text = vPedido.codfornecedor
@@ -57,8 +58,10 @@ Public Class frmPedidos
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
         cmdCancelar_Click(sender, e)
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     Private Function critica() As String
@@ -139,9 +142,13 @@ Public Class frmPedidos
         End If
         Dim vPedido As New clnPedidos
         vPedido.idpedido = CInt(txtCodigo.Text)
-        vPedido.Excluir()
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbpedidos")
-        MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+        Try
+            vPedido.Excluir()
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbpedidos")
+            MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+        End Try
         cmdCancelar_Click(sender, e)
     End Sub
 
