@@ -6,6 +6,7 @@
 Public Class frmEmprestimos
     Dim vdadosoriginais As Array
     Dim vdadosatuais As Array
+    Dim vNovoRegistro As Boolean = False
 
     Private Sub frmEmprestimos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ConfigForm(Me)
@@ -28,14 +29,14 @@ Public Class frmEmprestimos
         txtCodigo.BackColor = vCorDestaqueCampo
     End Sub
 
-    ''' <summary>Loads the loan with this code, or readies a new one ("&lt;AUT&gt;") when there is none.</summary>
+    ''' <summary>Loads the loan with this code, or readies a new one ("&lt;AUT&gt;") when there is none or cmdAdd asks for one.</summary>
     Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
         txtCodigo.BackColor = vCorPadraoCampo
         If txtCodigo.Text.Trim = "" Or Not IsNumeric(txtCodigo.Text) Then Exit Sub
         txtCodigo.Enabled = False
         Dim vEmprestimo As New clnEmprestimos
         vEmprestimo.Buscar("idemprestimo", CInt(txtCodigo.Text))
-        If vEmprestimo.NumRegistros > 0 Then
+        If vEmprestimo.NumRegistros > 0 And Not vNovoRegistro Then
             If BuscaDescricao(cbocodcliente, "tbclientes", "codcliente", vEmprestimo.codcliente, "nomerazao") Then lblcodcliente.Text = vEmprestimo.codcliente
             If vEmprestimo.data > Date.MinValue Then mskdata.Text = vEmprestimo.data.ToString("dd/MM/yyyy")
             ParaAlterar(GroupBox2)
@@ -52,8 +53,10 @@ Public Class frmEmprestimos
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
         cmdCancelar_Click(sender, e)
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     Private Function critica() As String
@@ -122,9 +125,13 @@ Public Class frmEmprestimos
         End If
         Dim vEmprestimo As New clnEmprestimos
         vEmprestimo.idemprestimo = CInt(txtCodigo.Text)
-        vEmprestimo.Excluir()
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
-        MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+        Try
+            vEmprestimo.Excluir()
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
+            MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+        End Try
         cmdCancelar_Click(sender, e)
     End Sub
 
