@@ -36,6 +36,9 @@ Partial Public Class frmPDV
             If Not IsNumeric(txtCodigo.Text) And Not txtCodigo.Text.ToUpper = "<AUT>" Then
                 cmdNovo_Click(sender, e)
             End If
+            If frmConsultaProdutos.Visible Then
+                frmConsultaProdutos.Close()
+            End If
             frmConsultaProdutos.Owner = Me
             frmConsultaProdutos.Tag = vPesquisa
             frmConsultaProdutos.ShowDialog()
