@@ -102,6 +102,9 @@ Partial Public Class frmOrcamentoServicoRapido
     End Sub
 
     Private Sub btnPesquisaProduto_Click(sender As Object, e As EventArgs) Handles btnPesquisaProduto.Click
+        If frmConsultaProdutos.Visible Then
+            frmConsultaProdutos.Close()
+        End If
         frmConsultaProdutos.Owner = Me
         frmConsultaProdutos.Tag = txtPesquisaProduto.Text.Trim
         frmConsultaProdutos.ShowDialog()
