@@ -337,6 +337,7 @@ Partial Public Class frmFechaVenda
                                     If CDec(vValorEntrada) > 0 Then clnCaixamovimento.Gravar()
                                 Catch ex As Exception
                                     MsgBox("Erro ao gravar movimento do caixa" & Chr(13) & ex.Message, MsgBoxStyle.Critical, "Atualiza movimento do caixa")
+                                    Throw
                                 End Try
                             End If
                         End If
@@ -397,8 +398,8 @@ Partial Public Class frmFechaVenda
             Exit Sub
         End Try
 
-        ' This is reached even when the inner handlers caught errors in the down payment's cash
-        ' entry, stock or commission posting.
+        ' This is reached even when the inner handlers caught errors in stock or commission
+        ' posting.
         vVendaConcretizada = True
         MsgBox("Operação realizada com sucesso", MsgBoxStyle.Information, Text)
 

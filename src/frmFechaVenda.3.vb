@@ -352,6 +352,8 @@ Partial Public Class frmFechaVenda
                                         End If
                                     Catch ex As Exception
                                         MsgBox("Erro ao gravar movimento do caixa" & Chr(13) & ex.Message, vbCritical, "Atualiza movimento do caixa")
+                                        vVendaConcretizada = False
+                                        Exit Sub
                                     End Try
                                 End If
                             End If
