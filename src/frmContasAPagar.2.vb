@@ -3,7 +3,7 @@ Imports System.Math
 Partial Public Class frmContasAPagar
     Inherits System.Windows.Forms.Form
 
-    Private vNovoRegistro As Boolean = False
+    Friend vNovoRegistro As Boolean = False
 
     Private Sub frmContasAReceber_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Enter moves to the next control as Tab would, so Enter never submits or types a newline
@@ -43,13 +43,14 @@ Partial Public Class frmContasAPagar
         EncheComboDesc(cbocodfornecedor, "tbfornecedores", "nomerazao", "codfornecedor", "nomerazao")
         EncheCombo(cboNumBanco, "tbbancos", "numbanco", 0, 1)
         EncheCombo(cboespecie, "tbformaefetivapg", "descricao", 0, 1)
-        ' A numeric Tag opens the form on that entry. The lookup is called directly rather than
-        ' waiting for a real focus change.
+        ' A numeric Tag opens the form on that entry, or on a new one when the caller has set
+        ' vNovoRegistro. The lookup is called directly rather than waiting for a real focus change.
         If IsNumeric(Me.Tag) Then
             txtCodigo.Text = Me.Tag
             txtCodigo.Focus()
             txtCodigo_LostFocus(sender, e)
         End If
+        vNovoRegistro = False
     End Sub
 
     Private Sub txtCodigo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.GotFocus
@@ -59,7 +60,7 @@ Partial Public Class frmContasAPagar
     Private Sub txtCodigo_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtCodigo.KeyUp
         Select Case e.KeyCode
             Case Keys.Escape : Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space : Exit Sub
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space : Exit Sub
         End Select
         ' For a key outside the top-row and keypad digits, the matching character is removed and
         ' the caret goes to the end.

@@ -319,14 +319,18 @@ Partial Public Class frmContasAPagar
         If Res = vbYes Then
             ' The log runs after the delete and uses the snapshots taken when the record was last
             ' loaded or saved.
-            Classe.Excluir()
-            MsgBox("Registro Excluido com Sucesso", 64, "Aviso")
+            Try
+                Classe.Excluir()
+                MsgBox("Registro Excluido com Sucesso", 64, "Aviso")
 
-            '<LOG>
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, _
-                    4, "", txtCodigo.Text, _
-                    vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
-            '</LOG>
+                '<LOG>
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, _
+                        4, "", txtCodigo.Text, _
+                        vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                '</LOG>
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
         Else
             MsgBox("Operação Cancelada", 64, "Aviso")
         End If

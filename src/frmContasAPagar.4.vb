@@ -193,10 +193,10 @@ Partial Public Class frmContasAPagar
 
     Private Sub mskparcela_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mskparcela.KeyUp
         ' Key values 48–57 are the top-row digits, 96–105 the numeric keypad digits, and 8 is
-        ' Backspace. Any other key removes every occurrence of Chr(KeyValue) from the text, not
-        ' only the one just typed.
+        ' Backspace. Any other key removes every occurrence of Chr(KeyValue), ignoring case, from
+        ' the text, not only the one just typed.
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            mskparcela.Text = Replace(mskparcela.Text, Chr(e.KeyValue), "")
+            mskparcela.Text = Replace(mskparcela.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             mskparcela.SelectionStart = Len(mskparcela.Text)
         End If
     End Sub
