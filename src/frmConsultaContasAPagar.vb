@@ -33,10 +33,11 @@ Public Class frmConsultaContasAPagar
     End Sub
 
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
+        frmContasAPagar.vNovoRegistro = True
         abreConta("999999")
     End Sub
 
-    ''' <summary>Shows the account pIdcc in frmContasAPagar (a code no account has starts a new one) and filters again after it closes.</summary>
+    ''' <summary>Shows the account pIdcc in frmContasAPagar (a new one when vNovoRegistro is set there) and filters again after it closes.</summary>
     Private Sub abreConta(ByVal pIdcc As String)
         If Not PodeAcessar("frmContasAPagar", True) Then
             MsgBox("Desculpe, Você não tem acesso a essa opção", MsgBoxStyle.Exclamation, Text)
