@@ -3,7 +3,7 @@ Imports System.Math
 Partial Public Class frmContasAReceber
     Inherits System.Windows.Forms.Form
 
-    Private vNovoRegistro As Boolean = False
+    Friend vNovoRegistro As Boolean = False
 
     ''' <summary>
     ''' Fills the combos before any entry is loaded, so the codes read from a loaded entry can be
@@ -31,6 +31,7 @@ Partial Public Class frmContasAReceber
             txtCodigo.Focus()
             txtCodigo_LostFocus(sender, e)
         End If
+        vNovoRegistro = False
 
         btnPromissoria.Visible = True
         btnPromissoria.Enabled = True
