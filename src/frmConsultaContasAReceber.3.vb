@@ -475,6 +475,7 @@ Partial Public Class frmConsultaContasAReceber
         If PodeAcessar("frmContasAReceber", True) = True Then
             frmcontasareceber.Owner = Me
             frmcontasareceber.Tag = "999999"
+            frmcontasareceber.vNovoRegistro = True
             frmcontasareceber.txtCodigo.Text = "999999"
             frmcontasareceber.chkAgrupamento.Checked = False
             frmcontasareceber.ShowDialog()

@@ -483,8 +483,7 @@ Partial Public Class frmConsultaContasAReceber
         If InStr(smtpserver, "gmail.com") > 1 Then smtp.EnableSsl = True
 
         smtp.Host = smtpserver
-        smtp.Port = portasmtp
-        smtp.Credentials = New System.Net.NetworkCredential(emailenvio, senhaemail)
+        smtp.Credentials = New System.Net.NetworkCredential(If(Trim(usuarioemail) = "", emailenvio, usuarioemail), senhaemail)
 
 
         msg.IsBodyHtml = True
@@ -537,6 +536,7 @@ Partial Public Class frmConsultaContasAReceber
         msg.Body = pretorno.ToString()
 
         Try
+            smtp.Port = portasmtp
             smtp.Send(msg)
 
             ' The log is written only after Send returns without an exception.
