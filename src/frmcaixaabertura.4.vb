@@ -237,10 +237,14 @@ Partial Public Class frmcaixaabertura
         If MsgBox("Deseja excluir a abertura do caixa de " & dtpdataabertura.Text & " ?", vbQuestion + vbYesNo, "Atenção") <> vbYes Then Exit Sub
         Dim Caixa As New clnCaixaAbertura
         Caixa.idcaixa = CInt(txtCodigo.Text)
-        Caixa.Excluir()
-        gravaLog(vUsuario, vOperador, Name, Text, 4, "EXCLUSÃO DO CAIXA DO DIA " & dtpdataabertura.Text, Caixa.idcaixa, vdadosoriginais, vdadosatuais, "tbcaixa")
-        If dtpdataabertura.Value.Date = Date.Today Then vCaixaAberto = False
-        MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+        Try
+            Caixa.Excluir()
+            gravaLog(vUsuario, vOperador, Name, Text, 4, "EXCLUSÃO DO CAIXA DO DIA " & dtpdataabertura.Text, Caixa.idcaixa, vdadosoriginais, vdadosatuais, "tbcaixa")
+            If dtpdataabertura.Value.Date = Date.Today Then vCaixaAberto = False
+            MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
+        Catch ex As Exception
+            MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Text)
+        End Try
         cmdCancelar_Click(sender, e)
     End Sub
 
@@ -301,7 +305,7 @@ Partial Public Class frmcaixaabertura
 
     Private Sub txtnumerocaixa_KeyUp(sender As Object, e As KeyEventArgs) Handles txtnumerocaixa.KeyUp
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            txtnumerocaixa.Text = Replace(txtnumerocaixa.Text, Chr(e.KeyValue), "")
+            txtnumerocaixa.Text = Replace(txtnumerocaixa.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtnumerocaixa.SelectionStart = Len(txtnumerocaixa.Text)
         End If
     End Sub
@@ -334,7 +338,9 @@ Partial Public Class frmcaixaabertura
         If vFlatForm Then
             e.Graphics.TranslateTransform(5, ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90.0F)
-            e.Graphics.DrawString(Text.ToUpper, New Font("Arial", 10, FontStyle.Bold), Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            Using vFont As New Font("Arial", 10, FontStyle.Bold)
+                e.Graphics.DrawString(Text.ToUpper, vFont, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            End Using
         End If
     End Sub
 
