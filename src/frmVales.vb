@@ -10,6 +10,7 @@ Public Class frmVales
     Private vdadosoriginais As Array
     Private vdadosatuais As Array
     Private DataInclusao As Date
+    Private vNovoRegistro As Boolean = False
     Private Sub frmVales_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then 'Enter
             e.Handled = True
@@ -83,14 +84,15 @@ Public Class frmVales
             Case Keys.Escape
                 Me.Close()
 
-            Case Keys.ShiftKey Or Keys.Back Or Keys.Left Or Keys.Right Or Keys.Up Or Keys.Down
+            Case Keys.ShiftKey, Keys.Back, Keys.Left, Keys.Right, Keys.Up, Keys.Down
                 Exit Sub
                 ' do nothing
         End Select
         ' Keys outside the digit rows (48-57) and the keypad digits (96-105) have their character
-        ' removed from the whole text. For example, KeyValue 65 removes every "A".
+        ' removed from the whole text, ignoring case. For example, KeyValue 65 removes every "A"
+        ' and "a".
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then  '0-9 apanas
-            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")
+            txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text) 'posiciona o cursor no fim da string
         End If
     End Sub
@@ -108,7 +110,7 @@ Public Class frmVales
         lcl.idvale = txtCodigo.Text
         lcl.Buscar("idvale", txtCodigo.Text)
 
-        If lcl.NumRegistros > 0 Then
+        If lcl.NumRegistros > 0 And Not vNovoRegistro Then
             ' Dates in 1900 or earlier count as not set and leave the control unchanged.
             If Year(lcl.data) > 1900 Then
                 mskdata.Text = lcl.data
@@ -207,10 +209,12 @@ Public Class frmVales
             Exit Sub
         End If
 
-        ' txtCodigo_LostFocus looks this id up. When no vale carries it, the not-found branch
+        ' txtCodigo_LostFocus looks this id up. The flag sends it to the not-found branch, which
         ' clears the form, writes "<AUT>" and switches the buttons to insert mode.
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     Private Sub cmdIncluir_Click(sender As Object, e As EventArgs) Handles cmdIncluir.Click
@@ -461,8 +465,13 @@ Public Class frmVales
 
         ' 6 is the Yes answer of MsgBox.
         If iResp = 6 Then
-            lcl.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Try
+                lcl.Excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+                Exit Sub
+            End Try
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
             Exit Sub
@@ -734,6 +743,7 @@ Public Class frmVales
                 objPreview.WindowState = FormWindowState.Maximized
                 objPreview.ShowInTaskbar = True
                 objPreview.ShowDialog()
+                objPreview.Dispose()
             Catch exc As Exception
                 MsgBox(exc.Message + vbNewLine + exc.StackTrace, MsgBoxStyle.Critical)
             End Try
