@@ -77,7 +77,7 @@ Public Class frmInformaPgto
         If InStr(vSmtpserver, "desenvolvedor.example") > 1 Then SmtpMail.EnableSsl = False
 
         SmtpMail.Host = vSmtpserver
-        SmtpMail.Credentials = New System.Net.NetworkCredential(vEmail, vSmtpSenha)   'seu email e senha para logar no servidor smtp
+        SmtpMail.Credentials = New System.Net.NetworkCredential(If(Trim(vSmtpUsuario) = "", vEmail, vSmtpUsuario), vSmtpSenha)   'seu email e senha para logar no servidor smtp
         mail.IsBodyHtml = True
 
         ' -----------------
