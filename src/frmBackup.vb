@@ -758,6 +758,7 @@ Public Class frmBackup
             e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(ThirdString, SecondFont, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            SecondFont.Dispose()
         End If
     End Sub
 
