@@ -1,6 +1,8 @@
 Partial Public Class frmChamados
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
     Private Sub frmChamados_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' F2, F3 and F4 are shortcuts to add, change and remove an item.
         Select Case e.KeyValue
@@ -180,6 +182,7 @@ Partial Public Class frmChamados
             e.Graphics.TranslateTransform(5, Me.ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(Me.Text.ToUpper, myFont1, Brushes.White, 0, 0, StringFormat.GenericTypographic)
+            myFont1.Dispose()
         End If
     End Sub
 
@@ -283,7 +286,7 @@ Partial Public Class frmChamados
         txtCodigo.Enabled = False
         Dim chamado As New clnChamados
         chamado.Buscar("idchamado", CInt(txtCodigo.Text))
-        If chamado.NumRegistros > 0 Then
+        If chamado.NumRegistros > 0 And Not vNovoRegistro Then
             txtcodcliente.Text = chamado.codcliente
             If chamado.data > Date.MinValue Then dtpdata.Value = chamado.data
             mskhorario.Text = chamado.horario
@@ -325,8 +328,10 @@ Partial Public Class frmChamados
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     ''' <summary>The screen's data, into the call (the attendance data it holds are kept).</summary>
@@ -418,8 +423,12 @@ Partial Public Class frmChamados
         If MsgBox("Confirma a exclusão do chamado e dos seus itens?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
             Dim chamado As New clnChamados
             chamado.idchamado = CInt(txtCodigo.Text)
-            chamado.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbchamados")
+            Try
+                chamado.Excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbchamados")
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
             cmdCancelar_Click(sender, e)
         End If
     End Sub
