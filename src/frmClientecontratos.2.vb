@@ -1,6 +1,8 @@
 Partial Public Class frmClientecontratos
     Inherits System.Windows.Forms.Form
 
+    Private vNovoRegistro As Boolean = False
+
     Private Sub frmClientecontratos_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Convert.ToChar(13) Then   'tecla enter =  chr(13) 
             e.Handled = True
@@ -45,7 +47,7 @@ Partial Public Class frmClientecontratos
         Select Case e.KeyCode
             Case Keys.Escape
                 Me.Close()
-            Case Keys.LButton Or Keys.RButton Or Keys.MButton Or Keys.Back Or Keys.ShiftKey Or Keys.Space
+            Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
 
@@ -91,7 +93,7 @@ Partial Public Class frmClientecontratos
         txtCodigo.Enabled = False
         Dim contrato As New clnClientecontratos
         contrato.Buscar("idclientecontrato", CInt(txtCodigo.Text))
-        If contrato.NumRegistros > 0 Then
+        If contrato.NumRegistros > 0 And Not vNovoRegistro Then
             txtnumerocontrato.Text = contrato.numerocontrato
             cbocodcliente.Text = ""
             BuscaDescricao(cbocodcliente, "tbclientes", "codcliente", contrato.codcliente, "nomerazao")
@@ -115,8 +117,10 @@ Partial Public Class frmClientecontratos
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
+        vNovoRegistro = True
         txtCodigo.Text = "99999"
         txtCodigo_LostFocus(sender, e)
+        vNovoRegistro = False
     End Sub
 
     Private Function critica() As String
@@ -191,8 +195,12 @@ Partial Public Class frmClientecontratos
         If MsgBox("Confirma a exclusão do contrato e dos seus itens?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
             Dim contrato As New clnClientecontratos
             contrato.idclientecontrato = CInt(txtCodigo.Text)
-            contrato.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Try
+                contrato.Excluir()
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            Catch ex As Exception
+                MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
+            End Try
             cmdCancelar_Click(sender, e)
         End If
     End Sub
