@@ -37,7 +37,7 @@ Partial Public Class frmOrdemServico
     ''' <summary>Whole-number fields: only digits (top row and keypad) and Backspace stay.</summary>
     Private Sub numero_KeyUp(sender As Object, e As KeyEventArgs) Handles txtidosgarantia.KeyUp, txtqtdacessorios.KeyUp, mskhodometro.KeyUp, cboidchamado.KeyUp
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            sender.Text = Replace(sender.Text, Chr(e.KeyValue), "")
+            sender.Text = Replace(sender.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             sender.SelectionStart = Len(sender.Text)
         End If
     End Sub
@@ -529,6 +529,7 @@ Partial Public Class frmOrdemServico
             e.Graphics.TranslateTransform(5, ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(Me.Text.ToUpper, fnt, System.Drawing.Brushes.White, 0, 0, System.Drawing.StringFormat.GenericTypographic)
+            fnt.Dispose()
         End If
     End Sub
 
