@@ -353,7 +353,7 @@ Partial Public Class frmOrcamentoServ
 
     Private Sub txtIdCodServico_KeyUp(sender As Object, e As KeyEventArgs) Handles txtIdCodServico.KeyUp
         If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
-            txtIdCodServico.Text = Replace(txtIdCodServico.Text, Chr(e.KeyValue), "")
+            txtIdCodServico.Text = Replace(txtIdCodServico.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtIdCodServico.SelectionStart = Len(txtIdCodServico.Text)
         End If
     End Sub
@@ -418,6 +418,7 @@ Partial Public Class frmOrcamentoServ
             e.Graphics.TranslateTransform(5, ClientSize.Height - 15)
             e.Graphics.RotateTransform(-90)
             e.Graphics.DrawString(Me.Text.ToUpper, fnt, System.Drawing.Brushes.White, 0, 0, System.Drawing.StringFormat.GenericTypographic)
+            fnt.Dispose()
         End If
     End Sub
 
