@@ -184,13 +184,13 @@ Public Class frmFechaOS
             mskAcrescimoServ.Text = FormatNumber(curAcrescimoServ, 2)
             mskDescontoServ.Text = FormatNumber(curDescontoServ, 2)
         Else
-            ' A percentage is set only when Val of the text is above zero; otherwise it stays 0.
+            ' A percentage is set only when the text is a number above zero; otherwise it stays 0.
             ' The amount is rounded to 2 places before dividing. A positive amount against a zero
             ' base raises DivideByZeroException.
-            If Val(mskDescontoPg.Text) > 0 Then curPercDescontoPg = (CDec(FormatNumber(mskDescontoPg.Text, 2)) * 100) / curValorProd
-            If Val(mskAcrescimoPg.Text) > 0 Then curPercAcrescimoPg = (CDec(FormatNumber(mskAcrescimoPg.Text, 2)) * 100) / curValorProd
-            If Val(mskDescontoServ.Text) > 0 Then curPercDescontoServ = (CDec(FormatNumber(mskDescontoServ.Text, 2)) * 100) / curValorServ
-            If Val(mskAcrescimoServ.Text) > 0 Then curPercAcrescimoServ = (CDec(FormatNumber(mskAcrescimoServ.Text, 2)) * 100) / curValorServ
+            If IsNumeric(mskDescontoPg.Text) AndAlso CDec(mskDescontoPg.Text) > 0 Then curPercDescontoPg = (CDec(FormatNumber(mskDescontoPg.Text, 2)) * 100) / curValorProd
+            If IsNumeric(mskAcrescimoPg.Text) AndAlso CDec(mskAcrescimoPg.Text) > 0 Then curPercAcrescimoPg = (CDec(FormatNumber(mskAcrescimoPg.Text, 2)) * 100) / curValorProd
+            If IsNumeric(mskDescontoServ.Text) AndAlso CDec(mskDescontoServ.Text) > 0 Then curPercDescontoServ = (CDec(FormatNumber(mskDescontoServ.Text, 2)) * 100) / curValorServ
+            If IsNumeric(mskAcrescimoServ.Text) AndAlso CDec(mskAcrescimoServ.Text) > 0 Then curPercAcrescimoServ = (CDec(FormatNumber(mskAcrescimoServ.Text, 2)) * 100) / curValorServ
 
             ' The amounts are rebuilt from unrounded percentages, so the total keeps full
             ' precision. For example, a parts value of 300,00 with a discount of 10,00 gives
