@@ -11,14 +11,16 @@ Public Module modOrdemServico
         vPar.Buscar("idparametro", 1)
         If vPar.smtpserver & "" = "" Or vPar.email & "" = "" Then Return "Servidor SMTP ou e-mail da empresa não informados nos Parâmetros do Sistema"
         Try
-            Dim vMsg As New System.Net.Mail.MailMessage(vPar.email.Trim, pPara, pAssunto, pMensagem)
+            Using vMsg As New System.Net.Mail.MailMessage(vPar.email.Trim, pPara, pAssunto, pMensagem)
             vMsg.IsBodyHtml = True
             vMsg.CC.Add(vPar.email.Trim)
             If pAnexo <> "" Then vMsg.Attachments.Add(New System.Net.Mail.Attachment(pAnexo))
-            Dim vSmtp As New System.Net.Mail.SmtpClient(vPar.smtpserver, Val(vPar.portasmtp))
+            Using vSmtp As New System.Net.Mail.SmtpClient(vPar.smtpserver, Val(vPar.portasmtp))
             vSmtp.EnableSsl = vPar.usarssl
             vSmtp.Credentials = New System.Net.NetworkCredential(vPar.email.Trim, New ClsCrypto().clsCrypto(vPar.senhaemail, False, "CAT", True))
             vSmtp.Send(vMsg)
+            End Using
+            End Using
         Catch ex As Exception
             Return "Não foi possível enviar o e-mail: " & ex.Message
         End Try
