@@ -250,12 +250,11 @@ Public Class clnNfeitens
         t = ValorAProcurar.GetType
         If t.ToString = "System.String" Or t.ToString = "System.Char" Then
             Sql = "Select * From cat.tbnfeitens Where " & _
-                   Campo & "=" & "'" & ValorAProcurar & "'"
+                   Campo & "=" & "'" & Replace(CStr(ValorAProcurar), "'", "''") & "'"
         Else
             Sql = "Select * From cat.tbnfeitens Where " & _
                    Campo & "=" & ValorAProcurar & ""
         End If
-        Sql = Replace(Sql, "''", "'")
         Dim objDados As New clsDados
         Dim Tabela As DataSet
         Tabela = objDados.RetornarDataSet(Sql)
