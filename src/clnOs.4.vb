@@ -62,7 +62,9 @@ Partial Public Class clnOs
     Private Function FiltrosOS(ByVal Trios() As String, ByVal pCampoData As String, ByVal pDataInicial As String, ByVal pDataFinal As String, ByVal Valores As List(Of Object)) As String
         Dim Sql As New System.Text.StringBuilder(" Where 1 = 1")
         For i As Integer = 0 To Trios.Length - 3 Step 3
-            If Trios(i).Trim <> "" Then
+            If Trios(i).Trim <> "" AndAlso Trim(LCase(Trios(i + 1))) Like "is*null" Then
+                Sql.Append(" And " & Trios(i) & " " & Trios(i + 1))
+            ElseIf Trios(i).Trim <> "" Then
                 Sql.Append(" And " & Trios(i) & " " & Trios(i + 1) & " @p" & Valores.Count)
                 Valores.Add(clsDados.ValorDoLiteral(Trios(i + 2)))
             End If

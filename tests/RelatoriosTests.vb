@@ -534,6 +534,17 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub Nao_entregues_sem_as_entregues()
+        Dim Aberta As Integer = NovaOS("CLIENTE NAO ENTREGUE", -1)
+        Dim Entregue As Integer = NovaOS("CLIENTE JA ENTREGUE", -1, Dia(0))
+        Dim f As frmImpServ = Abre(Of frmImpServ)("OS-SINTÉTICO")
+        f.chkNaoEntregues.Checked = True
+        f.cmdConfirma.PerformClick()
+        Assert.Contains(Aberta.ToString, Coluna("dsOsSintetico", "idos"))
+        Assert.DoesNotContain(Entregue.ToString, Coluna("dsOsSintetico", "idos"))
+    End Sub
+
+    <Fact>
     Public Sub Recibo_da_OS_com_os_pagamentos()
         Dim IdOS As Integer = NovaOS("CLIENTE DO RECIBO DA OS", 0)
         Dim Orcamento As Integer = Id("insert into cat.tborcamentosserv (idos, valorservicos) values (" & IdOS & ", 150)")
