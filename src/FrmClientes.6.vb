@@ -419,7 +419,9 @@ Partial Public Class FrmClientes
         Dim vAltura As Single = vFont.GetHeight(e.Graphics)
         Dim x As Single = e.MarginBounds.Left
         Dim y As Single = e.MarginBounds.Top
-        e.Graphics.DrawString(Me.Text.ToUpper, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, x, y)
+        Using vFontTitulo As New Font("Arial", 12, FontStyle.Bold)
+            e.Graphics.DrawString(Me.Text.ToUpper, vFontTitulo, Brushes.Black, x, y)
+        End Using
         y += vAltura * 2
         For Each vLinha As String In {Label69.Text & " " & txtCodCliente.Text,
                                       Label67.Text & " " & txtNomeRazao.Text,
@@ -437,6 +439,7 @@ Partial Public Class FrmClientes
             e.Graphics.DrawString(vRow.Cells(0).Value & "  " & vRow.Cells(2).Value & "  " & vRow.Cells(3).Value & "  " & vRow.Cells(5).Value, vFont, Brushes.Black, x, y)
             y += vAltura
         Next
+        vFont.Dispose()
         e.HasMorePages = False
     End Sub
 

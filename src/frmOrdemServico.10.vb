@@ -324,6 +324,7 @@ Partial Public Class frmOrdemServico
             vY += Relatorio.Graphics.MeasureString(vTexto, vFonte, 250).Height
         Next
         RodapeCupom(Relatorio, paginaAtual, vY + 10)
+        vFonte.Dispose()
         Relatorio.HasMorePages = False
     End Sub
 

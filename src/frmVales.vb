@@ -891,6 +891,13 @@ Public Class frmVales
 
         Rodape(Relatorio, paginaAtual)
         paginaAtual += 1
+        formato.Dispose()
+        caneta.Dispose()
+        fonteLinhaImp.Dispose()
+        fonteVale.Dispose()
+        fonteLinhaImp1.Dispose()
+        fonteTitulo.Dispose()
+        SF.Dispose()
         ' Another page is asked for only when the lines overflowed and rows remain.
         If LinhaImp1 > QuantLinhaImprimir And i <= (qtdRegistros - 1) Then
             Relatorio.HasMorePages = True

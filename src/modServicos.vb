@@ -334,6 +334,9 @@ Public Module modServicos
         End If
         vY += 2
         Relatorio.Graphics.DrawLine(Pens.Black, Relatorio.MarginBounds.Left, vY, Relatorio.MarginBounds.Right, vY)
+        vFonteEmpresa.Dispose()
+        vFonte.Dispose()
+        vFonteTitulo.Dispose()
         Return CInt(vY + pEspaco)
     End Function
 
@@ -345,6 +348,8 @@ Public Module modServicos
         Relatorio.Graphics.DrawLine(Pens.Black, Relatorio.MarginBounds.Left, vY, Relatorio.MarginBounds.Right, vY)
         Relatorio.Graphics.DrawString("Emitido em " & Now.ToString("g"), vFonte, Brushes.Black, Relatorio.MarginBounds.Left, vY + 2)
         Relatorio.Graphics.DrawString("Página " & pPagina, vFonte, Brushes.Black, Relatorio.MarginBounds.Right, vY + 2, vDireita)
+        vFonte.Dispose()
+        vDireita.Dispose()
     End Sub
 
     ''' <summary>Header of the receipt (roll paper): company, city/UF, title and dashes, from pPosY. Returns the next Y position.</summary>
@@ -362,6 +367,8 @@ Public Module modServicos
         vY += vFonteEmpresa.GetHeight(Relatorio.Graphics)
         Relatorio.Graphics.DrawString(StrDup(44, "-"), vFonte, Brushes.Black, 0, vY)
         vY += vFonte.GetHeight(Relatorio.Graphics)
+        vFonteEmpresa.Dispose()
+        vFonte.Dispose()
         Return CInt(vY)
     End Function
 
@@ -370,6 +377,7 @@ Public Module modServicos
         Dim vFonte As New Font("Courier New", 6)
         Relatorio.Graphics.DrawString(StrDup(44, "-"), vFonte, Brushes.Black, 0, pPosY)
         Relatorio.Graphics.DrawString("Emitido em " & Now.ToString("g") & "  Pág. " & pPagina, vFonte, Brushes.Black, 0, pPosY + vFonte.GetHeight(Relatorio.Graphics))
+        vFonte.Dispose()
     End Sub
 
 #End Region
