@@ -240,6 +240,11 @@ Public Class TabelasTests
         Assert.Equal("9999998", Tela.txtCodigo.Text)
         Assert.Equal("MUNICIPIO TESTE", Tela.txtDescricao.Text)
         Assert.Equal("99", Tela.txtcoduf.Text)
+
+        ' A name with an apostrophe is saved as typed.
+        Tela.txtDescricao.Text = "PAU D'ARCO"
+        Tela.cmdAlterar.PerformClick()
+        Assert.Equal("PAU D'ARCO", Valor("select descricao from cat.tbmunicipio where codmunibge = '9999998'"))
         Tela.Close()
     End Sub
 
