@@ -59,7 +59,7 @@ Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim ValorTipo As Type = ValorAProcurar.GetType
         If ValorTipo.ToString = "System.String" Or ValorTipo.ToString = "System.Char" Then
             'se for texto colocamos aspas
-            sSql = "Select * From cat.tbavisodebaixa Where " & Campo & "='" & Replace(IIf(vSGBD <> 0, Replace(CStr(ValorAProcurar), "\", "\\"), CStr(ValorAProcurar)), "'", "''") & "'"
+            sSql = "Select * From cat.tbavisodebaixa Where " & Campo & "='" & TratarTexto(CStr(ValorAProcurar)) & "'"
         Else
             'se for valor numerico nao colocamos aspas, isso vale para inteiro (int), double, decimal, single, etc
             sSql = "Select * From cat.tbavisodebaixa Where " & Campo & "=" & ValorAProcurar & ""

@@ -90,14 +90,6 @@ Public Class clnImagens
         End Set
     End Property
 
-    Private Function TratarTexto(pTexto As String) As String
-        Dim texto As String = Replace(pTexto, "'", "''")
-        If modMileRo.vSGBD <> 0 Then
-            texto = Replace(texto, "\", "\\")
-        End If
-        Return texto
-    End Function
-
     Function BuscarCod() As Integer
         Dim strSQL As String
         Dim db As clsDados

@@ -39,16 +39,11 @@ Public Class clnMotivosnaprov
         BuscarCod = vdados.RetornarIdNumerico(vSql)
         If BuscarCod = 0 Then BuscarCod = 1
     End Function
-    Private Shared Function EscaparSql(ByVal pValor As String) As String
-        Dim vTexto As String = Replace(pValor, "'", "''")
-        If vSGBD <> 0 Then vTexto = Replace(vTexto, "\", "\\")
-        Return vTexto
-    End Function
     Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Dim vSql As String
         Dim vTipo As Type = ValorAProcurar.GetType
         If vTipo.ToString = "System.String" Or vTipo.ToString = "System.Char" Then
-            vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "='" & EscaparSql(CStr(ValorAProcurar)) & "'"
+            vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "='" & TratarTexto(CStr(ValorAProcurar)) & "'"
         Else
             vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "=" & ValorAProcurar & ""
         End If
@@ -66,7 +61,7 @@ Public Class clnMotivosnaprov
         Dim vSql As String
         Dim vTipo As Type = ValorAProcurar.GetType
         If vTipo.ToString = "System.String" Or vTipo.ToString = "System.Char" Then
-            vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "='" & EscaparSql(CStr(ValorAProcurar)) & "' and idmotivonaprov = " & pIdPk & " "
+            vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "='" & TratarTexto(CStr(ValorAProcurar)) & "' and idmotivonaprov = " & pIdPk & " "
         Else
             vSql = "Select * From cat.tbmotivosnaprov Where " & Campo & "=" & ValorAProcurar & "  and idmotivonaprov = " & pIdPk & " "
         End If
@@ -90,7 +85,7 @@ Public Class clnMotivosnaprov
         sql.Append(") ")
 
         sql.Append(" VALUES (")
-        sql.Append("'" & EscaparSql(Replace(mdescricao, "'", "")) & "'")
+        sql.Append("'" & TratarTexto(Replace(mdescricao, "'", "")) & "'")
         sql.Append(", ")
         sql.Append("" & minviavel & "")
         sql.Append(");")
@@ -110,7 +105,7 @@ Public Class clnMotivosnaprov
         sql.Append("Update cat.tbmotivosnaprov ")
         sql.Append("set ")
         sql.Append("descricao=")
-        sql.Append("'" & EscaparSql(Replace(mdescricao, "'", "")) & "'")
+        sql.Append("'" & TratarTexto(Replace(mdescricao, "'", "")) & "'")
         sql.Append(", ")
         sql.Append("inviavel=")
         sql.Append("" & minviavel & "")

@@ -259,8 +259,7 @@ Partial Public Class clnprodutos
         Dim ds As DataSet
         Dim cln As clsDados
 
-        valor = valor.Replace("'", "''")
-        If vSGBD <> 0 Then valor = valor.Replace("\", "\\")
+        valor = TratarTexto(valor)
         cln = New clsDados
         ds = cln.RetornarDataSet("CALL cat.sp_pesquisargrid('" & campo & "', '" & parametro & "', '" & valor & "', '" & pStatusProduto & "', '" &
                cboCodDepartamento.Text & "', '" & lblCodDepartamento.Text & "', '" & cboCodGrupoProduto.Text & "', '" & lblCodGrupoProduto.Text & "', '" & cboCodSubGrupo.Text & "', '" & lblCodSubGrupo.Text & "', '" & cboFabricante.Text & "', '" & lblCodFabricante.Text & "', " & pRegistrosPorPagina & ", " & pPagina & "); ")

@@ -25,7 +25,7 @@ Public Class clnProdutoskit
         vTipoCampo = ValorAProcurar.GetType
 
         If vTipoCampo.ToString = "System.String" Or vTipoCampo.ToString = "System.Char" Then
-            SSQL = "Select * From cat.tbprodutoskit Where " & Campo & "='" & EscaparTexto(ValorAProcurar) & "'"
+            SSQL = "Select * From cat.tbprodutoskit Where " & Campo & "='" & TratarTexto(ValorAProcurar) & "'"
         Else
             SSQL = "Select * From cat.tbprodutoskit Where " & Campo & "=" & ValorAProcurar & ""
         End If
@@ -58,7 +58,7 @@ Public Class clnProdutoskit
         vTipoCampo = ValorAProcurar.GetType
 
         If vTipoCampo.ToString = "System.String" Or vTipoCampo.ToString = "System.Char" Then
-            SSQL = "Select * From cat.tbprodutoskit Where " & Campo & "='" & EscaparTexto(ValorAProcurar) & "' and idprodutokit = " & pIdPk & " "
+            SSQL = "Select * From cat.tbprodutoskit Where " & Campo & "='" & TratarTexto(ValorAProcurar) & "' and idprodutokit = " & pIdPk & " "
         Else
             SSQL = "Select * From cat.tbprodutoskit Where " & Campo & "=" & ValorAProcurar & "  and idprodutokit = " & pIdPk & " "
         End If
@@ -84,10 +84,6 @@ Public Class clnProdutoskit
             End If
         End If
     End Sub
-    Private Function EscaparTexto(ByVal pValor As Object) As String
-        If vSGBD = 0 Then Return Replace(CStr(pValor), "'", "''")
-        Return CStr(pValor).Replace("\", "\\").Replace("'", "''")
-    End Function
     Public Sub BuscarItem(ByVal pCodProduto As String, ByVal pcodprodutoitem As String)
         Dim SSQL As String
         Dim oDataSet As DataSet

@@ -136,6 +136,15 @@ Public Module modMileRo
         Return "server=" & vIPServer & ";port=" & vPortaBase & ";User Id=" & vUserBanco & ";password=" & vPswBanco & ";database=cat;Persist Security Info=True;Allow User Variables=True;Convert Zero Datetime=True;SslMode=None"
     End Function
 
+    ''' <summary>A text for an SQL literal between quotes: apostrophes doubled and, on MariaDB, backslashes too.</summary>
+    Public Function TratarTexto(pTexto As String) As String
+        Dim texto As String = Replace(pTexto, "'", "''")
+        If vSGBD <> 0 Then
+            texto = Replace(texto, "\", "\\")
+        End If
+        Return texto
+    End Function
+
     ''' <summary>A number typed in the user's format (1.234,56) written in the SQL format (1234.56).</summary>
     Public Function FormatoDecimalSql(ByVal Valor As Object) As String
         Dim Texto As String = If(Valor Is Nothing OrElse IsDBNull(Valor), "", CStr(Valor)).Trim
