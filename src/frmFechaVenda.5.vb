@@ -496,24 +496,19 @@ Partial Public Class frmFechaVenda
         ' only while today's register is open. A term above 1, or a term text that is not
         ' numeric, runs the current-account branch.
         If IsNumeric(mskPrazoPgDias.Text) AndAlso CInt(mskPrazoPgDias.Text) <= 1 Then
-            If CInt(mskPrazoPgDias.Text) > 1 Then
+            Dim vcaixaAbertura As New clnCaixaAbertura
+            ' The register check is passed today's date as a culture-formatted string.
+            vCaixaAberto = vcaixaAbertura.CaixaAberto(Date.Today.ToString)
+            If vCaixaAberto = True Then
+                Dim vClnCaixamovimento As New clnCaixamovimento
 
-            Else
-                Dim vcaixaAbertura As New clnCaixaAbertura
-                ' The register check is passed today's date as a culture-formatted string.
-                vCaixaAberto = vcaixaAbertura.CaixaAberto(Date.Today.ToString)
-                If vCaixaAberto = True Then
-                    Dim vClnCaixamovimento As New clnCaixamovimento
-
-                    If lbltipo.Text = "V" Or lbltipo.Text = "VP" Then
-                        vClnCaixamovimento.ExcluirMvAutomatico("idorcamento", CInt(lblIdOrcamento.Text))
-                    ElseIf lbltipo.Text = "S" Then
-                        vClnCaixamovimento.ExcluirMvAutomatico("idos", vOs)
-                    ElseIf lbltipo.Text = "O" Then
-                        vClnCaixamovimento.ExcluirMvAutomatico("idchamado", vChamado)
-                    End If
+                If lbltipo.Text = "V" Or lbltipo.Text = "VP" Then
+                    vClnCaixamovimento.ExcluirMvAutomatico("idorcamento", CInt(lblIdOrcamento.Text))
+                ElseIf lbltipo.Text = "S" Then
+                    vClnCaixamovimento.ExcluirMvAutomatico("idos", vOs)
+                ElseIf lbltipo.Text = "O" Then
+                    vClnCaixamovimento.ExcluirMvAutomatico("idchamado", vChamado)
                 End If
-
             End If
         Else
             ' Current-account movements are removed with type "R", keyed by budget id, OS id or
