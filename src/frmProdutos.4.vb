@@ -207,22 +207,27 @@ Partial Public Class frmProdutos
         If txtFoto01.Text.Trim.Length > 254 Then
             MsgBox("A imagem 01 não será gravada" & Chr(13) & "Verifique se o tamanho da imagem e/ou o tamanho da descrição do caminho da imagem" & Chr(13) & "Tamanho máximo imagem: " & vTamanhoMaximoImagens / 1024 & " kb" & Chr(13) & "Tamanho máximo do caminho da imagem: 255 caracteres", MsgBoxStyle.Exclamation, Me.Text)
             txtFoto01.Text = ""
+            vObjeto.tmpfoto01 = ""
         End If
         If txtFoto02.Text.Trim.Length > 254 Then
             MsgBox("A imagem 02 não será gravada" & Chr(13) & "Verifique se o tamanho da imagem e/ou o tamanho da descrição do caminho da imagem" & Chr(13) & "Tamanho máximo imagem: " & vTamanhoMaximoImagens / 1024 & " kb" & Chr(13) & "Tamanho máximo do caminho da imagem: 255 caracteres", MsgBoxStyle.Exclamation, Me.Text)
             txtFoto02.Text = ""
+            vObjeto.tmpfoto02 = ""
         End If
         If txtFoto03.Text.Trim.Length > 254 Then
             MsgBox("A imagem 03 não será gravada" & Chr(13) & "Verifique se o tamanho da imagem e/ou o tamanho da descrição do caminho da imagem" & Chr(13) & "Tamanho máximo imagem: " & vTamanhoMaximoImagens / 1024 & " kb" & Chr(13) & "Tamanho máximo do caminho da imagem: 255 caracteres", MsgBoxStyle.Exclamation, Me.Text)
             txtFoto03.Text = ""
+            vObjeto.tmpfoto03 = ""
         End If
         If txtFoto04.Text.Trim.Length > 254 Then
             MsgBox("A imagem 04 não será gravada" & Chr(13) & "Verifique se o tamanho da imagem e/ou o tamanho da descrição do caminho da imagem" & Chr(13) & "Tamanho máximo imagem: " & vTamanhoMaximoImagens / 1024 & " kb" & Chr(13) & "Tamanho máximo do caminho da imagem: 255 caracteres", MsgBoxStyle.Exclamation, Me.Text)
             txtFoto04.Text = ""
+            vObjeto.tmpfoto04 = ""
         End If
         If txtFoto05.Text.Trim.Length > 254 Then
             MsgBox("A imagem 05 não será gravada" & Chr(13) & "Verifique se o tamanho da imagem e/ou o tamanho da descrição do caminho da imagem" & Chr(13) & "Tamanho máximo imagem: " & vTamanhoMaximoImagens / 1024 & " kb" & Chr(13) & "Tamanho máximo do caminho da imagem: 255 caracteres", MsgBoxStyle.Exclamation, Me.Text)
             txtFoto05.Text = ""
+            vObjeto.tmpfoto05 = ""
         End If
 
         'Toda vez que o cliente selecionar produto Insumo, PERECÍVEL tem que ficar DESCLICADO
