@@ -225,7 +225,7 @@ Public Class frmProdutosGradePesquisa
 
         If lbltipo.Text = "0" Then
             Dim vcln As New clnProdutosgrade
-            ds = vcln.PesquisarGradeReduzido(lblcodproduto.Text, pcampo, pparametro, pvalor, "System.Integer", True, "", 0)
+            ds = vcln.PesquisarGradeReduzido(lblcodproduto.Text, pcampo, pparametro, pvalor, "System.Integer", True, campoOrcamento, valorCampoOrcamento)
         Else
             Dim clnProdutosvariacoes As New clnProdutosvariacoes
             ds = clnProdutosvariacoes.PesquisarGridProduto(lblcodproduto.Text, pcampo, pparametro, pvalor, "System.Integer")
@@ -288,6 +288,7 @@ Public Class frmProdutosGradePesquisa
             SendKeys.Send("{TAB}")
             Me.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, Me.Text)
         End Try
     End Sub
 
