@@ -40,7 +40,7 @@ Public Class frmQrcodePix
                 PicturePix.Visible = True
 
             Catch ex As Exception
-
+                MsgBox(ex.Message, vbCritical, Me.Text)
             End Try
 
         End If
