@@ -226,7 +226,9 @@ Public Class frmValesAcerto
         objfluxocaixa.operacao = "C"
         objfluxocaixa.especie = Mid(cboespecie.Text, 1, 2)
         objfluxocaixa.numcheque = txtnumcheque.Text
-        objfluxocaixa.idformaefetivapg = CInt(lblIdespecie.Text)
+        If IsNumeric(lblIdespecie.Text) Then
+            objfluxocaixa.idformaefetivapg = CInt(lblIdespecie.Text)
+        End If
 
         If IsNumeric(lblidbanco.Text) Then
             objfluxocaixa.codbanco = CInt(lblidbanco.Text)
