@@ -11,7 +11,7 @@ Public Class frmWhatsapp
     Private vTempoEntreMsgManual As Integer = 100
     ''' <summary>
     ''' The driver object exists from construction, but no browser runs until btnIniciar_Click calls
-    ''' Start; btnFinalizar_Click is the only place that closes it.
+    ''' Start; btnFinalizar_Click and a confirmed FormClosing close it.
     ''' </summary>
     Dim bot As Selenium.ChromeDriver = New Selenium.ChromeDriver()
     Dim press As Selenium.Keys = New Selenium.Keys()
@@ -118,7 +118,7 @@ Public Class frmWhatsapp
                         End If
                     Next
                 Else
-                    vLinkWhatsApp = "https://web.whatsapp.com/send?phone='+55@TELEFONE'" & "&text=" & txtMsg.Text
+                    vLinkWhatsApp = "https://web.whatsapp.com/send?phone='+55@TELEFONE'" & "&text=" & Uri.EscapeDataString(txtMsg.Text)
                     vLinkWhatsApp = vLinkWhatsApp.Replace("@TELEFONE", mskcelular.Text.Replace("-", "").Replace("(", "").Replace(")", ""))
                     Envio(vLinkWhatsApp)
                 End If
@@ -139,6 +139,7 @@ Public Class frmWhatsapp
 
                 End If
                 btnEnviar.Enabled = True
+                Exit Sub
             End Try
             Threading.Thread.Sleep(vTempoEntreMsgManual)
             btnEnviar.Enabled = True
@@ -221,19 +222,19 @@ Public Class frmWhatsapp
     End Sub
     Private Sub AtualizaContatoWhatsApp()
         Dim varH As New clnHistorico
-        With varH
-            ' Both CInt conversions run outside the Try below. A non-numeric order or client code
-            ' throws to the caller; only Gravar failures are swallowed.
-            .idos = CInt(frmOrdemServico.txtCodigo.Text)
-            .idcliente = CInt(txtcodcliente.Text)
-            .data_contato = Date.Today
-            ' A short time of "14:35" is stored as "1435".
-            .horario_contato = Mid(TimeOfDay.ToShortTimeString, 1, 5).Replace(":", "")
-            .assunto = 5
-            .texto = "Mensagem WhatsApp: " & txtMsg.Text
-            .usuario_contato = varCodUsuario
-        End With
         Try
+            With varH
+                ' Both CInt conversions run inside the Try. A non-numeric order or client code
+                ' skips the history record, as Gravar failures do.
+                .idos = CInt(frmOrdemServico.txtCodigo.Text)
+                .idcliente = CInt(txtcodcliente.Text)
+                .data_contato = Date.Today
+                ' A short time of "14:35" is stored as "1435".
+                .horario_contato = Mid(TimeOfDay.ToShortTimeString, 1, 5).Replace(":", "")
+                .assunto = 5
+                .texto = "Mensagem WhatsApp: " & txtMsg.Text
+                .usuario_contato = varCodUsuario
+            End With
             ' A failed history write is ignored; the message has already been sent.
             varH.Gravar()
         Catch ex As Exception
@@ -262,11 +263,13 @@ Public Class frmWhatsapp
             Else
                 MsgBox("Erro tentando executar o ChromeDriver:" & Chr(13) & ex.Message, vbCritical + vbOKOnly, Me.Text)
             End If
+            Cursor = Cursors.Default
+            Exit Sub
 
         End Try
 
 
-        ' This runs even when Start failed, so the buttons switch to the started state either way.
+        ' This runs only when Start succeeded, so the buttons switch to the started state.
         btnFinalizar.Enabled = True
         btnIniciar.Enabled = False
         btnEnviar.Enabled = True
@@ -345,6 +348,8 @@ Public Class frmWhatsapp
                 Select Case MsgBox("Deseja mesmo fechar essa janela?" & Chr(13) & "Isso encerrará a sessão do WhatsApp", vbQuestion + vbYesNo)
                     Case MsgBoxResult.No
                         e.Cancel = True
+                    Case MsgBoxResult.Yes
+                        bot.Close()
                 End Select
             End If
         End If

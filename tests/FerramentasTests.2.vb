@@ -145,7 +145,7 @@ Partial Public Class FerramentasTests
                     Clica(tela.btnIniciar)
                     Clica(tela.btnEnviar)
                     Dim Chrome As Selenium.ChromeDriver = Navegador(tela)
-                    Assert.Equal({"https://web.whatsapp.com/", "https://web.whatsapp.com/send?phone='+5531 977776666'&text=OS " & idos & " pronta"}, Chrome.Pages)
+                    Assert.Equal({"https://web.whatsapp.com/", "https://web.whatsapp.com/send?phone='+5531 977776666'&text=OS%20" & idos & "%20pronta"}, Chrome.Pages)
                     Assert.Equal({ChrW(&HE007).ToString}, Chrome.Typed)
                     Clica(tela.btnFinalizar)
                     Assert.True(tela.IsDisposed)
