@@ -77,7 +77,7 @@ Partial Public Class frmcaixaabertura
 
         'fechar o caixa estando tudo ok
         Dim vCaixa As clnCaixaAbertura = New clnCaixaAbertura
-        vCaixa.idcaixa = txtCodigo.Text
+        vCaixa.idcaixa = obrCaixaAbertura.idcaixa
 
         vCaixa.dataabertura = "01/01/1900"
         vCaixa.horarioabertura = ""
