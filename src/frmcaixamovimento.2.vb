@@ -355,7 +355,7 @@ Partial Public Class frmcaixamovimento
         ret = MsgBox("Deseja excluir o movimeno: " & vbCr & oJ.idcaixamovimento & " ?", vbQuestion + vbYesNo, "Atenção")
         If ret = vbYes Then
             oJ.Excluir()
-            modMileRo.gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbprodutos")
+            modMileRo.gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixamovimento")
             MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
