@@ -8,6 +8,7 @@ Partial Public Class frmProdutos
 
     Private Sub btnCalcPontoPedido_Click(sender As System.Object, e As System.EventArgs) Handles btnCalcPontoPedido.Click
         If txtCodProduto.Text.Trim = "" Or txtCodProduto.Text.Trim = "<AUT>" Or mskPrazoReposicao.Text.Trim = "" Then Exit Sub
+        If Not IsNumeric(mskPrazoReposicao.Text) Or Not IsNumeric(mskGiroMedio.Text) Or Not IsNumeric(mskQtdEstoqueMinimo.Text) Then Exit Sub
         mskPontoPedido.Text = calcPontoDePedido(CInt(mskPrazoReposicao.Text), CInt(mskGiroMedio.Text), CInt(mskQtdEstoqueMinimo.Text))
         If IsNumeric(lblUndVenda.Text) Then
             If aceitaFracionamento(lblUndVenda.Text) = False Then
@@ -17,6 +18,7 @@ Partial Public Class frmProdutos
     End Sub
     Private Sub btnCalcEM_Click(sender As System.Object, e As System.EventArgs) Handles btnCalcEM.Click
         If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
+        If Not IsNumeric(mskPrazoReposicao.Text) Or Not IsNumeric(mskGiroMedio.Text) Then Exit Sub
         mskQtdEstoqueMinimo.Text = calcEstoqueMinimo(CInt(mskPrazoReposicao.Text), CInt(mskGiroMedio.Text))
         If IsNumeric(lblUndVenda.Text) Then
             If aceitaFracionamento(lblUndVenda.Text) = False Then
@@ -27,6 +29,7 @@ Partial Public Class frmProdutos
     End Sub
     Private Sub btnEM_Click(sender As System.Object, e As System.EventArgs) Handles btnEM.Click
         If IsNumeric(txtCodProduto.Text) = False Then Exit Sub
+        If Not IsNumeric(mskQtdEstoqueMinimo.Text) Or Not IsNumeric(mskPontoPedido.Text) Then Exit Sub
         mskQtdEstoqueMaximo.Text = calcEstoqueMaximo(CInt(mskQtdEstoqueMinimo.Text), CInt(mskPontoPedido.Text))
         If IsNumeric(lblUndVenda.Text) Then
             If aceitaFracionamento(lblUndVenda.Text) = False Then
