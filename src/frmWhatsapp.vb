@@ -107,7 +107,7 @@ Public Class frmWhatsapp
                             lblcodigo.Text = dgvDestinos.Rows(i).Cells("idos").Value.ToString
                             txtMsg.Text = dgvDestinos.Rows(i).Cells("mensagem").Value.ToString
                             mskcelular.Text = dgvDestinos.Rows(i).Cells("celular").Value.ToString
-                            vLinkWhatsApp = "https://web.whatsapp.com/send?phone='+55@TELEFONE'&text=" & dgvDestinos.Rows(i).Cells("mensagem").Value.ToString
+                            vLinkWhatsApp = "https://web.whatsapp.com/send?phone='+55@TELEFONE'&text=" & Uri.EscapeDataString(dgvDestinos.Rows(i).Cells("mensagem").Value.ToString)
                             ' Only dashes and parentheses are removed, so "(11) 98765-4321"
                             ' becomes "11 987654321", giving phone='+5511 987654321' in the link.
                             vLinkWhatsApp = vLinkWhatsApp.Replace("@TELEFONE", dgvDestinos.Rows(i).Cells("celular").Value.ToString.Replace("-", "").Replace("(", "").Replace(")", ""))
