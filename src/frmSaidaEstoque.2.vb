@@ -99,19 +99,18 @@ Partial Public Class frmSaidaEstoque
         cboOperacao.Items.Add("1 - Orçamento")
         cboOperacao.Items.Add("2 - Venda")
 
-        ' With a Tag, the stock parameters are never loaded, so both zero-stock flags stay False
-        ' and the block in the product search does not apply on this path.
+        ' The stock parameters are loaded first, so the zero-stock block in the product search
+        ' also applies when the form is opened with a Tag.
+        Dim vParametros As New clnParametros
+        Call vParametros.Buscar("idparametro", 1)
+        vbloqorcamentoestoquezero = vParametros.bloqorcamentoestoquezero
+        vbloqvendaestoquezero = vParametros.bloqvendaestoquezero
+        vpermitirvendaaprazoconsumidor = vParametros.permitirvendaaprazoconsumidor
         If Me.Tag <> "" Then
             Call btnNovo_Click(sender, e)
             txtPesquisaProduto.Text = Me.Tag
             txtPesquisaProduto_LostFocus(sender, e)
             cboOperacao.SelectedIndex = 0
-        Else
-            Dim vParametros As New clnParametros
-            Call vParametros.Buscar("idparametro", 1)
-            vbloqorcamentoestoquezero = vParametros.bloqorcamentoestoquezero
-            vbloqvendaestoquezero = vParametros.bloqvendaestoquezero
-            vpermitirvendaaprazoconsumidor = vParametros.permitirvendaaprazoconsumidor
         End If
     End Sub
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click

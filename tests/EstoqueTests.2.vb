@@ -98,6 +98,20 @@ Partial Public Class EstoqueTests
     End Sub
 
     <Fact>
+    Public Sub Orcamento_aberto_pela_consulta_de_produtos_recusa_produto_sem_estoque()
+        Dim codproduto As Integer = NovoProduto(Unico("SEM ESTOQUE"), 0, 10)
+        Executar("update cat.tbparametros set bloqorcamentoestoquezero = 1 where idparametro = 1")
+        Try
+            ' The product chosen in the lookup opened from the menu starts a new quote (its code in Tag).
+            Dim f As frmSaidaEstoque = Abre(Of frmSaidaEstoque)(codproduto.ToString)
+            Assert.True(Dlg.Contem("Orçamento não permitido!"), String.Join(" | ", Dlg.Textos))
+            Assert.Equal("", C(Of Label)(f, "lblCodigoProduto").Text)
+        Finally
+            Executar("update cat.tbparametros set bloqorcamentoestoquezero = 0 where idparametro = 1")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Saida_venda_a_vista_fechada_pelo_fechamento_de_venda()
         Executar("delete from cat.tborcamentositens; delete from cat.tborcamentos")
         If CInt(Valor("select count(*) from cat.tbcaixa where dataabertura = curdate() and datafechamento is null")) = 0 Then
