@@ -12,7 +12,8 @@ Partial Public Class frmcaixaabertura
     Private Sub carregaCaixa()
         Dim Caixa As New clnCaixaAbertura
         Caixa.Buscar("dataabertura", dtpdataabertura.Value.Date)
-        txtsenhaoperador.Text = ""
+        ' When the operator can't be chosen, the user logged in has given the password already (also to reopen).
+        txtsenhaoperador.Text = If(vAberturaCaixa = 0, "******", "")
         txtsenhasupervisor.Text = ""
         If Caixa.NumRegistros > 0 Then
             txtCodigo.Text = Caixa.idcaixa
@@ -34,7 +35,6 @@ Partial Public Class frmcaixaabertura
             If vAberturaCaixa = 0 Then
                 cbooperadorabertura.Text = vUsuario
                 lbloperadorabertura.Text = varCodUsuario
-                txtsenhaoperador.Text = "******"
             End If
             checasaldoanterior(True)
             habbotoes(1, 0, 0)

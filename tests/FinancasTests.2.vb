@@ -417,6 +417,28 @@ Partial Public Class FinancasTests
         Assert.Null(Valor("select idcaixa from cat.tbcaixa where dataabertura = '" & Format(dia, "yyyy-MM-dd") & "'"))
     End Sub
 
+    <Fact>
+    Public Sub Caixa_fechado_reaberto_com_a_senha_do_supervisor()
+        Dim m As String = Marca()
+        NovoUsuario("SUP" & m, "xyz", "1")
+        Dim dia As Date = DiaDoCaixa()
+        Dim idcaixa As Integer = NovoCaixa(dia, 10, True)
+        ' The operator can't be chosen: the user logged in is the operator.
+        vAberturaCaixa = 0
+        Dim tela As Form = Abre(New frmcaixaabertura)
+        Campo(tela, "dtpdataabertura").Value = dia
+        ' The register reopened is the day's, whatever the code box holds.
+        Campo(tela, "txtCodigo").Text = "999999"
+        Escolhe(tela, "cbosupervisorabertura", "SUP" & m)
+        Digita(tela, "txtsenhasupervisor", "xyz", "txtnumerocaixa")
+        Using msg As New Respostas
+            Clica(tela, "cmdreabrir")
+            Assert.Equal({"Caixa reaberto com sucesso"}, msg.Textos)
+        End Using
+        Assert.True(IsDBNull(Valor("select datafechamento from cat.tbcaixa where idcaixa = " & idcaixa)))
+        Assert.Equal(1L, Valor("select count(*) from cat.tblog where idregistro = " & idcaixa & " and descoutraacao like 'REABRIU O CAIXA%'"))
+    End Sub
+
     ''' <summary>A movement of the cash of pDia.</summary>
     Private Shared Sub NovoMovimento(ByVal pDia As Date, ByVal pOperacao As String, ByVal pEspecie As String, ByVal pForma As Integer, ByVal pValor As Decimal, Optional ByVal pEstornado As Integer = 0)
         Executar("insert into cat.tbcaixamovimento (datamovimento, operacao, especie, idformaefetivapg, valor, historico, estornado) values ('" & Format(pDia, "yyyy-MM-dd") & "', '" &
