@@ -57,25 +57,7 @@ Partial Public Class frmFechaVenda
                         ' are removed before rewriting, so a repeated closing does not double the
                         ' values. If the cash removal fails, the day's cash is closed and nothing
                         ' is written.
-                        If lbltipo.Text = "S" Then
-                            If Not .ExcluirMvAutomatico("idos", vOs) Then
-                                MsgBox("O caixa do dia do movimento está fechado. Não é possível alterar a forma de recebimento.", _
-                                         MsgBoxStyle.Exclamation, Me.Text)
-                                vVendaConcretizada = False
-                                Exit Sub
-                            Else
-                                vContaCorrente.ExcluirMvAutomatico("idos", vOs, "R")
-                            End If
-                        Else
-                            If Not .ExcluirMvAutomatico("idchamado", vChamado) Then
-                                MsgBox("O caixa do dia do movimento está fechado. Não é possível alterar a forma de recebimento.", _
-                                         MsgBoxStyle.Exclamation, Me.Text)
-                                vVendaConcretizada = False
-                                Exit Sub
-                            Else
-                                vContaCorrente.ExcluirMvAutomatico("idchamado", vChamado, "R")
-                            End If
-                        End If
+                        If Not ExcluiLancamentosAutomaticos(vCaixamovimento, vContaCorrente) Then Exit Sub
 
                         ' The same vCaixamovimento object is reused for every payment row, so any
                         ' field not assigned in this loop keeps the value from the previous row.
@@ -210,24 +192,11 @@ Partial Public Class frmFechaVenda
                 End If
                 ' Earlier automatic entries for the O.S. or call are removed before the
                 ' instalments are written, so a new closing replaces the previous one.
+                If Not ExcluiLancamentosAutomaticos(vCaixamovimento, vContaCorrente) Then Exit Sub
                 If lbltipo.Text = "S" Then
-                    If Not vCaixamovimento.ExcluirMvAutomatico("idos", vOs) Then
-                        MsgBox("O caixa do dia do movimento está fechado. Não é possível alterar a forma de recebimento.", _
-                                 MsgBoxStyle.Exclamation, Me.Text)
-                        vVendaConcretizada = False
-                        Exit Sub
-                    End If
-                    vContaCorrente.ExcluirMvAutomatico("idos", vOs, "R")
                     vContaCorrente.idos = vOs
                     vContaCorrente.idchamado = 0
                 Else
-                    If Not vCaixamovimento.ExcluirMvAutomatico("idchamado", vChamado) Then
-                        MsgBox("O caixa do dia do movimento está fechado. Não é possível alterar a forma de recebimento.", _
-                                 MsgBoxStyle.Exclamation, Me.Text)
-                        vVendaConcretizada = False
-                        Exit Sub
-                    End If
-                    vContaCorrente.ExcluirMvAutomatico("idchamado", vChamado, "R")
                     vContaCorrente.idos = 0
                     vContaCorrente.idchamado = vChamado
                 End If
@@ -661,4 +630,22 @@ Partial Public Class frmFechaVenda
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' Removes the earlier automatic cash and current-account entries of the O.S. or call, so a new
+    ''' closing replaces the previous one. False, after telling the user, when the cash of the day of
+    ''' those entries is closed: then nothing is removed and the sale is not concluded.
+    ''' </summary>
+    Private Function ExcluiLancamentosAutomaticos(ByVal pCaixa As clnCaixamovimento, ByVal pContaCorrente As clnContacorrente) As Boolean
+        Dim vCampo As String = If(lbltipo.Text = "S", "idos", "idchamado")
+        Dim vId As Integer = If(lbltipo.Text = "S", vOs, vChamado)
+        If Not pCaixa.ExcluirMvAutomatico(vCampo, vId) Then
+            MsgBox("O caixa do dia do movimento está fechado. Não é possível alterar a forma de recebimento.", _
+                     MsgBoxStyle.Exclamation, Me.Text)
+            vVendaConcretizada = False
+            Return False
+        End If
+        pContaCorrente.ExcluirMvAutomatico(vCampo, vId, "R")
+        Return True
+    End Function
 End Class
