@@ -277,7 +277,7 @@ Partial Public Class FrmClientes
             If Codigo = 0 Then Codigo = 1
             ' An exception from buscarcod or gravaLog is shown, but the record is already stored,
             ' so GroupBox1 is kept and the success message still follows.
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", Codigo, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
         End Try

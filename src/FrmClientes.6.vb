@@ -16,7 +16,7 @@ Partial Public Class FrmClientes
         MontaUf(cboUfF)
         MontaUf(cboUfE)
         cboNaturezaJuridica.SelectedIndex = My.Settings.NaturezaJuridicaPadrao
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
     End Sub
 
     Private Sub FrmClientes_Activated(sender As Object, e As EventArgs) Handles Me.Activated
@@ -335,7 +335,7 @@ Partial Public Class FrmClientes
         Try
             objClientes.editar()
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", txtCodCliente.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", txtCodCliente.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
             Exit Sub
@@ -359,7 +359,7 @@ Partial Public Class FrmClientes
         If MsgBox("Deseja excluir: " & Chr(13) & txtCodCliente.Text & " " & txtNomeRazao.Text.Trim & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
             Try
                 objClientes.excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodCliente.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", txtCodCliente.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
                 MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)

@@ -297,7 +297,7 @@ Public Class FrmTabelas
             End If
         Next
         Liberar(GroupBox2)
-        gravaLog(vUsuario, vOperador, Name, Text, 1, "", 0, vdadosoriginais, vdadosatuais, LCase(Tag))
+        gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, LCase(Tag))
     End Sub
 
     Private Sub FrmTabelas_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
@@ -376,7 +376,7 @@ Public Class FrmTabelas
         Try
             Codigo = Incluir()
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Name, Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, LCase(Tag))
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.incluir, "", Codigo, vdadosoriginais, vdadosatuais, LCase(Tag))
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & " ao tentar gravar o registro", MsgBoxStyle.Critical, Text)
             Exit Sub
@@ -403,7 +403,7 @@ Public Class FrmTabelas
         Try
             Alterar(txtCodigo.Text.Trim)
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Name, Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, LCase(Tag))
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, LCase(Tag))
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & " ao tentar alterar o registro", MsgBoxStyle.Critical, Text)
             Exit Sub
@@ -423,7 +423,7 @@ Public Class FrmTabelas
         If MsgBox("Confirma ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") <> MsgBoxResult.Yes Then Exit Sub
         Try
             Excluir(txtCodigo.Text.Trim)
-            gravaLog(vUsuario, vOperador, Name, Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, LCase(Tag))
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.excluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, LCase(Tag))
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & " ao tentar excluir o registro", MsgBoxStyle.Critical, Text)
             Exit Sub

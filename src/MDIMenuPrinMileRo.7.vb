@@ -420,7 +420,7 @@ Partial Public Class MDIMenuPrinMileRo
     Private Sub AtualizaVersaoBanco()
         Dim Dados As New clsDados
         Dados.ExecutarComando("update cat.tbparametros set versaosistema = @p0, versaobanco = @p0 where idparametro = 1", vVersao)
-        gravaLog(vUsuario, vOperador, Me.Name, "Atualizar Versão do Banco de Dados", 6, "Versão " & vVersao, 0, Nothing, Nothing, "tbparametros")
+        gravaLog(vUsuario, vOperador, Me.Name, "Atualizar Versão do Banco de Dados", OpLogAcao.outro, "Versão " & vVersao, 0, Nothing, Nothing, "tbparametros")
         MsgBox("Banco de dados na versão " & vVersao, MsgBoxStyle.Information, "Atualizar Versão do Banco de Dados")
     End Sub
 
@@ -444,7 +444,7 @@ Partial Public Class MDIMenuPrinMileRo
         For Each Tabela As String In Tabelas.Split(" "c)
             Dados.ExecutarComando("delete from cat." & Tabela)
         Next
-        gravaLog(vUsuario, vOperador, Me.Name, "Zerar Base de Dados", 6, If(pRadical, "Exclusão radical", "Exclusão dos movimentos"), 0, Nothing, Nothing, "")
+        gravaLog(vUsuario, vOperador, Me.Name, "Zerar Base de Dados", OpLogAcao.outro, If(pRadical, "Exclusão radical", "Exclusão dos movimentos"), 0, Nothing, Nothing, "")
         MsgBox("Base de dados zerada", MsgBoxStyle.Information, "Zerar Base de Dados")
     End Sub
 

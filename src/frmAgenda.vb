@@ -44,7 +44,7 @@ Public Class frmAgenda
         Call EncheComboDesc(Me.cbocodtipoequipamento, "tbtipoequipamento", "descricao", "codtipoequipamento", "descricao")
         Call EncheComboCondicaoLimitado(Me.cbocodcliente, "tbClientes", "nomerazao", 1, 6, "codcliente", ">", "0", 100)
         ' gravaLog action codes used in this form: 1 open, 2 insert, 3 edit, 4 delete.
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         ' The slot list must be built before the hidden txtHorario value is selected, since
         ' montaHorarios clears the items and SelectedItem only takes a value present in the list.
         Call montaHorarios()
@@ -281,7 +281,7 @@ Public Class frmAgenda
             If vcod = 0 Then
                 vcod = 1
             End If
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", vcod, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", vcod, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar gravar o registro", MsgBoxStyle.Critical, Me.Text)
             Exit Sub
@@ -398,7 +398,7 @@ Public Class frmAgenda
                 ' The after-snapshot and log happen only once Editar succeeds, so a failed edit is
                 ' not logged.
                 Me.vdadosatuais = dadosatuais(Me.GroupBox1)
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", Me.txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", Me.txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar alterar o registro", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
@@ -449,7 +449,7 @@ Public Class frmAgenda
         If Msgs = vbYes Then
             Try
                 clnAgenda.Excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", Me.txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", Me.txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
                 MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)

@@ -107,7 +107,7 @@ Public Class frmAtuEstoque
             Dim vDepois(0, 1) As String
             vAntes(0, 0) = "QtdEstoqueAtual" : vAntes(0, 1) = FormatNumber(vLinha("estoqueanterior"), 2)
             vDepois(0, 0) = "QtdEstoqueAtual" : vDepois(0, 1) = FormatNumber(vLinha("qtdestoqueatual"), 2)
-            gravaLog(vUsuario, vOperador, "frmProdutos", Me.Text, 3, "Atualização de estoque", vLinha("codproduto"), vAntes, vDepois, "tbprodutos")
+            gravaLog(vUsuario, vOperador, "frmProdutos", Me.Text, OpLogAcao.alterar, "Atualização de estoque", vLinha("codproduto"), vAntes, vDepois, "tbprodutos")
             vLinha("estoqueanterior") = vLinha("qtdestoqueatual")
             vAtualizados += 1
         Next

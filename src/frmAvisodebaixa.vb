@@ -50,7 +50,7 @@ Public Class frmAvisodebaixa
         btnLog.Visible = (vAdmin = "3")
         ConfigForm(Me)
         EncheComboDesc(cboidcodbaixa, "tbcodbaixa", "Descricao", "idcodbaixa", "Descricao")
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
     End Sub
 
     ''' <summary>
@@ -185,7 +185,7 @@ Public Class frmAvisodebaixa
                 ' A result of 0 becomes 1 before it is logged (operation 2) and used to reload the
                 ' record below.
                 If result = 0 Then result = 1
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", result, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", result, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar gravar o registro", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
@@ -232,7 +232,7 @@ Public Class frmAvisodebaixa
                 ' This second snapshot is paired with vdadosoriginais in the operation 3 log
                 ' entry.
                 vdadosatuais = dadosatuais(GroupBox1)
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar alterar o registro", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
@@ -284,7 +284,7 @@ Public Class frmAvisodebaixa
             Try
                 clnAvisodebaixa.Excluir()
                 ' A deletion is logged as operation 4 and only after the user confirms.
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
                 MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)

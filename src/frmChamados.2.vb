@@ -79,7 +79,7 @@ Partial Public Class frmChamados
 
         montaHorarios()
 
-        gravaLog(vUsuario, vOperador, Name, Text, 1, "", 0, vdadosoriginais, vdadosatuais, "tbchamados")
+        gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, "tbchamados")
         txtCodigo.Focus()
         cboHorario.Visible = False
 
@@ -382,7 +382,7 @@ Partial Public Class frmChamados
         Dim result As Integer
         Try
             result = chamado.Gravar()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", result, vdadosoriginais, vdadosatuais, "tbchamados")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", result, vdadosoriginais, vdadosatuais, "tbchamados")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar gravar o registro", MsgBoxStyle.Critical, Me.Text)
             Exit Sub
@@ -407,7 +407,7 @@ Partial Public Class frmChamados
         Try
             chamado.Editar()
             vdadosatuais = dadosatuais(Me)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbchamados")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbchamados")
             vdadosoriginais = vdadosatuais
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar alterar o registro", MsgBoxStyle.Critical, Me.Text)
@@ -425,7 +425,7 @@ Partial Public Class frmChamados
             chamado.idchamado = CInt(txtCodigo.Text)
             Try
                 chamado.Excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbchamados")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbchamados")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
             End Try

@@ -364,7 +364,7 @@ Partial Public Class frmChamadosAtendimento
         chamado.datacancelamento = If(chkcancelado.Checked, dtpdatacancelamento.Value.Date, Date.MinValue)
         chamado.motivocancelamento = If(chkcancelado.Checked, txtmotivocancelamento.Text, "")
         chamado.Editar()
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "Atendimento", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbchamados")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "Atendimento", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbchamados")
         Me.Close()
     End Sub
 

@@ -54,7 +54,7 @@ Public Class frmClienteResumido
         Try
             objClientes.gravar()
             Codigo = objClientes.buscarcod - 1
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", Codigo, Nothing, Nothing, "tbclientes")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", Codigo, Nothing, Nothing, "tbclientes")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
             Exit Sub

@@ -40,7 +40,7 @@ Partial Public Class frmClientecontratos
 
         ' Called directly so the screen starts in the same state as after a code change.
         txtCodigo_TextChanged(sender, e)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
     End Sub
 
     Private Sub txtCodigo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigo.KeyUp
@@ -154,7 +154,7 @@ Partial Public Class frmClientecontratos
         Dim result As Integer
         Try
             result = contrato.Gravar()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", result, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", result, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar gravar o registro", MsgBoxStyle.Critical, Me.Text)
             Exit Sub
@@ -179,7 +179,7 @@ Partial Public Class frmClientecontratos
         Try
             contrato.Editar()
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             vdadosoriginais = vdadosatuais
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar alterar o registro", MsgBoxStyle.Critical, Me.Text)
@@ -197,7 +197,7 @@ Partial Public Class frmClientecontratos
             contrato.idclientecontrato = CInt(txtCodigo.Text)
             Try
                 contrato.Excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
             End Try

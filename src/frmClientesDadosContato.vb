@@ -33,7 +33,7 @@ Public Class frmClientesDadosContato
         objClientes.dataultimaalteracao = Date.Today
         Try
             objClientes.editar()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "Dados de contato OS " & lblidOS.Text, objClientes.codcliente, Nothing, Nothing, "tbclientes")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "Dados de contato OS " & lblidOS.Text, objClientes.codcliente, Nothing, Nothing, "tbclientes")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
             Exit Sub

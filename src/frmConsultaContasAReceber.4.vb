@@ -86,7 +86,7 @@ Partial Public Class frmConsultaContasAReceber
             Catch ex As Exception
                 ' The failure is logged under an error text, not logStr, so jaEnviouHoje will not
                 ' find it and a later run tries again.
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio SMS - Erro no envio para o telefone " & vCelularCliente & ".", CInt(pIdCliente), vdadosoriginais, vdadosatuais, "")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & vCelularCliente & ".", CInt(pIdCliente), vdadosoriginais, vdadosatuais, "")
                 houveerro = True
             End Try
 
@@ -94,7 +94,7 @@ Partial Public Class frmConsultaContasAReceber
             If houveerro = False And flagenvio = True Then
                 ' Logged only when no exception occurred; this log is what blocks a second send
                 ' today.
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, logStr, CInt(pIdCliente), vdadosoriginais, vdadosatuais, "")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, logStr, CInt(pIdCliente), vdadosoriginais, vdadosatuais, "")
             End If
 
         End If
@@ -181,7 +181,7 @@ Partial Public Class frmConsultaContasAReceber
 
                                 'grava logs
 
-                                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, logStr, CInt(pIdCliente), vdadosoriginais, vdadosatuais, "")
+                                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, logStr, CInt(pIdCliente), vdadosoriginais, vdadosatuais, "")
 
 
                             End If 'ck se já enviou para o contato hoje
@@ -195,7 +195,7 @@ Partial Public Class frmConsultaContasAReceber
 
         Catch ex As Exception
             ' One exception ends the loop, so later contacts get nothing in this call.
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio SMS - Erro no envio para o telefone " & telcontato & " do contato " & nomecontato & ".", CInt(pIdCliente), vdadosoriginais, vdadosatuais, "")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & telcontato & " do contato " & nomecontato & ".", CInt(pIdCliente), vdadosoriginais, vdadosatuais, "")
         End Try
 
         Return resposta
@@ -540,7 +540,7 @@ Partial Public Class frmConsultaContasAReceber
             smtp.Send(msg)
 
             ' The log is written only after Send returns without an exception.
-            If pvalorPago > 0 Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio de e-mail de Agradecimento por pagamento", CInt(pcodCliente), vdadosoriginais, vdadosatuais, "") Else gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio de e-mail de Cobrança", CInt(pcodCliente), vdadosoriginais, vdadosatuais, "")
+            If pvalorPago > 0 Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio de e-mail de Agradecimento por pagamento", CInt(pcodCliente), vdadosoriginais, vdadosatuais, "") Else gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio de e-mail de Cobrança", CInt(pcodCliente), vdadosoriginais, vdadosatuais, "")
 
             resposta = ""
         Catch ex As Exception

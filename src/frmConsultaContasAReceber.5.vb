@@ -63,7 +63,7 @@ Partial Public Class frmConsultaContasAReceber
         logStr = logStr & Replace(msg, Chr(13), " ").Replace(Chr(10), " ") & ". Para: " & vCelularCliente
         If jaEnviouHoje(logStr, pLinha.Cells("idcliente").Value.ToString) Then Exit Sub
         enviarMensagem(vCelularCliente, msg)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, logStr, CInt(pLinha.Cells("idcliente").Value), vdadosoriginais, vdadosatuais, "")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, logStr, CInt(pLinha.Cells("idcliente").Value), vdadosoriginais, vdadosatuais, "")
     End Sub
 
 End Class

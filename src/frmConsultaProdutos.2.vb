@@ -144,7 +144,7 @@ Partial Public Class frmConsultaProdutos
         For Each vLinha As DataGridViewRow In vLinhas
             Dim vCodigo As Integer = CType(vLinha.DataBoundItem, DataRowView).Row("codproduto")
             vProduto.reajustaPreco(vCodigo, CDec(vResposta))
-            gravaLog(vUsuario, vOperador, "frmProdutos", Me.Text, 3, "Reajuste de " & vResposta & "% no preço de venda", vCodigo, Nothing, Nothing, "tbprodutos")
+            gravaLog(vUsuario, vOperador, "frmProdutos", Me.Text, OpLogAcao.alterar, "Reajuste de " & vResposta & "% no preço de venda", vCodigo, Nothing, Nothing, "tbprodutos")
             pbConsulta.Value += 1
         Next
         pbConsulta.Visible = False

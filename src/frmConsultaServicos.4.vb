@@ -324,7 +324,7 @@ Partial Public Class frmConsultaServicos
         Try
             smtp.Send(msg)
             ' The audit log is written only after a successful send.
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio de e-mail com status da O.S. " & pIdOs & " Status: " & pStatus, pCodCliente, vdadosoriginais, vdadosatuais, "")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio de e-mail com status da O.S. " & pIdOs & " Status: " & pStatus, pCodCliente, vdadosoriginais, vdadosatuais, "")
             Return ""
         Catch ex As Exception
             Return "Não foi possível enviar o e-mail. Contacte o administrador do sistema " + Chr(13) + "Erro: " & ex.Message & Chr(13) & _

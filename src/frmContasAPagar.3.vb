@@ -117,7 +117,7 @@ Partial Public Class frmContasAPagar
             txtCodigo.Text = txtCodGravado
 
             '<LOG>
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", txtCodigo.Text, _
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", txtCodigo.Text, _
                     vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             '</LOG>
         Catch ex As Exception

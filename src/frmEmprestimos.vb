@@ -22,7 +22,7 @@ Public Class frmEmprestimos
         btnadd.Visible = Not vDevolucao
         btnremove.Visible = Not vDevolucao
         Liberar(GroupBox2)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, "tbemprestimos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, "tbemprestimos")
     End Sub
 
     Private Sub txtCodigo_GotFocus(sender As Object, e As EventArgs) Handles txtCodigo.GotFocus
@@ -83,7 +83,7 @@ Public Class frmEmprestimos
         Dim vCodigo As Integer
         Try
             vCodigo = vEmprestimo.Gravar()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", vCodigo, vdadosoriginais, vdadosatuais, "tbemprestimos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", vCodigo, vdadosoriginais, vdadosatuais, "tbemprestimos")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
@@ -109,7 +109,7 @@ Public Class frmEmprestimos
         vEmprestimo.data = CDate(mskdata.Text)
         vEmprestimo.Editar()
         vdadosatuais = dadosatuais(GroupBox1)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
         MsgBox("Registro Alterado com Sucesso", MsgBoxStyle.Information, "Aviso")
     End Sub
 
@@ -127,7 +127,7 @@ Public Class frmEmprestimos
         vEmprestimo.idemprestimo = CInt(txtCodigo.Text)
         Try
             vEmprestimo.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
             MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
@@ -245,7 +245,7 @@ Public Class frmEmprestimos
         vItem.qtddevolvida = CDec(mskqtddevolvida.Text)
         vItem.datadevolucao = CDate(mskdatadevolucao.Text)
         vItem.Devolver()
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "Devolução do item " & lblidemprestimoitem.Text, CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "Devolução do item " & lblidemprestimoitem.Text, CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbemprestimos")
         atualizagrid()
     End Sub
 

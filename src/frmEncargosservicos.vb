@@ -39,7 +39,7 @@ Public Class frmEncargosservicos
         btnLog.Visible = (vAdmin = "3")
         ConfigForm(Me)
         ' Operation 1 logs opening the screen. Insert, change and delete log 2, 3 and 4.
-        gravaLog(vUsuario, vOperador, Name, Text, 1, "", 0, vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
     End Sub
     Private Sub txtCodigo_KeyUp(sender As Object, e As KeyEventArgs) Handles txtCodigo.KeyUp
         Select Case e.KeyCode
@@ -140,7 +140,7 @@ Public Class frmEncargosservicos
             resGravacao = oDAO.Gravar
             ' A zero result becomes 1 before it is logged and put back into the code field.
             If resGravacao = 0 Then resGravacao = 1
-            gravaLog(vUsuario, vOperador, Name, Text, 2, "", resGravacao, vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.incluir, "", resGravacao, vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " + ex.Message + "Ao tentar gravar o registro", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
@@ -177,7 +177,7 @@ Public Class frmEncargosservicos
             ' This "after" snapshot is taken only once the edit has succeeded, and is logged
             ' against the snapshot from the lookup.
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Name, Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " + ex.Message + "Ao tentar alterar o registro", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
@@ -214,7 +214,7 @@ Public Class frmEncargosservicos
         If resp = MsgBoxResult.Yes Then
             Try
                 oDAO.Excluir()
-                gravaLog(vUsuario, vOperador, Name, Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.excluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Tag.ToString.ToLower)
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
                 Exit Sub

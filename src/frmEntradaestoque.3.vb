@@ -263,7 +263,7 @@ Partial Public Class frmEntradaestoque
                 vAcao.Gravar()
                 Dim vCodBanco As Integer
                 vCodBanco = CInt(vAcao.BuscarCod) - 1
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", vCodBanco, vdadosoriginais, vdadosatuais, "tbentradaestoque")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", vCodBanco, vdadosoriginais, vdadosatuais, "tbentradaestoque")
                 Me.Top = MDIMenuPrinMileRo.Top
             Catch ex As Exception
                 ' If saving fails, the form is cleared and no log entry is written.
@@ -366,7 +366,7 @@ Partial Public Class frmEntradaestoque
                 ' The "after" snapshot is taken only once Editar has succeeded, so a failed edit
                 ' logs nothing.
                 vdadosatuais = dadosatuais(GroupBox1)
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message)
                 LimparForm(GroupBox1)
@@ -416,7 +416,7 @@ Partial Public Class frmEntradaestoque
             End If
             Try
                 vExcluir.Excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
                 MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)

@@ -130,7 +130,7 @@ Partial Public Class frmEntradaestoque
         If MsgBox("Confirma a atualização do estoque com os produtos desta entrada?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Atenção") <> MsgBoxResult.Yes Then Exit Sub
         Dim vProdutos As New clnprodutos
         vProdutos.atualizarEstoqueCompra(CInt(txtCodigo.Text), "+", chkAtuPrecoVenda.Checked)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Estoque atualizado", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Estoque atualizado", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
         lblDataAtualizacaoestoque.Text = Date.Today
         statusBotoesProdutos(False)
         MsgBox("Estoque atualizado com sucesso", MsgBoxStyle.Information, Me.Text)
@@ -336,7 +336,7 @@ Partial Public Class frmEntradaestoque
         Dim vEntrada As New clnEntradaestoque
         vEntrada.identradaestoque = CInt(txtCodigo.Text)
         vEntrada.AtualizaDataFatura()
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Faturas lançadas no contas a pagar", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Faturas lançadas no contas a pagar", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbentradaestoque")
         lblDataAtualizacaofatura.Text = Date.Today
         statusBotoesFaturas(False)
         MsgBox("Financeiro atualizado com sucesso", MsgBoxStyle.Information, Me.Text)

@@ -44,7 +44,7 @@ Partial Public Class frmEtiquetas
         ConfigForm(Me)
 
         ' Every opening of the screen is logged, with 1 as the operation code.
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower())
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower())
 
     End Sub
 

@@ -194,7 +194,7 @@ Partial Public Class frmEtiquetas
             ' 1.
             If vJaExiste = 0 Then vJaExiste = 1
             'gravando log
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", vJaExiste, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", vJaExiste, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
 
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar gravar o registro", vbCritical + vbOKOnly, Me.Text)
@@ -283,7 +283,7 @@ Partial Public Class frmEtiquetas
             etiqueta.Editar()
             'gravando log
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar alterar o registro", vbCritical + vbOKOnly, Me.Text)
             Exit Sub
@@ -367,7 +367,7 @@ Partial Public Class frmEtiquetas
                 etiqueta.Excluir()
                 ' The log uses the snapshots from the last lookup and edit, not a fresh read of the
                 ' form.
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", vbCritical + vbOKOnly, Me.Text)
                 Exit Sub

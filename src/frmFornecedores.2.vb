@@ -186,7 +186,7 @@ Partial Public Class frmFornecedores
         Try
             objFornecedores.gravar()
             Codigo = objFornecedores.buscarcod - 1
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, "tbfornecedores")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", Codigo, vdadosoriginais, vdadosatuais, "tbfornecedores")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
             Exit Sub
@@ -222,7 +222,7 @@ Partial Public Class frmFornecedores
         Try
             objFornecedores.editar()
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", txtCodFornecedor.Text, vdadosoriginais, vdadosatuais, "tbfornecedores")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", txtCodFornecedor.Text, vdadosoriginais, vdadosatuais, "tbfornecedores")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
             Exit Sub
@@ -246,7 +246,7 @@ Partial Public Class frmFornecedores
         If MsgBox("Deseja excluir: " & Chr(13) & txtCodFornecedor.Text & " " & txtNomeRazao.Text.Trim & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
             Try
                 objFornecedores.excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodFornecedor.Text, vdadosoriginais, vdadosatuais, "tbfornecedores")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", txtCodFornecedor.Text, vdadosoriginais, vdadosatuais, "tbfornecedores")
                 MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)

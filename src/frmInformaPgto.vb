@@ -11,7 +11,7 @@ Public Class frmInformaPgto
 
     Private Sub frmInformaPgto_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call ConfigForm(Me)
-        Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Text.ToString.ToLower)
+        Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Text.ToString.ToLower)
     End Sub
 
     Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
@@ -110,7 +110,7 @@ Public Class frmInformaPgto
 
             MsgBox("E-mail enviado com sucesso!", MsgBoxStyle.Information, Me.Text)
             ' This log entry is written only after a successful send.
-            Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Solicitação de Suporte", 0, vdadosoriginais, Me.vdadosatuais, "")
+            Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Solicitação de Suporte", 0, vdadosoriginais, Me.vdadosatuais, "")
 
             Return True
         Catch ex As Exception

@@ -206,7 +206,7 @@ Public Class frmLogin
         If vUs.databloqueio <= Date.Today And vUs.databloqueio <> "00:00:00" Then
             MsgBox("Este Usuário não está ativo!", MsgBoxStyle.Information, Me.Text)
             gravaLog(vUsuario, lblNomeUsuario.Text, Me.Name, "Acesso ao sistema",
-                     6, "Usuário desativado. Acesso negado", 0, vdadosoriginais, vdadosatuais, "")
+                     OpLogAcao.outro, "Usuário desativado. Acesso negado", 0, vdadosoriginais, vdadosatuais, "")
             UsernameTextBox.Text = ""
             lblNomeUsuario.Text = ""
             PasswordTextBox.Text = ""
@@ -258,7 +258,7 @@ Public Class frmLogin
                     LoginSis = False
                 Else
                     gravaLog(vUsuario, lblNomeUsuario.Text, Me.Name, "Acesso ao sistema",
-                         6, "Senha incorreta. Acesso negado", 0, vdadosoriginais, vdadosatuais, "")
+                         OpLogAcao.outro, "Senha incorreta. Acesso negado", 0, vdadosoriginais, vdadosatuais, "")
                     MsgBox("Senha incorreta!", MsgBoxStyle.Critical, Me.Text)
                     UsernameTextBox.Focus()
                     LoginSis = False
@@ -267,7 +267,7 @@ Public Class frmLogin
             Else
                 LoginSis = True
                 gravaLog(vUsuario, lblNomeUsuario.Text, Me.Name, "Acesso ao sistema",
-                    1, "", 0, vdadosoriginais, vdadosatuais, "")
+                    OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, "")
                 If Me.Height <> 513 Then
                     cmdOK.Focus()
                     OK_Click(sender, e)
@@ -537,14 +537,14 @@ Public Class frmLogin
             smtp.Send(vmensagem)
             'exibe mensagem em tela caso a mensagem tenha sido enviada!
             MsgBox("E-mail enviado com sucesso para " & vPara, MsgBoxStyle.Information, Me.Text)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Esqueceu a senha e confirmou o envio de e-mail automático da senha para " & vPara, varCodUsuario, vdadosoriginais, vdadosatuais, "")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Esqueceu a senha e confirmou o envio de e-mail automático da senha para " & vPara, varCodUsuario, vdadosoriginais, vdadosatuais, "")
             Contemeravinculo = True
 
         Catch exc As Exception
 
             'Exibe mensagem de erro caso alguma exceção tenha ocorrido, esse bloco catch é importante para deixar o aplicativo mais robusto!
             MsgBox("Não foi possível enviar o e-mail." & vbCr & exc.Message, MsgBoxStyle.Information, Me.Text)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Esqueceu a senha, mas o envio apresentou erro: " & exc.Message, varCodUsuario, vdadosoriginais, vdadosatuais, "")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Esqueceu a senha, mas o envio apresentou erro: " & exc.Message, varCodUsuario, vdadosoriginais, vdadosatuais, "")
             Contemeravinculo = False
         Finally
             smtp.Dispose()

@@ -43,7 +43,7 @@ Public Class frmLotes
         EncheComboDesc(cbocodfornecedor, "tbfornecedores", "nomerazao", "codfornecedor", "nomerazao")
         ' The shown calls pass action 1 on opening, 2 after an insert, 3 after an edit and 4 after
         ' a delete.
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         If cbocodproduto.Items.Count = 0 Then
             MsgBox("Não existem produtos marcados como Perecíveis no cadastro de produtos!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
         End If
@@ -198,7 +198,7 @@ Public Class frmLotes
             ' A zero return from Gravar is replaced by 1. Both the log entry and the reload at the
             ' end then use id 1.
             If num = 0 Then num = 1
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", num, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", num, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar gravar o registro", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
@@ -264,7 +264,7 @@ Public Class frmLotes
             ' The after-snapshot is taken only once Editar has succeeded. This lets gravaLog
             ' compare it with the snapshot taken on load.
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", CType(txtCodigo.Text, Integer), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", CType(txtCodigo.Text, Integer), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar alterar o registro", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
@@ -348,7 +348,7 @@ Public Class frmLotes
             ' was loaded.
             Try
                 vlote.Excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CType(txtCodigo.Text, Integer), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", CType(txtCodigo.Text, Integer), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
                 Exit Sub

@@ -257,7 +257,7 @@ Partial Public Class frmOrcamentoServ
             MsgBox("Erro atualizando status manual da OS: " & vbCr & ex.Message, MsgBoxStyle.Critical, Text)
             Exit Sub
         End Try
-        gravaLog(vUsuario, vOperador, Name, Text, 6, "Alteração de status manual para " & cbostatus.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+        gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.outro, "Alteração de status manual para " & cbostatus.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
         MsgBox("Status manual atualizado", vbInformation, Text)
     End Sub
 

@@ -315,7 +315,7 @@ Partial Public Class frmOrcamentoServicoRapido
         Try
             oOrcamentoPrincipal.idorcamentoserv = lblIdOrcamento.Text
             oOrcamentoPrincipal.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "ORÇAMENTO DE SERVIÇOS P/ O.S.", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tborcamentosserv")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "ORÇAMENTO DE SERVIÇOS P/ O.S.", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tborcamentosserv")
             LimpaItem()
             ' The intervention form must be cleared before the grid refresh. An empty intervention
             ' id makes AtualizaGridProdutos clear the grid and return without recalculating, so
@@ -466,7 +466,7 @@ Partial Public Class frmOrcamentoServicoRapido
                         ' The logged id is BuscarCod minus one, with a minimum of 1.
                         Dim vID As Integer = oclnOsProdutos.BuscarCod - 1
                         If vID = 0 Then vID = 1
-                        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "PEÇAS NO ORÇAMENTO (INTERVENÇÃO TÉCNICA)", vID, vdadosoriginais, vdadosatuais, "tborcamentosserv")
+                        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "PEÇAS NO ORÇAMENTO (INTERVENÇÃO TÉCNICA)", vID, vdadosoriginais, vdadosatuais, "tborcamentosserv")
                     Catch ex As Exception
                         MsgBox("Ocorreu erro ao tentar gravar o item: " & vitem & ex.Message)
                         ' Rows saved before the failure stay stored. Exiting here also skips

@@ -33,10 +33,10 @@ Partial Public Class frmOrcamentoServicoRapido
         Try
             If IsNumeric(lblidosintervencoes.Text) Then
                 oIntervencao.Editar(CInt(lblidosintervencoes.Text))
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "INTERVENÇÃO TÉCNICA", CInt(txtCodigo.Text), vdadosoriginaisInt, vdadosatuaisInt, "tbosintervencoes")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "INTERVENÇÃO TÉCNICA", CInt(txtCodigo.Text), vdadosoriginaisInt, vdadosatuaisInt, "tbosintervencoes")
             Else
                 lblidosintervencoes.Text = oIntervencao.Gravar()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "INTERVENÇÃO TÉCNICA", CInt(txtCodigo.Text), vdadosoriginaisInt, vdadosatuaisInt, "tbosintervencoes")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "INTERVENÇÃO TÉCNICA", CInt(txtCodigo.Text), vdadosoriginaisInt, vdadosatuaisInt, "tbosintervencoes")
             End If
         Catch ex As Exception
             MsgBox("Ocorreu erro ao tentar gravar a intervenção: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -75,7 +75,7 @@ Partial Public Class frmOrcamentoServicoRapido
         End With
         Try
             oOrcamento.AtualizaStatusInicial()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "ORÇAMENTO DE SERVIÇOS P/ O.S.", CInt(txtCodigo.Text), vdadosoriginaisOrc, vdadosatuaisOrc, "tborcamentosserv")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "ORÇAMENTO DE SERVIÇOS P/ O.S.", CInt(txtCodigo.Text), vdadosoriginaisOrc, vdadosatuaisOrc, "tborcamentosserv")
         Catch ex As Exception
             MsgBox("Ocorreu um erro ao tentar gravar o orçamento: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try

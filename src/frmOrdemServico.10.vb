@@ -306,7 +306,7 @@ Partial Public Class frmOrdemServico
     Private Function enviaEmailOS(pMensagem As String) As String
         Dim vEmail As String = If(validEmail(txtEmailTbCont.Text.Trim), txtEmailTbCont.Text.Trim, vEmailCliente & "")
         Dim vRetorno As String = modOrdemServico.enviaEmailOS(vEmail, vNomeFantasia & " - O.S.: " & txtCodigo.Text, pMensagem)
-        If vRetorno = "" Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio de e-mail com status da O.S. " & txtCodigo.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+        If vRetorno = "" Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio de e-mail com status da O.S. " & txtCodigo.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
         Return vRetorno
     End Function
 

@@ -160,7 +160,7 @@ Partial Public Class frmOrdemServico
                 ' editor is cleared below.
                 vcln.Excluir()
                 'Grava Log
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Excluiu um Agendamento/Preventiva: " & txtservicoarealizar.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Excluiu um Agendamento/Preventiva: " & txtservicoarealizar.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
             Else
                 MsgBox("Operação Cancelada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Aviso")
                 Exit Sub
@@ -265,11 +265,11 @@ Partial Public Class frmOrdemServico
                 ' id is updated through Editar.
                 If Not IsNumeric(lblidospreventiva.Text) Then
                     vclnosprev.Gravar()
-                    gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Incluiu um Agendamento/Preventiva: " & txtservicoarealizar.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+                    gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Incluiu um Agendamento/Preventiva: " & txtservicoarealizar.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
                 Else
                     vclnosprev.idospreventiva = CInt(lblidospreventiva.Text)
                     vclnosprev.Editar()
-                    gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Alterou um Agendamento/Preventiva: " & txtservicoarealizar.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+                    gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Alterou um Agendamento/Preventiva: " & txtservicoarealizar.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
                 End If
             Catch ex2 As Exception
                 MsgBox("Ocorreu o erro: " + ex2.Message + "Ao tentar gravar o registro", MsgBoxStyle.Critical, Me.Text)
@@ -569,7 +569,7 @@ Partial Public Class frmOrdemServico
                 ' so logging has to come before limpatbhistorico.
                 vcln.Excluir()
                 'Grava Log
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Excluiu um histórico de contato: " & cboassunto.Text & " " & dtpdata_contato.Text & " " & txthorario_contato.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Excluiu um histórico de contato: " & cboassunto.Text & " " & dtpdata_contato.Text & " " & txthorario_contato.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
             Else
                 MsgBox("Operação Cancelada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Aviso")
                 Exit Sub

@@ -89,11 +89,11 @@ Partial Public Class frmOrdemServico
             ' record.
             If IsNumeric(lblidhistorico.Text) = False Then
                 dadosHistorico.Gravar()
-                gravaLog(vUsuario, vOperador, Name, Text, 6, "Incluiu um histórico de contato: " & cboassunto.Text & " " & dtpdata_contato.Text & " " & txthorario_contato.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+                gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.outro, "Incluiu um histórico de contato: " & cboassunto.Text & " " & dtpdata_contato.Text & " " & txthorario_contato.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
             Else
                 dadosHistorico.idhistorico = lblidhistorico.Text
                 dadosHistorico.Editar()
-                gravaLog(vUsuario, vOperador, Name, Text, 6, "Alterou um histórico de contato: " & cboassunto.Text & " " & dtpdata_contato.Text & " " & txthorario_contato.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+                gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.outro, "Alterou um histórico de contato: " & cboassunto.Text & " " & dtpdata_contato.Text & " " & txthorario_contato.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
             End If
         Catch ex As Exception
             ' Exiting here keeps the typed contact on screen so it can be saved again.
@@ -224,7 +224,7 @@ Partial Public Class frmOrdemServico
             Exit Sub
         End Try
 
-        gravaLog(vUsuario, vOperador, Name, Text, 6, "Alteração de status manual para " & cbostatus.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
+        gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.outro, "Alteração de status manual para " & cbostatus.Text, txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbos")
         MsgBox("Status manual atualizado", vbInformation, Text)
         editouRegistro = False
     End Sub

@@ -15,7 +15,7 @@ Partial Public Class frmPDV
         ConfigForm(Me)
         dtvProdutos.ForeColor = Color.Black
         txtPesquisaProduto.BackColor = Color.Black
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, "tborcamentos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, "tborcamentos")
         cboOperacao.Items.Clear()
         cboOperacao.Items.Add("1 - Orçamento")
         cboOperacao.Items.Add("2 - Venda")

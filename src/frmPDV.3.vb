@@ -111,7 +111,7 @@ Partial Public Class frmPDV
             ' down stops when lblCodCondicaoPg is not numeric.
             lblCodCondicaoPg.Text = vCodCondicaoPgtoAVista
             'Grava log de inclusao 
-            gravaLog(vUsuario, vOperador, Me.Name, Text, 2, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tborcamentos")
+            gravaLog(vUsuario, vOperador, Me.Name, Text, OpLogAcao.incluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tborcamentos")
 
 
             'habilita o botão confirmar operação

@@ -271,7 +271,7 @@ Partial Public Class frmPDV
             atualizacomissaovendedor(vId, 2, True, 0)
         End If
         Call New clnOrcamentos().MudaOperacao("1", vId)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "CANCELAMENTO DA VENDA", vId, vdadosoriginais, vdadosatuais, "tborcamentos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "CANCELAMENTO DA VENDA", vId, vdadosoriginais, vdadosatuais, "tborcamentos")
         chkCancelar.Checked = False
         cmdSair.Enabled = True
         LimparPDV()

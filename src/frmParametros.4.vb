@@ -265,7 +265,7 @@ Partial Public Class frmParametros
         carregaparametros()
         atualizaEnderecoClientePadrao()
         vdadosatuais = dadosatuais(GroupBox1)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", 1, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", 1, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         vdadosoriginais = vdadosatuais
     End Sub
 

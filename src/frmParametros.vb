@@ -123,7 +123,7 @@ Partial Public Class frmParametros
         carregaImpressoras()
         carregadados()
         ' Runs after carregadados, so the fields are already loaded when the log entry is written.
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
 
         ' These buttons act as colour swatches: the form and status colours come from globals, and
         ' the buttons below take theirs from My.Settings.

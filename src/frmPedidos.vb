@@ -16,7 +16,7 @@ Public Class frmPedidos
         EncheComboDesc(cbocodproduto, "tbprodutos", "descricao", "codproduto", "descricao")
         Liberar(GroupBox2)
         GroupBox3.Enabled = False
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, "tbpedidos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, "tbpedidos")
     End Sub
 
     Private Sub txtCodigo_GotFocus(sender As Object, e As EventArgs) Handles txtCodigo.GotFocus
@@ -102,7 +102,7 @@ Public Class frmPedidos
         Dim vCodigo As Integer
         Try
             vCodigo = dados().Gravar()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", vCodigo, vdadosoriginais, vdadosatuais, "tbpedidos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", vCodigo, vdadosoriginais, vdadosatuais, "tbpedidos")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
@@ -126,7 +126,7 @@ Public Class frmPedidos
         vPedido.idpedido = CInt(txtCodigo.Text)
         vPedido.Editar()
         vdadosatuais = dadosatuais(GroupBox1)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbpedidos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbpedidos")
         MsgBox("Registro Alterado com Sucesso", MsgBoxStyle.Information, "Aviso")
     End Sub
 
@@ -144,7 +144,7 @@ Public Class frmPedidos
         vPedido.idpedido = CInt(txtCodigo.Text)
         Try
             vPedido.Excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbpedidos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbpedidos")
             MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)

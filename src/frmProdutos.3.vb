@@ -63,7 +63,7 @@ Partial Public Class frmProdutos
         btnLog.Visible = If(vAdmin = "3", True, False)
 
         ' The screen's opening is logged before any lists are loaded.
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, "tbprodutos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, "tbprodutos")
 
         PreencheCombos()
 

@@ -257,7 +257,7 @@ Partial Public Class frmProdutos
             ' vdadosatuais field.
             vDadosAtuais = dadosatuais(Me.GroupBox1)
 
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", txtCodProduto.Text, vDadosOriginais, vDadosAtuais, "tbprodutos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", txtCodProduto.Text, vDadosOriginais, vDadosAtuais, "tbprodutos")
 
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message)

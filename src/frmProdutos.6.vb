@@ -98,7 +98,7 @@ Partial Public Class frmProdutos
             ' The current snapshot is taken after the editor closes, so the log pairs the earlier
             ' vdadosoriginais with the post-edit state of GroupBox1.
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Acessou kit de produtos", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Acessou kit de produtos", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
         ElseIf cbotipoproduto.SelectedIndex = 3 Then
             If IsNumeric(lblidvariacaolinha.Text) = False Then
                 MsgBox("Selecione a variação da linha da grade do produto", MsgBoxStyle.Exclamation, Me.Text)
@@ -171,19 +171,19 @@ Partial Public Class frmProdutos
             If vqtdestoque <> mskQtdEstoqueAtual.Text Then
                 'grava log somente se o estoque atual for diferente do que tinha no produto
                 'e gravado somente se for diferente do que foi digitado no detalhamento
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "Alterou o estoque via grade de produtos de: " & FormatNumber(vqtdestoque, 4) & "  para: " & mskQtdEstoqueAtual.Text, txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "Alterou o estoque via grade de produtos de: " & FormatNumber(vqtdestoque, 4) & "  para: " & mskQtdEstoqueAtual.Text, txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
             End If
             ' The masked text is converted back to Double before comparing, so 10.5 against
             ' "10,50" counts as equal. Only a real value change is logged, not a formatting
             ' difference.
             If vprecocusto <> mskPrecoCusto.Text Then
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "Alterou o preço de custo via grade de produtos de: " & FormatNumber(vprecocusto, 2) & "  para: " & mskPrecoCusto.Text, txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "Alterou o preço de custo via grade de produtos de: " & FormatNumber(vprecocusto, 2) & "  para: " & mskPrecoCusto.Text, txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
             End If
             If vprecovenda <> mskPrecoDeVenda.Text Then
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "Alterou o preço de venda via grade de produtos de: " & FormatNumber(vprecovenda, 2) & "  para: " & mskPrecoDeVenda.Text, txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "Alterou o preço de venda via grade de produtos de: " & FormatNumber(vprecovenda, 2) & "  para: " & mskPrecoDeVenda.Text, txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
             End If
             ' Opening the grid editor is logged every time, after any value-change entries.
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Acessou grade de produtos", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Acessou grade de produtos", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
         End If
 
     End Sub

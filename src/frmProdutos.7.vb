@@ -189,7 +189,7 @@ Partial Public Class frmProdutos
         Try
             vObjeto.gravar()
             txtCodProduto.Text = vObjeto.codproduto.ToString
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
@@ -229,7 +229,7 @@ Partial Public Class frmProdutos
         vObjeto.codproduto = CInt(txtCodProduto.Text)
         Try
             vObjeto.excluir()
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", txtCodProduto.Text, vdadosoriginais, vdadosatuais, "tbprodutos")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub

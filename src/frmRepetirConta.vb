@@ -35,7 +35,7 @@ Public Class frmRepetirConta
             Conta.idccunica = 0
             If vGerarCodigo Then Conta.idcc = Conta.BuscarCod
             Conta.Gravar()
-            gravaLog(vUsuario, vOperador, Name, Text, 2, "REPETIÇÃO DA CONTA " & lblIdcc.Text, Conta.BuscarCod - 1, Nothing, Nothing, "tbcontacorrente")
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.incluir, "REPETIÇÃO DA CONTA " & lblIdcc.Text, Conta.BuscarCod - 1, Nothing, Nothing, "tbcontacorrente")
         Next
         MsgBox("Conta repetida em " & txtmeses.Text & " mes(es)", MsgBoxStyle.Information, Text)
         Close()

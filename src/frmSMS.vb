@@ -366,7 +366,7 @@ Public Class frmSMS
                                 End If
 
                             Catch ex As Exception
-                                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio SMS - Erro no envio para o telefone " & vTelefoneCliente & ".", frmConsultaContasAReceber.Dgv1.Rows(cont).Cells("idcliente").Value.ToString, vdadosoriginais, vdadosatuais, "")
+                                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & vTelefoneCliente & ".", frmConsultaContasAReceber.Dgv1.Rows(cont).Cells("idcliente").Value.ToString, vdadosoriginais, vdadosatuais, "")
                                 erro = True
                             End Try
                             ' This blocks the UI thread. With intervalosms = 2, a selected row
@@ -375,7 +375,7 @@ Public Class frmSMS
                             Threading.Thread.Sleep(vintervalosms)
                             ' The entry is written whether the message was sent or skipped as a
                             ' repeat. Only an exception from enviarMensagem suppresses it.
-                            If erro = False Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, vStringLog, frmConsultaContasAReceber.Dgv1.Rows(cont).Cells("idcliente").Value.ToString, vdadosoriginais, vdadosatuais, "")
+                            If erro = False Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, vStringLog, frmConsultaContasAReceber.Dgv1.Rows(cont).Cells("idcliente").Value.ToString, vdadosoriginais, vdadosatuais, "")
                         End If
 
                         Dim telefonecontato As String = ""
@@ -412,7 +412,7 @@ Public Class frmSMS
                                             End If
                                             ' The log is written even when the repeat check
                                             ' skipped the send.
-                                            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, vStringLog, frmConsultaContasAReceber.Dgv1.Rows(cont).Cells("idcliente").Value.ToString, vdadosoriginais, vdadosatuais, "")
+                                            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, vStringLog, frmConsultaContasAReceber.Dgv1.Rows(cont).Cells("idcliente").Value.ToString, vdadosoriginais, vdadosatuais, "")
                                         End If
                                     End If
                                 End If
@@ -420,7 +420,7 @@ Public Class frmSMS
                             vDataSet.Dispose()
                             wContatos = Nothing
                         Catch ex As Exception
-                            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio SMS - Erro no envio para o telefone " & telefonecontato & " do contato " & nomecontato & ".", frmConsultaContasAReceber.Dgv1.Rows(cont).Cells("idcliente").Value.ToString, vdadosoriginais, vdadosatuais, "")
+                            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & telefonecontato & " do contato " & nomecontato & ".", frmConsultaContasAReceber.Dgv1.Rows(cont).Cells("idcliente").Value.ToString, vdadosoriginais, vdadosatuais, "")
                         End Try
                         Threading.Thread.Sleep(vintervalosms)
                     End If
@@ -473,10 +473,10 @@ Public Class frmSMS
                         enviarMensagemRementente(txtMensagem.Text, vTelefoneCliente)
                     End If
                 Catch ex As Exception
-                    Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio SMS - Erro no envio para o telefone " & vTelefoneCliente & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
+                    Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & vTelefoneCliente & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
                     erro = True
                 End Try
-                If erro = False Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, vStringLog, lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
+                If erro = False Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, vStringLog, lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
                 ' Contact copies are only sent for these two owners. The flag column checked on
                 ' each contact depends on which owner it is.
                 If Me.Owner.Name = "frmOrcamentoServ" Or Me.Owner.Name = "frmOrdemServico" Then
@@ -508,7 +508,7 @@ Public Class frmSMS
                                         If IsNumeric(lblCodCliente.Text) = False Then
                                             lblCodCliente.Text = "0"
                                         End If
-                                        Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, vStringLog, lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
+                                        Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, vStringLog, lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
                                     End If
                                 End If
                             End If
@@ -516,7 +516,7 @@ Public Class frmSMS
                         vDataSet.Dispose()
                         wContatos = Nothing
                     Catch ex As Exception
-                        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio SMS - Erro no envio para o telefone " & telefonecontato & " do contato " & nomecontato & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
+                        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & telefonecontato & " do contato " & nomecontato & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
                     End Try
                 End If
                 ' CInt(True) is -1 in VB, so this is -1 when "ERROR" appears anywhere in the
@@ -575,13 +575,13 @@ Public Class frmSMS
                 End If
             End If
         Catch ex As Exception
-            Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio SMS - Erro no envio para o telefone " & vTelefoneCliente & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
+            Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & vTelefoneCliente & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
             erro = True
         End Try
         txtRetorno.Enabled = True
         ' The success log is written before the reply is inspected, so an "ERRO1-3" reply still
         ' gets logged as a send.
-        If erro = False Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, vStringLog, lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
+        If erro = False Then gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, vStringLog, lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
         txtRetorno.Text = vRETORNO
         ' Only this exact reply is treated as a failure. It stops the contact copies and keeps the
         ' form open. Any other reply counts as success.
@@ -624,7 +624,7 @@ Public Class frmSMS
                                     If IsNumeric(lblCodCliente.Text) = False Then
                                         lblCodCliente.Text = "0"
                                     End If
-                                    Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, vStringLog, lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
+                                    Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, vStringLog, lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
                                 End If
                             End If
                         End If
@@ -632,7 +632,7 @@ Public Class frmSMS
                     vDataSet.Dispose()
                     wContatos = Nothing
                 Catch ex As Exception
-                    Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Envio SMS - Erro no envio para o telefone " & telefonecontato & " do contato " & nomecontato & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
+                    Call gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & telefonecontato & " do contato " & nomecontato & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
                 End Try
             End If
             If chkFechar.Checked = True Then

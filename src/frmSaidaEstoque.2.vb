@@ -89,7 +89,7 @@ Partial Public Class frmSaidaEstoque
 
         ' The log button is shown only for admin level "3".
         btnLog.Visible = (vAdmin = "3")
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, "tborcamentos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, "tborcamentos")
         EncheComboCondicao2(cboVendedor, "tbusuario", "nome", 0, 2, "perfilempresa", ">", "'0'", "databloqueio", "is", "null")
         EncheComboCondicao(cboCodCondicaoPagamento, "tbcondicoespgto", "descricao", 0, 1, "aplicavela", "<>", "'1'")
 
@@ -346,7 +346,7 @@ Partial Public Class frmSaidaEstoque
                                 ' The log entry and the add run only if, after the dialog, both
                                 ' the product code and the quote code are numeric.
                                 If IsNumeric(lblCodigoProduto.Text) And IsNumeric(txtCodigo.Text) Then
-                                    Call gravaLog(vUsuario, modMileRo.vOperador, "frmProdutos", Me.Text, 6, "Cadastro do produto " & lblDescricaoProduto.Text & " durante orçamento de produtos", CInt(lblCodigoProduto.Text), vdadosoriginais, vdadosatuais, "tbprodutos")
+                                    Call gravaLog(vUsuario, modMileRo.vOperador, "frmProdutos", Me.Text, OpLogAcao.outro, "Cadastro do produto " & lblDescricaoProduto.Text & " durante orçamento de produtos", CInt(lblCodigoProduto.Text), vdadosoriginais, vdadosatuais, "tbprodutos")
                                     btnAdicionaProduto_Click(sender, e)
                                     txtPesquisaProduto.Text = ""
                                 End If

@@ -101,7 +101,7 @@ Partial Public Class frmSaidaEstoque
             End Try
             txtCodigo.Text = oOrcamento.BuscarCod(oOrcamento.autenticacao)
             lblHash.Text = oOrcamento.autenticacao
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tborcamentos")
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tborcamentos")
             btnConfirmarOperacao.Enabled = True
             btnNovo.Enabled = False
         End If

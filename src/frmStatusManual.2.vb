@@ -19,7 +19,7 @@ Partial Public Class frmStatusManual
             MsgBox("Erro atualizando status manual da OS: " & vbCr & ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End Try
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Alteração de status manual para " & cbostatus.Text, lblOS.Text, Nothing, Nothing, "tbos")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Alteração de status manual para " & cbostatus.Text, lblOS.Text, Nothing, Nothing, "tbos")
         Me.Close()
     End Sub
 

@@ -85,7 +85,7 @@ Public Class frmSuporte
             Mensagem.Dispose()
             Smtp.Dispose()
         End Try
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 6, "Solicitação de suporte: " & txtAssunto.Text, 0, vdadosoriginais, vdadosatuais, "")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Solicitação de suporte: " & txtAssunto.Text, 0, vdadosoriginais, vdadosatuais, "")
         MsgBox("Solicitação enviada ao suporte", MsgBoxStyle.Information, Me.Text)
         Me.Close()
     End Sub

@@ -20,7 +20,7 @@ Partial Public Class frmUsuario
         ConfigForm(Me)
         EncheCombo(cboCodFornecedor, "tbfornecedores", "nomerazao", 0, 6)
         EncheCombo(cboidgrupousuario, "tbgrupousuarios", "descricao", 0, 1)
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
     End Sub
 
     ''' <summary>
@@ -191,7 +191,7 @@ Partial Public Class frmUsuario
             objUsuario.Gravar()
             Codigo = objUsuario.BuscarCod - 1
             gravaFoto(Codigo)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", Codigo, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", Codigo, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
             Exit Sub
@@ -222,7 +222,7 @@ Partial Public Class frmUsuario
             objUsuario.Editar()
             gravaFoto(objUsuario.codusuario)
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message, vbOKOnly)
             Exit Sub
@@ -248,7 +248,7 @@ Partial Public Class frmUsuario
                 Dim alcada As New clnAlcada
                 alcada.codusuario = objUsuario.codusuario
                 alcada.excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
                 MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
@@ -318,7 +318,7 @@ Partial Public Class frmUsuario
             alcada.outro = IIf(CBool(vRow.Cells("outro").Value), 1, 0)
             alcada.EditarGrid(vRow.Cells("idalcada").Value.ToString)
         Next
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "Permissões", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbalcada")
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "Permissões", txtCodigo.Text, vdadosoriginais, vdadosatuais, "tbalcada")
         MsgBox("Permissões gravadas", MsgBoxStyle.Information, Me.Text)
     End Sub
 

@@ -54,7 +54,7 @@ Public Class frmVales
 
         ' Operation 1 logs the opening of the screen. No record is loaded yet, so both snapshots
         ' are empty.
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
 
         ' When a code is already set before Load, that vale is shown at once.
         If IsNumeric(txtCodigo.Text) Then
@@ -322,7 +322,7 @@ Public Class frmVales
             ' if BuscarCod returns 15, the log records vale 14.
             Dim vcodlog As Integer = lcl.BuscarCod - 1
             If vcodlog = 0 Then vcodlog = 1
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", vcodlog, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", vcodlog, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
 
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar gravar o registro", MsgBoxStyle.Critical, Me.Text)
@@ -428,7 +428,7 @@ Public Class frmVales
             lcl.Editar()
             ' Captured only after Editar succeeds, so a failed update writes no log.
             vdadosatuais = dadosatuais(Me.GroupBox1)
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
 
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar alterar o registro", MsgBoxStyle.Critical, Me.Text)
@@ -467,7 +467,7 @@ Public Class frmVales
         If iResp = 6 Then
             Try
                 lcl.Excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", txtCodigo.Text, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " & ex.Message & "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub

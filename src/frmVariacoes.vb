@@ -51,7 +51,7 @@ Public Class frmVariacoes
 
         ' In this form the operation code is 1 on open, 2 on insert, 3 on edit and 4 on delete.
         ' Both data arrays are still empty at this point.
-        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 1, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+        gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.acessar, "", 0, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
     End Sub
 
     Private Sub txtCodigo_KeyUp(sender As Object, e As KeyEventArgs) Handles txtCodigo.KeyUp
@@ -177,7 +177,7 @@ Public Class frmVariacoes
             ' by that code.
             If vCodRetorno = 0 Then vCodRetorno = 1
 
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", vCodRetorno, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", vCodRetorno, vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
 
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " + ex.Message + "Ao tentar gravar o registro", MsgBoxStyle.Critical, Me.Text)
@@ -222,7 +222,7 @@ Public Class frmVariacoes
             ' never logged.
             vdadosatuais = dadosatuais(GroupBox1)
 
-            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+            gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
 
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " + ex.Message + "Ao tentar alterar o registro", MsgBoxStyle.Critical, Me.Text)
@@ -272,7 +272,7 @@ Public Class frmVariacoes
         If vResp = MsgBoxResult.Yes Then
             Try
                 vConta.Excluir()
-                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
+                gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
                 MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
             Catch ex As Exception
                 MsgBox("Ocorreu o erro: " + ex.Message + "Ao tentar excluir o registro", MsgBoxStyle.Critical, Me.Text)

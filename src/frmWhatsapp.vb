@@ -157,7 +157,7 @@ Public Class frmWhatsapp
             If Not vchamadorWhatsApp = "frmAlertas" Then
                 ' Only single sends are logged. A batch clears the form and grid instead, so the
                 ' next call starts empty.
-                gravaLog(vUsuario, vOperador, vform, vTitulo, 6, "Envio WhatsApp: " & bltipoacao.Text, CInt(IIf(IsNumeric(lblcodigo.Text), lblcodigo.Text, 0)), vdadosoriginais, vdadosatuais, vTabela)
+                gravaLog(vUsuario, vOperador, vform, vTitulo, OpLogAcao.outro, "Envio WhatsApp: " & bltipoacao.Text, CInt(IIf(IsNumeric(lblcodigo.Text), lblcodigo.Text, 0)), vdadosoriginais, vdadosatuais, vTabela)
             Else
                 LimpaWhats()
             End If

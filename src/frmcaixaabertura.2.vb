@@ -176,12 +176,12 @@ Partial Public Class frmcaixaabertura
                     ' The displayed code is one less than BuscarCod returns. If it returns 42, the
                     ' new register shows as 41, and that value is logged.
                     txtCodigo.Text = clnCaixaAbertura.BuscarCod() - 1
-                    gravaLog(vUsuario, vOperador, Name, Text, 2, "ABERTURA DO CAIXA DO DIA " & dtpdataabertura.Text.Trim, CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixa")
+                    gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.incluir, "ABERTURA DO CAIXA DO DIA " & dtpdataabertura.Text.Trim, CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixa")
                 Else
                     txtCodigo.Text = clnCaixaAbertura.idcaixa
                     clnCaixaAbertura.idcaixa = clnCaixaAbertura.idcaixa
                     clnCaixaAbertura.Editar()
-                    gravaLog(vUsuario, vOperador, Name, Text, 6, "ABERTURA DO CAIXA DO DIA " & dtpdataabertura.Text.Trim & " QUE JÁ ESTAVA ABERTO ANTERIORMENTE (PROVÁVEL AÇÃO DUPLICADA EM OUTRA ESTAÇÃO)", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixa")
+                    gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.outro, "ABERTURA DO CAIXA DO DIA " & dtpdataabertura.Text.Trim & " QUE JÁ ESTAVA ABERTO ANTERIORMENTE (PROVÁVEL AÇÃO DUPLICADA EM OUTRA ESTAÇÃO)", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixa")
                 End If
                 ' Only an opening for today sets vCaixaAberto. Opening a past date leaves it
                 ' unchanged, so txtCodigo_GotFocus keeps adding.
@@ -189,7 +189,7 @@ Partial Public Class frmcaixaabertura
                     vCaixaAberto = True
                 End If
 
-                gravaLog(vUsuario, vOperador, Name, Text, 6, "ABERTURA DO CAIXA DO DIA " & dtpdataabertura.Text.Trim, CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixa")
+                gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.outro, "ABERTURA DO CAIXA DO DIA " & dtpdataabertura.Text.Trim, CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixa")
                 ' The grid is saved only after txtCodigo holds the register id.
                 gravarGrid()
 

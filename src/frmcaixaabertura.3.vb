@@ -100,7 +100,7 @@ Partial Public Class frmcaixaabertura
             vdadosatuais = DadosAtuais(GroupBox1)
 
             'grava o log
-            Call gravaLog(cbosupervisorabertura.Text, vOperador, Me.Name, Me.Text, 3, "REABRIU O CAIXA DO DIA " & dtpdataabertura.Text.Trim, obrCaixaAbertura.idcaixa, vdadosoriginais, vdadosatuais, "tbcaixa")
+            Call gravaLog(cbosupervisorabertura.Text, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "REABRIU O CAIXA DO DIA " & dtpdataabertura.Text.Trim, obrCaixaAbertura.idcaixa, vdadosoriginais, vdadosatuais, "tbcaixa")
 
 
             Me.Close()

@@ -220,7 +220,7 @@ Partial Public Class frmcaixaabertura
             Caixa.Editar()
             gravarGrid()
             vdadosatuais = dadosatuais(GroupBox1)
-            gravaLog(vUsuario, vOperador, Name, Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixa")
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixa")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message)
             Exit Sub
@@ -239,7 +239,7 @@ Partial Public Class frmcaixaabertura
         Caixa.idcaixa = CInt(txtCodigo.Text)
         Try
             Caixa.Excluir()
-            gravaLog(vUsuario, vOperador, Name, Text, 4, "EXCLUSÃO DO CAIXA DO DIA " & dtpdataabertura.Text, Caixa.idcaixa, vdadosoriginais, vdadosatuais, "tbcaixa")
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.excluir, "EXCLUSÃO DO CAIXA DO DIA " & dtpdataabertura.Text, Caixa.idcaixa, vdadosoriginais, vdadosatuais, "tbcaixa")
             If dtpdataabertura.Value.Date = Date.Today Then vCaixaAberto = False
             MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
         Catch ex As Exception

@@ -84,7 +84,7 @@ Public Class frmcaixafechamento
         Try
             Caixa.FecharCaixa()
             gravaSaldosFinais(Caixa.idcaixa)
-            gravaLog(vUsuario, vOperador, Name, Text, 6, "FECHAMENTO DO CAIXA DO DIA " & dtpdataabertura.Text, Caixa.idcaixa, Nothing, Nothing, "tbcaixa")
+            gravaLog(vUsuario, vOperador, Name, Text, OpLogAcao.outro, "FECHAMENTO DO CAIXA DO DIA " & dtpdataabertura.Text, Caixa.idcaixa, Nothing, Nothing, "tbcaixa")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " & ex.Message)
             Exit Sub

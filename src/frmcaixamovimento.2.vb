@@ -84,7 +84,7 @@ Partial Public Class frmcaixamovimento
             tCod = oJ.BuscarCod - 1
             ' The audit action code is 2 on insert, 3 on edit, 4 on delete and 6 for changes to an
             ' OS advance.
-            modMileRo.gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 2, "", tCod, vdadosoriginais, vdadosatuais, "tbcaixamovimento")
+            modMileRo.gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.incluir, "", tCod, vdadosoriginais, vdadosatuais, "tbcaixamovimento")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " + ex.Message)
             LimparForm(GroupBox1)
@@ -299,7 +299,7 @@ Partial Public Class frmcaixamovimento
             ' The current field values are captured after Editar succeeds, so the log pairs them
             ' with vdadosoriginais.
             vdadosatuais = modMileRo.dadosatuais(GroupBox1)
-            modMileRo.gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 3, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixamovimento")
+            modMileRo.gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.alterar, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixamovimento")
         Catch ex As Exception
             MsgBox("Ocorreu o erro: " + ex.Message)
             LimparForm(GroupBox1)
@@ -315,7 +315,7 @@ Partial Public Class frmcaixamovimento
                     oOs.idos = CInt(lblidosadiantamento.Text)
                     oOs.adiantamento = CDec(mskvalor.Text)
                     oOs.EditarAdiantamento()
-                    modMileRo.gravaLog(vUsuario, vOperador, "frmOrdemServico", "Ordem de Serviço", 6, "Alteração/edição do adiantamento da OS do caixa diário", CInt(lblidosadiantamento.Text), vdadosoriginais, vdadosatuais, "tbprodutos")
+                    modMileRo.gravaLog(vUsuario, vOperador, "frmOrdemServico", "Ordem de Serviço", OpLogAcao.outro, "Alteração/edição do adiantamento da OS do caixa diário", CInt(lblidosadiantamento.Text), vdadosoriginais, vdadosatuais, "tbprodutos")
                 Catch ex As Exception
                     ' A failure here does not undo the movement edit that was already saved. The
                     ' user is only told about it.
@@ -355,7 +355,7 @@ Partial Public Class frmcaixamovimento
         ret = MsgBox("Deseja excluir o movimeno: " & vbCr & oJ.idcaixamovimento & " ?", vbQuestion + vbYesNo, "Atenção")
         If ret = vbYes Then
             oJ.Excluir()
-            modMileRo.gravaLog(vUsuario, vOperador, Me.Name, Me.Text, 4, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixamovimento")
+            modMileRo.gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.excluir, "", CInt(txtCodigo.Text), vdadosoriginais, vdadosatuais, "tbcaixamovimento")
             MsgBox("Registro Excluído com Sucesso", MsgBoxStyle.Information, "Aviso")
         Else
             MsgBox("Operação Cancelada", MsgBoxStyle.Information, "Aviso")
@@ -370,7 +370,7 @@ Partial Public Class frmcaixamovimento
                     oOs.idos = CInt(lblidosadiantamento.Text)
                     oOs.adiantamento = 0
                     oOs.EditarAdiantamento()
-                    modMileRo.gravaLog(vUsuario, vOperador, "frmOrdemServico", "Ordem de Serviço", 6, "Remoção do adiantamento da OS do caixa diário no valor de R$ " & mskvalor.Text, CInt(lblidosadiantamento.Text), vdadosoriginais, vdadosatuais, "tbprodutos")
+                    modMileRo.gravaLog(vUsuario, vOperador, "frmOrdemServico", "Ordem de Serviço", OpLogAcao.outro, "Remoção do adiantamento da OS do caixa diário no valor de R$ " & mskvalor.Text, CInt(lblidosadiantamento.Text), vdadosoriginais, vdadosatuais, "tbprodutos")
                 Catch ex As Exception
                     MsgBox("Ocorreu um erro ao tentar atualizar o valor do adiantamento na OS: " + lblidosadiantamento.Text + vbCr + "Erro: " + ex.Message)
                 End Try
