@@ -1,4 +1,4 @@
--- Tables of the product forms (issue 7) that no other part creates.
+-- Tables of the product forms that no other part creates.
 
 create table if not exists tbprodutospis (
   idprodutospis int not null auto_increment primary key,

@@ -4,7 +4,7 @@
 -- other column has a default so that the code's inserts, which leave columns out, work; dates and
 -- blobs default to NULL. Booleans are TINYINT(1) (formatoBoleano writes 1/0). No foreign keys.
 --
--- Left to sql/cat-dados1.sql and sql/cat-dados2.sql (the data classes written with them):
+-- Left to sql/cat-cadastros.sql and sql/cat-movimentos.sql (the data classes written with them):
 --   tbclientes, tbclientereferencias, tbagenda, tbhorarios, tblogregistro, tbcores, tbtamanho,
 --   tbestados, tbpaises, tbcfop, tbtipi, tbtribcofins, tbtipodocumento, tbstatus, tbitenschk,
 --   tbitensencontrados, tbtipoequipamento, tbequipamentofabricante, tbgeneros, tbvariacoes,

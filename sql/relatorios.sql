@@ -1,4 +1,4 @@
--- Reports (issue 13).
+-- Reports.
 SET NAMES utf8mb4;
 
 -- The accounting codes' kind, C (credit, receivables) or D (debit, payables): frmImpContas,

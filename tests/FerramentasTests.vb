@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.IO
 Imports System.Threading
 
-''' <summary>Tools and messaging (issue 15), driven as a user would, against MariaDB and the stand-ins of stubs/.</summary>
+''' <summary>Tools and messaging, driven as a user would, against MariaDB and the stand-ins of stubs/.</summary>
 Partial Public Class FerramentasTests
 
     ''' <summary>Answers the message boxes shown meanwhile (the button starting with pResposta, else the first) and keeps their texts.</summary>

@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-''' <summary>Finance (issue 12): receivables, payables, cash, vouchers and commissions driven as a user would, against MariaDB.</summary>
+''' <summary>Finance: receivables, payables, cash, vouchers and commissions driven as a user would, against MariaDB.</summary>
 Partial Public Class FinancasTests
 
     ''' <summary>Answers the message boxes a form shows meanwhile (the button starting with pResposta, else the first) and keeps their texts.</summary>

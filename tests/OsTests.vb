@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-''' <summary>Service orders (issue 10): the order, its quote, its closing and the order search, driven as a user would.</summary>
+''' <summary>Service orders: the order, its quote, its closing and the order search, driven as a user would.</summary>
 Public Class OsTests
     Implements IDisposable
 

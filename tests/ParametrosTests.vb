@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-''' <summary>Parameters and licence (issue 14): system parameters, licence registration, buying a paid edition, informing a payment.</summary>
+''' <summary>Parameters and licence: system parameters, licence registration, buying a paid edition, informing a payment.</summary>
 Public Class ParametrosTests
     Implements IDisposable
 

@@ -62,7 +62,7 @@ Friend Class QuandoAbrir
     End Sub
 End Class
 
-''' <summary>Registers of people (issue 5) driven as a user would, against MariaDB.</summary>
+''' <summary>Registers of people driven as a user would, against MariaDB.</summary>
 Public Class PessoasTests
     Public Sub New()
         Conectar()

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' The reports (issue 13): each opened from the form that opens it (or as its caller opens frmImp),
+''' The reports: each opened from the form that opens it (or as its caller opens frmImp),
 ''' then what the report was given: its data sources' rows and its parameters.
 ''' </summary>
 Public Class RelatoriosTests

@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 
 ''' <summary>
-''' Small tables (issue 6): FrmTabelas, frmTabelasFilhas and the registers that inherit FrmTabelas, used
+''' Small tables: FrmTabelas, frmTabelasFilhas and the registers that inherit FrmTabelas, used
 ''' as the user uses them (the messages answered by Mensagens, the search by QuandoAbrir), against MariaDB.
 ''' </summary>
 Public Class TabelasTests

@@ -44,7 +44,7 @@ Friend Class Janelas
     End Sub
 End Class
 
-''' <summary>Sales (issue 9): the point of sale, its closing, Pix, the coupon printer and the quick service quote.</summary>
+''' <summary>Sales: the point of sale, its closing, Pix, the coupon printer and the quick service quote.</summary>
 Partial Public Class VendasTests
     Implements IDisposable
 

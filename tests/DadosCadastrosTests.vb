@@ -1,5 +1,5 @@
-''' <summary>Data classes of clients, products and stock (issue 3) against MariaDB.</summary>
-Public Class Dados1Tests
+''' <summary>Data classes of clients, products and stock against MariaDB.</summary>
+Public Class DadosCadastrosTests
     Public Sub New()
         Conectar()
     End Sub

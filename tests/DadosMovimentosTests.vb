@@ -1,5 +1,5 @@
-''' <summary>Data classes of sales, finance and cash (issue 4) against MariaDB.</summary>
-Public Class Dados2Tests
+''' <summary>Data classes of sales, finance and cash against MariaDB.</summary>
+Public Class DadosMovimentosTests
     Public Sub New()
         Conectar()
     End Sub

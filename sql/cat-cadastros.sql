@@ -1,4 +1,4 @@
--- Tables of the data classes of dados1 (issue 3): clients, schedule, small tables, product grid and stock.
+-- Tables of the data classes of clients, schedule, small tables, product grid and stock.
 -- Read and written by the cln* classes of the same name and by the forms' SQL. No foreign keys; the ids the
 -- program reads back are AUTO_INCREMENT and every other column has a default.
 -- Tables: tbclientes, tbclientereferencias, tbagenda, tbhorarios, tblogregistro, tbcores, tbtamanho, tbestados,

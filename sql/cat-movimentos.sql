@@ -1,4 +1,4 @@
--- Tables of the data classes of sales, service orders, calls, contracts, finance and cash (issue 4):
+-- Tables of the data classes of sales, service orders, calls, contracts, finance and cash:
 -- tbcaixa tbcaixadetalhes tbcaixamovimento tbchamados tbclientecontratoitens tbclientecontratos 
 -- tbcodcontabil tbcodserv tbcodservpecas tbcondicionantes tbcondicoespgto tbcontacorrente tbhistorico 
 -- tborcamentos tborcamentosfpg tborcamentositens tborcamentosserv tborcamentosservprod tbosadiantamentosfpg 
