@@ -68,7 +68,7 @@ Namespace Selenium
 
     Public Class Keys
         ''' <summary>
-        ''' The one caller (frmOrdemServico.3.vb, where its Imports Selenium makes Keys this class)
+        ''' The one caller (frmOrdemServico.Teclado.vb, where its Imports Selenium makes Keys this class)
         ''' reads it as the Windows key code, ChrW(Keys.Enter).
         ''' </summary>
         Public Const Enter As System.Windows.Forms.Keys = System.Windows.Forms.Keys.Enter

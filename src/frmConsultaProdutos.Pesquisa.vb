@@ -118,7 +118,7 @@ Partial Public Class frmConsultaProdutos
         Me.Close()
     End Sub
 
-    ''' <summary>The chosen product for the sales forms, or a new quote (frmConsultaProdutos.3.vb).</summary>
+    ''' <summary>The chosen product for the sales forms, or a new quote (frmConsultaProdutos.DevolveProduto.vb).</summary>
     Partial Private Sub DevolveProduto()
     End Sub
 
