@@ -170,7 +170,7 @@ Public Class FrmCep
                 Exit Sub
         End Select
         'Verifica se é número
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
             aChar = Chr(e.KeyValue)
             txtCEP.Text = Replace(txtCEP.Text, aChar, "") 'substitui caracteres não numéricos
             txtCEP.SelectionStart = Len(txtCEP.Text) 'põe o ponto de inserção no fim do campo

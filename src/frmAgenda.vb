@@ -95,8 +95,8 @@ Public Class frmAgenda
         End Select
         ' Strips the key just typed unless it is a top-row digit (48-57), a keypad digit (96-105)
         ' or Backspace (8), so only digits stay in the code.
-        If e.KeyValue < 48 Or e.KeyValue > 57 Then
-            If (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
+        If e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9 Then
+            If (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
 
                 ' Letter key codes equal their upper-case character codes, and
                 ' CharacterCasing.Upper makes the box hold upper case, so Replace finds the typed

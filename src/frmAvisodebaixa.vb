@@ -65,8 +65,8 @@ Public Class frmAvisodebaixa
             Case Keys.LButton, Keys.RButton, Keys.MButton, Keys.Back, Keys.ShiftKey, Keys.Space
                 Exit Sub
         End Select
-        If e.KeyValue < 48 Or e.KeyValue > 57 Then
-            If Not e.KeyValue = 8 Then
+        If e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9 Then
+            If Not e.KeyValue = Keys.Back Then
                 txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
                 txtCodigo.SelectionStart = Len(txtCodigo.Text)
             End If

@@ -137,9 +137,9 @@ Partial Public Class frmChamados
         ' Keys 48–57 are the top-row digits and 96–105 the numeric keypad digits; for any other
         ' key, every character matching the key value, ignoring case, is stripped from the text, e.g.
         ' pressing A (65) removes all "A" and "a" characters.
-        If ((e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105)) Then
+        If ((e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9)) Then
             ' Key value 8 is Backspace, which must never strip a character.
-            If e.KeyValue <> 8 Then
+            If e.KeyValue <> Keys.Back Then
                 txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
                 ' The caret goes back to the end, because rewriting Text resets the selection.
                 txtCodigo.SelectionStart = Len(txtCodigo.Text)

@@ -53,7 +53,7 @@ Partial Public Class frmClientecontratos
 
         ' 48-57 are the top-row digits, 96-105 the keypad digits and 8 is Backspace. Any other key
         ' is stripped after it has already been typed, because KeyUp fires after the text changed.
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
             txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             ' Assigning Text moves the caret to the start, so it is put back at the end to keep
             ' typing in order.

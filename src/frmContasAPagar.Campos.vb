@@ -195,7 +195,7 @@ Partial Public Class frmContasAPagar
         ' Key values 48–57 are the top-row digits, 96–105 the numeric keypad digits, and 8 is
         ' Backspace. Any other key removes every occurrence of Chr(KeyValue), ignoring case, from
         ' the text, not only the one just typed.
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
             mskparcela.Text = Replace(mskparcela.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             mskparcela.SelectionStart = Len(mskparcela.Text)
         End If

@@ -259,13 +259,13 @@ Partial Public Class frmContasAPagar
             Classe.Editar()
             vdadosatuais = dadosatuais(GroupBox1)
             gravaLog(vUsuario, vOperador, Me.Name, Me.Text, _
-                3, "", txtCodigo.Text, _
+                OpLogAcao.alterar, "", txtCodigo.Text, _
                 vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
 
             ' Each group box gets its own log entry, compared against its own original snapshot.
             vdadosatuais2 = dadosatuais(GroupBox3)
             gravaLog(vUsuario, vOperador, Me.Name, Me.Text, _
-                     3, "", txtCodigo.Text, _
+                     OpLogAcao.alterar, "", txtCodigo.Text, _
                      vdadosoriginais2, vdadosatuais2, Me.Tag.ToString.ToLower)
 
             ' After the edited record is saved, a partial payment (tipobaixa 1) with an amount
@@ -325,7 +325,7 @@ Partial Public Class frmContasAPagar
 
                 '<LOG>
                 gravaLog(vUsuario, vOperador, Me.Name, Me.Text, _
-                        4, "", txtCodigo.Text, _
+                        OpLogAcao.excluir, "", txtCodigo.Text, _
                         vdadosoriginais, vdadosatuais, Me.Tag.ToString.ToLower)
                 '</LOG>
             Catch ex As Exception

@@ -209,7 +209,7 @@ Partial Public Class frmContasAReceber
 
         ' Keeps top-row digits (48 to 57), keypad digits (96 to 105) and backspace (8). Any other
         ' key's character is removed from the text and the caret moves to the end.
-        If ((e.KeyValue < 48) Or (e.KeyValue > 57)) And ((e.KeyValue < 96) Or (e.KeyValue > 105)) And (e.KeyValue <> 8) Then
+        If ((e.KeyValue < Keys.D0) Or (e.KeyValue > Keys.D9)) And ((e.KeyValue < Keys.NumPad0) Or (e.KeyValue > Keys.NumPad9)) And (e.KeyValue <> Keys.Back) Then
             txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
             Exit Sub

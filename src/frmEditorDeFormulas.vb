@@ -105,7 +105,7 @@ Public Class frmEditorDeFormulas
 
         ' Digit keys (48-57 top row, 96-105 keypad) and backspace (8) are kept. Any other key's
         ' character is stripped from the formula.
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And Not (e.KeyValue = 8) Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And Not (e.KeyValue = Keys.Back) Then
             txtExpressao.Text = Replace(txtExpressao.Text, Chr(e.KeyValue), "")
             txtExpressao.SelectionStart = Len(txtExpressao.Text)
         Else

@@ -50,7 +50,7 @@ Public Class frmEncargosservicos
         End Select
         ' Any key whose code is outside the digit row (48 to 57), other than backspace, has its
         ' character, in either case, removed from every position in the code.
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And e.KeyValue <> 8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And e.KeyValue <> Keys.Back Then
             txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If

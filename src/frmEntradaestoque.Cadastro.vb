@@ -507,14 +507,14 @@ Partial Public Class frmEntradaestoque
     End Sub
     Private Sub mskidpedido_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles mskidpedido.KeyUp
         ' 27 is Escape, which closes the whole form.
-        If e.KeyCode = 27 Then
+        If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
         If e.KeyCode = 63 Then Exit Sub
         ' Only top-row digits (48–57), keypad digits (96–105) and Backspace are kept. For any
         ' other key, the character with that key code, in either case, is removed and the caret
         ' moves to the end.
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And ((e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8) Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And ((e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back) Then
             Me.mskidpedido.Text = Replace(mskidpedido.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             Me.mskidpedido.SelectionStart = Len(mskidpedido.Text)
         End If

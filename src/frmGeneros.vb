@@ -40,8 +40,8 @@ Public Class frmGeneros
         ' Only top-row digits (&H30-&H39), keypad digits (&H60-&H69) and Backspace (8) are kept;
         ' for any other key, every character with that key's code, ignoring case, is removed from
         ' the text and the caret goes to the end.
-        If ((e.KeyValue < &H30) Or (e.KeyValue > &H39)) And _
-        ((e.KeyValue < &H60) Or (e.KeyValue > &H69)) And Not e.KeyValue = 8 Then
+        If ((e.KeyValue < Keys.D0) Or (e.KeyValue > Keys.D9)) And _
+        ((e.KeyValue < Keys.NumPad0) Or (e.KeyValue > Keys.NumPad9)) And Not e.KeyValue = Keys.Back Then
             txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If

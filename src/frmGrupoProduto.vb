@@ -72,9 +72,9 @@ Public Class frmGrupoProduto
         ' Any key other than the top-row digits (48-57), the keypad digits (96-105) or backspace
         ' (8) has its character removed from the whole text. Pressing A (65) strips every "A", not
         ' only the last one typed.
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And _
-         (e.KeyValue < 96 Or e.KeyValue > 105) And _
-         e.KeyValue <> 8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And _
+         (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And _
+         e.KeyValue <> Keys.Back Then
 
 
             txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "")

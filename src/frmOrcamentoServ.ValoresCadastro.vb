@@ -352,7 +352,7 @@ Partial Public Class frmOrcamentoServ
     End Sub
 
     Private Sub txtIdCodServico_KeyUp(sender As Object, e As KeyEventArgs) Handles txtIdCodServico.KeyUp
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
             txtIdCodServico.Text = Replace(txtIdCodServico.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtIdCodServico.SelectionStart = Len(txtIdCodServico.Text)
         End If

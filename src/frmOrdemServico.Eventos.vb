@@ -36,7 +36,7 @@ Partial Public Class frmOrdemServico
 
     ''' <summary>Whole-number fields: only digits (top row and keypad) and Backspace stay.</summary>
     Private Sub numero_KeyUp(sender As Object, e As KeyEventArgs) Handles txtidosgarantia.KeyUp, txtqtdacessorios.KeyUp, mskhodometro.KeyUp, cboidchamado.KeyUp
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
             sender.Text = Replace(sender.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             sender.SelectionStart = Len(sender.Text)
         End If

@@ -92,7 +92,7 @@ Partial Public Class frmPDV
         ' Grade rows tied to this operation are processed only when BuscarDisponivel finds any.
         Dim vGrade As New clnProdutosgrade
         vGrade.BuscarDisponivel("idorcamento", txtCodigo.Text)
-        If vresposta = 6 AndAlso vGrade.NumRegistros > 0 Then
+        If vresposta = MsgBoxResult.Yes AndAlso vGrade.NumRegistros > 0 Then
             vGrade.removeItemDeOrcamento("idorcamento", txtCodigo.Text)
         End If
         vGrade = Nothing

@@ -16,7 +16,7 @@ Partial Public Class frmProdutos
     Private Sub mskPrecoCusto_KeyUp(sender As Object, e As KeyEventArgs) Handles mskPrecoCusto.KeyUp
         ' KeyCode 9 is Tab; leaving it out keeps focus moving into the field from reformatting the
         ' value.
-        If e.KeyCode = 9 Then Exit Sub
+        If e.KeyCode = Keys.Tab Then Exit Sub
         mskPrecoCusto.Text = FormataNum(mskPrecoCusto, 12, e, 2).ToString
         ' Puts the caret at the end so typing continues after the reformatted text.
         mskPrecoCusto.SelectionStart = Len(mskPrecoCusto.Text)
@@ -113,7 +113,7 @@ Partial Public Class frmProdutos
 
         ' 48-57 are top-row digits, 96-105 keypad digits and 8 Backspace; any other key removes
         ' that character, ignoring case, and runs the product search.
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And (e.KeyValue <> 8) Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And (e.KeyValue <> Keys.Back) Then
             txtCodProduto.Text = Replace(txtCodProduto.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodProduto.SelectionStart = Len(txtCodProduto.Text)
             btnPesquisaProduto_Click(sender, e)

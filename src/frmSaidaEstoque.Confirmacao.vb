@@ -152,7 +152,7 @@ Partial Public Class frmSaidaEstoque
         'Então esta será removida
         Dim objPrevenda As New clnProdutosgrade
         objPrevenda.BuscarDisponivel("idorcamento", txtCodigo.Text)
-        If resp = 6 AndAlso objPrevenda.NumRegistros > 0 Then
+        If resp = MsgBoxResult.Yes AndAlso objPrevenda.NumRegistros > 0 Then
             ' Removes the pre-sale rows of the whole quote, not only those of the removed item.
             objPrevenda.removeItemDeOrcamento("idorcamento", CInt(txtCodigo.Text))
         End If

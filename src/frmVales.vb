@@ -91,7 +91,7 @@ Public Class frmVales
         ' Keys outside the digit rows (48-57) and the keypad digits (96-105) have their character
         ' removed from the whole text, ignoring case. For example, KeyValue 65 removes every "A"
         ' and "a".
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then  '0-9 apanas
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then  '0-9 apanas
             txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text) 'posiciona o cursor no fim da string
         End If

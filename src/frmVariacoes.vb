@@ -64,7 +64,7 @@ Public Class frmVariacoes
 
         ' Keys outside 48-57 (main-row digits), other than Backspace (8), have their character
         ' removed from the whole text, ignoring case. Typing "A" (65) removes every "A" and "a".
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And e.KeyValue <> 8 Then   'Não deixa digitar nada invalido em campos só numericos
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And e.KeyValue <> Keys.Back Then   'Não deixa digitar nada invalido em campos só numericos
             txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If

@@ -74,7 +74,7 @@ Partial Public Class frmcaixaabertura
         ' KeyValue &H30-&H39 are the top-row digits, &H60-&H69 the keypad digits and &H8 is
         ' Backspace. The character of any other key is stripped from the text, ignoring case, so
         ' the code ends up holding digits only.
-        If (e.KeyValue < &H30 Or e.KeyValue > &H39) And (e.KeyValue < &H60 Or e.KeyValue > &H69) And e.KeyValue <> &H8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
             txtCodigo.Text = Replace(txtCodigo.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtCodigo.SelectionStart = Len(txtCodigo.Text)
         End If

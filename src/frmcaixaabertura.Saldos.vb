@@ -304,7 +304,7 @@ Partial Public Class frmcaixaabertura
     End Sub
 
     Private Sub txtnumerocaixa_KeyUp(sender As Object, e As KeyEventArgs) Handles txtnumerocaixa.KeyUp
-        If (e.KeyValue < 48 Or e.KeyValue > 57) And (e.KeyValue < 96 Or e.KeyValue > 105) And e.KeyValue <> 8 Then
+        If (e.KeyValue < Keys.D0 Or e.KeyValue > Keys.D9) And (e.KeyValue < Keys.NumPad0 Or e.KeyValue > Keys.NumPad9) And e.KeyValue <> Keys.Back Then
             txtnumerocaixa.Text = Replace(txtnumerocaixa.Text, Chr(e.KeyValue), "", 1, -1, CompareMethod.Text)
             txtnumerocaixa.SelectionStart = Len(txtnumerocaixa.Text)
         End If
