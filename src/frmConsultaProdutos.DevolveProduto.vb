@@ -1,4 +1,4 @@
-''' <summary>The chosen product goes back to the sales forms (of other parts) that opened the search.</summary>
+''' <summary>The chosen product goes back to the sales forms that opened the search.</summary>
 Partial Public Class frmConsultaProdutos
 
     Private Sub DevolveProduto()

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Helpers of the finance screens. Poe builds the controls of the screens whose designer code the
-''' first commit lacks: each one named, placed and sized in its container, with its text and the next
+''' Helpers of the finance screens. Poe builds the controls of the screens whose designer code is
+''' written by hand: each one named, placed and sized in its container, with its text and the next
 ''' tab index.
 ''' </summary>
 Friend Module modFinancas

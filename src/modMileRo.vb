@@ -401,7 +401,7 @@ Public Module modMileRo
 
     ''' <summary>
     ''' Writes the audit entry in tblog: user, station, date and time, form (name and title), action
-    ''' (OpLogAcao), description and record. On a change (action 3) each field whose value differs
+    ''' (OpLogAcao), description and record. On a change (OpLogAcao.alterar) each field whose value differs
     ''' between pDadosOriginais and pDadosAtuais (from dadosatuais) goes to tblogregistro with its
     ''' values before and after.
     ''' </summary>

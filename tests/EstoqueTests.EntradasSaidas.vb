@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Reflection
 
-''' <summary>The stock screens' jobs and rules that open other parts' forms (FrmConsulta, frmImp, frmFechaVenda...).</summary>
+''' <summary>The stock screens' jobs and rules that open other forms (FrmConsulta, frmImp, frmFechaVenda...).</summary>
 Partial Public Class EstoqueTests
 
     '------------------------------------------------------------ jobs

@@ -1,4 +1,4 @@
-''' <summary>The finance tests of the forms that call the forms of other parts.</summary>
+''' <summary>The finance tests of the forms that call forms outside finance.</summary>
 Partial Public Class FinancasTests
 
     ''' <summary>A client, a receivables accounting code and the money form of payment, each with its own name.</summary>

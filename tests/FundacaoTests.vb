@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Threading
 
-''' <summary>The pieces every part rests on: clsDados, ClsCrypto, a cln class, and the rules of the global module.</summary>
+''' <summary>The pieces the whole program rests on: clsDados, ClsCrypto, a cln class, and the rules of the global module.</summary>
 Public Class FundacaoTests
     Public Sub New()
         Conectar()
