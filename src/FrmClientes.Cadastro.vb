@@ -702,7 +702,7 @@ Partial Public Class FrmClientes
 
     Private Sub mskLimiteCredito_KeyUp(sender As Object, e As KeyEventArgs) Handles mskLimiteCredito.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        mskLimiteCredito.Text = FormataNum(mskLimiteCredito, 12, e, 2).ToString
+        mskLimiteCredito.Text = FormataNum(mskLimiteCredito, 12, e, 2)
         mskLimiteCredito.SelectionStart = Len(mskLimiteCredito.Text)
     End Sub
 
@@ -711,13 +711,13 @@ Partial Public Class FrmClientes
 
     Private Sub mskLimiteCreditoUsado_KeyUp(sender As Object, e As KeyEventArgs) Handles mskLimiteCreditoUsado.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        mskLimiteCreditoUsado.Text = FormataNum(mskLimiteCreditoUsado, 12, e, 2).ToString
+        mskLimiteCreditoUsado.Text = FormataNum(mskLimiteCreditoUsado, 12, e, 2)
         mskLimiteCreditoUsado.SelectionStart = Len(mskLimiteCreditoUsado.Text)
     End Sub
 
     Private Sub mskValor_KeyUp(sender As Object, e As KeyEventArgs) Handles mskValor.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        mskValor.Text = FormataNum(mskValor, 12, e, 2).ToString
+        mskValor.Text = FormataNum(mskValor, 12, e, 2)
         mskValor.SelectionStart = Len(mskValor.Text)
     End Sub
 

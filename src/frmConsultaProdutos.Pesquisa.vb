@@ -95,8 +95,7 @@ Partial Public Class frmConsultaProdutos
         lblidfoto.Text = If(IsDBNull(vProduto("foto01")), "0", vProduto("foto01").ToString)
         picFoto01.Image = Nothing
         If CInt(lblidfoto.Text) > 0 Then
-            Dim vDados As New clsDados
-            vDados.retornaBlobDeArquivoMy("tbimagens", "imagemid", CInt(lblidfoto.Text), "logo", "", picFoto01)
+            Call New clsDados().retornaBlobDeArquivoMy("tbimagens", "imagemid", CInt(lblidfoto.Text), "logo", "", picFoto01)
         End If
         dsPrc = New clnprodutos().pesquisarGridPreco("tbprodutos.codproduto", "=", lblCodigo.Text, "", "9")
         dtvPrecos.DataSource = dsPrc.Tables(0)

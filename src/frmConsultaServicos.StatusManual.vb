@@ -5,7 +5,7 @@ Partial Public Class frmConsultaServicos
 
     ''' <summary>Runs on the serial port's thread: it only appends the modem's reply to vTextoModem.</summary>
     Private Sub PortaSerialCR_DataReceived(sender As Object, e As IO.Ports.SerialDataReceivedEventArgs) Handles PortaSerialCR.DataReceived
-        vTextoModem += Convert.ToString(PortaSerialCR.ReadExisting()) & vbCrLf
+        vTextoModem += PortaSerialCR.ReadExisting() & vbCrLf
     End Sub
 
     ''' <summary>The status of the selected service order by SMS to the client's mobile (Single/Pro editions).</summary>

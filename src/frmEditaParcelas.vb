@@ -24,8 +24,7 @@ Public Class frmEditaParcelas
         vTotalOriginal = 0
         If Not IsNumeric(vValor) Then Exit Sub
         Dim vContas As New clnContacorrente
-        Dim vDs As DataSet = vContas.PesquisarAReceber(vCampo, "=", vValor, "System.Integer", "", "", "vencimento", False)
-        For Each vLinha As DataRow In vDs.Tables(0).Rows
+        For Each vLinha As DataRow In vContas.PesquisarAReceber(vCampo, "=", vValor, "System.Integer", "", "", "vencimento", False).Tables(0).Rows
             dgvParcelas.Rows.Add(vLinha("idcc"), vLinha("parcela"), Format(vLinha("vencimento"), "dd/MM/yyyy"), FormatNumber(vLinha("valor"), 2), vLinha("numcheque").ToString)
             vTotalOriginal += vLinha("valor")
         Next

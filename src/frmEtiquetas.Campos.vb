@@ -4,8 +4,8 @@ Partial Public Class frmEtiquetas
     Private Sub btnfonte1_Click(sender As Object, e As EventArgs) Handles btnfonte1.Click
         Dim resp As DialogResult = FontDialogX.ShowDialog()
         If resp = DialogResult.OK Then
-            btnfonte1.Text = FontDialogX.Font.Name.ToString
-            lblnf1.Text = FontDialogX.Font.Name.ToString
+            btnfonte1.Text = FontDialogX.Font.Name
+            lblnf1.Text = FontDialogX.Font.Name
             msktf1.Text = FontDialogX.Font.Size
         End If
         resp = DialogResult.None

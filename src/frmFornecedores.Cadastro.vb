@@ -504,7 +504,7 @@ Partial Public Class frmFornecedores
 
     Private Sub mskComissaoMediaConsig_KeyUp(sender As Object, e As KeyEventArgs) Handles mskComissaoMediaConsig.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        mskComissaoMediaConsig.Text = FormataNum(mskComissaoMediaConsig, 6, e, 2).ToString
+        mskComissaoMediaConsig.Text = FormataNum(mskComissaoMediaConsig, 6, e, 2)
         mskComissaoMediaConsig.SelectionStart = Len(mskComissaoMediaConsig.Text)
     End Sub
 
@@ -519,7 +519,7 @@ Partial Public Class frmFornecedores
 
     Private Sub mskJurosMedioAtraso_KeyUp(sender As Object, e As KeyEventArgs) Handles mskJurosMedioAtraso.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        mskJurosMedioAtraso.Text = FormataNum(mskJurosMedioAtraso, 6, e, 2).ToString
+        mskJurosMedioAtraso.Text = FormataNum(mskJurosMedioAtraso, 6, e, 2)
         mskJurosMedioAtraso.SelectionStart = Len(mskJurosMedioAtraso.Text)
     End Sub
 
@@ -534,7 +534,7 @@ Partial Public Class frmFornecedores
 
     Private Sub mskMultaMediaAtraso_KeyUp(sender As Object, e As KeyEventArgs) Handles mskMultaMediaAtraso.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        mskMultaMediaAtraso.Text = FormataNum(mskMultaMediaAtraso, 6, e, 2).ToString
+        mskMultaMediaAtraso.Text = FormataNum(mskMultaMediaAtraso, 6, e, 2)
         mskMultaMediaAtraso.SelectionStart = Len(mskMultaMediaAtraso.Text)
     End Sub
 
@@ -549,7 +549,7 @@ Partial Public Class frmFornecedores
 
     Private Sub mskPrazoMedioEntrega_KeyUp(sender As Object, e As KeyEventArgs) Handles mskPrazoMedioEntrega.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        mskPrazoMedioEntrega.Text = FormataNum(mskPrazoMedioEntrega, 6, e, 0).ToString
+        mskPrazoMedioEntrega.Text = FormataNum(mskPrazoMedioEntrega, 6, e, 0)
         mskPrazoMedioEntrega.SelectionStart = Len(mskPrazoMedioEntrega.Text)
     End Sub
 

@@ -20,8 +20,7 @@ Partial Public Class frmPDV
             Dim vPar As New clnParametros
             vPar.Buscar("idparametro", 1)
             If vPar.logo <> 0 Then
-                Dim dbDocumentos As New clsDados
-                dbDocumentos.retornaBlobDeArquivoMy("tbimagens", "imagemid", vPar.logo, "logo", "", picLogo)
+                Call New clsDados().retornaBlobDeArquivoMy("tbimagens", "imagemid", vPar.logo, "logo", "", picLogo)
             End If
         Catch ex As Exception
         End Try

@@ -54,7 +54,7 @@ Partial Public Class frmParametros
         If e.KeyCode = Keys.Tab Then Exit Sub
         Dim Campo As MaskedTextBox = CType(sender, MaskedTextBox)
         Dim vDecimais As Integer = If(Campo Is mskgarantiaservicosdias Or Campo Is mskprazovalidadeorcamento Or Campo Is mskqtdmaximaparcelas Or Campo Is mskintervalosms, 0, 2)
-        Campo.Text = FormataNum(Campo, 12, e, vDecimais).ToString
+        Campo.Text = FormataNum(Campo, 12, e, vDecimais)
         Campo.SelectionStart = Len(Campo.Text)
     End Sub
 

@@ -81,8 +81,7 @@ Public Class frmProdutosResumido
             MsgBox("Ocorreu o erro: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End Try
-        Dim vCodigo As Integer = vProduto.codproduto
-        Devolve("lblCodigoProduto", vCodigo.ToString)
+        Devolve("lblCodigoProduto", vProduto.codproduto.ToString)
         Devolve("lblDescricaoProduto", vProduto.descricao)
         Devolve("lblCodUnd", vProduto.undvenda.ToString)
         Devolve("mskQtdProduto", "1")

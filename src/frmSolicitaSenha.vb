@@ -3,24 +3,24 @@
 ''' sale goes on; vVendedorLogado answers whether it was right.
 ''' </summary>
 Public Class frmSolicitaSenha
-    Private vUsuario As New clnUsuario
+    Private vVendedor As New clnUsuario
 
     ''' <summary>Runs each time the dialog is shown (the default instance is kept between showings).</summary>
     Private Sub frmSolicitaSenha_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
         If Not Me.Visible Then Exit Sub
         vVendedorLogado = False
-        vUsuario = New clnUsuario
+        vVendedor = New clnUsuario
         txtSenha.Text = ""
         If Me.Tag = "frmSaidaEstoque" Then
-            vUsuario.Buscar("codusuario", CType(Me.Owner, frmSaidaEstoque).lblIdVendedor.Text)
+            vVendedor.Buscar("codusuario", CType(Me.Owner, frmSaidaEstoque).lblIdVendedor.Text)
         End If
-        lblVendedor.Text = vUsuario.nome
+        lblVendedor.Text = vVendedor.nome
     End Sub
 
     Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
         Dim CRY As New ClsCrypto
-        If vUsuario.NumRegistros = 1 AndAlso txtSenha.Text <> "" AndAlso
-           txtSenha.Text.ToLower = CRY.clsCrypto(vUsuario.senhausuario, False, vUsuario.usuario, True).ToLower Then
+        If vVendedor.NumRegistros = 1 AndAlso txtSenha.Text <> "" AndAlso
+           txtSenha.Text.ToLower = CRY.clsCrypto(vVendedor.senhausuario, False, vVendedor.usuario, True).ToLower Then
             vVendedorLogado = True
             Me.Close()
         Else

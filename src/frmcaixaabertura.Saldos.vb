@@ -292,7 +292,7 @@ Partial Public Class frmcaixaabertura
     Private Sub Valor_KeyUp(sender As Object, e As KeyEventArgs) Handles msksaldofinal.KeyUp, msksaldoinicial.KeyUp, msksaldoinicialcheque.KeyUp,
             msksaldoinicialdinheiro.KeyUp, msksaldoinicialoutros.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        sender.Text = FormataNum(sender, 12, e, 2).ToString
+        sender.Text = FormataNum(sender, 12, e, 2)
         sender.SelectionStart = Len(sender.Text)
     End Sub
 

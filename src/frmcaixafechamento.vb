@@ -140,7 +140,7 @@ Public Class frmcaixafechamento
 
     Private Sub Valor_KeyUp(sender As Object, e As KeyEventArgs) Handles msksaldofinaldinheiro.KeyUp, msksaldofinalcheque.KeyUp, msksaldofinaloutros.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        sender.Text = FormataNum(sender, 12, e, 2).ToString
+        sender.Text = FormataNum(sender, 12, e, 2)
         sender.SelectionStart = Len(sender.Text)
     End Sub
 

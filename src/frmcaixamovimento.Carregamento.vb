@@ -25,29 +25,29 @@ Partial Public Class frmcaixamovimento
         txtCodigo.BackColor = vCorPadraoCampo
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
         txtCodigo.Enabled = False
-        Dim oJ As New clnCaixamovimento
-        oJ.Buscar("idcaixamovimento", txtCodigo.Text)
-        If oJ.NumRegistros > 0 Then
-            dtpdatamovimento.Value = oJ.datamovimento
-            cbotipodoc.SelectedIndex = Val(oJ.tipodoc)
-            txtnumerodoc.Text = oJ.numerodoc
-            txthistorico.Text = oJ.historico
-            mskvalor.Text = FormatNumber(oJ.valor, 2)
-            cbooperacao.SelectedIndex = If(oJ.operacao = "D", 0, 1)
-            lblcodcontabil.Text = oJ.codcontabil
-            BuscaDescricao(cbocodcontabil, "tbcodcontabil", "codcontabil", oJ.codcontabil, "descricao")
-            BuscaDescricao(cboespecie, "tbformaefetivapg", "idformaefetivapg", oJ.idformaefetivapg, "descricao")
-            lblIdformaefetivapg.Text = oJ.idformaefetivapg
-            cboNumBanco.Text = If(oJ.codbanco > 0, oJ.codbanco.ToString, "")
-            txtnumcheque.Text = oJ.numcheque
-            mskvenctoch.Text = If(Year(oJ.venctoch) > 1, Format(oJ.venctoch, "dd/MM/yyyy"), "")
-            txtfavorecido.Text = oJ.favorecido
-            chkestornado.Checked = oJ.estornado
-            txtmotivoestorno.Text = oJ.motivoestorno
-            txtIdcc.Text = oJ.idcc
-            mskidos.Text = oJ.idos
-            mskidorcamento.Text = oJ.idorcamento
-            lblidosadiantamento.Text = oJ.idosadiantamento
+        Dim vMovimento As New clnCaixamovimento
+        vMovimento.Buscar("idcaixamovimento", txtCodigo.Text)
+        If vMovimento.NumRegistros > 0 Then
+            dtpdatamovimento.Value = vMovimento.datamovimento
+            cbotipodoc.SelectedIndex = Val(vMovimento.tipodoc)
+            txtnumerodoc.Text = vMovimento.numerodoc
+            txthistorico.Text = vMovimento.historico
+            mskvalor.Text = FormatNumber(vMovimento.valor, 2)
+            cbooperacao.SelectedIndex = If(vMovimento.operacao = "D", 0, 1)
+            lblcodcontabil.Text = vMovimento.codcontabil
+            BuscaDescricao(cbocodcontabil, "tbcodcontabil", "codcontabil", vMovimento.codcontabil, "descricao")
+            BuscaDescricao(cboespecie, "tbformaefetivapg", "idformaefetivapg", vMovimento.idformaefetivapg, "descricao")
+            lblIdformaefetivapg.Text = vMovimento.idformaefetivapg
+            cboNumBanco.Text = If(vMovimento.codbanco > 0, vMovimento.codbanco.ToString, "")
+            txtnumcheque.Text = vMovimento.numcheque
+            mskvenctoch.Text = If(Year(vMovimento.venctoch) > 1, Format(vMovimento.venctoch, "dd/MM/yyyy"), "")
+            txtfavorecido.Text = vMovimento.favorecido
+            chkestornado.Checked = vMovimento.estornado
+            txtmotivoestorno.Text = vMovimento.motivoestorno
+            txtIdcc.Text = vMovimento.idcc
+            mskidos.Text = vMovimento.idos
+            mskidorcamento.Text = vMovimento.idorcamento
+            lblidosadiantamento.Text = vMovimento.idosadiantamento
             vdadosoriginais = dadosatuais(GroupBox1)
             ParaAlterar(GroupBox2)
             vNovoRegistro = False
@@ -187,7 +187,7 @@ Partial Public Class frmcaixamovimento
 
     Private Sub mskvalor_KeyUp(sender As Object, e As KeyEventArgs) Handles mskvalor.KeyUp
         If e.KeyCode = Keys.Tab Then Exit Sub
-        mskvalor.Text = FormataNum(mskvalor, 12, e, 2).ToString
+        mskvalor.Text = FormataNum(mskvalor, 12, e, 2)
         mskvalor.SelectionStart = Len(mskvalor.Text)
     End Sub
 

@@ -196,18 +196,18 @@ Partial Public Class EstoqueTests
 
         Dim vModelo As New clnEtiquetas
         vModelo.Buscar("descricao", vDescricao)
-        Assert.Equal(1, CInt(vModelo.NumRegistros))
+        Assert.Equal(1, vModelo.NumRegistros)
         Assert.Equal(vModelo.idetiqueta.ToString, C(Of TextBox)(f, "txtCodigo").Text)
-        Assert.Equal(2, CInt(vModelo.c1))
-        Assert.Equal(8, CInt(vModelo.c2))
-        Assert.Equal(7, CInt(vModelo.c3))
-        Assert.Equal(-1, CInt(vModelo.c4))
+        Assert.Equal(2, vModelo.c1)
+        Assert.Equal(8, vModelo.c2)
+        Assert.Equal(7, vModelo.c3)
+        Assert.Equal(-1, vModelo.c4)
         Assert.Equal("Arial", vModelo.nf1)
-        Assert.Equal(9D, CDec(vModelo.tf1))
+        Assert.Equal(9D, vModelo.tf1)
         ' Blank paper size and spacing take the defaults: A4 paper, distances equal to the label size.
-        Assert.Equal(29.7D, CDec(vModelo.alturapapel))
-        Assert.Equal(6.35D, CDec(vModelo.distanciahorizontal))
-        Assert.Equal(2.5D, CDec(vModelo.distanciavertical))
+        Assert.Equal(29.7D, vModelo.alturapapel)
+        Assert.Equal(6.35D, vModelo.distanciahorizontal)
+        Assert.Equal(2.5D, vModelo.distanciavertical)
     End Sub
 
     <Fact>

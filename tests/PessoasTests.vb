@@ -504,8 +504,7 @@ Public Class PessoasTests
                     Next
                     grade.CurrentCell = grade.Rows(0).Cells(0)
                     grade.Rows(0).Cells(0).Selected = True
-                    Dim metodo = f.GetType.GetMethod("atualizagriddetalhes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    metodo.Invoke(f, {grade.Rows(0).Cells(0).Value.ToString})
+                    f.GetType.GetMethod("atualizagriddetalhes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {grade.Rows(0).Cells(0).Value.ToString})
                     For Each linha As DataGridViewRow In CType(Campo(f, "Dgv2"), DataGridView).Rows
                         campos.Add(linha.Cells("campo").Value.ToString)
                     Next

@@ -78,8 +78,7 @@ Partial Public Class ProdutosTests
                         campos.OfType(Of TextBox).First.Text = resposta
                         resposta = "OK"
                     End If
-                    Dim texto = caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    If tipo = "MessageBoxForm" Then mensagens.Add(CStr(texto.GetValue(caixa)))
+                    If tipo = "MessageBoxForm" Then mensagens.Add(CStr(caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(caixa)))
                     Dim botoes = campos.OfType(Of Button).ToList
                     Dim botao = botoes.FirstOrDefault(Function(b) b.Text = resposta)
                     If botao Is Nothing Then botao = botoes.First
