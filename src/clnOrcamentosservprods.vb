@@ -137,7 +137,6 @@ Public Class clnOrcamentosservprods
             mcodund, msucata, mestoquereservado, mprecocusto)
     End Sub
 
-    ''' <summary>The parts with the intervention's service order (idos) and the service order's status (statusdaos).</summary>
     Public Sub Editar()
         Dim Dados As New clsDados
         Dados.ExecutarComando("Update cat.tborcamentosservprod Set idosintervencoes = @p0, codproduto = @p1, qtd = @p2, unitario = @p3, desconto = @p4, " &
@@ -150,6 +149,7 @@ Public Class clnOrcamentosservprods
         Dados.ExecutarComando("Delete From cat.tborcamentosservprod Where idorcamentosservprod = @p0", midorcamentosservprod)
     End Sub
 
+    ''' <summary>The parts with the intervention's service order (idos) and the service order's status (statusdaos).</summary>
     Public Function Pesquisar(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet
         Dim Dados As New clsDados
         Return Dados.RetornarDataSet("Select tborcamentosservprod.*, tbosintervencoes.idos, tbos.statusdaos From cat.tborcamentosservprod tborcamentosservprod " & _
