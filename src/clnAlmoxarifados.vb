@@ -334,7 +334,7 @@ Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
         Strsql.Append("where " & Campo & " ")
         'vamos personalizar um modo de mudar o parametro que definimos na chamada da funcao ou subrotina
         Strsql.Append(Parametro & " ")
-        Strsql.Append(Valor)
+        Strsql.Append("@p0")
 
 
         Dim strSql2 As String
@@ -342,7 +342,7 @@ Public Sub Buscar(ByVal Campo As String, ByVal ValorAProcurar As Object)
 
         Dim dt As DataSet
         Dim clsDd As New clsDados
-        dt = clsDd.RetornarDataSet(Strsql.ToString)
+        dt = clsDd.RetornarDataSet(Strsql.ToString, clsDados.ValorDoLiteral(Valor))
         Return dt
     End Function
 End Class

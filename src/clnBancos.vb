@@ -122,12 +122,12 @@ Public Class clnbancos
         sql.Append("select * from " & vNomeEsquema & "tbbancos ")
         sql.Append("where " & campo & " ")
         sql.Append(parametro & " ")
-        sql.Append(valor)
+        sql.Append("@p0")
         Dim vsql As String
         vsql = sql.ToString
         Dim ds As DataSet
         Dim obj As New clsDados
-        ds = obj.RetornarDataSet(sql.ToString)
+        ds = obj.RetornarDataSet(sql.ToString, clsDados.ValorDoLiteral(valor))
         Return ds
     End Function
 

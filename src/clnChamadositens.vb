@@ -511,13 +511,13 @@ Public Class clnChamadositens
         sql.Append("Select * From cat.tbchamadositens ")
         sql.Append("where " & Campo & " ")
         sql.Append("" & Parametro & " ")
-        sql.Append("" & Valor & "")
+        sql.Append("@p0")
 
         strSQL = sql.ToString
 
         mdb = New clsDados
 
-        ds = mdb.RetornarDataSet(sql.ToString)
+        ds = mdb.RetornarDataSet(sql.ToString, clsDados.ValorDoLiteral(Valor))
 
         Return ds
     End Function

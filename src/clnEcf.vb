@@ -119,11 +119,11 @@ Public Class clnEcf
         SQL.Append("Select * From cat.tbecf ")
         SQL.Append("where " & Campo & " ")
         SQL.Append(Parametro & " ")
-        SQL.Append(Valor)
+        SQL.Append("@p0")
 
         Dim Dt As DataSet
         Dim Dados As New clsDados
-        Dt = Dados.RetornarDataSet(SQL.ToString)
+        Dt = Dados.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(Valor))
         Return Dt
     End Function
 

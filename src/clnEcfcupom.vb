@@ -277,13 +277,13 @@ Public Class clnEcfcupom
         sql.Append("Select * From cat.tbecfcupom ")
         sql.Append("where " & Campo & " ")
         sql.Append(Parametro & " ")
-        sql.Append(Valor)
+        sql.Append("@p0")
 
         Dim vsql As String = sql.ToString
 
         Dim ds As DataSet
         Dim dd As New clsDados
-        ds = dd.RetornarDataSet(sql.ToString)
+        ds = dd.RetornarDataSet(sql.ToString, clsDados.ValorDoLiteral(Valor))
         Return ds
 
     End Function

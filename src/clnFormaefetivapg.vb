@@ -461,11 +461,11 @@ Public Class clnFormaefetivapg
         sSelect.Append("select * from " & vNomeEsquema & "tbformaefetivapg ")
         sSelect.Append("where " & campo & " ")
         sSelect.Append(parametro & " ")
-        sSelect.Append(valor)
+        sSelect.Append("@p0")
         Dim comando As String = sSelect.ToString()
         Dim dst As DataSet
         Dim trans As New clsDados
-        dst = trans.RetornarDataSet(comando)
+        dst = trans.RetornarDataSet(comando, clsDados.ValorDoLiteral(valor))
         Return dst
     End Function
 
@@ -474,11 +474,11 @@ Public Class clnFormaefetivapg
         sSelect.Append("select idformaefetivapg, descricao from " & vNomeEsquema & "tbformaefetivapg ")
         sSelect.Append("where " & campo & " ")
         sSelect.Append(parametro & " ")
-        sSelect.Append(valor)
+        sSelect.Append("@p0")
         Dim comando As String = sSelect.ToString()
         Dim dst As DataSet
         Dim trans As New clsDados
-        dst = trans.RetornarDataSet(sSelect.ToString)
+        dst = trans.RetornarDataSet(sSelect.ToString, clsDados.ValorDoLiteral(valor))
         Return dst
     End Function
 

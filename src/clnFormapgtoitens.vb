@@ -199,7 +199,7 @@ Public Class clnFormapgtoitens
         SQL.Append("  inner join cat.tbcondicoespgto  tbcondicoespgto  on tbformapgtoitens.codcondicoespgto = tbcondicoespgto.codcondicoespgto ")
         SQL.Append(" WHERE " & Campo & " ")
         SQL.Append(Parametro & " ")
-        SQL.Append(Valor)
+        SQL.Append("@p0")
 
         Dim strsql As String = SQL.ToString
 
@@ -207,7 +207,7 @@ Public Class clnFormapgtoitens
         Dim Conexao As New clsDados
         Dim Tabela As DataSet
 
-        Tabela = Conexao.RetornarDataSet(SQL.ToString)
+        Tabela = Conexao.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(Valor))
 
         Return Tabela
 

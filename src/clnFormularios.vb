@@ -284,14 +284,14 @@ Public Class clnFormularios
         SQL.Append("Select * From cat.tbFormularios ")
         SQL.Append("where " & Campo & " ")
         SQL.Append(Parametro & " ")
-        SQL.Append(Valor)
+        SQL.Append("@p0")
 
         Dim strsql As String = SQL.ToString
 
         Dim Conexao As New clsDados
         Dim Tabela As DataSet
 
-        Tabela = Conexao.RetornarDataSet(SQL.ToString)
+        Tabela = Conexao.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(Valor))
 
         Return Tabela
 

@@ -142,12 +142,12 @@ Public Class clnFormulas
         vSql.Append("Select * From cat.tbformulas ")
         vSql.Append("where " & Campo & " ")
         vSql.Append(Parametro & " ")
-        vSql.Append(Valor)
+        vSql.Append("@p0")
         Dim vConsulta As String = vSql.ToString
 
         Dim objDs As DataSet
         Dim clsD As New clsDados
-        objDs = clsD.RetornarDataSet(vSql.ToString)
+        objDs = clsD.RetornarDataSet(vSql.ToString, clsDados.ValorDoLiteral(Valor))
         Return objDs
     End Function
     Public Function BuscarValor(ByVal pPropriedade As String, ByVal pCampo As String, ByVal pOperador As String, ByVal pValorAProcurar As Object, pIdItemNfe As Integer, pIdCupom As Integer) As Double

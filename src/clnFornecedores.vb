@@ -691,12 +691,12 @@ Public Class clnFornecedores
         strComando.Append("select * from " & vNomeEsquema & "tbfornecedores ")
         strComando.Append("where " & campo & " ")
         strComando.Append(parametro & " ")
-        strComando.Append(valor)
+        strComando.Append("@p0")
         Dim comando As String
         comando = strComando.ToString
         Dim dtsRetorno As DataSet
         Dim clsDados As New clsDados
-        dtsRetorno = clsDados.RetornarDataSet(strComando.ToString)
+        dtsRetorno = clsDados.RetornarDataSet(strComando.ToString, clsDados.ValorDoLiteral(valor))
         pesquisar = dtsRetorno
     End Function
 

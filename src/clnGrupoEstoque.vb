@@ -450,12 +450,12 @@ Public Class clnProdutoscofins
         comando.Append("Select * From cat.tbprodutoscofins ")
         comando.Append("where " & Campo & " ")
         comando.Append(Parametro & " ")
-        comando.Append(Valor)
+        comando.Append("@p0")
         Dim vSql As String
         vSql = comando.ToString
         Dim ds As DataSet
         Dim db As New clsDados
-        ds = db.RetornarDataSet(comando.ToString)
+        ds = db.RetornarDataSet(comando.ToString, clsDados.ValorDoLiteral(Valor))
         Return ds
     End Function
 

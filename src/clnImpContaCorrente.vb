@@ -604,7 +604,7 @@ Public Class clnImpContaCorrente
         strSQL.Append("   and tbcontacorrente.somar <> 0 ")
 
         If pValor <> "" And pParametro <> "" And pCampo <> "" Then
-            strSQL.Append(" and " & pCampo & " " & pParametro & " " & pValor & " ")
+            strSQL.Append(" and " & pCampo & " " & pParametro & " @p0 ")
         End If
 
         If pCampoOrdem <> "" Then
@@ -620,7 +620,7 @@ Public Class clnImpContaCorrente
         Dim vRetorno As DataSet
 
         Dim Conn As New clsDados
-        vRetorno = Conn.RetornarDataSet(strSQL.ToString)
+        vRetorno = Conn.RetornarDataSet(strSQL.ToString, clsDados.ValorDoLiteral(pValor))
 
         Return vRetorno
     End Function

@@ -159,7 +159,7 @@ Public Class clnImpEtiquetaOS
         If Campo.Trim <> "" Then
             Sql.Append(" WHERE " & Campo & " ")
             Sql.Append(Parametro & " ")
-            Sql.Append(Valor)
+            Sql.Append("@p0")
         End If
 
         Sql.Append(" ORDER BY")
@@ -170,7 +170,7 @@ Public Class clnImpEtiquetaOS
         Dim ds As DataSet
         Dim Dados As New clsDados
 
-        ds = Dados.RetornarDataSet(strSQL)
+        ds = Dados.RetornarDataSet(strSQL, clsDados.ValorDoLiteral(Valor))
 
         Return ds
 

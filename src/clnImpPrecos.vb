@@ -579,14 +579,14 @@ Public Class clnImpPrecos
 
         StrSqL.Append(" WHERE " & Campo & " ")
         StrSqL.Append(Parametro & " ")
-        StrSqL.Append(Valor)
+        StrSqL.Append("@p0")
         StrSqL.Append(" ORDER BY")
         StrSqL.Append("      tbdepartamento.descricao, tbgrupoproduto.descricao, tbsubgrupoproduto.descricao, tbprodutos.descricao")
         Dim StrConsulta As String = StrSqL.ToString
         Dim Ds As DataSet
 
         Dim Dados As New clsDados
-        Ds = Dados.RetornarDataSet(StrConsulta)
+        Ds = Dados.RetornarDataSet(StrConsulta, clsDados.ValorDoLiteral(Valor))
 
         Return Ds
     End Function
@@ -822,7 +822,7 @@ Public Class clnImpPrecos
         StrSqL.Append("      LEFT JOIN cat.tbdepartamento tbdepartamento ON tbprodutos.coddepartamento=tbdepartamento.coddepartamento")
         StrSqL.Append(" WHERE " & Campo & " ")
         StrSqL.Append(Parametro & " ")
-        StrSqL.Append(Valor)
+        StrSqL.Append("@p0")
         StrSqL.Append(" and tbos.aprovado = 1 ")
         If pMinOuMax = "MÍNIMO" Then
             StrSqL.Append(" and tbprodutos.qtdestoqueatual <= tbprodutos.qtdestoqueminimo ")
@@ -840,7 +840,7 @@ Public Class clnImpPrecos
         Dim Ds As DataSet
 
         Dim Dados As New clsDados
-        Ds = Dados.RetornarDataSet(StrConsulta)
+        Ds = Dados.RetornarDataSet(StrConsulta, clsDados.ValorDoLiteral(Valor))
 
         Return Ds
     End Function

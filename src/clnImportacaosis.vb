@@ -259,10 +259,10 @@ Public Class clnImportacaosis
         lSQL.Append("Select * From cat.tbimportacaosis ")
         lSQL.Append("where " & Campo & " ")
         lSQL.Append(Parametro & " ")
-        lSQL.Append(Valor)
+        lSQL.Append("@p0")
 
         mSQLComando = lSQL.ToString
-        lDataSet = lDados.RetornarDataSet(lSQL.ToString)
+        lDataSet = lDados.RetornarDataSet(lSQL.ToString, clsDados.ValorDoLiteral(Valor))
         Pesquisar = lDataSet
     End Function
 

@@ -371,12 +371,12 @@ Public Class clnImportacaosisdet
         lSQL.Append("  left join cat.tbpropriedades as c on a.id_propriedade_destino = c.id_propriedade")
         lSQL.Append(" Where " & Campo & " ")
         lSQL.Append(Parametro & " ")
-        lSQL.Append(Valor)
+        lSQL.Append("@p0")
 
         lSQL.Append(" order by a.tipoderegistro, a.sequencia ")
 
         mSQLComando = lSQL.ToString
-        lDataSet = lDados.RetornarDataSet(lSQL.ToString)
+        lDataSet = lDados.RetornarDataSet(lSQL.ToString, clsDados.ValorDoLiteral(Valor))
         Pesquisar = lDataSet
     End Function
 

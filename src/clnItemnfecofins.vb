@@ -308,12 +308,12 @@ Public Class clnItemnfecofins
         sSQL.Append("Select * From cat.tbitemnfecofins ")
         sSQL.Append("where " & Campo & " ")
         sSQL.Append("" & Parametro & " ")
-        sSQL.Append("" & Valor & "")
+        sSQL.Append("@p0")
         Dim pesq As String
         pesq = sSQL.ToString
         Dim rs As DataSet
         Dim db As New clsDados
-        rs = db.RetornarDataSet(sSQL.ToString)
+        rs = db.RetornarDataSet(sSQL.ToString, clsDados.ValorDoLiteral(Valor))
         Pesquisar = rs
     End Function
 End Class

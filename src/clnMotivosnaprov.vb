@@ -139,12 +139,12 @@ Public Class clnMotivosnaprov
         sql.Append("Select * From cat.tbmotivosnaprov ")
         sql.Append("where " + Campo + " ")
         sql.Append(Parametro + " ")
-        sql.Append(Valor)
+        sql.Append("@p0")
         sql.Append(" limit " & pLinhas & " ")
         Dim SQLComando As String = sql.ToString
         Dim vdataset As DataSet
         Dim vdados As New clsDados
-        vdataset = vdados.RetornarDataSet(SQLComando)
+        vdataset = vdados.RetornarDataSet(SQLComando, clsDados.ValorDoLiteral(Valor))
         Return vdataset
     End Function
 

@@ -573,10 +573,10 @@ Public Class clnNfeitens
         Sql.Append("Select * From cat.tbnfeitens ")
         Sql.Append("where " & Campo & " ")
         Sql.Append(Parametro & " ")
-        Sql.Append(Valor)
+        Sql.Append("@p0")
         Dim Sql2 As String
         Sql2 = Sql.ToString
         Dim objDados As New clsDados
-        Pesquisar = objDados.RetornarDataSet(Sql.ToString)
+        Pesquisar = objDados.RetornarDataSet(Sql.ToString, clsDados.ValorDoLiteral(Valor))
     End Function
 End Class

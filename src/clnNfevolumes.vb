@@ -242,11 +242,11 @@ Public Class clnNfevolumes
         strSQL.Append("Select * From cat.tbnfevolumes ")
         strSQL.Append("where " & Campo & " ")
         strSQL.Append(Parametro & " ")
-        strSQL.Append(Valor)
+        strSQL.Append("@p0")
         Dim infoSql As String = strSQL.ToString
         Dim tabela As DataSet
         Dim objDados As New clsDados
-        tabela = objDados.RetornarDataSet(strSQL.ToString)
+        tabela = objDados.RetornarDataSet(strSQL.ToString, clsDados.ValorDoLiteral(Valor))
         Return tabela
     End Function
 

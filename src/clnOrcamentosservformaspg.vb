@@ -452,13 +452,13 @@ Public Class clnOrcamentosservformaspg
 
         Sql.Append(" WHERE " & Campo & " ")
         Sql.Append(Parametro & " ")
-        Sql.Append(Valor)
+        Sql.Append("@p0")
 
 
         Dim sqlf As String = Sql.ToString
 
         Dim Dados As New clsDados
-        Dim dts As DataSet = Dados.RetornarDataSet(Sql.ToString)
+        Dim dts As DataSet = Dados.RetornarDataSet(Sql.ToString, clsDados.ValorDoLiteral(Valor))
 
         Pesquisar = dts
 

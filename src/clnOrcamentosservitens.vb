@@ -254,12 +254,12 @@ Public Class clnOrcamentosservitens
         SQL.Append("Select * From cat.tborcamentosservitens ")
         SQL.Append("where " & Campo & " ")
         SQL.Append(Parametro & " ")
-        SQL.Append(Valor)
+        SQL.Append("@p0")
         Dim teste As String = SQL.ToString
         Dim dst As DataSet
         Dim objdados As New clsDados
 
-        dst = objdados.RetornarDataSet(SQL.ToString)
+        dst = objdados.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(Valor))
 
         Return dst
 

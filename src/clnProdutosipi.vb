@@ -384,11 +384,11 @@ Public Class clnProdutosipi
         SQL.Append("Select * From cat.tbprodutosipi ")
         SQL.Append("where " & Campo & " ")
         SQL.Append(Parametro & " ")
-        SQL.Append(Valor)
+        SQL.Append("@p0")
         Dim Comando As String = SQL.ToString
         Dim banco As New clsDados
         Dim RegistroBD As DataSet
-        RegistroBD = banco.RetornarDataSet(SQL.ToString)
+        RegistroBD = banco.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(Valor))
         Return RegistroBD
     End Function
 End Class

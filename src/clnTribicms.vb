@@ -718,12 +718,12 @@ Public Class clnTribicms
         strSQL.Append("Select * From cat.tbtribicms ")
         strSQL.Append("where " & Campo & " ")
         strSQL.Append(Parametro & " ")
-        strSQL.Append(Valor)
+        strSQL.Append("@p0")
         Dim strcSQL As String
         strcSQL = strSQL.ToString()
         Dim objTabela As DataSet
         Dim objDados As New clsDados
-        objTabela = objDados.RetornarDataSet(strSQL.ToString())
+        objTabela = objDados.RetornarDataSet(strSQL.ToString(), clsDados.ValorDoLiteral(Valor))
         Return objTabela
     End Function
 End Class

@@ -537,11 +537,11 @@ Public Class clnTribipi
         MySQL.Append("Select * From cat.tbtribipi ")
         MySQL.Append("where " & Campo & " ")
         MySQL.Append(Parametro & " ")
-        MySQL.Append(Valor)
+        MySQL.Append("@p0")
 
         'Executar SQL e retornar dados
         MySql2 = MySQL.ToString
-        dstTabela = objDados.RetornarDataSet(MySQL.ToString)
+        dstTabela = objDados.RetornarDataSet(MySQL.ToString, clsDados.ValorDoLiteral(Valor))
         Return dstTabela
 
     End Function

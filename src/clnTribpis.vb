@@ -172,11 +172,11 @@ Public Class clnTribpis
         sql.Append("Select * From cat.tbtribpis ")
         sql.Append("where " & Campo & " ")
         sql.Append(Parametro & " ")
-        sql.Append(Valor)
+        sql.Append("@p0")
         Dim res As String
         res = sql.ToString
         Dim bd As New clsDados
-        ds = bd.RetornarDataSet(sql.ToString)
+        ds = bd.RetornarDataSet(sql.ToString, clsDados.ValorDoLiteral(Valor))
         Return ds
     End Function
 

@@ -638,12 +638,12 @@ Public Class clnUsuario
         pSQL.Append("Select * From cat.tbusuario ")
         pSQL.Append("where " & Campo & " ")
         pSQL.Append(Parametro & " ")
-        pSQL.Append(Valor)
+        pSQL.Append("@p0")
         Dim str As String
         str = pSQL.ToString
         Dim ds As DataSet
         Dim Objeto As New clsDados
-        ds = Objeto.RetornarDataSet(str)
+        ds = Objeto.RetornarDataSet(str, clsDados.ValorDoLiteral(Valor))
         Return ds
     End Function
 
@@ -652,12 +652,12 @@ Public Class clnUsuario
         pSQL.Append("Select codusuario, usuario, nome, departamento, endereco, telefone From cat.tbusuario ")
         pSQL.Append("where " & Campo & " ")
         pSQL.Append(Parametro & " ")
-        pSQL.Append(Valor)
+        pSQL.Append("@p0")
         Dim str As String
         str = pSQL.ToString
         Dim ds As DataSet
         Dim Objeto As New clsDados
-        ds = Objeto.RetornarDataSet(str)
+        ds = Objeto.RetornarDataSet(str, clsDados.ValorDoLiteral(Valor))
         Return ds
     End Function
 

@@ -245,12 +245,12 @@ Public Class clnWorkstations
         strSql.Append("Select * From cat.tbworkstations ")
         strSql.Append("where " & Campo & " ")
         strSql.Append(Parametro & " ")
-        strSql.Append(Valor)
+        strSql.Append("@p0")
         Dim str1 As String
         str1 = strSql.ToString
         Dim ds As DataSet
         Dim D As New clsDados()
-        ds = D.RetornarDataSet(strSql.ToString)
+        ds = D.RetornarDataSet(strSql.ToString, clsDados.ValorDoLiteral(Valor))
         Pesquisar = ds
     End Function
 

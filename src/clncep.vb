@@ -155,12 +155,12 @@ Public Class clncep
     sql.Append("select * from " & vNomeEsquema & "tbcep ")
     sql.Append("where " & campo & " ")
     sql.Append(parametro & " ")
-    sql.Append(valor)
+    sql.Append("@p0")
     sql.Append(" limit " & pLinhas & " ")
     Dim cmd As String = sql.ToString()
     Dim ds As DataSet
     Dim cDados As New clsDados()
-    ds = cDados.RetornarDataSet(sql.ToString())
+    ds = cDados.RetornarDataSet(sql.ToString(), clsDados.ValorDoLiteral(valor))
     Return ds
 
   End Function

@@ -241,10 +241,10 @@ Public Class clngrupoproduto
         strsql.Append("select codgrupoproduto, descricao from " + vNomeEsquema + "tbgrupoproduto ")
         strsql.Append("where " & campo & " ")
         strsql.Append(parametro & " ")
-        strsql.Append(valor)
+        strsql.Append("@p0")
         Dim mySQL As String = strsql.ToString
         Dim ds As DataSet
-        With New clsDados : ds = .RetornarDataSet(strsql.ToString) : End With
+        With New clsDados : ds = .RetornarDataSet(strsql.ToString, clsDados.ValorDoLiteral(valor)) : End With
         Return ds
     End Function
 

@@ -146,11 +146,11 @@ Public Class clnmarcamodelo
         sql.Append(" inner join " & vNomeEsquema & " tbfabricante as b on a.codfabricante = b.codfabricante ")
         sql.Append("where " + campo + " ")
         sql.Append(parametro + " ")
-        sql.Append(valor)
+        sql.Append("@p0")
         Dim SQLComando As String = sql.ToString
         Dim vdataset As DataSet
         Dim vdados As New clsDados
-        vdataset = vdados.RetornarDataSet(sql.ToString)
+        vdataset = vdados.RetornarDataSet(sql.ToString, clsDados.ValorDoLiteral(valor))
         Return vdataset
     End Function
 

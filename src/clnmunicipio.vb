@@ -252,12 +252,12 @@ Public Class clnmunicipio
         strSQL.Append("select * from " & vNomeEsquema & "tbmunicipio ")
         strSQL.Append("where " & campo & " ")
         strSQL.Append(parametro & " ")
-        strSQL.Append(valor)
+        strSQL.Append("@p0")
 
         Dim strx As String = strSQL.ToString
         Dim objrs As DataSet
         Dim ocldados As New clsDados
-        objrs = ocldados.RetornarDataSet(strSQL.ToString)
+        objrs = ocldados.RetornarDataSet(strSQL.ToString, clsDados.ValorDoLiteral(valor))
         Return objrs
     End Function
     Function populacombo(ByVal campo As String, ByVal parametro As String, ByVal valor As String, ByVal tipo As String, ByVal nometabela As String, ByVal camporetorno As String, ByVal combo As ComboBox) As DataSet

@@ -19,10 +19,10 @@ Partial Public Class clnprodutos
     End Sub
 
     Public Sub buscaProduto(pCampo As String, pOperador As String, pValorAProcurar As String)
-        Dim strsql = "select * from " & vNomeEsquema & "tbprodutos where " & pCampo & " " & pOperador & " " & pValorAProcurar & ""
+        Dim strsql = "select * from " & vNomeEsquema & "tbprodutos where " & pCampo & " " & pOperador & " @p0"
         Dim dsBuscarCliente As DataSet
         Dim objDados As New clsDados
-        dsBuscarCliente = objDados.RetornarDataSet(strsql)
+        dsBuscarCliente = objDados.RetornarDataSet(strsql, clsDados.ValorDoLiteral(pValorAProcurar))
         NumRegistros = dsBuscarCliente.Tables(0).Rows.Count
 
         If NumRegistros > 0 Then

@@ -58,14 +58,14 @@ Partial Public Class clnprodutos
             If campo.Trim <> "" And valor.Trim <> "" Then
                 sql.Append("AND " & campo & " ")
                 sql.Append(parametro & " ")
-                sql.Append(valor)
+                sql.Append("@p0")
             End If
         End If
 
         sql.Append(" order by tbprodutos.descricao ")
 
         cln = New clsDados
-        ds = cln.RetornarDataSet(sql.ToString())
+        ds = cln.RetornarDataSet(sql.ToString(), clsDados.ValorDoLiteral(valor))
 
         Return ds
 
@@ -137,7 +137,7 @@ Partial Public Class clnprodutos
             If campo.Trim <> "" And valor.Trim <> "" Then
                 sql.Append("AND " & campo & " ")
                 sql.Append(parametro & " ")
-                sql.Append(valor)
+                sql.Append("@p0")
             End If
         End If
 
@@ -169,7 +169,7 @@ Partial Public Class clnprodutos
         sql.Append(" limit  " & pOffset & ", " & pRegistrosPorPagina & "; ")
 
         cln = New clsDados
-        ds = cln.RetornarDataSet(sql.ToString())
+        ds = cln.RetornarDataSet(sql.ToString(), clsDados.ValorDoLiteral(valor))
 
         Return ds
 
@@ -306,11 +306,11 @@ Partial Public Class clnprodutos
         sql.Append("  left join cat.tbmarcamodelo     on tbprodutos.codmarcamodelo = tbmarcamodelo.codmarcamodelo ")
         sql.Append("WHERE " & campo & " ")
         sql.Append(parametro & " ")
-        sql.Append(valor)
+        sql.Append("@p0")
         sql.Append(" order by tbprodutos.descricao limit 200")
 
         cln = New clsDados
-        ds = cln.RetornarDataSet(sql.ToString())
+        ds = cln.RetornarDataSet(sql.ToString(), clsDados.ValorDoLiteral(valor))
 
         Return ds
 

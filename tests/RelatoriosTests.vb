@@ -317,6 +317,22 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub Contas_a_receber_da_consulta_pelo_nome_igual_com_barra()
+        Dim Cliente As Integer = NovoCliente("JOAO D\\SILVA")
+        Dim Outro As Integer = NovoCliente("JOAO DA SILVA")
+        Executar("insert into cat.tbcontacorrente (tipo, idpessoa, vencimento, valor, valorpago, somar, historico) values " &
+                 "('R', " & Cliente & ", curdate(), 100, 0, 1, 'PARCELA DO JOAO'), ('R', " & Outro & ", curdate(), 100, 0, 1, 'PARCELA DO OUTRO')")
+        Dim f As frmConsultaContasAReceber = Abre(Of frmConsultaContasAReceber)()
+        f.cboStatus.SelectedIndex = 0
+        f.cmbCampo.SelectedIndex = f.cmbCampo.FindStringExact("Cliente")
+        f.cmbParam.SelectedIndex = f.cmbParam.FindStringExact("=")
+        f.TxtBusca.Text = "JOAO D\SILVA"
+        f.btnPrint.PerformClick()
+        Assert.Contains("PARCELA DO JOAO", Coluna("dsContaCorrente", "historico"))
+        Assert.DoesNotContain("PARCELA DO OUTRO", Coluna("dsContaCorrente", "historico"))
+    End Sub
+
+    <Fact>
     Public Sub Lotes_que_vencem_no_periodo()
         Executar("insert into cat.tblotes (numerolote, datavalidade, ativo) values ('LOTE-VENCE-JA', " & Dia(-5) & ", 1), ('LOTE-VENCE-DEPOIS', " & Dia(100) & ", 1)")
         Dim f As frmImpLotes = Abre(Of frmImpLotes)()
