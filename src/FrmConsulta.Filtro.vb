@@ -6,7 +6,8 @@ Partial Public Class FrmConsulta
 
     Private Sub cmdFiltrar_Click(sender As Object, e As EventArgs) Handles cmdFiltrar.Click
 
-        If TxtBusca.Text.Trim = Nothing Or cmbCampo.Text = Nothing Or cmbParam.Text = Nothing Then
+        ' A field that is neither in the list nor a column of the grid (typed by hand) lists every row, as no field does.
+        If TxtBusca.Text.Trim = Nothing Or (cmbCampo.FindStringExact(cmbCampo.Text) < 0 And Not CType(Dgv1C.DataSource, DataTable).Columns.Contains(cmbCampo.Text)) Or cmbParam.Text = Nothing Then
             CarregaDados()
         Else
 

@@ -410,6 +410,7 @@ Partial Class frmConsultaContasAReceber
         '
         'cmbCampo
         '
+        Me.cmbCampo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbCampo.FormattingEnabled = True
         Me.cmbCampo.Location = New System.Drawing.Point(223, 68)
         Me.cmbCampo.Name = "cmbCampo"

@@ -126,6 +126,44 @@ Public Class TabelasTests
     End Sub
 
     <Fact>
+    Public Sub Pesquisa_por_igual_acha_o_nome_com_barra_e_campo_que_nao_e_coluna_lista_todos()
+        Executar("delete from cat.tbalmoxarifados where nome like 'DEPOSITO%FILTRO'")
+        Executar("delete from cat.tbbancos where descricao like 'BANCO%FILTRO'")
+        Executar("insert into cat.tbalmoxarifados (nome) values ('DEPOSITO\\A FILTRO')")
+        Executar("insert into cat.tbbancos (descricao) values ('BANCO\\A FILTRO')")
+        Dim Visto As New List(Of String)
+        For Each Tela As FrmTabelas In {Abre(Global.MileRo.My.MyProject.Forms.frmAlmoxarifados), Abre(Global.MileRo.My.MyProject.Forms.FrmTabelas, "TBBANCOS")}
+            Dim Coluna As String = If(TypeOf Tela Is frmAlmoxarifados, "nome", "descricao")
+            Using Consulta As New QuandoAbrir("FrmConsulta",
+                    Sub(f)
+                        Dim Campo As ComboBox = f.Controls.Find("cmbCampo", True)(0)
+                        Dim Param As ComboBox = f.Controls.Find("cmbParam", True)(0)
+                        Dim Grade As DataGridView = f.Controls.Find("Dgv1C", True)(0)
+                        Try
+                            Campo.SelectedIndex = Campo.FindStringExact(Coluna)
+                            Param.SelectedIndex = Param.FindStringExact("=")
+                            f.Controls.Find("TxtBusca", True)(0).Text = If(Coluna = "nome", "DEPOSITO\A FILTRO", "BANCO\A FILTRO")
+                            CType(f.Controls.Find("cmdFiltrar", True)(0), Button).PerformClick()
+                            For Each Linha As DataGridViewRow In Grade.Rows
+                                Visto.Add(CStr(Linha.Cells(Coluna).Value))
+                            Next
+                            Campo.Text = Coluna & "x"
+                            CType(f.Controls.Find("cmdFiltrar", True)(0), Button).PerformClick()
+                            Visto.Add(CStr(Grade.Rows.Count))
+                        Catch ex As Exception
+                            Visto.Add(ex.Message)
+                        End Try
+                        f.Close()
+                    End Sub)
+                Tela.cmdPesquisar.PerformClick()
+            End Using
+            Tela.Close()
+        Next
+        Assert.Equal({"DEPOSITO\A FILTRO", CStr(Valor("select count(*) from cat.tbalmoxarifados")),
+                      "BANCO\A FILTRO", CStr(Valor("select count(*) from cat.tbbancos"))}, Visto)
+    End Sub
+
+    <Fact>
     Public Sub Modelo_so_se_grava_com_o_fabricante_e_volta_com_ele()
         Executar("delete from cat.tbmarcamodelo where descricao = 'MODELO TESTE'")
         Executar("delete from cat.tbfabricante where nomefabricante = 'FABRICANTE TESTE'")
