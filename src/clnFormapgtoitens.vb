@@ -177,14 +177,14 @@ Public Class clnFormapgtoitens
         SQL.Append("  inner join cat.tbformaefetivapg on tbformapgtoitens.idformaefetivapg = tbformaefetivapg.idformaefetivapg")
         SQL.Append(" WHERE " & Campo & " ")
         SQL.Append(Parametro & " ")
-        SQL.Append(Valor)
+        SQL.Append("@p0")
 
         Dim strsql As String = SQL.ToString
 
         Dim Conexao As New clsDados
         Dim Tabela As DataSet
 
-        Tabela = Conexao.RetornarDataSet(strsql)
+        Tabela = Conexao.RetornarDataSet(strsql, clsDados.ValorDoLiteral(Valor))
 
         Return Tabela
 

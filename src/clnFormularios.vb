@@ -161,11 +161,11 @@ Public Class clnFormularios
 
     Public Sub Buscar2(ByVal pcampo As String, ByVal pvalor As String)
         Dim sql As String
-        sql = "Select * From cat.tbFormularios Where " & pcampo & "=" & pvalor & " ;"
+        sql = "Select * From cat.tbFormularios Where " & pcampo & "= @p0 ;"
 
         Dim Conexao As New clsDados
         Dim Tabela As DataSet
-        Tabela = Conexao.RetornarDataSet(sql)
+        Tabela = Conexao.RetornarDataSet(sql, pvalor)
         numRegistros = Tabela.Tables(0).Rows.Count
         If Tabela.Tables(0).Rows.Count > 0 Then
             If Not IsDBNull(Tabela.Tables(0).Rows(0).Item("idformulario")) Then idformulario = Tabela.Tables(0).Rows(0).Item("idformulario")

@@ -258,11 +258,11 @@ Public Class clnProdutosencargos
         sbSQL.Append("Select * From cat.tbprodutosencargos ")
         sbSQL.Append("where " & Campo & " ")
         sbSQL.Append(Parametro & " ")
-        sbSQL.Append(Valor)
+        sbSQL.Append("@p0")
         Dim strsql As String = sbSQL.ToString
         Dim ds As DataSet
         Dim cn As New clsDados
-        ds = cn.RetornarDataSet(sbSQL.ToString)
+        ds = cn.RetornarDataSet(sbSQL.ToString, clsDados.ValorDoLiteral(Valor))
 
         Return ds
 

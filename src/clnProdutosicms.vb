@@ -553,11 +553,11 @@ Public Class clnProdutosicms
         strSQL.Append("Select * From cat.tbprodutosicms ")
         strSQL.Append("where " & Campo & " ")
         strSQL.Append(Parametro & " ")
-        strSQL.Append(Valor)
+        strSQL.Append("@p0")
         Dim tmpsql As String = strSQL.ToString
         Dim dstRetorno As DataSet
         Dim objDados As New clsDados
-        dstRetorno = objDados.RetornarDataSet(strSQL.ToString)
+        dstRetorno = objDados.RetornarDataSet(strSQL.ToString, clsDados.ValorDoLiteral(Valor))
         Pesquisar = dstRetorno
     End Function
 End Class

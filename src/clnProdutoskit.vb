@@ -201,11 +201,11 @@ Public Class clnProdutoskit
         SSQL.Append("Select a.*, b.descricao From cat.tbprodutoskit a left join cat.tbprodutos b on b.codproduto = a.codprodutoitem")
         SSQL.Append(" where " & Campo & " ")
         SSQL.Append(Parametro & " ")
-        SSQL.Append(Valor)
+        SSQL.Append("@p0")
         Dim TmpSSQL As String = SSQL.ToString
         Dim oDataset As DataSet
         Dim dll As New clsDados
-        oDataset = dll.RetornarDataSet(TmpSSQL)
+        oDataset = dll.RetornarDataSet(TmpSSQL, clsDados.ValorDoLiteral(Valor))
         Return oDataset
     End Function
     Public Function PesquisarGrid(ByVal Campo As String, ByVal Parametro As String, ByVal Valor As String, ByVal tipo As String) As DataSet

@@ -125,12 +125,12 @@ Public Class clndepartamento
         SQL.Append("select * from " & vNomeEsquema & "tbdepartamento ")
         SQL.Append("where " & campo & " ")
         SQL.Append(parametro & " ")
-        SQL.Append(valor)
+        SQL.Append("@p0")
         Dim sql2 As String = SQL.ToString()
 
         Dim dt As DataSet
         Dim objDados As New clsDados
-        dt = objDados.RetornarDataSet(SQL.ToString)
+        dt = objDados.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor))
         Return dt
     End Function
 End Class

@@ -270,11 +270,11 @@ Public Class clnfabricante
         SQL.Append("select * from " & vNomeEsquema & "tbfabricante ")
         SQL.Append("where " & campo & " ")
         SQL.Append(parametro & " ")
-        SQL.Append(valor)
+        SQL.Append("@p0")
         Dim SSQL = SQL.ToString
         Dim ds As DataSet
         Dim dd As New clsDados
-        ds = dd.RetornarDataSet(SQL.ToString)
+        ds = dd.RetornarDataSet(SQL.ToString, clsDados.ValorDoLiteral(valor))
 
         Return ds
 

@@ -208,7 +208,7 @@ Partial Public Class clnprodutos
             If campo.Trim <> "" And valor.Trim <> "" Then
                 sql.Append("AND " & campo & " ")
                 sql.Append(parametro & " ")
-                sql.Append(valor)
+                sql.Append("@p0")
             End If
         End If
 
@@ -239,7 +239,7 @@ Partial Public Class clnprodutos
         sql.Append(" order by tbprodutos.descricao ")
 
         cln = New clsDados
-        ds = cln.RetornarDataSet(sql.ToString())
+        ds = cln.RetornarDataSet(sql.ToString(), clsDados.ValorDoLiteral(valor))
 
         If ds.Tables(0).Rows.Count > 0 Then
             qtdregistros = CInt(ds.Tables(0).Rows(0).Item(0))
@@ -349,12 +349,12 @@ Partial Public Class clnprodutos
             If campo.Trim <> "" And valor.Trim <> "" Then
                 sql.Append(" AND " & campo & " ")
                 sql.Append(parametro & " ")
-                sql.Append(valor)
+                sql.Append("@p0")
             End If
         End If
 
         cln = New clsDados
-        ds = cln.RetornarDataSet(sql.ToString())
+        ds = cln.RetornarDataSet(sql.ToString(), clsDados.ValorDoLiteral(valor))
 
         Return ds
 
