@@ -922,11 +922,11 @@ Public Class NFEletronica
     End Sub
 
 
-    Public Sub ISSQNtot(CAMPO_vServ, CAMPO_vBC, CAMPO_vPIS, CAMPO_vCOFINS)
+    Public Sub ISSQNtot(CAMPO_vServ, CAMPO_vBC, CAMPO_vISS, CAMPO_vPIS, CAMPO_vCOFINS)
         With drISSQNtot
             .Item("vServ") = CAMPO_vServ
             .Item("vBC") = CAMPO_vBC
-            .Item("vISS") = CAMPO_vBC
+            .Item("vISS") = CAMPO_vISS
             .Item("vPIS") = CAMPO_vPIS
             .Item("vCOFINS") = CAMPO_vCOFINS
         End With

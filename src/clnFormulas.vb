@@ -265,7 +265,7 @@ Public Class clnFormulas
                         vFormula.Buscar("idformula", vIdFormula)
                         If vFormula.NumRegistros = 1 Then
                             criaMatriz(CStr(vFormula.uso), pOrigem, pIdItemNfe, pIdCupom)
-                            vExpressao = montaExpressaoPadrao(vFormula.formula, "codproduto", 1, pOrigem, pIdItemNfe, pIdCupom)
+                            vExpressao = montaExpressaoPadrao(vFormula.formula, "codproduto", pCodProduto, pOrigem, pIdItemNfe, pIdCupom)
 
                         End If
                     End If

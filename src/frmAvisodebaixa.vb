@@ -602,9 +602,9 @@ Public Class frmAvisodebaixa
         End If
         If Not IsNumeric(txtidCC.Text) Then
             MsgBox("Necessário selecionar uma conta", MsgBoxStyle.Critical, "Erro")
-            txtCodigo.Text = ""
-            If txtCodigo.Enabled Then
-                txtCodigo.Focus()
+            txtidCC.Text = ""
+            If txtidCC.Enabled Then
+                txtidCC.Focus()
             End If
             Exit Sub
         End If

@@ -184,8 +184,7 @@ Public Class frmBackup
                 ' compressed.
                 ProgressBar1.PerformStep()
                 apagaarq(Replace(vLocalbackup, ".bkp", ".gz"))
-                compactaArquivo(vLocalbackup, Replace(vLocalbackup, ".bkp", ".gz"))
-                apagaarq(vLocalbackup)
+                If compactaArquivo(vLocalbackup, Replace(vLocalbackup, ".bkp", ".gz")) Then apagaarq(vLocalbackup)
             End If
 
             'Apaga arquivo BAT do diretório
@@ -350,7 +349,7 @@ Public Class frmBackup
     ''' <summary>
     ''' Restores a backup made here (.gz or .bkp) over the database: the dump goes through the
     ''' database's client (mysql) of the tools folder, by a batch file as the backup does. False when
-    ''' the client is not found.
+    ''' the client is not found or the .gz can't be uncompressed.
     ''' </summary>
     Friend Function restaurarBackup(pArquivo As String) As Boolean
         localizar()
@@ -361,7 +360,7 @@ Public Class frmBackup
         Dim vArquivoSql As String = pArquivo
         If LCase(Path.GetExtension(pArquivo)) = ".gz" Then
             vArquivoSql = Path.Combine(Path.GetTempPath(), Path.GetFileNameWithoutExtension(pArquivo) & ".bkp")
-            descompactaArquivo(pArquivo, vArquivoSql)
+            If Not descompactaArquivo(pArquivo, vArquivoSql) Then Return False
         End If
         Dim arquivoBat As String = Path.Combine(Path.GetTempPath(), "restcat.bat")
         Dim writer As StreamWriter = File.CreateText(arquivoBat)
@@ -531,11 +530,11 @@ Public Class frmBackup
     End Sub
 
     ''' <summary>
-    ''' Gzips the source into the destination and overwrites the destination. Errors are only shown
-    ''' in a message, so the caller carries on as if compression worked.
+    ''' Gzips the source into the destination and overwrites the destination. An error is shown in a
+    ''' message and gives False, so the caller keeps the uncompressed file.
     ''' </summary>
-    Sub compactaArquivo(ByVal arquivoOrigem As String, _
-                      ByVal arquivoDestino As String)
+    Function compactaArquivo(ByVal arquivoOrigem As String, _
+                      ByVal arquivoDestino As String) As Boolean
 
         Try
             ' Prepara o arquivo que será compactado
@@ -567,23 +566,24 @@ Public Class frmBackup
                 ' Grava no arquivo compactado
                 streamCompactado.Write(byteBuffer, 0, numBytesLidos)
             Loop
+            compactaArquivo = True
 
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
 
             ' Encerra as streams
-            streamFonte.Close()
+            If streamFonte IsNot Nothing Then streamFonte.Close()
             ' The GZipStream was opened with leaveOpen, so it must be closed before streamDestino.
             ' Closing it writes the gzip trailer while the file is still open.
-            streamCompactado.Close()
-            streamDestino.Close()
+            If streamCompactado IsNot Nothing Then streamCompactado.Close()
+            If streamDestino IsNot Nothing Then streamDestino.Close()
         End Try
-    End Sub
+    End Function
 
     ' Descompacta um arquivo, lendo do origem e gravando no destino
-    Sub descompactaArquivo(ByVal arquivoOrigem As String, _
-                         ByVal arquivoDestino As String)
+    Function descompactaArquivo(ByVal arquivoOrigem As String, _
+                         ByVal arquivoDestino As String) As Boolean
 
         Try
             ' Prepara o arquivo compactado
@@ -614,18 +614,19 @@ Public Class frmBackup
                 ' Grava no arquivo comum
                 streamDestino.Write(byteBuffer, 0, numBytesLidos)
             Loop
+            descompactaArquivo = True
 
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
 
             ' Encerra as streams
-            streamFonte.Close()
+            If streamFonte IsNot Nothing Then streamFonte.Close()
             ' streamDescompactado wraps streamFonte with leaveOpen, so both are closed here.
-            streamDescompactado.Close()
-            streamDestino.Close()
+            If streamDescompactado IsNot Nothing Then streamDescompactado.Close()
+            If streamDestino IsNot Nothing Then streamDestino.Close()
         End Try
-    End Sub
+    End Function
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         ' O usuário passa pelas pastas para localizar o utilitário de backup

@@ -401,7 +401,20 @@ Public Class frmConsultaPessoas
     End Sub
 
     Private Sub lblCodigo_TextChanged(sender As Object, e As EventArgs) Handles lblCodigo.TextChanged
-        If IsNumeric(lblCodigo.Text) Then
+        If IsNumeric(lblCodigo.Text) And lblTabela.Text.Trim.ToUpper <> "TBCLIENTES" Then
+            Dim fornecedor As New clnFornecedores
+            fornecedor.codfornecedor = CInt(lblCodigo.Text)
+            fornecedor.buscar()
+            lblNomeRazao.Text = fornecedor.nomerazao
+            lblbairro.Text = fornecedor.bairro
+            lblCidade.Text = fornecedor.cidade
+            lblUf.Text = fornecedor.uf
+            lblEmail.Text = fornecedor.emailgeral
+            lblCep.Text = fornecedor.cep
+            lblTelefone.Text = fornecedor.telefonegeral
+            lblFantasia.Text = fornecedor.nomefantasia
+            lblCpfCnpj.Text = Trim(Trim(fornecedor.cpf) & " " & Trim(fornecedor.cnpj))
+        ElseIf IsNumeric(lblCodigo.Text) Then
             Dim cliente As New clnclientes
             cliente.codcliente = CInt(lblCodigo.Text)
             cliente.buscar()

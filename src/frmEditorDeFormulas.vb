@@ -109,7 +109,7 @@ Public Class frmEditorDeFormulas
             txtExpressao.Text = Replace(txtExpressao.Text, Chr(e.KeyValue), "")
             txtExpressao.SelectionStart = Len(txtExpressao.Text)
         Else
-            lblexpressao.Text = lblexpressao.Text.Trim & Chr(e.KeyValue).ToString
+            lblexpressao.Text = lblexpressao.Text.Trim & Chr(If(e.KeyValue >= Keys.NumPad0, e.KeyValue - Keys.NumPad0 + Keys.D0, e.KeyValue)).ToString
         End If
     End Sub
 

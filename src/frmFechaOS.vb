@@ -18,6 +18,7 @@ Public Class frmFechaOS
         Rst.Buscar("idos", lblidos.Text)
         If Rst.NumRegistros = 1 Then
             lblIdOrcamento.Text = Rst.idorcamentoserv
+            lblTotalOrcamento.Text = FormatNumber(Rst.valortotal, 2)
             If modMileRo.BuscaDescricao(cboCodCondicaoPagamento, "tbcondicoespgto", "codcondicoespgto", Rst.codcondicaopg, "descricao") Then
                 ' Setting this label runs lblCodCondicaoPg_TextChanged, which loads the
                 ' condition's percentages and resets the total. The stored budget values assigned
@@ -42,7 +43,6 @@ Public Class frmFechaOS
             If Rst.vencimento > "01/01/1900" Then lblPrazoMaximoPg.Text = Rst.vencimento
             lblValorPecas.Text = FormatNumber(Rst.valorprodutos, 2)
             lblValorServicos.Text = FormatNumber(Rst.valorservicos, 2)
-            lblTotalOrcamento.Text = FormatNumber(Rst.valortotal, 2)
             chkConcluso.Checked = Rst.concluso
             chkaprovado.Checked = Rst.aprovado
             lblNomeRazao.Text = frmOrdemServico.lblNomeRazao.Text
@@ -634,12 +634,12 @@ Public Class frmFechaOS
     ''' <summary>
     ''' This fires whenever lblCodCondicaoPg changes, including from Load and from the condition
     ''' lookup. Non-numeric text such as "" or "xx" leaves every field as it is. Numeric text first
-    ''' zeroes the percentages, the term, the due date and lblTotalGeral, and code "0" stops with
-    ''' the total at 0,00.
+    ''' zeroes the percentages, the term and the due date and puts the budget total back in
+    ''' lblTotalGeral, and code "0" stops there.
     ''' </summary>
     Private Sub lblCodCondicaoPg_TextChanged(sender As Object, e As EventArgs) Handles lblCodCondicaoPg.TextChanged
         If Not IsNumeric(lblCodCondicaoPg.Text.Trim()) Then Exit Sub
-        lblPercDescontoPg.Text = "0,00" : lblPercAcrescimoPg.Text = "0,00" : lblPercDescontoServ.Text = "0,00" : lblPercAcrescimoServ.Text = "0,00" : mskPrazoPgDias.Text = "0" : lblPrazoMaximoPg.Text = "" : lblTotalGeral.Text = "0,00"
+        lblPercDescontoPg.Text = "0,00" : lblPercAcrescimoPg.Text = "0,00" : lblPercDescontoServ.Text = "0,00" : lblPercAcrescimoServ.Text = "0,00" : mskPrazoPgDias.Text = "0" : lblPrazoMaximoPg.Text = "" : lblTotalGeral.Text = lblTotalOrcamento.Text
         If lblCodCondicaoPg.Text.Trim() = "0" Then Exit Sub
         Dim Rst As clnCondicoesPgto = New clnCondicoesPgto
         Dim valorminimo As Decimal

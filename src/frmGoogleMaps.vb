@@ -315,17 +315,17 @@ Public Class frmGoogleMaps
         parametro.Buscar("idparametro", 1)
 
         If parametro.uf <> "" Then
-            estado = parametro.uf.ToString.Replace("  ", "+")
+            estado = parametro.uf.ToString.Replace(" ", "+")
             adrss.Append(estado & ",+")
         End If
 
         If vCidade <> "" Then
-            cidade = vCidade.ToString.Replace("  ", "+")
+            cidade = vCidade.ToString.Replace(" ", "+")
             adrss.Append(cidade & ",+")
         End If
 
         If parametro.cep <> "" Then
-            cep = parametro.cep.ToString.Replace("  ", "+")
+            cep = parametro.cep.ToString.Replace(" ", "+")
             adrss.Append(cep)
         End If
 
@@ -338,23 +338,23 @@ Public Class frmGoogleMaps
         cep = String.Empty
 
         If txtRua.Text <> "" Then
-            rua = txtRua.Text.Replace("  ", "+")
+            rua = txtRua.Text.Replace(" ", "+")
             adrss.Append(rua & ",+")
         End If
 
         If txtCidade.Text <> "" Then
-            cidade = txtCidade.Text.Replace("  ", "+")
+            cidade = txtCidade.Text.Replace(" ", "+")
             adrss.Append(cidade & ",+")
         End If
 
 
         If txtCep.Text <> "" Then
-            cep = txtCep.Text.Replace("  ", "+")
-            adrss.Append(cep)
+            cep = txtCep.Text.Replace(" ", "+")
+            adrss.Append(cep & ",+")
         End If
 
         If txtEstado.Text <> "" Then
-            estado = txtEstado.Text.Replace("  ", "+")
+            estado = txtEstado.Text.Replace(" ", "+")
             adrss.Append(estado & ",+")
         End If
 

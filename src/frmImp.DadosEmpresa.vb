@@ -337,7 +337,7 @@ Partial Public Class frmImp
     Private Function retornaCaminhoArquivoPDF(pRpt As ReportViewer, pTipoImpressao As String) As String
 
         'Desmontando o binário armazenado na variável bytes e salvando o mesmo em disco, para visualização no leitor de PDF  
-        'retorno o camimnho do arquivo pdf somente quando o arquivo salvo na pasta temporaria for possivel, caso contrario retorno ""
+        ' Returns the path of the PDF saved in the temp folder or, failing that, in the images folder; "" when neither was written.
         Dim nomeHash As String
         Dim caminhoTemp As String
         Dim bytes As Byte()
@@ -379,14 +379,13 @@ Partial Public Class frmImp
                         MsgBox("Erro durante a tentativa de criação da pasta " & vPathImagens & " Crie essa pasta manualmente para que suas imagens e arquivos temporários sejam mostrados", MsgBoxStyle.Information, "Impressão de imagens")
                     End Try
                 End If
-                ' caminho is not updated after this write, so a PDF saved only in vPathImagens
-                ' still yields "".
                 caminhoTemp = vPathImagens & pTipoImpressao & "_" & nomeHash & ".pdf"
                 Try
                     bytes = pRpt.LocalReport.Render("PDF", Nothing, mimeType, encoding, filenameExtension, streams, warnings)
                     fs = New FileStream(caminhoTemp, FileMode.Create)
                     fs.Write(bytes, 0, bytes.Length)
                     fs.Close()
+                    caminho = caminhoTemp
                 Catch ex As Exception
                     caminho = ""
                     Try

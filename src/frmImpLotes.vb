@@ -18,7 +18,7 @@ Public Class frmImpLotes
         frmImp.Text = "Lotes de Produtos"
         frmImp.lblCod1.Text = ""
         frmImp.lblCodInicial.Text = dtInicial.Text
-        frmImp.lblCodInicial.Text = dtFinal.Text
+        frmImp.lblCodFinal.Text = dtFinal.Text
         frmImp.Owner = Me
         frmImp.ShowDialog()
     End Sub

@@ -286,10 +286,6 @@ Partial Public Class frmParametros
         txtcaminhoraizftp.Enabled = pHabilitar
         txtpastaarquivosservidor.Enabled = pHabilitar
         chkmanterarquivolocal.Enabled = pHabilitar
-        ' These two checkboxes also follow the FTP switch, so they can only be changed while FTP
-        ' backup is checked.
-        chkconcluirospendentepeca.Enabled = pHabilitar
-        chkusarmsgrodapeosnorat.Enabled = pHabilitar
     End Sub
 
     Private Sub chkbackupftp_CheckedChanged(sender As Object, e As EventArgs) Handles chkbackupftp.CheckedChanged

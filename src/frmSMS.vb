@@ -227,10 +227,8 @@ Public Class frmSMS
         End If
     End Sub
     Private Sub enviarMensagem(pNumeroDestino As String, pMensagem As String)
-        ' Replies are appended asynchronously by DataReceived. Clearing here means the ERROR scans
-        ' at the end only see output since the last call, which includes a copy sent by
-        ' enviarMensagemRementente.
-        Me.txtRetorno.Clear()
+        ' Replies are appended asynchronously by DataReceived, and txtRetorno is cleared once per
+        ' send, so the ERROR scans at the end see the replies to every message of that send.
         ' The order matters. AT&F restores factory settings, so text mode (CMGF=1) and the service
         ' centre (CSCA) must be set after it, and CMGS only accepts plain text once text mode is
         ' on. The 100 ms pauses give the modem time to take each command, because replies are
@@ -519,8 +517,10 @@ Public Class frmSMS
                         gravaLog(vUsuario, vOperador, Me.Name, Me.Text, OpLogAcao.outro, "Envio SMS - Erro no envio para o telefone " & telefonecontato & " do contato " & nomecontato & ".", lblCodCliente.Text, vdadosoriginais, vdadosatuais, "")
                     End Try
                 End If
-                ' CInt(True) is -1 in VB, so this is -1 when "ERROR" appears anywhere in the
-                ' replies and 0 otherwise.
+                ' As in the bulk send, the last wait lets the modem's replies reach txtRetorno
+                ' before it is scanned. CInt(True) is -1 in VB, so this is -1 when "ERROR"
+                ' appears anywhere in the replies and 0 otherwise.
+                Threading.Thread.Sleep(vintervalosms)
                 Dim erroResposta As Integer = CInt(InStr(1, Me.txtRetorno.Text, "ERROR") > 0)
                 If erroResposta = 0 Then
                     MsgBox("Processo concluído " & Chr(13) & "Verifique se houve sucesso no envio", MsgBoxStyle.Exclamation, Me.Text)

@@ -1179,7 +1179,11 @@ Public Class frmVales
         lcl.codcontabil = vcodcontabilvales
         lcl.somar = 1
         Try
-            If pEstorno = False Then
+            If pEstorno = False And Val(lblidcc.Text) > 0 Then
+                ' An altered vale updates the receivable it already has.
+                lcl.idcc = CInt(lblidcc.Text)
+                lcl.Editar()
+            ElseIf pEstorno = False Then
                 lcl.Gravar()
 
             Else

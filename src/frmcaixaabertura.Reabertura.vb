@@ -2,11 +2,15 @@ Partial Public Class frmcaixaabertura
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub dgvtbcaixadetalhes_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgvtbcaixadetalhes.RowsRemoved
-        If dgvtbcaixadetalhes.RowCount > e.RowIndex Then
-            If dgvtbcaixadetalhes.Rows(e.RowIndex).Cells("saldofinal").Value > 0 Then
+    ''' <summary>
+    ''' The row the user deletes (Del key) is checked before it goes, while it can still be read; the
+    ''' remove button checks its row itself. Mono's grid raises no UserDeletingRow.
+    ''' </summary>
+    Private Sub dgvtbcaixadetalhes_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgvtbcaixadetalhes.UserDeletingRow
+        If dgvtbcaixadetalhes.RowCount > 0 Then
+            If e.Row.Cells("saldofinal").Value > 0 Then
                 MsgBox("Existe um saldo final informado para esse item. Remoção não permitida!", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
-                carregaGridtbcaixadetalhes()
+                e.Cancel = True
 
             End If
         End If

@@ -183,11 +183,14 @@ Partial Public Class frmcaixaabertura
             Exit Sub
         End If
         Dim Linha As DataGridViewRow = dgvtbcaixadetalhes.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(l) l.Cells("descricao").Value & "" = cboidformaefetivapg.Text)
+        ' The typed values are read before a row is added: the first row of an empty grid becomes the
+        ' current one, and CurrentCellChanged fills the fields above from it.
+        Dim Valores As String() = {lblidformaefetivapg.Text, cboidformaefetivapg.Text, FormatNumber(msksaldoinicial.Text, 2), FormatNumber(CDec("0" & msksaldofinal.Text), 2)}
         If Linha Is Nothing Then Linha = dgvtbcaixadetalhes.Rows(dgvtbcaixadetalhes.Rows.Add())
-        Linha.Cells("idformaefetivapg").Value = lblidformaefetivapg.Text
-        Linha.Cells("descricao").Value = cboidformaefetivapg.Text
-        Linha.Cells("saldoinicial").Value = FormatNumber(msksaldoinicial.Text, 2)
-        Linha.Cells("saldofinal").Value = FormatNumber(CDec("0" & msksaldofinal.Text), 2)
+        Linha.Cells("idformaefetivapg").Value = Valores(0)
+        Linha.Cells("descricao").Value = Valores(1)
+        Linha.Cells("saldoinicial").Value = Valores(2)
+        Linha.Cells("saldofinal").Value = Valores(3)
     End Sub
 
     Private Sub btnRemovetbcaixadetalhes_Click(sender As Object, e As EventArgs) Handles btnRemovetbcaixadetalhes.Click

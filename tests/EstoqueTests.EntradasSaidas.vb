@@ -164,6 +164,10 @@ Partial Public Class EstoqueTests
         Clica(f, "cmdIncluir")
         Dim idaviso As Integer = CInt(Valor("select max(idaviso) from cat.tbavisodebaixa"))
         Assert.Equal(idaviso.ToString, C(Of TextBox)(f, "txtCodigo").Text)
+        ' Saving with no account given keeps the notice open.
+        Clica(f, "btnSavetbcalculos")
+        Assert.True(Dlg.Contem("Necessário selecionar uma conta"))
+        Assert.Equal(idaviso.ToString, C(Of TextBox)(f, "txtCodigo").Text)
 
         Digita(f, "txtidCC", idcc, "mskdata")
         Assert.Equal("150,00", C(Of Label)(f, "lblValor").Text)

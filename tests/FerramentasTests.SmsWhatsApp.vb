@@ -60,6 +60,19 @@ Partial Public Class FerramentasTests
         Assert.Contains("AT+CMGF=1", Modem.Recebido.ToString)
         Assert.Equal({New KeyValuePair(Of String, String)("21988887777", "Orcamento " & m & " aprovado")}, Modem.Enviadas)
         Assert.Equal(1L, Valor("select count(*) from cat.tblog where idregistro = " & cliente & " and descoutraacao = 'Envio SMS - Orcamento " & m & " aprovado Para: 21988887777'"))
+        ' The modem refuses the client's message: the copy to the company that follows doesn't hide it.
+        Dim Normal As Func(Of String, String) = Modem.Responder
+        Modem.Responder = Function(t) If(t.EndsWith(Chr(26)) AndAlso Not t.Contains(" Para: "), vbCrLf & "+CMS ERROR: 500" & vbCrLf, Normal(t))
+        ComParametros({"metodoenviosms", "copiasms", "celularempresasms"}, {0, 1, "(21) 97777-6666"},
+            Sub()
+                Using msg As New Respostas
+                    Dim tela As frmSMS = TelaSMS(cliente, "21988887777", "Recusado " & m)
+                    Clica(tela.btnOk)
+                    Assert.StartsWith("Mensagem não enviada", msg.Textos.Last)
+                    tela.Close()
+                End Using
+            End Sub)
+        Assert.Equal("21977776666", Modem.Enviadas.Last.Key)
     End Sub
 
     <Fact>
@@ -226,9 +239,17 @@ Partial Public Class FerramentasTests
         Clica(tela.btnbs)
         Assert.Equal("(2+3.5)*4<Produto: Preço de Venda", tela.txtExpressao.Text)
         Clica(tela.btnLimpar)
-        For Each Botao As Button In {tela.btn9, tela.btndivisao, tela.btn2}
+        ' A digit of the numeric keypad goes into the test expression as that digit.
+        tela.txtExpressao.Text = "9"
+        GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela.txtExpressao, {New KeyEventArgs(Keys.NumPad9)})
+        For Each Botao As Button In {tela.btndivisao, tela.btn2}
             Clica(Botao)
         Next
+        Using msg As New Respostas
+            Clica(tela.btnAplicar)
+            Assert.Empty(msg.Textos)
+        End Using
+        Assert.Equal("4,5", tela.lblResultado.Text)
         Clica(tela.btnOk)
         Assert.Equal("9/2", MileRo.My.MyProject.Forms.frmFormulas.txtformula.Text)
         Assert.True(tela.IsDisposed)

@@ -239,6 +239,28 @@ Partial Public Class FerramentasTests
     End Sub
 
     <Fact>
+    Public Sub Backup_que_nao_se_compacta_fica_na_pasta_sem_compactar()
+        Dim Local As String = PastaTemporaria()
+        Configuracoes.localSalvarBackup = Local & Path.DirectorySeparatorChar
+        Configuracoes.localProgBackup = "/usr/bin/"
+        ' A folder stands where the .gz of this minute or the next goes, so it can't be written.
+        For Each Minuto As Date In {Date.Now, Date.Now.AddMinutes(1)}
+            Directory.CreateDirectory(Path.Combine(Local, "bkpMileRo" & Format(Minuto, "yyyyMMdd") & Replace(Minuto.ToShortTimeString, ":", "") & ".gz"))
+        Next
+        vFazerbkpDireto = True
+        ComParametros({"backupftp"}, {0},
+            Sub()
+                Using msg As New Respostas
+                    Dim tela As frmBackup = Abre(New frmBackup)
+                    Assert.True(Espera(Function() tela.IsDisposed))
+                    Assert.StartsWith("Processo concluído", msg.Textos.Last)
+                End Using
+            End Sub)
+        vFazerbkpDireto = False
+        Assert.Contains("CREATE DATABASE", File.ReadAllText(Directory.GetFiles(Local, "bkpMileRo*.bkp").Single))
+    End Sub
+
+    <Fact>
     Public Sub Restaurar_do_FTP_lista_as_copias_e_baixa_a_escolhida()
         Dim Raiz As String = PastaTemporaria(), Destino As String = PastaTemporaria()
         Using Ftp As ServidorFTP = ServidorDeBackups(Raiz)

@@ -439,6 +439,38 @@ Partial Public Class FinancasTests
         Assert.Equal(1L, Valor("select count(*) from cat.tblog where idregistro = " & idcaixa & " and descoutraacao like 'REABRIU O CAIXA%'"))
     End Sub
 
+    <Fact>
+    Public Sub Saldo_da_abertura_com_saldo_final_nao_sai_da_grade()
+        Dim m As String = Marca()
+        Dim forma As String() = {"DINHEIRO " & m, "CHEQUE " & m}
+        For Each Descricao As String In forma
+            Novo("tbformaefetivapg", "descricao", "'" & Descricao & "'", "idformaefetivapg")
+        Next
+        vAberturaCaixa = 1
+        Dim tela As Form = Abre(New frmcaixaabertura)
+        Dim Grade As DataGridView = Campo(tela, "dgvtbcaixadetalhes")
+        Using msg As New Respostas
+            Grade.Rows.Clear()
+            For i As Integer = 0 To 1
+                Campo(tela, "cboidformaefetivapg").Text = forma(i)
+                Campo(tela, "msksaldoinicial").Text = "10,00"
+                Campo(tela, "msksaldofinal").Text = If(i = 0, "", "15,00")
+                Clica(tela, "btnAddtbcaixadetalhes")
+            Next
+            ' The row without a final balance goes, even with one that has it below.
+            Grade.CurrentCell = Grade.Rows(0).Cells("descricao")
+            Clica(tela, "btnRemovetbcaixadetalhes")
+            Assert.Empty(msg.Textos)
+            Assert.Equal({forma(1)}, Grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("descricao").Value)))
+            ' The Del key on the row with a final balance is refused (as .NET's grid announces it; Mono's doesn't).
+            Dim Exclusao As New DataGridViewRowCancelEventArgs(Grade.Rows(0))
+            GetType(DataGridView).GetMethod("OnUserDeletingRow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grade, {Exclusao})
+            Assert.True(Exclusao.Cancel)
+            Assert.Equal({"Existe um saldo final informado para esse item. Remoção não permitida!"}, msg.Textos)
+        End Using
+        tela.Close()
+    End Sub
+
     ''' <summary>A movement of the cash of pDia.</summary>
     Private Shared Sub NovoMovimento(ByVal pDia As Date, ByVal pOperacao As String, ByVal pEspecie As String, ByVal pForma As Integer, ByVal pValor As Decimal, Optional ByVal pEstornado As Integer = 0)
         Executar("insert into cat.tbcaixamovimento (datamovimento, operacao, especie, idformaefetivapg, valor, historico, estornado) values ('" & Format(pDia, "yyyy-MM-dd") & "', '" &
@@ -617,15 +649,23 @@ Partial Public Class FinancasTests
     End Sub
 
     <Fact>
-    Public Sub Vale_excluido_leva_a_saida_do_caixa_e_a_conta_a_receber()
+    Public Sub Vale_alterado_e_excluido_leva_a_saida_do_caixa_e_a_conta_a_receber()
         Dim especie As String = "", idcc, profissional As Integer
         Dim dia As Date = DiaDoCaixa()
         NovoCaixa(dia, 0)
         Dim idvale As Integer = NovoVale(dia, 90, especie, idcc, profissional)
         Dim movimento As Object = Valor("select idcaixamovimento from cat.tbvales where idvale = " & idvale)
+        Dim pessoa As Object = Valor("select idpessoa from cat.tbcontacorrente where idcc = " & idcc)
         Dim vales As Form = Padrao("frmVales")
         Campo(vales, "txtCodigo").Text = idvale.ToString
         Abre(vales)
+        ' An altered voucher changes its own receivable; it adds none.
+        Campo(vales, "mskvalor").Text = "120,00"
+        Using msg As New Respostas
+            Clica(vales, "cmdAlterar")
+            Assert.Equal({"Vale alterado com Sucesso"}, msg.Textos)
+        End Using
+        Assert.Equal("1 120.00 " & idcc, Valor("select concat(count(*), ' ', max(valor), ' ', max(idcc)) from cat.tbcontacorrente where idpessoa = " & pessoa).ToString)
         Using msg As New Respostas("Yes")
             Clica(vales, "cmdExcluir")
             Assert.Equal({"Confirma ?", "Registro Excluído com Sucesso"}, msg.Textos)

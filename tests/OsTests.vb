@@ -586,9 +586,17 @@ Public Class OsTests
         Digita(os, "mskdataentrega", Date.Today.ToString("dd/MM/yyyy"))
         Digita(os, "txtentreguepara", "VIZINHO")
         CType(Campo(os, "chkPagoNaRetirada"), CheckBox).Checked = True
-        Using Fechamento As New QuandoAbrir("frmFechaOS", Sub(f) CType(Campo(f, "Button1"), Button).PerformClick())
+        Dim vTotal As String = ""
+        Using Fechamento As New QuandoAbrir("frmFechaOS",
+                Sub(f)
+                    ' Another condition chosen is applied to the order's total.
+                    Escolhe(f, "cboCodCondicaoPagamento", "A VISTA " & Prefixo)
+                    vTotal = Campo(f, "lblTotalGeral").Text
+                    CType(Campo(f, "Button1"), Button).PerformClick()
+                End Sub)
             Clica(os, "btnEntrega")
         End Using
+        Assert.Equal("300,00", vTotal)
         Assert.True(IsDBNull(Valor("select dataentrega from cat.tbos where idos = " & vOs)))
 
         os = AbreOS(vOs)

@@ -113,6 +113,10 @@ Public Class ParametrosTests
         f.txtemail.Text = "empresa@exemplo.com"
         f.txtusuarioemail.Text = "usuario.smtp"
         f.txtsenhaemail.Text = "segredo"
+        ' With the FTP backup off, the order options of the other tabs can still be changed.
+        f.chkbackupftp.Checked = True
+        f.chkbackupftp.Checked = False
+        Assert.True(f.chkconcluirospendentepeca.Enabled And f.chkusarmsgrodapeosnorat.Enabled)
         f.chkbackupftp.Checked = True
         f.txtftpserver.Text = "ftp.exemplo.lan"
         f.txtrotulo01.Text = "VOLTAGEM"
