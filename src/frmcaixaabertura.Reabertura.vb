@@ -7,12 +7,10 @@ Partial Public Class frmcaixaabertura
     ''' remove button checks its row itself. Mono's grid raises no UserDeletingRow.
     ''' </summary>
     Private Sub dgvtbcaixadetalhes_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgvtbcaixadetalhes.UserDeletingRow
-        If dgvtbcaixadetalhes.RowCount > 0 Then
-            If e.Row.Cells("saldofinal").Value > 0 Then
-                MsgBox("Existe um saldo final informado para esse item. Remoção não permitida!", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
-                e.Cancel = True
+        If e.Row.Cells("saldofinal").Value > 0 Then
+            MsgBox("Existe um saldo final informado para esse item. Remoção não permitida!", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
+            e.Cancel = True
 
-            End If
         End If
     End Sub
 
