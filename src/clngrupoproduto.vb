@@ -164,11 +164,10 @@ Public Class clngrupoproduto
         Dim strsql As New StringBuilder
         strsql.Append("update " + vNomeEsquema + "tbgrupoproduto ")
         strsql.Append("set ")
-        strsql.Append("imagempadrao2=")
-        strsql.Append(CObj(mimagempadrao2))
+        strsql.Append("imagempadrao2=@p0")
         strsql.Append(" where codgrupoproduto=")
         strsql.Append(Me.mcodgrupoproduto & ";")
-        With New clsDados : .ExecutarComando(strsql.ToString) : End With
+        With New clsDados : .ExecutarComando(strsql.ToString, mimagempadrao2) : End With
     End Sub
 
     Public Sub excluir()

@@ -242,14 +242,13 @@ Public Class frmAvisodebaixa
     End Sub
 
     ''' <summary>
-    ''' Returns an empty string when the notice is valid, otherwise one line per missing field. As a
-    ''' side effect, it strips commas, dots and dashes from the combo text.
+    ''' Returns an empty string when the notice is valid, otherwise one line per missing field. A
+    ''' code of commas, dots and dashes alone counts as missing.
     ''' </summary>
     Private Function critica() As String
         Dim msg As New System.Text.StringBuilder
         msg.Append("")
-        cboidcodbaixa.Text = Replace(Replace(Replace(cboidcodbaixa.Text.Trim, ",", ""), ".", ""), "-", "")
-        If cboidcodbaixa.Text.Trim = "" Then
+        If Replace(Replace(Replace(cboidcodbaixa.Text.Trim, ",", ""), ".", ""), "-", "") = "" Then
             msg.Append("Código de Baixa é obrigatorio").Append(Environment.NewLine)
         End If
         If txtDescricao.Text.Trim = "" Then

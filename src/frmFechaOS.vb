@@ -264,7 +264,7 @@ Public Class frmFechaOS
     ''' Each budget can hold only one row per payment method. Including a method that already exists
     ''' replaces its amount instead of adding to it. The change is measured against the whole
     ''' general total. For example, a total of 150,00 and 200,00 received give change of 50,00,
-    ''' while 100,00 received gives -50,00.
+    ''' while 100,00 received gives none.
     ''' </summary>
     Private Sub btnGravar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGravar.Click
         Dim curTotalGeral As Decimal
@@ -288,6 +288,7 @@ Public Class frmFechaOS
         curTotalGeral = CDec("0" & lblTotalGeral.Text)
         curTroco = curRecebido - curTotalGeral
         If curTroco > 0 Then curAReceber = curTotalGeral Else curAReceber = curRecebido
+        curTroco = curRecebido - curAReceber
         ' CInt needs numeric ids. lblIdOrcamento is numeric only when Load found exactly one
         ' budget, and lblIdformaefetivapg only after a successful method lookup.
         Rst.Buscar(CInt(lblIdOrcamento.Text), CInt(lblIdformaefetivapg.Text))
@@ -315,8 +316,6 @@ Public Class frmFechaOS
             End Try
         End If
 
-        ' A negative change is stored on the row but leaves the change label showing its previous
-        ' value.
         If Not curTroco < 0 Then
             lblTroco.Text = FormatNumber(curTroco, 2)
         End If
@@ -363,9 +362,10 @@ Public Class frmFechaOS
         CalculaValorTotal()
     End Sub
     ''' <summary>
-    ''' The input is the current lblTotalGeral, which this method overwrites. The parts percentages
-    ''' are applied to that whole total, not to the parts value. For example, a total of 200,00 with
-    ''' a 5,00 discount percentage gives a discount of 10,00 and a new total of 190,00.
+    ''' The base is the order total (lblTotalOrcamento) with the service surcharge and discount
+    ''' amounts, so the call after each payment gives the same total. The parts percentages are
+    ''' applied to that whole base, not to the parts value. For example, a total of 200,00 with a
+    ''' 5,00 discount percentage gives a discount of 10,00 and a new total of 190,00.
     ''' </summary>
     Sub CalculaValorTotal()
         'Recalcula valor Total
@@ -373,7 +373,7 @@ Public Class frmFechaOS
         Dim curDescontoPg As Decimal
         Dim curAcrescimoPg As Decimal
 
-        curTotalGeral = CDec("0" & lblTotalGeral.Text)
+        curTotalGeral = CDec("0" & lblTotalOrcamento.Text) + CDec("0" & mskAcrescimoServ.Text) - CDec("0" & mskDescontoServ.Text)
         curDescontoPg = CDec("0" & lblPercDescontoPg.Text)
         curAcrescimoPg = CDec("0" & lblPercAcrescimoPg.Text)
 
@@ -451,6 +451,10 @@ Public Class frmFechaOS
     Private Sub btnConfirmarOperacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfirmarOperacao.Click
         If CDbl(lblTotalRecebido.Text) < CDbl(lblTotalGeral.Text) Then
             MsgBox("Valor a receber não confere", MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
+        End If
+        If Not IsNumeric(lblCodCondicaoPg.Text) Then
+            MsgBox("Condição de pagamento não cadastrada", MsgBoxStyle.Information, Me.Text)
             Exit Sub
         End If
         Dim Rst As clnOrcamentosserv = New clnOrcamentosserv

@@ -333,11 +333,11 @@ Partial Public Class frmFechaVenda
                         End Try
                     End With
 
-                    ' The due date moves on even after the down-payment row, whose own due date is
-                    ' today. With a first due of 30 days and an interval of 30, the instalments
-                    ' fall at today+60 and today+90. The step is always in days, even when
-                    ' venctoDiaFixo set the first date.
-                    vVencimento = vVencimento.AddDays(vIntervaloParcelas)
+                    ' The due date stays after the down-payment row, whose own due date is today.
+                    ' With a first due of 30 days and an interval of 30, the instalments fall at
+                    ' today+30 and today+60. The step is always in days, even when venctoDiaFixo
+                    ' set the first date.
+                    If Not (vControlaEntrada = True And vCond = 0) Then vVencimento = vVencimento.AddDays(vIntervaloParcelas)
                 Next
                 '---------EXIBE A TELA PARA EDITAR PARCELAS, CASO A FORMA DE PAGAMENTO NÃO SEJA CHEQUE---
                 If vDias > 1 And Not vCodCodFormaPgCheque = CInt(lblIdformaefetivapg.Text) _

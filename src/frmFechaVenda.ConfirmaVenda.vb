@@ -346,7 +346,8 @@ Partial Public Class frmFechaVenda
                         Throw
                     End Try
                     'ATUALIZA INFORMAÇÕES PARA A PRÓXIMA PARCELA
-                    dataVencimento = dataVencimento.AddDays(vFrequenciaParcelas)
+                    ' The down-payment row, due today, leaves the first instalment's date as it is.
+                    If Not (vEntrada = True And ii = 0) Then dataVencimento = dataVencimento.AddDays(vFrequenciaParcelas)
                 Next
 
                 'Se tiver mais o usuário parcelou em mais de uma vez, permite ajustar as parcelas

@@ -110,19 +110,22 @@ Public Class frmImporta
                             If IsDBNull(objDs.Tables(0).Rows(i)("Modelo")) = False Then
                                 marca.buscarModelo("descricao", objDs.Tables(0).Rows(i)("Modelo"))
                                 If marca.numregistros = 0 Then
-                                    Dim fabricante As New clnfabricante()
-                                    fabricante.buscarPorCampo("nomefabricante", objDs.Tables(0).Rows(i)("Marca"))
-                                    If fabricante.numregistros > 0 Then
-                                        AuxFabricante = fabricante.codfabricante
-                                    Else
-                                        fabricante.nomefabricante = Microsoft.VisualBasic.Mid(Replace(objDs.Tables(0).Rows(i)("Marca"), "'", ""), 1, 50)
-                                        fabricante.arquivoimagem = ""
-                                        fabricante.imagempadrao = ""
-                                        fabricante.gravar()
-                                        AuxFabricante = fabricante.buscarcod - 1
-                                        iCont2 = iCont2 + 1
+                                    ' A model without a brand is saved with no manufacturer.
+                                    If IsDBNull(objDs.Tables(0).Rows(i)("Marca")) = False Then
+                                        Dim fabricante As New clnfabricante()
+                                        fabricante.buscarPorCampo("nomefabricante", objDs.Tables(0).Rows(i)("Marca"))
+                                        If fabricante.numregistros > 0 Then
+                                            AuxFabricante = fabricante.codfabricante
+                                        Else
+                                            fabricante.nomefabricante = Microsoft.VisualBasic.Mid(Replace(objDs.Tables(0).Rows(i)("Marca"), "'", ""), 1, 50)
+                                            fabricante.arquivoimagem = ""
+                                            fabricante.imagempadrao = ""
+                                            fabricante.gravar()
+                                            AuxFabricante = fabricante.buscarcod - 1
+                                            iCont2 = iCont2 + 1
+                                        End If
+                                        fabricante = Nothing
                                     End If
-                                    fabricante = Nothing
                                     marca.codfabricante = AuxFabricante
                                     marca.descricao = Microsoft.VisualBasic.Mid(objDs.Tables(0).Rows(i)("Modelo"), 1, 50)
                                     marca.gravar()
@@ -716,22 +719,22 @@ Public Class frmImporta
                                     cli.coddepartamento = auxdepto
                                 End If
                                 Try
-                                    If IsNothing(objDs.Tables(0).Rows(i)("descricao_reduzida")) = False Then
+                                    If objDs.Tables(0).Columns.Contains("descricao_reduzida") Then
                                         If IsDBNull(objDs.Tables(0).Rows(i)("descricao_reduzida")) = False Then
                                             cli.descricaored = Microsoft.VisualBasic.Mid(objDs.Tables(0).Rows(i)("descricao_reduzida").ToString.Replace("'", " "), 1, 29)
                                         End If
                                     End If
-                                    If IsNothing(objDs.Tables(0).Rows(i)("codprodfabricante")) = False Then
+                                    If objDs.Tables(0).Columns.Contains("codprodfabricante") Then
                                         If IsDBNull(objDs.Tables(0).Rows(i)("codprodfabricante")) = False Then
                                             cli.codprodfabricante = Microsoft.VisualBasic.Mid(objDs.Tables(0).Rows(i)("codprodfabricante").ToString.Replace("'", " "), 1, 14)
                                         End If
                                     End If
-                                    If IsNothing(objDs.Tables(0).Rows(i)("estoque_min")) = False Then
-                                        If IsDBNull(objDs.Tables(0).Rows(i)("estoque_min")) = False Then
+                                    If objDs.Tables(0).Columns.Contains("estoque_min") Then
+                                        If IsDBNull(objDs.Tables(0).Rows(i)("estoque_min")) = False AndAlso IsNumeric(objDs.Tables(0).Rows(i)("estoque_min")) Then
                                             cli.qtdestoqueminimo = objDs.Tables(0).Rows(i)("estoque_min")
                                         End If
                                     End If
-                                    If IsNothing(objDs.Tables(0).Rows(i)("codigodebarras")) = False Then
+                                    If objDs.Tables(0).Columns.Contains("codigodebarras") Then
                                         If IsDBNull(objDs.Tables(0).Rows(i)("codigodebarras")) = False Then
                                             If IsNumeric(objDs.Tables(0).Rows(i)("codigodebarras").ToString.Replace("'", " ")) Then
                                                 If objDs.Tables(0).Rows(i)("codigodebarras").ToString.Replace("'", " ").ToString.Length < 8 Then
@@ -744,18 +747,18 @@ Public Class frmImporta
                                             End If
                                         End If
                                     End If
-                                    If IsNothing(objDs.Tables(0).Rows(i)("customedioproduto")) = False Then
-                                        If IsDBNull(objDs.Tables(0).Rows(i)("customedioproduto")) = False Then
+                                    If objDs.Tables(0).Columns.Contains("customedioproduto") Then
+                                        If IsDBNull(objDs.Tables(0).Rows(i)("customedioproduto")) = False AndAlso IsNumeric(objDs.Tables(0).Rows(i)("customedioproduto")) Then
                                             cli.precocusto = objDs.Tables(0).Rows(i)("customedioproduto")
                                             cli.customedioproduto = objDs.Tables(0).Rows(i)("customedioproduto")
                                         End If
                                     End If
-                                    If IsNothing(objDs.Tables(0).Rows(i)("produtoequivalente")) = False Then
+                                    If objDs.Tables(0).Columns.Contains("produtoequivalente") Then
                                         If IsDBNull(objDs.Tables(0).Rows(i)("produtoequivalente")) = False Then
                                             cli.produtoequivalente = objDs.Tables(0).Rows(i)("produtoequivalente")
                                         End If
                                     End If
-                                    If IsNothing(objDs.Tables(0).Rows(i)("infoadicionais")) = False Then
+                                    If objDs.Tables(0).Columns.Contains("infoadicionais") Then
                                         If IsDBNull(objDs.Tables(0).Rows(i)("infoadicionais")) = False Then
                                             cli.infoadicionais = objDs.Tables(0).Rows(i)("infoadicionais")
                                         End If

@@ -20,13 +20,17 @@ Public Class frmRestoreFTP
 
         ftpClient.Host = vftpserver
         ftpClient.Credentials = New System.Net.NetworkCredential(vusuarioftp, vsenhaftp)
-        ftpClient.Connect()
+        Try
+            ftpClient.Connect()
 
-        ' The two values are joined with nothing between them, so any separator must already be
-        ' part of them.
-        caminho = vCaminhoRaizFTP & vPastaArquivosServidor
+            ' The two values are joined with nothing between them, so any separator must already be
+            ' part of them.
+            caminho = vCaminhoRaizFTP & vPastaArquivosServidor
 
-        ListarConteudoFluentRecursivo(ftpClient, caminho)
+            ListarConteudoFluentRecursivo(ftpClient, caminho)
+        Catch ex As Exception
+            MsgBox("Não foi possível listar os arquivos do servidor FTP: " & Chr(13) & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+        End Try
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -49,9 +53,10 @@ Public Class frmRestoreFTP
 
         End Try
 
-        ' The local name starts at "bkpMileRo", which drops the server folder path. Mid clips the
-        ' oversized length at the end of the string.
+        ' The local name starts at "bkpMileRo", which drops the server folder path; a name without
+        ' it starts after the last "/". Mid clips the oversized length at the end of the string.
         ind1 = InStr(vArquivoSelecionado, "bkpMileRo")
+        If ind1 = 0 Then ind1 = InStrRev(vArquivoSelecionado, "/") + 1
         ind2 = InStr(vArquivoSelecionado, ".gz") + 3
         Nome_Arq = Mid(vArquivoSelecionado, ind1, ind2)
 
@@ -163,8 +168,6 @@ Public Class frmRestoreFTP
 
     Private Sub ListarConteudoFluentRecursivo(Client As FtpClient, Caminho As String)
         Dim listaItens = Client.GetListing(Caminho)
-
-        lsbArquivosFTP.Items.Clear()
 
         For Each item In listaItens
             If item.Type = FtpFileSystemObjectType.Directory Then

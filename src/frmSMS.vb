@@ -295,7 +295,7 @@ Public Class frmSMS
         Dim continuar As Boolean = False
         ' This opens the saved vPortaModemSMS, not the txtPorta selection. Each retry reopens
         ' vPortaModemSMS after frmPortaModem closes, so only a change the dialog makes to it
-        ' changes the port tried.
+        ' changes the port tried. The questions stop once it opens.
         Dim vExisteConexao As Boolean = abrePorta(vPortaModemSMS)
         If vExisteConexao = False Then
             Do While MsgBox("Porta para modem/celular não está aberta/não foi encontrada!" & Chr(10) & _
@@ -306,6 +306,7 @@ Public Class frmSMS
                 vExisteConexao = abrePorta(vPortaModemSMS)
                 If vExisteConexao Then
                     continuar = True
+                    Exit Do
                 End If
             Loop
         Else

@@ -437,8 +437,12 @@ Public Class frmVales
         Dim i As Integer
 
         ' The existing movement id is passed, so the edit branch updates that movement in place.
+        ' A vale without one gets a new movement, and its id is stored as the insert stores it; the
+        ' same holds for the receivable.
         i = lancapgtonocaixa(lblidcaixamovimento.Text, vcodcontabilvales, txtCodigo.Text, cboidprofissional.Text, CDbl(mskvalor.Text), False) ''true é exclusão
-        gravaConta(mskvalor.Text, False)
+        If i > 0 Then lcl.AtualizaIdCaixa(txtCodigo.Text, i) : lblidcaixamovimento.Text = i
+        Dim c As Integer = gravaConta(mskvalor.Text, False)
+        If Val(lblidcc.Text) = 0 And c > 0 Then lcl.AtualizaIdcc(txtCodigo.Text, c) : lblidcc.Text = c
 
         MsgBox("Vale alterado com Sucesso", MsgBoxStyle.Information, "Aviso")
 

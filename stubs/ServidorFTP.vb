@@ -3,7 +3,7 @@
 ' and password on a port of this machine, 21 unless told otherwise (the FTP clients of the program use
 ' the FTP port; the parameters' ftpserver names this machine). Passive data connections only (PASV,
 ' EPSV); commands: USER, PASS, PWD, CWD, TYPE, LIST, NLST, STOR, RETR, SIZE, MDTM, QUIT. Each file
-' stored is announced through Recebeu (its local path).
+' stored is announced through Recebeu (its local path). LIST and NLST give the entries by name.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -114,7 +114,7 @@ Public Class ServidorFTP
             End Using
         Else
             Dim Lista As New StringBuilder
-            For Each Item As FileSystemInfo In New DirectoryInfo(pLocal).GetFileSystemInfos
+            For Each Item As FileSystemInfo In New DirectoryInfo(pLocal).GetFileSystemInfos.OrderBy(Function(i) i.Name, StringComparer.Ordinal)
                 If pComando = "NLST" Then
                     Lista.Append(Item.Name & vbCrLf)
                 Else

@@ -145,9 +145,10 @@ Partial Public Class EstoqueTests
     Public Sub Importacao_de_planilha_grava_os_produtos()
         Dim vPlanilha As String = IO.Path.Combine(IO.Path.GetTempPath(), "produtos-teste.xlsx")
         Dim vCabo As String = Unico("CABO USB"), vMouse As String = Unico("MOUSE")
-        GravaPlanilha(vPlanilha, {({"Descricao", "unidade", "fabricante", "modelo", "estoque", "preco_venda", "grupo", "subgrupo", "departamento"}),
-                                  ({vCabo, "UND", "MULTILASER", "USB-C", 12, 19.9, "ACESSORIOS", "CABOS", "INFORMATICA"}),
-                                  ({vMouse, "UND", "LOGITECH", "M90", 5, 49.5, "ACESSORIOS", "PERIFERICOS", "INFORMATICA"})})
+        ' Of the optional columns the sheet has two; the mouse's minimum stock is not a number.
+        GravaPlanilha(vPlanilha, {({"Descricao", "unidade", "fabricante", "modelo", "estoque", "preco_venda", "grupo", "subgrupo", "departamento", "estoque_min", "codigodebarras"}),
+                                  ({vCabo, "UND", "MULTILASER", "USB-C", 12, 19.9, "ACESSORIOS", "CABOS", "INFORMATICA", 3, "7890000000017"}),
+                                  ({vMouse, "UND", "LOGITECH", "M90", 5, 49.5, "ACESSORIOS", "PERIFERICOS", "INFORMATICA", "DOIS", "7890000000024"})})
         Dim f As frmImporta = Abre(Of frmImporta)()
         C(Of ComboBox)(f, "cbotipo").SelectedIndex = 3
         ' What choosing the spreadsheet in the file dialog (Button1) leaves on the form.
@@ -161,6 +162,7 @@ Partial Public Class EstoqueTests
         Assert.Equal("12.0000 19.9000 MULTILASER USB-C", CStr(Valor("select concat(p.qtdestoqueatual, ' ', p.precodevenda, ' ', f.nomefabricante, ' ', m.descricao) from cat.tbprodutos p " &
             "join cat.tbfabricante f on f.codfabricante = p.codfabricante join cat.tbmarcamodelo m on m.codmarcamodelo = p.codmarcamodelo where p.descricao = '" & vCabo & "'")))
         Assert.Equal("5.0000 49.5000", CStr(Valor("select concat(qtdestoqueatual, ' ', precodevenda) from cat.tbprodutos where descricao = '" & vMouse & "'")))
+        Assert.Equal({"3 7890000000017", "0 7890000000024"}, {vCabo, vMouse}.Select(Function(d) CStr(Valor("select concat(cast(qtdestoqueminimo as signed), ' ', codigodebarras) from cat.tbprodutos where descricao = '" & d & "'"))))
 
         ' A file name typed in the box (no file dialog, so no extension kept) is read too; a product already there is updated, not added again.
         Dlg.Textos.Clear()
@@ -170,6 +172,19 @@ Partial Public Class EstoqueTests
         Clica(g, "cmdOK")
         Assert.False(Dlg.Contem("Erro: "), String.Join(" | ", Dlg.Textos))
         Assert.Equal(1, CInt(Valor("select count(*) from cat.tbprodutos where descricao = '" & vCabo & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub Importacao_de_planilha_grava_os_modelos_com_e_sem_marca()
+        Dim vPlanilha As String = IO.Path.Combine(IO.Path.GetTempPath(), "modelos-teste.xlsx")
+        Dim vComMarca As String = Unico("TV 32"), vSemMarca As String = Unico("TV 40")
+        GravaPlanilha(vPlanilha, {({"Modelo", "Marca"}), ({vComMarca, Unico("SEMP")}), ({vSemMarca})})
+        Dim f As frmImporta = Abre(Of frmImporta)()
+        C(Of ComboBox)(f, "cbotipo").SelectedIndex = 0
+        C(Of TextBox)(f, "txtNomeArquivo").Text = vPlanilha
+        Clica(f, "cmdOK")
+        Assert.False(Dlg.Contem("Erro: "), String.Join(" | ", Dlg.Textos))
+        Assert.Equal({1, 0}, {vComMarca, vSemMarca}.Select(Function(d) CInt(Valor("select codfabricante > 0 from cat.tbmarcamodelo where descricao = '" & d & "'"))))
     End Sub
 
     <Fact>

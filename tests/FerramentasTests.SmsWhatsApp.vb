@@ -46,14 +46,19 @@ Partial Public Class FerramentasTests
         Dim m As String = Marca()
         Dim cliente As Integer = NovoCliente("MODEM " & m, "(21) 98888-7777")
         Dim Modem As New ModemGPRS
+        ' The saved port has no modem: the user is asked once for another, and picks the modem's.
         vPortaModemSMS = "COM" & m
-        DispositivoSerial.Conectar(vPortaModemSMS, Modem)
+        DispositivoSerial.Conectar("COM19", Modem)
         ComParametros({"metodoenviosms", "copiasms"}, {0, 0},
             Sub()
-                Using msg As New Respostas
+                Using msg As New Respostas("Yes"), Porta As New QuandoAbrir("frmPortaModem", Sub(f)
+                                                                                                   CType(f, frmPortaModem).txtPorta.SelectedItem = "COM19"
+                                                                                                   CType(f, frmPortaModem).btnConectar.PerformClick()
+                                                                                               End Sub)
                     Dim tela As frmSMS = TelaSMS(cliente, "21988887777", "Orçamento " & m & " aprovado")
                     Clica(tela.btnOk)
                     Assert.StartsWith("Processo concluído", msg.Textos.Last)
+                    Assert.Single(msg.Textos.Where(Function(t) t.StartsWith("Porta para modem/celular")))
                     tela.Close()
                 End Using
             End Sub)

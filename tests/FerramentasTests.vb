@@ -266,8 +266,11 @@ Partial Public Class FerramentasTests
         Using Ftp As ServidorFTP = ServidorDeBackups(Raiz)
             Dim Conteudo As Byte() = Text.Encoding.UTF8.GetBytes("copia de teste")
             File.WriteAllBytes(Path.Combine(Raiz, "backup", "bkpMileRo202612141530.gz"), Conteudo)
+            ' A subfolder listed after a file, and a copy whose name lacks the backup prefix.
+            File.WriteAllBytes(Path.Combine(Directory.CreateDirectory(Path.Combine(Raiz, "backup", "mensais")).FullName, "bkpMileRo202611301800.gz"), Conteudo)
+            File.WriteAllBytes(Path.Combine(Raiz, "backup", "outra-copia.gz"), Conteudo)
             Dim tela As frmRestoreFTP = Abre(New frmRestoreFTP)
-            Assert.Equal(1, tela.lsbArquivosFTP.Items.Count)
+            Assert.Equal({"/backup/bkpMileRo202612141530.gz", "/backup/mensais/bkpMileRo202611301800.gz", "/backup/outra-copia.gz"}, tela.lsbArquivosFTP.Items.Cast(Of String).Select(Function(i) i.Split(" "c)(0)))
             Assert.StartsWith("/backup/bkpMileRo202612141530.gz 14 ", tela.lsbArquivosFTP.Items(0).ToString)
             tela.lsbArquivosFTP.SelectedIndex = 0
             Assert.Equal("14/12/2026 às 15:30", tela.lblInfoArquivo.Text)
@@ -279,6 +282,14 @@ Partial Public Class FerramentasTests
                 Assert.Equal({"Procedimento concluído!"}, msg.Textos.Select(Function(t) t.Split(Chr(13))(0)))
             End Using
             Assert.Equal(Conteudo, File.ReadAllBytes(Path.Combine(Destino, "bkpMileRo202612141530.gz")))
+            tela.lsbArquivosFTP.SelectedIndex = 2
+            Using pasta As New QuandoAbrir("DialogForm", Sub(d)
+                                                           tela.fbd1.SelectedPath = Destino
+                                                           d.DialogResult = DialogResult.OK
+                                                       End Sub), msg As New Respostas
+                Clica(tela.Button1)
+            End Using
+            Assert.Equal(Conteudo, File.ReadAllBytes(Path.Combine(Destino, "outra-copia.gz")))
             tela.Close()
         End Using
     End Sub
@@ -311,6 +322,12 @@ Partial Public Class FerramentasTests
                 Clica(tela.Button1)
                 Assert.Equal({"Selecione um arquivo antes Decimal baixar"}, msg.Textos)
             End Using
+            tela.Close()
+        End Using
+        ' With the server gone, a new listing tells so.
+        Using msg As New Respostas
+            Dim tela As frmRestoreFTP = Abre(New frmRestoreFTP)
+            Assert.StartsWith("Não foi possível listar os arquivos do servidor FTP", msg.Textos.Single)
             tela.Close()
         End Using
     End Sub

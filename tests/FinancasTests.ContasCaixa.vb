@@ -654,18 +654,24 @@ Partial Public Class FinancasTests
         Dim dia As Date = DiaDoCaixa()
         NovoCaixa(dia, 0)
         Dim idvale As Integer = NovoVale(dia, 90, especie, idcc, profissional)
-        Dim movimento As Object = Valor("select idcaixamovimento from cat.tbvales where idvale = " & idvale)
         Dim pessoa As Object = Valor("select idpessoa from cat.tbcontacorrente where idcc = " & idcc)
+        ' The voucher's cash movement went unrecorded: the first alter posts one and keeps it.
+        Executar("update cat.tbvales set idcaixamovimento = 0 where idvale = " & idvale)
         Dim vales As Form = Padrao("frmVales")
         Campo(vales, "txtCodigo").Text = idvale.ToString
         Abre(vales)
+        Escolhe(vales, "cboespecie", especie)
         ' An altered voucher changes its own receivable; it adds none.
         Campo(vales, "mskvalor").Text = "120,00"
-        Using msg As New Respostas
-            Clica(vales, "cmdAlterar")
-            Assert.Equal({"Vale alterado com Sucesso"}, msg.Textos)
-        End Using
+        For Each vez As Integer In {1, 2}
+            Using msg As New Respostas
+                Clica(vales, "cmdAlterar")
+                Assert.Equal({"Vale alterado com Sucesso"}, msg.Textos)
+            End Using
+        Next
         Assert.Equal("1 120.00 " & idcc, Valor("select concat(count(*), ' ', max(valor), ' ', max(idcc)) from cat.tbcontacorrente where idpessoa = " & pessoa).ToString)
+        Dim movimento As Object = Valor("select idcaixamovimento from cat.tbvales where idvale = " & idvale)
+        Assert.Equal("1 120.00", Valor("select concat(count(*), ' ', max(valor)) from cat.tbcaixamovimento where tipodoc = '5' and numerodoc = '" & idvale & "'").ToString)
         Using msg As New Respostas("Yes")
             Clica(vales, "cmdExcluir")
             Assert.Equal({"Confirma ?", "Registro Excluído com Sucesso"}, msg.Textos)

@@ -394,6 +394,37 @@ Public Class OsTests
     End Sub
 
     <Fact>
+    Public Sub Fechamento_pago_em_duas_formas_com_desconto_nas_pecas_lanca_o_recebido()
+        Dim vCondicao As Integer = NovaCondicaoAVista()
+        Executar("insert into cat.tbformaefetivapg (descricao) values ('CARTAO " & Prefixo & "')")
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & vCondicao & ", " & Id("select max(idformaefetivapg) from cat.tbformaefetivapg") & ")")
+        Dim vOs As Integer = NovaOSAprovada(200D, vCondicao)
+        Executar("update cat.tborcamentosserv set descontopercprod = 10 where idos = " & vOs)
+        Dim os As Form = AbreOS(vOs)
+        Clica(os, "btnConclusao")
+        Digita(os, "mskdataentrega", Date.Today.ToString("dd/MM/yyyy"))
+        Digita(os, "txtentreguepara", "O PRÓPRIO CLIENTE")
+        CType(Campo(os, "chkPagoNaRetirada"), CheckBox).Checked = True
+        Dim vTela As New List(Of String)
+        Using Fechamento As New QuandoAbrir("frmFechaOS",
+                Sub(f)
+                    Escolhe(f, "cboFormaefetivapg", "DINHEIRO " & Prefixo)
+                    Campo(f, "mskValorRecebido").Text = "100,00"
+                    CType(Campo(f, "btnGravar"), Button).PerformClick()
+                    Escolhe(f, "cboFormaefetivapg", "CARTAO " & Prefixo)
+                    vTela.Add(Campo(f, "lblTotalGeral").Text & " " & Campo(f, "mskValorRecebido").Text)
+                    CType(Campo(f, "btnGravar"), Button).PerformClick()
+                    vTela.Add(Campo(f, "lblTotalGeral").Text)
+                    CType(Campo(f, "btnConfirmarOperacao"), Button).PerformClick()
+                End Sub)
+            Clica(os, "btnEntrega")
+        End Using
+        ' The 10% off is taken once from the 200,00, and the cash gets what each method received.
+        Assert.Equal({"180,00 80,00", "180,00"}, vTela)
+        Assert.Equal(180D, CDec(Valor("select sum(valor) from cat.tbcaixamovimento where operacao = 'C' and idos = " & vOs)))
+    End Sub
+
+    <Fact>
     Public Sub Pesquisa_de_os_filtra_pagina_colore_e_muda_o_status_manual()
         Dim vCliente As Integer = NovoCliente("BUSCA " & Prefixo)
         Dim vTipo As Integer = NovoTipo("MONITOR " & Prefixo)

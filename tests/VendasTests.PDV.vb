@@ -251,6 +251,27 @@ Partial Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub Venda_com_entrada_vence_a_primeira_parcela_no_prazo_da_condicao()
+        Executar("insert into cat.tbcondicoespgto (descricao, prazomaximo, qtdparcelas, intervaloparcelas, venctoparcela1, entrada) values ('1+2 " & Sufixo & "', 60, 2, 30, 30, 1)")
+        Executar("insert into cat.tbformapgtoitens (codcondicoespgto, idformaefetivapg) values (" & Valor("select max(codcondicoespgto) from cat.tbcondicoespgto") & ", " & CodDinheiro & ")")
+        Executar("insert into cat.tbclientes (nomerazao, naturezajuridica, cpf, limitecredito) values ('COMPRADOR " & Sufixo & "', 'F', '98765432100', 1000)")
+        Dim vComprador As Integer = Valor("select max(codcliente) from cat.tbclientes")
+        Using j As New Janelas
+            j.Quando("frmEditaParcelas", Sub(ep) CType(ep, frmEditaParcelas).btnGravar.PerformClick())
+            Dim f As frmPDV = AbrePDV()
+            Insere(f, "3*" & NovoProduto(10, 50))
+            f.lblCodCliente.Text = vComprador.ToString
+            f.btnCondPgto.PerformClick()
+            f.cboCodCondicaoPagamento.SelectedItem = "1+2 " & Sufixo
+            Dim vVenda As Integer = CInt(f.txtCodigo.Text)
+            Conclui(j, f, "DINHEIRO " & Sufixo, "30,00")
+            ' The down payment is due today; the first instalment falls on the condition's first due date.
+            Dim vParcelas As DataTable = New clsDados().RetornarDataSet("select vencimento from cat.tbcontacorrente where tipo = 'R' and idorcamento = @p0 and idpessoa = @p1 order by parcela", vVenda, vComprador).Tables(0)
+            Assert.Equal({Date.Today, Date.Today.AddDays(30), Date.Today.AddDays(60)}, vParcelas.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("vencimento"))))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Pagamento_menor_que_o_total_recusado_e_cancelar_desfaz_a_venda()
         Using j As New Janelas
             j.Quando("frmFechaVenda", Sub(fv)
