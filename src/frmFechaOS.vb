@@ -316,9 +316,7 @@ Public Class frmFechaOS
             End Try
         End If
 
-        If Not curTroco < 0 Then
-            lblTroco.Text = FormatNumber(curTroco, 2)
-        End If
+        lblTroco.Text = FormatNumber(curTroco, 2)
         AtualizaGridFormasPg()
     End Sub
     Private Sub btnRemover_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemover.Click
